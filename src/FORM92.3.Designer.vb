@@ -1,0 +1,4 @@
+Partial Class Form92
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,51 @@
+Partial Class Form3
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GBR1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GBR2 As System.Windows.Forms.GroupBox
+    Friend WithEvents BtnExit As System.Windows.Forms.RadioButton
+    Friend WithEvents Btnprint As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnSave As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnDelete As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnEdit As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnRoot As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnTree As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnMove As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnNew As System.Windows.Forms.RadioButton
+    Friend WithEvents GBR3 As System.Windows.Forms.GroupBox
+    Public WithEvents Lblaccno As System.Windows.Forms.Label
+    Friend WithEvents Txtparaccno As System.Windows.Forms.TextBox
+    Friend WithEvents Txtaccen As System.Windows.Forms.TextBox
+    Friend WithEvents Txtaccar As System.Windows.Forms.TextBox
+    Friend WithEvents Txtaccno As System.Windows.Forms.TextBox
+    Public WithEvents Lblparentacc As System.Windows.Forms.Label
+    Public WithEvents Lblaccen As System.Windows.Forms.Label
+    Public WithEvents Lblaccar As System.Windows.Forms.Label
+    Friend WithEvents Combtype0 As System.Windows.Forms.ComboBox
+    Public WithEvents Lblacctype As System.Windows.Forms.Label
+    Friend WithEvents Combtype1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Combtype2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Chkgeneral As System.Windows.Forms.RadioButton
+    Friend WithEvents Chkindivd As System.Windows.Forms.RadioButton
+    Friend WithEvents Txtparaccname As System.Windows.Forms.TextBox
+    Friend WithEvents LEVLE As System.Windows.Forms.TextBox
+    Friend WithEvents ErrPrv1 As System.Windows.Forms.ErrorProvider
+    Friend WithEvents TabCtrl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Public WithEvents LAB19 As System.Windows.Forms.Label
+    Public WithEvents LAB20 As System.Windows.Forms.Label
+    Friend WithEvents TxtLimtDay As System.Windows.Forms.TextBox
+    Friend WithEvents TxtLimtAm As System.Windows.Forms.TextBox
+    Friend WithEvents TxtAccNotes As System.Windows.Forms.TextBox
+    Friend WithEvents TxtAccStop As System.Windows.Forms.TextBox
+    Friend WithEvents ChkAccNotes As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkAccStop As System.Windows.Forms.CheckBox
+    Friend WithEvents CombScureAcc As System.Windows.Forms.ComboBox
+    Public WithEvents LAB22 As System.Windows.Forms.Label
+    Public WithEvents LAB21 As System.Windows.Forms.Label
+    Friend WithEvents ChkMobileMssg As System.Windows.Forms.CheckBox
+    Public WithEvents LAB24 As System.Windows.Forms.Label
+    Public WithEvents LAB23 As System.Windows.Forms.Label
+    Friend WithEvents TxtOpBDb As System.Windows.Forms.TextBox
+End Class

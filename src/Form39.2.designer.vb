@@ -1,0 +1,56 @@
+Partial Class Form39
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GRB1 As System.Windows.Forms.GroupBox
+    Friend WithEvents BtnCrSearch As System.Windows.Forms.Button
+    Friend WithEvents TxtCrAccno As System.Windows.Forms.TextBox
+    Friend WithEvents CombCrAcc As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbldb1 As System.Windows.Forms.Label
+    Friend WithEvents BtnImpData As System.Windows.Forms.Button
+    Friend WithEvents BtnSearch As System.Windows.Forms.Button
+    Friend WithEvents BDN As System.Windows.Forms.Button
+    Friend WithEvents BUP As System.Windows.Forms.Button
+    Friend WithEvents CombNo As System.Windows.Forms.ComboBox
+    Friend WithEvents MskFDATE As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Lbl2 As System.Windows.Forms.Label
+    Friend WithEvents TXTNO As System.Windows.Forms.TextBox
+    Friend WithEvents L1 As System.Windows.Forms.Label
+    Friend WithEvents GRB3 As System.Windows.Forms.GroupBox
+    Friend WithEvents CmbCurrency As System.Windows.Forms.ComboBox
+    Friend WithEvents C1 As System.Windows.Forms.TextBox
+    Friend WithEvents DGV1 As System.Windows.Forms.DataGridView
+    Friend WithEvents CombNoCopy01 As System.Windows.Forms.ComboBox
+    Friend WithEvents TXTBLNC As System.Windows.Forms.TextBox
+    Friend WithEvents GRB2 As System.Windows.Forms.GroupBox
+    Friend WithEvents TXT2 As System.Windows.Forms.TextBox
+    Friend WithEvents LblBLNC As System.Windows.Forms.Label
+    Friend WithEvents BtnNew As System.Windows.Forms.RadioButton
+    Friend WithEvents TGV As System.Windows.Forms.TextBox
+    Friend WithEvents BtnEdit As System.Windows.Forms.RadioButton
+    Friend WithEvents pdocCoreSample As System.Drawing.Printing.PrintDocument
+    Friend WithEvents SaveDsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PopUpMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents HideUnhideMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Sermenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DbMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AccNoMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ACCNameMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents REFMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChkNOMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChkDateMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InvNoMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CostCenter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CurrName As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChargeMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CurncyDbMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NotesMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RefNomenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GText01Menu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GText02Menu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GText03Menu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GText04Menu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GText05Menu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LblCostNo As System.Windows.Forms.Label
+    Friend WithEvents CmbCostCenter As System.Windows.Forms.ComboBox
+    Friend WithEvents GRB5 As System.Windows.Forms.GroupBox
+End Class

@@ -1,0 +1,57 @@
+Partial Class Form4
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GRB1 As System.Windows.Forms.GroupBox
+    Friend WithEvents L1 As System.Windows.Forms.Label
+    Friend WithEvents TXTNO As System.Windows.Forms.TextBox
+    Friend WithEvents MskFDATE As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Lbl2 As System.Windows.Forms.Label
+    Friend WithEvents GRB2 As System.Windows.Forms.GroupBox
+    Friend WithEvents TXT2 As System.Windows.Forms.TextBox
+    Friend WithEvents GRB3 As System.Windows.Forms.GroupBox
+    Friend WithEvents DGV1 As System.Windows.Forms.DataGridView
+    Friend WithEvents GRB4 As System.Windows.Forms.GroupBox
+    Friend WithEvents TXTTOTDB As System.Windows.Forms.TextBox
+    Friend WithEvents LblTOTDB As System.Windows.Forms.Label
+    Friend WithEvents TXTTOTCR As System.Windows.Forms.TextBox
+    Friend WithEvents LblTOTCR As System.Windows.Forms.Label
+    Friend WithEvents TXTBLNC As System.Windows.Forms.TextBox
+    Friend WithEvents LblBLNC As System.Windows.Forms.Label
+    Friend WithEvents TXTDFRNT As System.Windows.Forms.TextBox
+    Friend WithEvents LblDFRNT As System.Windows.Forms.Label
+    Friend WithEvents DGV1POPUP As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents C1 As System.Windows.Forms.TextBox
+    Friend WithEvents CombNo As System.Windows.Forms.ComboBox
+    Friend WithEvents BDN As System.Windows.Forms.Button
+    Friend WithEvents BUP As System.Windows.Forms.Button
+    Friend WithEvents ppdCoreSample As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents pdocCoreSample As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PopUpMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents HideUnhideMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Sermenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DbMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Crmenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AccNoMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ACCNameMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents REFMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NotesMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChkNOMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChkDateMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InvNoMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CostCenter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChargeMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CurncyDbMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CurncyCrMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RefNomenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TGV As System.Windows.Forms.TextBox
+    Friend WithEvents FLP1 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents BtnNew As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnExit As System.Windows.Forms.RadioButton
+    Friend WithEvents Btnprint As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnSave As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnReview As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnDelete As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnEdit As System.Windows.Forms.RadioButton
+    Friend WithEvents TxtGregNo As System.Windows.Forms.TextBox
+    Friend WithEvents CmbCurrency As System.Windows.Forms.ComboBox
+End Class

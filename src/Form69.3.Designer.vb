@@ -1,0 +1,57 @@
+Partial Class Form69
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents BtnReview As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnSave As System.Windows.Forms.RadioButton
+    Friend WithEvents Btnprint As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnExit As System.Windows.Forms.RadioButton
+    Friend WithEvents AmountMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BDN As System.Windows.Forms.Button
+    Friend WithEvents CurncyDbMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BUP As System.Windows.Forms.Button
+    Friend WithEvents CombNo As System.Windows.Forms.ComboBox
+    Friend WithEvents BtnImpData As System.Windows.Forms.Button
+    Friend WithEvents GRB1 As System.Windows.Forms.GroupBox
+    Friend WithEvents MskFDATE As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Lbl2 As System.Windows.Forms.Label
+    Friend WithEvents TXTNO As System.Windows.Forms.TextBox
+    Friend WithEvents L1 As System.Windows.Forms.Label
+    Friend WithEvents BtnSearch As System.Windows.Forms.Button
+    Friend WithEvents Notesmenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CostCenter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChargeMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CmbCurrency As System.Windows.Forms.ComboBox
+    Friend WithEvents GRB8 As System.Windows.Forms.GroupBox
+    Friend WithEvents C1 As System.Windows.Forms.TextBox
+    Friend WithEvents DGV1 As System.Windows.Forms.DataGridView
+    Friend WithEvents AlSHadTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GText05Menu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LblTOTDB As System.Windows.Forms.Label
+    Friend WithEvents GRB9 As System.Windows.Forms.GroupBox
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents ppdCoreSample As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents pdocCoreSample As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PopUpMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents HideUnhideMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Sermenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Itmno As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RefMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents widthMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents heightMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents weightMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExtAmntMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GText01Menu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GText02Menu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GText03Menu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GText04Menu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OrderNoTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveDsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TGV As System.Windows.Forms.TextBox
+    Friend WithEvents MskUDateA As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents TxtEstUserName As System.Windows.Forms.TextBox
+    Friend WithEvents TxtEstUserNo As System.Windows.Forms.TextBox
+    Friend WithEvents MskUTimeA As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents GRB11 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents LblVatAmnt As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,63 @@
+Partial Class Form77
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LblPayWay As System.Windows.Forms.Label
+    Friend WithEvents GRB3 As System.Windows.Forms.GroupBox
+    Friend WithEvents LblCustAddress As System.Windows.Forms.Label
+    Friend WithEvents TxtCustAddress As System.Windows.Forms.TextBox
+    Friend WithEvents LblCustMobile As System.Windows.Forms.Label
+    Friend WithEvents TxtCustMobil As System.Windows.Forms.TextBox
+    Friend WithEvents BtnCustSearch As System.Windows.Forms.Button
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents CmbVendorName As System.Windows.Forms.ComboBox
+    Friend WithEvents LblCustNo As System.Windows.Forms.Label
+    Friend WithEvents TxtVendorNo As System.Windows.Forms.TextBox
+    Friend WithEvents LblCashAco As System.Windows.Forms.Label
+    Friend WithEvents CmbPayWay1 As System.Windows.Forms.ComboBox
+    Friend WithEvents TxtEstUserName As System.Windows.Forms.TextBox
+    Friend WithEvents LblPayWay2 As System.Windows.Forms.Label
+    Friend WithEvents TxtPayAmount2 As System.Windows.Forms.TextBox
+    Friend WithEvents TGV As System.Windows.Forms.TextBox
+    Friend WithEvents CmbPayWay3 As System.Windows.Forms.ComboBox
+    Friend WithEvents MskUTimeA As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LblRef As System.Windows.Forms.Label
+    Friend WithEvents TxtEstUserNo As System.Windows.Forms.TextBox
+    Friend WithEvents LblPayWay1 As System.Windows.Forms.Label
+    Friend WithEvents TxtRef As System.Windows.Forms.TextBox
+    Friend WithEvents TxtGregNo As System.Windows.Forms.Label
+    Friend WithEvents GRB7 As System.Windows.Forms.GroupBox
+    Friend WithEvents TxtNotes As System.Windows.Forms.TextBox
+    Friend WithEvents LblNotes As System.Windows.Forms.Label
+    Friend WithEvents GRB4 As System.Windows.Forms.GroupBox
+    Friend WithEvents TxtPayAmount3 As System.Windows.Forms.TextBox
+    Friend WithEvents TxtPayAmount1 As System.Windows.Forms.TextBox
+    Friend WithEvents CmbPayWay2 As System.Windows.Forms.ComboBox
+    Friend WithEvents BDN As System.Windows.Forms.Button
+    Friend WithEvents BtnNew As System.Windows.Forms.RadioButton
+    Friend WithEvents BUP As System.Windows.Forms.Button
+    Friend WithEvents CombNo As System.Windows.Forms.ComboBox
+    Friend WithEvents BtnEdit As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnDelete As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnSalesSearch As System.Windows.Forms.Button
+    Friend WithEvents BtnImpData As System.Windows.Forms.Button
+    Friend WithEvents Lbl2 As System.Windows.Forms.Label
+    Friend WithEvents TXTNO As System.Windows.Forms.TextBox
+    Friend WithEvents BtnReview As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnSave As System.Windows.Forms.RadioButton
+    Friend WithEvents MskFDATE As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Btnprint As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnCCSearch As System.Windows.Forms.Button
+    Friend WithEvents BtnExit As System.Windows.Forms.RadioButton
+    Friend WithEvents pdocCoreSample As System.Drawing.Printing.PrintDocument
+    Friend WithEvents ppdCoreSample As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents LblTOTDB As System.Windows.Forms.Label
+    Friend WithEvents GRB6 As System.Windows.Forms.GroupBox
+    Friend WithEvents RdDlvryNo As System.Windows.Forms.RadioButton
+    Friend WithEvents RdDlvryOk As System.Windows.Forms.RadioButton
+    Friend WithEvents CmbCostCenter As System.Windows.Forms.ComboBox
+    Friend WithEvents LblDlvry As System.Windows.Forms.Label
+    Friend WithEvents LblCostCenter As System.Windows.Forms.Label
+    Friend WithEvents LblCostCenterNo As System.Windows.Forms.Label
+    Friend WithEvents GRB9 As System.Windows.Forms.GroupBox
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class Form78
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents weightMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GText01Menu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExtAmntMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GText02Menu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents C1 As System.Windows.Forms.TextBox
+    Friend WithEvents GText05Menu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AlSHadTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GRB8 As System.Windows.Forms.GroupBox
+    Friend WithEvents CmbCurrency As System.Windows.Forms.ComboBox
+    Friend WithEvents DGV1 As System.Windows.Forms.DataGridView
+    Friend WithEvents GText03Menu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OrderNoTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GText04Menu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Notesmenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents heightMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AmountMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CurncyDbMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Desc1Menu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DiscMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChargeMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PriceMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CurrName As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lengthMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CostCenter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RefMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents widthMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Itmno As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HideUnhideMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Sermenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Desc2Menu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Desc3Menu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UnitMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents QtyMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TXT2 As System.Windows.Forms.TextBox
+    Friend WithEvents ppdCoreSample As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents pdocCoreSample As System.Drawing.Printing.PrintDocument
+    Friend WithEvents BtnNew As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnEdit As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnDelete As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnReview As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnSave As System.Windows.Forms.RadioButton
+    Friend WithEvents GRB2 As System.Windows.Forms.GroupBox
+    Friend WithEvents CombNoCopy01 As System.Windows.Forms.ComboBox
+    Friend WithEvents FLP1 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents Btnprint As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnExit As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnImpData As System.Windows.Forms.Button
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents BDN As System.Windows.Forms.Button
+    Friend WithEvents GRB1 As System.Windows.Forms.GroupBox
+    Friend WithEvents BUP As System.Windows.Forms.Button
+    Friend WithEvents CombNo As System.Windows.Forms.ComboBox
+End Class

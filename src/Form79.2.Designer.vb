@@ -1,0 +1,53 @@
+Partial Class Form79
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CmbCostCenter As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbSalesMan As System.Windows.Forms.ComboBox
+    Friend WithEvents TxtGregNo As System.Windows.Forms.Label
+    Friend WithEvents RdDlvryOk As System.Windows.Forms.RadioButton
+    Friend WithEvents LblTOTDB As System.Windows.Forms.Label
+    Friend WithEvents MskFDATE As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents CmbCurrency As System.Windows.Forms.ComboBox
+    Friend WithEvents RdDlvryNo As System.Windows.Forms.RadioButton
+    Friend WithEvents TxtItmQnt As System.Windows.Forms.TextBox
+    Friend WithEvents GRB6 As System.Windows.Forms.GroupBox
+    Friend WithEvents BtnCCSearch As System.Windows.Forms.Button
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents LblDlvry As System.Windows.Forms.Label
+    Friend WithEvents LblCostCenter As System.Windows.Forms.Label
+    Friend WithEvents LblCostCenterNo As System.Windows.Forms.Label
+    Friend WithEvents BtnImpData As System.Windows.Forms.Button
+    Friend WithEvents BDN As System.Windows.Forms.Button
+    Friend WithEvents TxtRef As System.Windows.Forms.TextBox
+    Friend WithEvents LblRef As System.Windows.Forms.Label
+    Friend WithEvents GRB7 As System.Windows.Forms.GroupBox
+    Friend WithEvents TxtNotes As System.Windows.Forms.TextBox
+    Friend WithEvents LblNotes As System.Windows.Forms.Label
+    Friend WithEvents MskUTimeA As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents GRB11 As System.Windows.Forms.GroupBox
+    Friend WithEvents LblAmWithoutDisc As System.Windows.Forms.Label
+    Friend WithEvents LblAmontBDisc As System.Windows.Forms.Label
+    Friend WithEvents TxtAmntTot As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents BUP As System.Windows.Forms.Button
+    Friend WithEvents CombNo As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl2 As System.Windows.Forms.Label
+    Friend WithEvents BtnNew As System.Windows.Forms.RadioButton
+    Friend WithEvents TGV As System.Windows.Forms.TextBox
+    Friend WithEvents BtnEdit As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnDelete As System.Windows.Forms.RadioButton
+    Friend WithEvents GRB2 As System.Windows.Forms.GroupBox
+    Friend WithEvents CombNoCopy01 As System.Windows.Forms.ComboBox
+    Friend WithEvents TXT2 As System.Windows.Forms.TextBox
+    Friend WithEvents BtnReview As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnSave As System.Windows.Forms.RadioButton
+    Friend WithEvents Btnprint As System.Windows.Forms.RadioButton
+    Friend WithEvents GRB1 As System.Windows.Forms.GroupBox
+    Friend WithEvents TXTNO As System.Windows.Forms.TextBox
+    Friend WithEvents L1 As System.Windows.Forms.Label
+    Friend WithEvents BtnSearch As System.Windows.Forms.Button
+    Friend WithEvents GRB5 As System.Windows.Forms.GroupBox
+    Friend WithEvents LblSalesManNo As System.Windows.Forms.Label
+    Friend WithEvents LblSalesMan As System.Windows.Forms.Label
+    Friend WithEvents C1 As System.Windows.Forms.TextBox
+End Class

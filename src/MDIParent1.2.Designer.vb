@@ -1,0 +1,59 @@
+Partial Class MDIParent1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PXHelpMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IndexToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SearchToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PXWindowsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StatusStrip As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExitTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuUser As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuStrip01 As System.Windows.Forms.MenuStrip
+    Friend WithEvents PXMnuTases As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuEst As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuBrn As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PXMnuTreeTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuJV As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PXToolsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AccountsTreeMnu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TlSp2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents SEPR0 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TlSp3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TlSp4 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TlSp5 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TlSp6 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TlSp7 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TlSp8 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TlSp9 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents REGIONALSETTINGToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TPrg1 As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents SRDocMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SPDMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SFAMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IAIMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RecRevSTM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SEARCHToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TESTToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PTBRMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DepRpTS1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Test2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GtestToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PXTSMِAccQuery As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolsTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DelTempFilesTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PathWindowTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GetAccNAmeVouToolSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents unknoenAcc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TreeAccSrearchToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AccQueryTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DgvAccSrearchToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+
+End Class

@@ -1,0 +1,50 @@
+Partial Class MDIParent1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RepJeTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MOveAccountTestToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents brnemptyMI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IncomeListTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PtReportCheckToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChangeBranchTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SendSmsMI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SendsmsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MITCostCentertTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CostCenterRpts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MainCost As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CostCenterTestToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CostStatmentTSI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExcFix As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AccNoChangeMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CmplxRecMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FinancialCenterMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CmplxPeMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WebSiteMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportInvoicesTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BakupTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveD1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents ميزانمراجعةشاملToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TransactionWithotAcc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RecoredRevTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents SepPerTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FinSettingTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Tarseed01TSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesCashTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MovedataTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RegUsersTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItmCardTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InvRepTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItmMovTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PXMenuOptionsTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintPrepTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesCashPrntDTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WhsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesCreditTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesReCashTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesReCreditTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents QutationTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeliveryVouTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PurCashTSM As System.Windows.Forms.ToolStripMenuItem
+End Class
