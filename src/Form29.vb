@@ -63,21 +63,9 @@ Partial Public Class Form29
     Friend WithEvents CmbStorName As System.Windows.Forms.ComboBox
     Friend WithEvents LblStorName As System.Windows.Forms.Label
 
-    Private Prnt29DocNo As Integer
-    Private mn As Integer
-    Private page_no As Integer
     Private iCol As Integer
     Private iRow As Integer
-    Private ucase As Integer
     Private c1_29_MaxLen As List(Of Integer)
-    Private DgvTabEntrRelate As Boolean
-    Private ImpoerdataCase As Boolean
-    Private Order29ToPrint As Boolean
-    Private V73Edit As Boolean
-    Private V73Del As Boolean
-    Private V73Rev As Boolean
-    Private V73Sav As Boolean
-    Private V73Prt As Boolean
 
     Private datafrom As String
     Private dataInto As String
@@ -88,6 +76,5 @@ Partial Public Class Form29
     ''' </summary>
     Dim worker As MoveResizeControl.controlHandler
     Dim rc73 As ResizeableControl
-    Private Frm73DesStat As Boolean
 
 End Class

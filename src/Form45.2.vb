@@ -11,14 +11,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class Form45
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' SetWindowPos with hWndInsertAfter -1 (HWND_TOPMOST) and flags 3 (SWP_NOSIZE or SWP_NOMOVE)
-    ''' makes the window topmost and keeps its size and position.
-    ''' </summary>
-    <DllImport("user32", SetLastError:=True)> _
-    Private Shared Function SetWindowPos(ByVal hwnd As Integer, ByVal hWndInsertAfter As Integer, ByVal x As Integer, ByVal Y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal wFlags As Integer) As Integer
-
-    End Function
 
     Private Sub loadData(ByVal SelectString As String, ByVal tableName As String, ByVal DBPathName As String)
 

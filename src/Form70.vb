@@ -65,12 +65,6 @@ Partial Public Class Form70
     ''' This is Nothing until assigned. Any indexing or Add before then throws.
     ''' </summary>
     Dim c1_70_MaxLen As List(Of Integer)
-    Dim Fix702Acc As Boolean
-    Dim V70Edit As Boolean
-    Dim V70Del As Boolean
-    Dim V70Rev As Boolean
-    Dim V70Sav As Boolean
-    Dim V70Prt As Boolean
 
     ''' <summary>
     ''' These strings start as Nothing, not as an empty string. Comparing with = treats Nothing and

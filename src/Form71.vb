@@ -54,12 +54,11 @@ Partial Public Class Form71
     Friend WithEvents TxtSerchFileName As System.Windows.Forms.TextBox
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
 
-    Dim page_no As Integer
     ''' <summary>
     ''' Inside this class, the name UCase binds to this Integer field, so an unqualified UCase call
     ''' here will not reach the string function.
     ''' </summary>
-    Dim iCol As Integer, iRow As Integer, ucase As Integer
+    Dim iCol As Integer, iRow As Integer
 
     ''' <summary>
     ''' These strings start as Nothing, not an empty string. Comparing them with = treats Nothing as

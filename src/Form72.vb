@@ -74,11 +74,10 @@ Partial Public Class Form72
     ''' <summary>
     ''' The % type character declares an Integer, so this field starts at 0.
     ''' </summary>
-    Dim Prnt72DocNo%
     ''' <summary>
     ''' The % suffix applies to each name, so all four fields are Integer and start at 0.
     ''' </summary>
-    Private mn%, page_no%, iCol%, iRow%
+    Private iCol%, iRow%
 
     ''' <summary>
     ''' String fields start as Nothing rather than an empty string, so code that calls methods on

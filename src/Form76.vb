@@ -79,19 +79,11 @@ Partial Public Class Form76
     ''' inside this class an unqualified UCase refers to this field, and the string function has to
     ''' be written Strings.UCase.
     ''' </summary>
-    Dim mn, page_no, iCol, iRow, ucase As Integer
+    Dim iCol, iRow As Integer
     ''' <summary>
     ''' Nothing until assigned, like MSGS76.
     ''' </summary>
     Dim c1_76_MaxLen As List(Of Integer)
-    Dim F4CloseAfterSave As Integer
-    Dim ImpoerdataCase As Boolean
-    Dim Order76ToPrint As Boolean
-    Dim Fix762Acc As Boolean
-    Dim V76Edit As Boolean
-    Dim V76Del As Boolean
-    Dim V76Sav As Boolean
-    Dim V76Prt As Boolean
     Dim datafrom As String
     Dim dataInto As String
     '''''''''''''' Forms Resizing
@@ -100,5 +92,4 @@ Partial Public Class Form76
     ''' Nothing until an instance is created, so resize code must not use it before that happens.
     ''' </summary>
     Dim rc76 As ResizeableControl
-    Dim Frm63DesStat As Boolean
 End Class

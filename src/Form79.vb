@@ -84,21 +84,14 @@ Partial Class Form79
     ''' Dim at class level is Private, so these fields have the same access as the Private fields
     ''' around them.
     ''' </summary>
-    Dim Prnt79DocNo As Integer
-    Dim page_no As Integer
     Dim iCol As Integer
     Dim iRow As Integer
-    Dim ucase As Integer
     ''' <summary>
     ''' This list is Nothing until an instance is assigned, so calling Add or Count before that
     ''' throws a NullReferenceException.
     ''' </summary>
     Dim c1_79_MaxLen As List(Of Integer)
 
-    Private V79Edit As Boolean
-    Private V79Del As Boolean
-    Private V79Sav As Boolean
-    Private V79Prt As Boolean
     ''' <summary>
     ''' String fields start as Nothing rather than an empty string, so a comparison that calls a
     ''' String method on them fails before they are set.

@@ -2,13 +2,6 @@ Imports System.Data.OleDb
 Partial Public Class Form84
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Doubles each single quote so a value stays inside a '...' literal. For example, O'Neil
-    ''' becomes O''Neil.
-    ''' </summary>
-    Private Function SqlText(ByVal Value As String) As String
-        Return Replace(Value, "'", "''")
-    End Function
 
     Private Sub Btn8AddWay_Click(sender As System.Object, e As System.EventArgs) Handles Btn8AddWay.Click
         Dim ERRstr As String = ""

@@ -4,12 +4,6 @@ Imports System.Drawing.Printing
 Imports MoveResizeControl
 Partial Module Module1
 
-    Declare Function GetLocaleInfo Lib "kernel32" Alias "GetLocaleInfoA" _
-    (ByVal Locale As Int32, _
-     ByVal LCType As Int32, _
-     ByVal lpLCData As String, _
-     ByVal cchData As Int32) _
-     As Int32
 #Region "Validity Method"
     Public Sub RepValidty()
 

@@ -5,8 +5,6 @@ Imports System.Drawing.Printing
 Imports Microsoft.Win32
 
 Partial Module Module1
-    Public Const LOCALE_SSHORTDATE As Integer = 31
-    Public Const WM_SETTINGCHANGE As Integer = 26
 
     ''' <summary>
     ''' Fills the current row of TDgv1 from the item whose code is accno, or opens form45 to search

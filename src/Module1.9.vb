@@ -18,9 +18,6 @@ Partial Module Module1
     ''' This and the next two constants also serve as grid column indices in GCurrCharge: 31, 32 and
     ''' 26.
     ''' </summary>
-    Public Const LOCALE_SSHORTDATE = 31
-    Public Const LOCALE_SLONGDATE = 32
-    Public Const WM_SETTINGCHANGE = 26
 
     ''' <summary>
     ''' Fills blank cells of one estimate row with defaults, then recalculates the total (29),

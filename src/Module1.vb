@@ -4,8 +4,6 @@ Imports System.Data.OleDb
 Partial Module Module1
 
     Public Const LOCALE_SLANGUAGE As Integer = &H2
-    Public Const LOCALE_SSHORTDATE As Integer = &H1F
-    Public Const LOCALE_SLONGDATE As Integer = &H20
 
 
     Public Const DATE_LONGDATE As Integer = &H2
@@ -16,7 +14,6 @@ Partial Module Module1
     ''' system setting, such as a date format, has changed.
     ''' </summary>
     Public Const HWND_BROADCAST As Integer = &HFFFF
-    Public Const WM_SETTINGCHANGE As Integer = &H1A
 
     Public Declare Function GetSystemDefaultLCID Lib "kernel32" () As Integer
 

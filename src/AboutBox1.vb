@@ -1,0 +1,4 @@
+Public Class AboutBox1
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Public Class Form98
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,2 @@
+Public Class FormResizer
+End Class

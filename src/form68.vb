@@ -1,0 +1,4 @@
+Public Class form68
+    Inherits System.Windows.Forms.Form
+
+End Class
