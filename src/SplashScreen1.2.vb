@@ -10,8 +10,8 @@ Partial Public NotInheritable Class SplashScreen1
     Private Sub SplashScreen1_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
         Try
             If CallPathResult = False Then Exit Sub
-            If File.Exists(SystemDir() & "\NshWfc.Mdb") = True Then
-                Kill(SystemDir() & "\NshWfc.Mdb")
+            If File.Exists(Form35.SystemDir() & "\NshWfc.Mdb") = True Then
+                Kill(Form35.SystemDir() & "\NshWfc.Mdb")
             End If
             Dim vouNoLimitVou As Boolean = False
             Dim Features As New List(Of String)
@@ -20,7 +20,7 @@ Partial Public NotInheritable Class SplashScreen1
             ' loading goes on without it.
             Dim hasValidVoucher As Boolean = VouHasxRecs(10000)
             If hasValidVoucher Then
-                If File.Exists(SystemDir() & "\NshWfc.dll") = True Then
+                If File.Exists(Form35.SystemDir() & "\NshWfc.dll") = True Then
                     ' Drops the first character of the customer id, e.g. "X1234" becomes "1234",
                     ' then right-pads it with zeros to 8 characters, giving "12340000".
                     Dim Info_CustId As String = Microsoft.VisualBasic.Mid(Trim(GetCustId), 2, CType(Microsoft.VisualBasic.Len(GetCustId) - 1, Int32))
@@ -57,7 +57,7 @@ Partial Public NotInheritable Class SplashScreen1
             Lbl1.Text = " Get General Information"
             Lbl1.Refresh()
             Dim Sysdir As String
-            Sysdir = SystemDir()
+            Sysdir = Form35.SystemDir()
             ' The loading calls block the UI thread, so each Refresh is needed to repaint the bar
             ' and label.
             Prg1.Value = 10 : Prg1.Refresh()

@@ -23,7 +23,7 @@ Partial Public NotInheritable Class SplashScreen1
         Dim DataTbl01 As New DataTable
         ' The Jet 4.0 OLE DB provider has no 64-bit build, so this connection opens only when the
         ' process runs as 32-bit.
-        Con1 = New OleDbConnection("PROVIDER = MICROSOFT.JET.OLEDB.4.0 ; " & "DATA SOURCE =" & SystemDir() & "\NshWfc.dll")
+        Con1 = New OleDbConnection("PROVIDER = MICROSOFT.JET.OLEDB.4.0 ; " & "DATA SOURCE =" & Form35.SystemDir() & "\NshWfc.dll")
         ' Every later lookup addresses rows by position, so the meaning of each row index depends
         ' on this sort by Dnum. Inserting or deleting a row shifts every index after it.
         oleDBDataAdapter1 = New OleDbDataAdapter("Select * From Curr Order BY Dnum ASC ", Con1)

@@ -43,10 +43,10 @@ LastLine:
     Private Sub AddFieldsToNshwfcFile()
         Try
             ' When the file is missing, no columns are added and no error is logged.
-            If System.IO.File.Exists(SystemDir() & "\nshwfc.dll") = False Then
+            If System.IO.File.Exists(Form35.SystemDir() & "\nshwfc.dll") = False Then
                 Exit Sub
             End If
-            Dim SqlConn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Trim(SystemDir()) & "\NshWfc.dll;")
+            Dim SqlConn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Trim(Form35.SystemDir()) & "\NshWfc.dll;")
             SqlConn.Open()
 
             Dim z As Integer = 0

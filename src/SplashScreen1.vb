@@ -242,15 +242,15 @@ Partial Public NotInheritable Class SplashScreen1
 #Region "MS_PROTECT"
     Private Sub TestProtectFile()
         Try
-            If Dir$(SystemDir() & "\NshWfc.dll") = "" Then
+            If Dir$(Form35.SystemDir() & "\NshWfc.dll") = "" Then
             End If
-            If Dir$(SystemDir() & "\dw2sys32.DB") = "" Then
+            If Dir$(Form35.SystemDir() & "\dw2sys32.DB") = "" Then
                 ' End stops the whole application at once, so the Catch below is not reached for
                 ' this case.
                 MsgBox("خلل بنظام حماية البرنامج -1010- رجاء مراجعة مسئول النظام سيتم اغلاق البرنامج" & vbCrLf & "System Protection Fault -1010 - Please check with your system administrator", MsgBoxStyle.Exclamation, "رسال تنبيه لخلل بعمل البرنامج .. ALert Message")
                 End
             End If
-            If Dir$(SystemDir() & "\Dblst23.DB") = "" Then
+            If Dir$(Form35.SystemDir() & "\Dblst23.DB") = "" Then
                 MsgBox("  خلل بنظام حماية البرنامج -1011- رجاء مراجعة مسئول النظام سيتم اغلاق البرنامج" & vbCrLf & "System Protection Fault - 1011 - Please check with your system administrator", MsgBoxStyle.Critical, "رسال تنبيه لخلل بعمل البرنامج .. Alert Message")
                 End
             End If
@@ -267,7 +267,7 @@ Partial Public NotInheritable Class SplashScreen1
         Dim DT As New DataTable
         Try
 
-            CONN = New OleDb.OleDbConnection("PROVIDER = MICROSOFT.JET.OLEDB.4.0 ; DATA SOURCE =" & SystemDir() & "\dw2sys32.DB")
+            CONN = New OleDb.OleDbConnection("PROVIDER = MICROSOFT.JET.OLEDB.4.0 ; DATA SOURCE =" & Form35.SystemDir() & "\dw2sys32.DB")
             CONN.Open()
             dA = New OleDb.OleDbDataAdapter("SELECT * FROM dw2sys32", CONN)
 
