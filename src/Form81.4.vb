@@ -7,7 +7,7 @@ Partial Public Class Form81
     ''' inside the period only, and 3 means both. SpecialCase 1 skips sales, deliveries and
     ''' receipts. ItmsNosCond is an extra condition added to the queries.
     ''' </summary>
-    Sub FLGoods_PrepTempFile81(ByVal BSatrtDate As Date, ByVal BEndDate As Date, _
+    Sub FLGoods_PrepTempFile81sql(ByVal BSatrtDate As Date, ByVal BEndDate As Date, _
                                      ByVal FW_Centrs As List(Of String), _
                                      ByVal FDataFolderFullPath As String, ByVal FBrn_No As String, _
                                      ByVal TmpWhsFileFullPath As String, _

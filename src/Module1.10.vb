@@ -431,7 +431,7 @@ NextCode:
     ''' Disables the MDI parent and opens the error window. Show returns at once, so the main window
     ''' is still disabled when this method returns.
     ''' </summary>
-    Public Sub ERROR_CODE(ByVal ERR_DESC As String, ByVal FORM_NAME As String, ByVal EVENT_NAME As String, ByVal ERR_NO As String, ByVal APP_ERR_NO As String)
+    Public Sub ERROR_CODE(ByVal ERR_DESC As String, ByVal FORM_NAME As String, Optional ByVal EVENT_NAME As String = "", Optional ByVal ERR_NO As String = "", Optional ByVal APP_ERR_NO As String = "")
 
         Dim FRM As New FRMERR
         My.Forms.MDIParent1.Enabled = False

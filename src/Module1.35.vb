@@ -12,7 +12,7 @@ Partial Module Module1
                                ByVal FBrn_No As String, _
                                ByVal TmpWhsFileFullPath As String, ByVal TmpItmsFileFullPath As String, _
                                ByVal TmpItmsTblName As String, _
-                               ByVal TPrdCase As Byte, ByVal SpecialCase As Integer, ByVal ItmsNosCond As String)
+                               Optional ByVal TPrdCase As Byte = 0, Optional ByVal SpecialCase As Integer = 0, Optional ByVal ItmsNosCond As String = Nothing)
 
         '*********** Prepare Report File ********
 

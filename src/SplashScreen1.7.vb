@@ -53,4 +53,15 @@ Partial Public NotInheritable Class SplashScreen1
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Fills LinesOri with the 30 lines that CreatProtFile writes in shuffled order.
+    ''' </summary>
+    Private Sub CreatLines()
+        LinesOri.Clear()
+        Dim rand As New Random
+        For I = 0 To 29
+            LinesOri.Add(CStr(rand.Next(100000000, 999999999)))
+        Next
+    End Sub
+
 End Class
