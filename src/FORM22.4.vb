@@ -255,7 +255,7 @@ Partial Public Class Form22
             Call ERROR_CODE(("'" & Err.Description & "'"), (Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString)), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
         End Try
     End Sub
-    Private Sub BtnExit01_Click(sender As Object, e As EventArgs)
+    Private Sub BtnExit01_Click(sender As Object, e As EventArgs) Handles BtnExit01.Click
         Try
             HideAllGroupbox()
             GRB1.Enabled = True

@@ -4,6 +4,7 @@ Imports System.Drawing.Imaging
 
 Partial Public Class Form27
     Inherits System.Windows.Forms.Form
+    Private Declare Function SetWindowPos Lib "user32" (ByVal hwnd As Integer, ByVal hWndInsertAfter As Integer, ByVal x As Integer, ByVal Y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal wFlags As Integer) As Integer
 
     ''' <summary>
     ''' Load-time setup. The value of form27list, read through Val, picks the title, the search

@@ -39,7 +39,7 @@ Partial Class Form38
 #End Region
 #End Region
 #End Region
-    Private Sub BtnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnNew.Click
         Try
             Dim CH_CHANGE As Boolean = ChangeCase38()
             ' When ChangeCase38 returns False, the switch to new mode is abandoned and nothing is
@@ -151,7 +151,7 @@ Partial Class Form38
             ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
         End Try
     End Sub
-    Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
         SAVEE(0)
     End Sub
     Private Sub TXTNO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TXTNO.GotFocus
@@ -203,7 +203,7 @@ Partial Class Form38
             ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
         End Try
     End Sub
-    Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
         Try
             Dim CH_CHANGE As Boolean = ChangeCase38()
             If CH_CHANGE = False Then Exit Sub

@@ -18,7 +18,7 @@ Partial Public Class Form38
     End Sub
 
 #End Region
-    Private Sub BtnREVIEW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnREVIEW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnREVIEW.Click
         Try
             Dim TorF As Boolean = ChangeCase38()
             ' A False result from ChangeCase38 leaves the current mode untouched.
@@ -58,7 +58,7 @@ Partial Public Class Form38
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim([MethodBase].GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString(), Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
         End Try
     End Sub
-    Private Sub BtnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDelete.Click
         Try
             If CombNo.Text.Trim = "" Then Exit Sub
             Dim ASD As Integer = MsgBox(MSGS38(5), MsgBoxStyle.YesNo, MSGS38(7))
@@ -92,7 +92,7 @@ Partial Public Class Form38
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim([MethodBase].GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString(), Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
         End Try
     End Sub
-    Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
         Try
             ' Only modes 1 and 2 ask ChangeCase38 before closing. Any other mode closes at once.
             If BTN_STAT = 1 Or BTN_STAT = 2 Then

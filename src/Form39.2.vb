@@ -122,7 +122,7 @@ Partial Public Class Form39
         End Try
     End Sub
 
-    Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)    'Save
+    Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click 'Save
         Try
             SAVEE(0)
 

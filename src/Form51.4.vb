@@ -380,7 +380,7 @@ T1:
     End Sub
 
 
-    Private Sub LEVLE_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LEVLE_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LEVLE.TextChanged
         Try
             ' Val gives 0 for empty or non-numeric text, so the individual option is off for level
             ' 1, for empty text and for non-numbers.

@@ -2,7 +2,7 @@ Partial Public Class Form81
     Inherits System.Windows.Forms.Form
 
     Private Sub B4_Click(ByVal sender As System.Object, _
-                         ByVal e As System.EventArgs)
+                         ByVal e As System.EventArgs) Handles B4.Click
 
         Try
             Dim vMsg01, vMsg02, vMsg03, vMsg04, vMsg05, vMsg06 As String

@@ -344,7 +344,7 @@ Partial Public Class Form84
 
     End Sub
 
-    Private Sub BtnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BtnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
         Try
             ' Every field listed here must be non-blank before anything is checked against the
             ' ledger or the grid.
@@ -399,7 +399,7 @@ Partial Public Class Form84
         End Try
     End Sub
 
-    Private Sub BtnCustSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BtnCustSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnCustSearch.Click
         Try
             form15list = 6006
             ' The search form opens only when StockSearchType is not 1. form15list is set and the

@@ -15,7 +15,7 @@ Partial Public Class Form84
     ''' Removes the selected tax account from VatPrep, but only after the user confirms and no
     ''' voucher line uses it.
     ''' </summary>
-    Private Sub BtnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDel.Click
         Try
 
             ' With no row selected, the method returns before any prompt is shown.
@@ -50,7 +50,7 @@ Partial Public Class Form84
     ''' Records which account field the search is for through form6list. The other three search
     ''' buttons differ only in that code.
     ''' </summary>
-    Private Sub BtnOwnerSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnOwnerSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOwnerSearch.Click
         Try
             form15list = 6006
             ' Form45 is opened only when StockSearchType is not 1.

@@ -237,7 +237,7 @@ Partial Public Class Form93
     ''' always prints. Levels 2 to 5 print only when their unit check box is ticked; otherwise
     ''' nothing happens and BrcPrntCase keeps its old value.
     ''' </summary>
-    Private Sub BtnPrnt01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnPrnt01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrnt01.Click
         If sender.name = "BtnPrnt01" Then
             BrcPrntCase = 1
         ElseIf sender.name = "BtnPrnt02" Then

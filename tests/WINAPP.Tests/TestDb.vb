@@ -114,4 +114,35 @@ Public Module TestDb
         Next
         Return l
     End Function
+
+    ''' <summary>
+    ''' Answers each message box that opens on the UI thread while it is in use, as a user would,
+    ''' and keeps the texts it answered.
+    ''' </summary>
+    Public Class MessageAnswerer
+        Implements IDisposable
+        Private WithEvents Tick As New Timer With {.Interval = 50}
+        Private ReadOnly Answer As DialogResult
+        Public ReadOnly Texts As New List(Of String)
+
+        Public Sub New(answer As DialogResult)
+            Me.Answer = answer
+            Tick.Start()
+        End Sub
+
+        Private Sub Tick_Tick(sender As Object, e As EventArgs) Handles Tick.Tick
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                    Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    Texts.Add(If(field Is Nothing, f.Text, CStr(field.GetValue(f))))
+                    f.DialogResult = Answer
+                End If
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Tick.Stop()
+            Tick.Dispose()
+        End Sub
+    End Class
 End Module

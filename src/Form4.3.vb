@@ -1,0 +1,446 @@
+Imports System.Math
+Imports System.Data.OleDb
+Imports System.Drawing.Printing
+Imports System.Drawing.Imaging
+Imports System.Drawing.Drawing2D
+Imports System.IO
+Imports System.Data.SqlClient
+Imports ADODB
+Imports System.Reflection
+Imports System.Drawing.Bitmap
+Imports Zen.Barcode
+Imports MoveResizeControl
+Imports System.IO.StringReader
+Imports System.ComponentModel
+Imports System
+Imports System.Type
+Imports System.Windows.Forms
+
+Partial Public Class Form4
+    Inherits System.Windows.Forms.Form
+
+    Private Sub ButonsSize()
+
+    End Sub
+
+    Private Sub SomethingChanged()
+
+        ' Edits are recorded only when BTN_STAT is 1 or 2; in any other state they are ignored.
+        If BTN_STAT = 1 Or BTN_STAT = 2 Then
+            smethngchnged4 = True
+        End If
+    End Sub
+
+    Private Sub CheckChange()
+        For Each ctrl As Control In Me.Controls
+
+            If TypeOf ctrl Is CheckBox Then
+            ElseIf TypeOf ctrl Is RadioButton Then
+            ElseIf TypeOf ctrl Is TextBox Then
+                ' SomethingChanged takes no parameters; relaxed delegate conversion lets it handle
+                ' TextChanged.
+                AddHandler DirectCast(ctrl, TextBox).TextChanged, AddressOf SomethingChanged
+            ElseIf TypeOf ctrl Is DataGridView Then
+                AddHandler DirectCast(ctrl, DataGridView).TextChanged, AddressOf SomethingChanged
+            Else
+            End If
+        Next
+    End Sub
+
+    Private Sub BDN_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BDN.Click
+        Try
+            If CombNo.Items.Count = 0 Or CombNo.SelectedIndex >= CombNo.Items.Count - 1 Then Exit Sub
+            ' With no selection, moving down starts at the first item.
+            If CombNo.SelectedIndex = -1 Then CombNo.SelectedIndex = 0 : Exit Sub
+            CombNo.SelectedIndex = CombNo.SelectedIndex + 1
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim([MethodBase].GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString(), Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BUP_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BUP.Click
+        Try
+            If CombNo.Items.Count = 0 Or CombNo.SelectedIndex = 0 Then Exit Sub
+            ' SelectedIndex is -1 when the typed text matches no item, so moving up then starts
+            ' from the last item.
+            If CombNo.SelectedIndex = -1 Then CombNo.SelectedIndex = CombNo.Items.Count - 1 : Exit Sub
+            CombNo.SelectedIndex = CombNo.SelectedIndex - 1
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim([MethodBase].GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString(), Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnImpData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnImpData.Click
+        Try
+
+            Form27list = 1811
+            Form2701list = Trim(Me.Tag)
+            Form27.Show()
+            Me.MdiParent.Enabled = False
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString(), Strings.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
+        SAVEE(0)
+    End Sub
+
+    Private Sub B2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSearch.Click
+
+        Try
+            ' Search and import both open Form27 and differ only by the list code, 1810 here and
+            ' 1811 for import.
+            Form27list = 1810
+            Form2701list = Trim(Me.Tag)
+            Form27.Show()
+            Me.MdiParent.Enabled = False
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString(), Strings.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnSearch_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSearch.VisibleChanged
+        Try
+            ' Keeps exactly one of BtnSearch and BtnImpData visible.
+            If BtnSearch.Visible Then BtnImpData.Visible = False
+            If Not BtnSearch.Visible Then BtnImpData.Visible = True
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString(), Strings.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Function CurrCharge(ByVal CurrRowNo As Integer)
+        Try
+
+            ' Blank cells are filled before any arithmetic because an empty string cannot be
+            ' multiplied. A blank SQTY becomes 1, so the division at the end never gets a blank
+            ' divisor.
+            If Trim(DGV1.Rows(CurrRowNo).Cells(6).Value) = "" Then 'REM QTY
+                DGV1.Rows(CurrRowNo).Cells(6).Value = FormatNumber(1, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+            End If
+            If Trim(DGV1.Rows(CurrRowNo).Cells(7).Value) = "" Then 'REM PRICE
+                DGV1.Rows(CurrRowNo).Cells(7).Value = FormatNumber(0, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+            End If
+            If Trim(DGV1.Rows(CurrRowNo).Cells(8).Value) = "" Then
+                DGV1.Rows(CurrRowNo).Cells(8).Value = FormatNumber(0, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+            End If
+            If Trim(DGV1.Rows(CurrRowNo).Cells(9).Value) = "" Then   'REM TOTAL
+                DGV1.Rows(CurrRowNo).Cells(9).Value = FormatNumber(0, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+            End If
+            If Trim(DGV1.Rows(CurrRowNo).Cells(12).Value) = "" Then 'REM SQTY
+                DGV1.Rows(CurrRowNo).Cells(12).Value = FormatNumber(1, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+            End If
+            If Trim(DGV1.Rows(CurrRowNo).Cells(13).Value) = "" Then         'REM SPRICE
+                DGV1.Rows(CurrRowNo).Cells(13).Value = FormatNumber(0, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+            End If
+            ' Gross line value comes first, and the discount step below subtracts from it.
+            DGV1.Rows(CurrRowNo).Cells(9).Value = FormatNumber(DGV1.Rows(CurrRowNo).Cells(6).Value * DGV1.Rows(CurrRowNo).Cells(7).Value, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+
+            If Trim(DGV1.Rows(CurrRowNo).Cells(8).Value) = "" Or DGV1.Rows(CurrRowNo).Cells(8).Value = 0 Then
+            Else
+                ' The discount in column 8 is a percentage of the gross line value. Qty 2 at price
+                ' 50 with discount 10 gives 100 - (100 / 100) * 10 = 90.
+                DGV1.Rows(CurrRowNo).Cells(9).Value = FormatNumber(DGV1.Rows(CurrRowNo).Cells(9).Value - (DGV1.Rows(CurrRowNo).Cells(6).Value * DGV1.Rows(CurrRowNo).Cells(7).Value / 100) * DGV1.Rows(CurrRowNo).Cells(8).Value, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+            End If
+            ' A discount entered as zero puts the line back to plain qty times price.
+            If Not Trim(DGV1.Rows(CurrRowNo).Cells(8).Value.ToString) = "" And Val(DGV1.Rows(CurrRowNo).Cells(8).Value) = 0 Then
+                DGV1.Rows(CurrRowNo).Cells(9).Value = FormatNumber(DGV1.Rows(CurrRowNo).Cells(6).Value * DGV1.Rows(CurrRowNo).Cells(7).Value, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+            Else
+
+            End If
+
+            ' This reads and writes the grid's current row, not CurrRowNo, so callers must pass
+            ' the current row's index. It sets SPRICE to the line total per SQTY: a total of 90
+            ' with SQTY 3 gives 30.
+            DGV1.Rows(DGV1.CurrentRow.Index).Cells(13).Value = FormatNumber(DGV1.Rows(DGV1.CurrentRow.Index).Cells(9).Value / DGV1.Rows(DGV1.CurrentRow.Index).Cells(12).Value, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+        Catch ex As Exception
+            ERROR_CODE("'" + Err.Description + "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", CStr(Err.Number), Trim(Microsoft.VisualBasic.Right(New System.Diagnostics.StackTrace(ex, True).ToString, Len(New System.Diagnostics.StackTrace(ex, True).ToString) - (New System.Diagnostics.StackTrace(ex, True).ToString.LastIndexOf("e")) - 1)))
+        End Try
+    End Function
+
+    Private Sub TOT_DBCR()
+        Try
+            Dim I2 As Integer
+            Dim NO_TOT_CR As Double = 0
+
+            For I2 = 0 To DGV1.RowCount - 1
+                If Trim(DGV1.Rows(I2).Cells(2).Value) <> "" Then
+                    If Trim(DGV1.Rows(I2).Cells(1).Value) = "" Then
+                        DGV1.Rows(I2).Cells(1).Value = 0
+                    Else
+                        ' Only rows with a value in column 2 are counted. A blank column 1 is set
+                        ' to 0 instead of being added. With amounts 100, blank and 250.5, the
+                        ' total is 350.5. Text that is not a number throws, and the totals are
+                        ' then left unchanged.
+                        NO_TOT_CR = NO_TOT_CR + DGV1.Rows(I2).Cells(1).Value
+                    End If
+                    If Trim(DGV1.Rows(I2).Cells(11).Value) = "" Then
+                        ' A blank column 11 defaults to 1, formatted to DECIMAL_NO places.
+                        DGV1.Rows(I2).Cells(11).Value = FormatNumber(1, DECIMAL_NO)
+                    Else
+                    End If
+                    CurrCharge(DGV1.CurrentRow.Index)
+                Else
+                End If
+            Next
+            TXTTOTCR.Text = FormatNumber(NO_TOT_CR, DECIMAL_NO)
+            ' Only the credit side is totalled. Debit and difference are always shown as 0.
+            TXTTOTDB.Text = FormatNumber(0, DECIMAL_NO)
+            TXTDFRNT.Text = FormatNumber(0, DECIMAL_NO)
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub C1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1.LostFocus
+        Try
+            TOT_DBCR()
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub CmbCurrency_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbCurrency.SelectedIndexChanged
+        Try
+            ' Cell 12 gets the rate for the selected currency before CurrCharge runs on the same
+            ' row. With no current row the error is logged and nothing changes.
+            DGV1.CurrentRow.Cells(12).Value = GetChangePrice(Trim(CmbCurrency.Text))
+            CurrCharge(DGV1.CurrentRow.Index)
+        Catch ex As Exception
+            Dim st As Object = New StackTrace(ex, True)
+            ERROR_CODE("'" + Err.Description + "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub TXTNO_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TXTNO.KeyPress, CombNo.KeyPress
+        Try
+            Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
+            Dim S As String = Chr(KeyAscii)
+
+            ' Only digits, "." and backspace get through. Any other key is set to Chr(0) and
+            ' marked handled, so nothing is inserted. CombNo shares this handler.
+            If ((S < "0" Or S > "9")) And S <> Chr(8) And S <> "." Then
+                KeyAscii = 0
+            End If
+
+            eventArgs.KeyChar = Chr(KeyAscii)
+            If KeyAscii = 0 Then
+                eventArgs.Handled = True
+            End If
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub DGV1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV1.CellDoubleClick
+        Try
+            mouse_Dclick_dgv1()
+        Catch ex As Exception
+            Dim st As Object = New StackTrace(ex, True)
+            ERROR_CODE("'" + Err.Description + "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub DGV1_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV1.CellValueChanged
+
+        Try
+            TOT_DBCR()
+        Catch ex As Exception
+
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Strings.Right(New System.Diagnostics.StackTrace(ex, True).ToString, Len(New System.Diagnostics.StackTrace(ex, True).ToString) - New System.Diagnostics.StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
+
+    End Sub
+
+    Private Sub DGV1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGV1.Click
+        Try
+            ' Hides both inline editors, disables C1 and clears its text, so a click on the grid
+            ' ends any edit still in progress.
+            If C1.Visible = True Then C1.Visible = False
+            If CmbCurrency.Visible = True Then CmbCurrency.Visible = False
+            If C1.Enabled = True Then C1.Enabled = False
+            C1.Text = ""
+        Catch ex As Exception
+            Dim st As Object = New StackTrace(ex, True)
+            ERROR_CODE("'" + Err.Description + "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub DataGridView1_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles DGV1.EditingControlShowing
+        Try
+            ' Remembers the row whose cell editor is being shown.
+            m_EditingRow = DGV1.CurrentRow.Index
+        Catch ex As Exception
+            Dim st As Object = New StackTrace(ex, True)
+            ERROR_CODE("'" + Err.Description + "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub DGV1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGV1.KeyDown
+        Try
+            If (DGV1.CurrentCell Is Nothing) Then Return
+            If (e.Control And e.KeyCode = Keys.Tab) Then
+                C1.Text = ""
+                C1.Enabled = False
+                C1.Visible = False
+                Exit Sub
+            End If
+            Dim ColCol As DataGridViewColumnCollection = DGV1.Columns
+            Dim FristCol As DataGridViewColumn = ColCol.GetFirstColumn(DataGridViewElementStates.Visible)
+            Dim LastCol As DataGridViewColumn = ColCol.GetLastColumn(DataGridViewElementStates.Visible, DataGridViewElementStates.None)
+            Dim MRes As Integer
+            If e.Control And e.KeyCode = Keys.Delete Then
+                If LANG = 0 Then MRes = MsgBox("هل تريد بالتاكيد الغاء السطر الحالي - " & vbCrLf & DGV1.CurrentRow.Index & "--" & DGV1.RowCount - 1 & vbCrLf & "اضغط نعم للاستمرار او اضغط لا لالغاء العملية", MsgBoxStyle.OkCancel, "رسالة تاكيد")
+                If LANG = 1 Then MRes = MsgBox("Are you sure you want to cancel the current line? - " & vbCrLf & DGV1.CurrentRow.Index & "--" & DGV1.RowCount - 1 & vbCrLf & "Click Yes to continue or Press No to cancel the operation", MsgBoxStyle.OkCancel, "confirmation message")
+                ' OkCancel returns 1 for OK. If LANG is neither 0 nor 1, no box is shown, MRes
+                ' stays 0 and nothing is deleted.
+                If MRes = 1 Then
+                    ' The grid's new row can't be passed to Rows.Remove, so its cells are blanked
+                    ' instead.
+                    If DGV1.CurrentRow.IsNewRow Then
+                        For X1 As Integer = 0 To DGV1.ColumnCount - 1
+                            DGV1.Rows(DGV1.RowCount - 1).Cells(X1).Value = ""
+                        Next
+                    Else
+                        If Not DGV1.CurrentRow.IsNewRow Then
+                            DGV1.Rows.Remove(DGV1.CurrentRow)
+                        End If
+                    End If
+                    ' Renumber column 0 as a 1-based serial, e.g. after deleting the second of
+                    ' four rows the rest read 1, 2, 3.
+                    If DGV1.Columns(0).Visible = True Then
+                        For I = 0 To DGV1.RowCount - 1
+                            DGV1.Rows(I).Cells(0).Value = I + 1
+                        Next
+                    End If
+                    ' Totals depend on every row, so they are recomputed after a removal.
+                    TOT_DBCR()
+                End If
+                ' Ctrl+Delete never goes on to the editing branch, whether or not the delete was
+                ' confirmed.
+                Exit Sub
+            ElseIf Not e.KeyCode > 48 AndAlso Not e.KeyCode < 57 Then
+            ElseIf Not e.KeyCode > 96 AndAlso Not e.KeyCode < 105 Then
+            ElseIf e.KeyCode = Keys.Back Then
+            ElseIf Not e.KeyCode = Keys.Left And Not e.KeyCode = Keys.Down And Not e.KeyCode = Keys.Right And Not e.KeyCode = Keys.Up And Not e.KeyCode = Keys.End And Not e.KeyCode = Keys.Home And Not e.KeyCode = Keys.PageDown And Not e.KeyCode = Keys.PageUp And Not e.KeyCode = Keys.F3 And Not e.KeyCode = Keys.F4 And Not e.KeyCode = Keys.ControlKey And Not e.KeyCode = Keys.Delete And Not e.KeyCode = Keys.Escape Then
+                Dim columnCount As Integer = DGV1.ColumnCount
+                Dim rowCount As Integer = DGV1.RowCount
+                Dim currCell As DataGridViewCell = DGV1.CurrentCell
+                ' On the last column the cell moves to the first visible column of the next row.
+                ' On the last row it stays put.
+                If currCell.ColumnIndex = columnCount - 1 Then
+                    If currCell.RowIndex < rowCount - 1 Then DGV1.CurrentCell = DGV1(FristCol.Index, currCell.RowIndex + 1)
+                Else
+                    DGV1.CurrentCell = DGV1(currCell.ColumnIndex, currCell.RowIndex)
+                End If
+                ' Handled only stops the grid's own handling of this key; KeyPress still fires and
+                ' puts the typed character into C1.
+                e.Handled = True
+                mouse_Dclick_dgv1()
+            End If
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString(), Strings.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub DGV1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles DGV1.KeyPress
+        Try
+            ' Tab leaves cell editing: C1 is cleared and hidden.
+            If (e.KeyChar = Convert.ToChar(Keys.Tab)) Then
+                C1.Text = ""
+                C1.Enabled = False
+                C1.Visible = False
+                Exit Sub
+            End If
+            If e.KeyChar = Convert.ToChar(Keys.Enter) Or e.KeyChar = Convert.ToChar(Keys.Back) Then
+                ' Column 11 is edited through CmbCurrency rather than C1.
+                If (DGV1.CurrentCell.ColumnIndex = 11) Then
+                Else
+                    C1.Text = (C1.Text)
+                    ' Selects all of C1's text, so the next typed character replaces it.
+                    C1.SelectionLength = Strings.Len(C1.Text)
+                End If
+            Else
+                If Not e.KeyChar = Convert.ToChar(Keys.Enter) Then
+                    If (DGV1.CurrentCell.ColumnIndex = 11) Then
+                        CmbCurrency.Select()
+                    Else
+                        C1.Text = e.KeyChar
+                        ' Puts the caret after the typed character so that later keys append to
+                        ' it.
+                        C1.SelectionStart = Strings.Len(C1.Text) + Strings.Len(e.KeyChar)
+                    End If
+                End If
+            End If
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString(), Strings.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub DGV1_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DGV1.RowValidating
+        ' Numbers rows from 1: the last row's first cell gets the row count, so with 3 rows the
+        ' last row shows 3. It always writes the last row, whichever row is being validated.
+        DGV1.Rows(DGV1.RowCount - 1).Cells(0).Value = DGV1.RowCount
+    End Sub
+
+    Private Sub DGV1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles DGV1.Scroll
+        Try
+            ' Scrolling hides and disables C1 and gives focus back to the grid.
+            C1.Visible = False
+            C1.Enabled = False
+            DGV1.Select()
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString(), Strings.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub Form4_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        Dim a As Boolean
+    End Sub
+
+    Private Sub MskFDATE_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MskFDATE.GotFocus
+        Try
+
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            Call ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub MskFDATE_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MskFDATE.LostFocus
+        Try
+            ' IsDate parses with the current culture. Focus is pulled back, so the field keeps
+            ' asking until the text is a valid date.
+            If Not IsDate(MskFDATE.Text) Then
+                MsgBox("خطا بصيغة التاريخ" & vbCrLf & " Error in date format ", MsgBoxStyle.Critical, "رساله تنبيه .. Alarm Message")
+                MskFDATE.Select()
+                Exit Sub
+            End If
+
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString(), Strings.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub TXTNO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TXTNO.GotFocus
+        Try
+            If Trim(TXTNO.Text) <> "" Then
+                TXTNO.SelectionStart = 0
+                TXTNO.SelectionLength = TXTNO.TextLength
+            End If
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,195 @@
+Imports System.Data.OleDb
+
+Partial Public Class Form54
+    Inherits System.Windows.Forms.Form
+
+    Private Sub BtnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnNew.Click
+        Try
+            BTN_STAT = 1 '1 means new addition
+            UNLOCK_OBJECTS()
+            If TXTNO.Visible = False Then
+                TXTNO.Text = ""
+                TXTNO.Visible = True
+            End If
+            If CombNo.Visible = True Then
+                CombNo.Text = ""
+                CombNo.Visible = False
+                BDN.Visible = False
+                BUP.Visible = False
+                BtnSearch.Visible = False
+            End If
+            BtnImpData.Visible = True
+            CLEAR_ALL()
+            If BtnDelete.Enabled = True Then BtnDelete.Enabled = False
+            If BtnSave.Enabled = False Then BtnSave.Enabled = True
+            TXTNO.Text = SERIAL_DOC()
+            TXTNO.Select()
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
+        Try
+            BTN_STAT = 2 ' 2 means Editing
+            UNLOCK_OBJECTS()
+            If TXTNO.Visible = True Then
+                TXTNO.Visible = False : TXTNO.Text = ""
+            End If
+            If CombNo.Visible = False Then
+                CombNo.Visible = True
+                BUP.Visible = True
+                BDN.Visible = True
+                BtnSearch.Visible = True
+                CombNo.Text = ""
+            End If
+            BtnImpData.Visible = False
+            CLEAR_ALL()
+            If BtnDelete.Enabled = True Then BtnDelete.Enabled = False
+            If BtnSave.Enabled = False Then BtnSave.Enabled = True
+            FIL_BRNNO_LIST()
+            CombNo.Select()
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnREVIEW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnReview.Click
+        Try
+            BTN_STAT = 3
+            LOCK_OBJECTS()
+            If CombNo.Enabled = False Then CombNo.Enabled = True
+            If TXTNO.Visible = True Then
+                TXTNO.Visible = False : TXTNO.Text = ""
+            End If
+            If CombNo.Visible = False Then
+                CombNo.Visible = True
+                BUP.Visible = True
+                BDN.Visible = True
+                BtnSearch.Visible = True
+                CombNo.Text = ""
+            End If
+            BtnImpData.Visible = False
+            CLEAR_ALL()
+            If BtnDelete.Enabled = False Then BtnDelete.Enabled = True
+            If BtnSave.Enabled = True Then BtnSave.Enabled = False
+            FIL_BRNNO_LIST()
+            CombNo.Select()
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDelete.Click
+        Try
+            If CombNo.Text.Trim = "" Then Exit Sub
+            Dim ASD As Integer = MsgBox(MSGS54(5), MsgBoxStyle.YesNo, MSGS54(7))
+            If ASD = 7 Then
+                MsgBox(MSGS54(12), MsgBoxStyle.Information, MSGS54(0))
+            Else
+                Dim CntD As New OleDbConnection(SqlProviderStr)
+                CntD.Open()
+                Dim CmdD As New OleDbCommand("DELETE FROM MntOrd" & Brn_NO & " WHERE CODE2 = ? AND DocNo = ?", CntD)
+                CmdD.Parameters.AddWithValue("@CODE2", Trim(LOC_TYPE & GetLocNo(LOC_TYPE)))
+                CmdD.Parameters.AddWithValue("@DocNo", Val(CombNo.Text))
+                CmdD.ExecuteNonQuery()
+                CmdD.Dispose() : CntD.Close()
+                If CombNo.Visible Then CombNo.Text = ""
+            End If
+            Call BtnREVIEW_Click(BtnReview, EventArgs.Empty)
+            BtnReview.Checked = True
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
+        Try
+            Me.Close()
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub Btnprint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnprint.Click
+        Try
+            If Trim(CombNo.Text) = "" And Trim(TXTNO.Text) = "" Then Exit Sub
+            Dim PrvDlg As New PrintPreviewDialog
+            PrvDlg.Document = pdocCoreSample
+            PrvDlg.ShowDialog()
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub UNLOCK_OBJECTS()
+        Try
+            If TXTNO.ReadOnly = True Then TXTNO.ReadOnly = False
+            If CombNo.Enabled = False Then CombNo.Enabled = True
+            If DGV1.Enabled = False Then DGV1.Enabled = True
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub CLEAR_ALL()
+        Try
+            DGV1.Columns.Clear()
+            Call GDataGV_PREPARE("DesMntOrd", "DesMntOrd", Me, DGV1, "تجهيز شبكة طلب صيانة", "102")
+            MskFDATE.Text = Date.Now
+            If C1.Visible = True Then C1.Text = "" : C1.Visible = False
+            MskUTimeA.Text = TimeOfDay
+            MskUDateA.Text = Date.Now
+            TxtEstUserNo.Text = USERNO
+            TxtEstUserName.Text = USERNAME
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub LOCK_OBJECTS()
+        Try
+            If TXTNO.ReadOnly = False Then TXTNO.ReadOnly = True
+            If CombNo.Enabled = True Then CombNo.Enabled = False
+            If DGV1.Enabled = True Then DGV1.Enabled = False
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Function SERIAL_DOC() As String
+        Try
+            Dim CntN As New OleDbConnection(SqlProviderStr)
+            Dim COM As New OleDbDataAdapter("SELECT MAX(DocNo) AS MaxNo FROM MntOrd" & Brn_NO & " WHERE CODE2 = ?", CntN)
+            COM.SelectCommand.Parameters.AddWithValue("@CODE2", Trim(LOC_TYPE & GetLocNo(LOC_TYPE)))
+            Dim DT As New DataTable("CustTbl")
+            COM.Fill(DT)
+            COM.Dispose() : CntN.Close()
+            If DT.Rows.Count > 0 Then Return CStr(Val(DT.Rows(0).Item("MaxNo").ToString) + 1)
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+        Return "1"
+    End Function
+
+    Private Sub FIL_BRNNO_LIST()
+        Try
+            CombNo.DataSource = Nothing
+            Dim CntN As OleDbConnection = New OleDbConnection
+            Dim COM = New OleDbDataAdapter
+            Dim DT As New DataTable
+            CntN = New OleDbConnection(SqlProviderStr)
+            COM = New OleDbDataAdapter("SELECT distinct  DocNo  FROM MntOrd" & Brn_NO & " WHERE CODE2 = ?  order by DocNo", CntN)
+            COM.SelectCommand.Parameters.AddWithValue("@CODE2", Trim(LOC_TYPE & GetLocNo(LOC_TYPE)))
+            DT = New DataTable("CustTbl")
+            COM.Fill(DT)
+            CombNo.ValueMember = "DocNo"
+            CombNo.DisplayMember = "DocNo"
+            CombNo.DataSource = DT
+            COM.Dispose() : CntN.Close()
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+End Class

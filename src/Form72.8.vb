@@ -1,0 +1,867 @@
+Imports MoveResizeControl
+Imports System.Reflection
+Imports System.Math
+Imports System.Data.OleDb
+Imports System.Drawing.Printing
+Imports System.Drawing.Imaging
+Imports System.Drawing.Drawing2D
+Imports System.Data.SqlClient
+Imports System.Data.Sql
+Imports System
+Imports ADODB
+Imports System.Drawing.Text
+Imports System.Reflection.BindingFlags
+Imports Zen.Barcode
+Imports System.IO
+Imports System.Type
+Imports System.Windows.Forms
+
+Partial Public Class Form72
+    Inherits System.Windows.Forms.Form
+
+    Private Function ChangeCase72()
+        ChangeCase72 = True
+        ' No prompt is shown when the DocSavChng setting is off or nothing changed.
+        If Not DocSavChng Then Exit Function
+        If Not SmethngChnged72 Then Exit Function
+        Dim intResponse As Integer
+        intResponse = MsgBox(MSGS72(24) & vbNewLine & MSGS72(25), MsgBoxStyle.YesNo, MSGS72(0))
+        If intResponse = vbNo Then
+            ChangeCase72 = False
+            If BTN_STAT = 1 Then
+                BtnNew.Checked = True
+            ElseIf BTN_STAT = 2 Then
+                BtnEdit.Checked = True
+            ElseIf BTN_STAT = 3 Then
+                BtnReview.Checked = True
+            End If
+            Exit Function
+        End If
+    End Function
+
+    Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
+        Try
+            ' Only modes 1 and 2 ask ChangeCase38 before closing. Any other mode closes at once.
+            If BTN_STAT = 1 Or BTN_STAT = 2 Then
+                Dim TOREXIT As Boolean = ChangeCase72()
+                If TOREXIT = True Then Me.Close()
+            Else
+                Me.Close()
+            End If
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim([MethodBase].GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString(), Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub ButonsSize()
+
+    End Sub
+
+    Private Sub CalcDiscountAmount()
+        Try
+            ' While data is being imported the stored values are kept and nothing is recalculated.
+            If ImpoerdataCase = True Then Exit Sub
+            If Trim(TxtDiscVar.Text) = "" Then TxtDiscVar.Text = 0.0
+            If Trim(LblAmontBDisc.Text) = "" Then LblAmontBDisc.Text = 0.0
+            If CmbDiscType.SelectedIndex = 0 Then
+                ' Index 0 is a percentage of the amount before discount. An amount of 200 at 15
+                ' gives 30. The label and box text are converted to numbers by late binding.
+                If Trim(TxtDiscVar.Text) <> "" Then TxtDiscNet.Text = LblAmontBDisc.Text * TxtDiscVar.Text / 100 Else TxtDiscNet.Text = 0
+            ElseIf CmbDiscType.SelectedIndex = 1 Then
+                ' Index 1 takes the entered value as a fixed amount, formatted to DECIMAL_NO
+                ' places with digit grouping.
+                TxtDiscNet.Text = FormatNumber(TxtDiscVar.Text, DECIMAL_NO, vbTrue, vbFalse, vbTrue)
+            End If
+            ' The net total is the amount before discount minus the discount, so 200 - 30 gives
+            ' 170.
+            TxtAmntTot.Text = FormatNumber(LblAmontBDisc.Text - TxtDiscNet.Text, DECIMAL_NO)
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub SomethingChanged()
+        ' Changes count only in mode 1 or 2, which the buttons below tie to New and Edit.
+        If BTN_STAT = 1 Or BTN_STAT = 2 Then SmethngChnged72 = True
+    End Sub
+
+    Private Sub CheckChange()
+        For Each objControl As Control In Me.Controls
+            If TypeOf (objControl) Is CheckBox Then
+            ElseIf TypeOf (objControl) Is RadioButton Then
+            ElseIf TypeOf (objControl) Is TextBox Then
+                AddHandler DirectCast(objControl, TextBox).TextChanged, AddressOf SomethingChanged
+            ElseIf TypeOf (objControl) Is DataGridView Then
+                AddHandler DirectCast(objControl, DataGridView).TextChanged, AddressOf SomethingChanged
+            Else
+
+            End If
+        Next
+    End Sub
+
+    Private Sub LOCK_OBJECTS()
+        Try
+            If TXTNO.ReadOnly = False Then TXTNO.ReadOnly = True
+            If CombNo.Enabled = True Then CombNo.Enabled = False
+            TxtNotes.ReadOnly = True
+            TxtNotes.ReadOnly = True
+            ' Disabling the grid, rather than making it read-only, also blocks selection and
+            ' scrolling.
+            If DGV1.Enabled = True Then DGV1.Enabled = False
+            TxtRef.ReadOnly = True
+            ' TxtInvCost is locked here but UNLOCK_OBJECTS does not reopen it, so it stays
+            ' read-only after an unlock.
+            TxtInvCost.ReadOnly = True
+        Catch ex As Exception
+            Dim st As New System.Diagnostics.StackTrace(ex, True)
+
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", CStr(Err.Number), Trim(Microsoft.VisualBasic.Right(st.ToString, Microsoft.VisualBasic.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub PrepEmptyRpw(ByVal TRowNo As Integer)
+        Try
+            DGV1.Rows(TRowNo).Cells(0).Value = ""
+            DGV1.Rows(TRowNo).Cells(1).Value = ""
+            DGV1.Rows(TRowNo).Cells(2).Value = ""
+            DGV1.Rows(TRowNo).Cells(3).Value = ""
+            DGV1.Rows(TRowNo).Cells(4).Value = ""
+            DGV1.Rows(TRowNo).Cells(5).Value = ""
+            DGV1.Rows(TRowNo).Cells(6).Value = 1
+            DGV1.Rows(TRowNo).Cells(7).Value = 0
+            DGV1.Rows(TRowNo).Cells(8).Value = 0
+            DGV1.Rows(TRowNo).Cells(9).Value = 0
+            DGV1.Rows(TRowNo).Cells(10).Value = ""
+            DGV1.Rows(TRowNo).Cells(11).Value = ""
+            DGV1.Rows(TRowNo).Cells(12).Value = 0
+            DGV1.Rows(TRowNo).Cells(13).Value = 0
+            DGV1.Rows(TRowNo).Cells(14).Value = ""
+            DGV1.Rows(TRowNo).Cells(15).Value = ""
+            DGV1.Rows(TRowNo).Cells(16).Value = ""
+            DGV1.Rows(TRowNo).Cells(17).Value = ""
+            DGV1.Rows(TRowNo).Cells(18).Value = ""
+            DGV1.Rows(TRowNo).Cells(19).Value = 0
+            DGV1.Rows(TRowNo).Cells(20).Value = 0
+            DGV1.Rows(TRowNo).Cells(21).Value = ""
+            DGV1.Rows(TRowNo).Cells(22).Value = ""
+            DGV1.Rows(TRowNo).Cells(23).Value = ""
+            DGV1.Rows(TRowNo).Cells(24).Value = ""
+            DGV1.Rows(TRowNo).Cells(25).Value = ""
+            ' The unit factor cell is left empty here, while a match stores it as formatted text.
+            DGV1.Rows(TRowNo).Cells(26).Value = ""
+
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BDN_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BDN.Click
+        Try
+            If CombNo.Items.Count = 0 Or CombNo.SelectedIndex >= CombNo.Items.Count - 1 Then Exit Sub
+            ' With no selection, moving down starts at the first item.
+            If CombNo.SelectedIndex = -1 Then CombNo.SelectedIndex = 0 : Exit Sub
+            CombNo.SelectedIndex = CombNo.SelectedIndex + 1
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim([MethodBase].GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString(), Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BUP_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BUP.Click
+        Try
+            If CombNo.Items.Count = 0 Or CombNo.SelectedIndex = 0 Then Exit Sub
+            ' SelectedIndex is -1 when the typed text matches no item, so moving up then starts
+            ' from the last item.
+            If CombNo.SelectedIndex = -1 Then CombNo.SelectedIndex = CombNo.Items.Count - 1 : Exit Sub
+            CombNo.SelectedIndex = CombNo.SelectedIndex - 1
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim([MethodBase].GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString(), Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnCCSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCCSearch.Click
+        Try
+            form27list = 7104
+            Form27.Show()
+            MdiParent.Enabled = False
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnCustSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCustSearch.Click
+        Try
+            ' Set before any branch, so it holds this value even when StockSearchType is 1.
+            form15list = 7106
+            If StockSearchType = 1 Then
+            Else
+                form6list = 7106
+                Form45.searchTxt.Text = ""
+                Form45.searchTxt.Focus()
+                Form45.searchTxt.Select()
+                MDIParent1.Enabled = False
+                Form45.Show()
+            End If
+            ' The parent stays disabled after this handler returns, whichever branch ran.
+            MdiParent.Enabled = False
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnNew_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnNew.CheckedChanged, BtnSave.CheckedChanged, BtnReview.CheckedChanged, BtnEdit.CheckedChanged, BtnDelete.CheckedChanged, Btnprint.CheckedChanged
+        Try
+            Dim rb As System.Windows.Forms.RadioButton
+            rb = CType(sender, RadioButton)
+            ' In a radio group, CheckedChanged fires for both the newly checked and the unchecked
+            ' button, so both are restyled. Checked is bold 12pt white on olive; unchecked is
+            ' regular 10pt black on light blue.
+            If rb.Checked = True Then
+                rb.ForeColor = Color.White
+                rb.Font = New Font(rb.Font.Name, 12, FontStyle.Bold)
+                rb.BackColor = Color.Olive
+            ElseIf rb.Checked = False Then
+                rb.ForeColor = Color.Black
+                rb.Font = New Font(rb.Font.Name, 10, FontStyle.Regular)
+                rb.BackColor = Color.LightBlue
+            End If
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString(), Strings.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+
+    End Sub
+
+    Private Sub BtnImpData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnImpData.Click
+        Try
+
+            Form27list = 1811
+            Form2701list = Trim(Me.Tag)
+            Form27.Show()
+            Me.MdiParent.Enabled = False
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString(), Strings.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnSalesSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSalesSearch.Click
+        Try
+            form15list = 7107
+            If StockSearchType = 1 Then
+            Else
+                form6list = 7107
+                Form45.searchTxt.Text = ""
+                Form45.searchTxt.Focus()
+                Form45.searchTxt.Select()
+                MDIParent1.Enabled = False
+                Form45.Show()
+            End If
+            MdiParent.Enabled = False
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
+        SAVEE(0)
+    End Sub
+
+    Private Sub B2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSearch.Click
+
+        Try
+            ' Search and import both open Form27 and differ only by the list code, 1810 here and
+            ' 1811 for import.
+            Form27list = 1810
+            Form2701list = Trim(Me.Tag)
+            Form27.Show()
+            Me.MdiParent.Enabled = False
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString(), Strings.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnSearch_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSearch.VisibleChanged
+        Try
+            ' Keeps exactly one of BtnSearch and BtnImpData visible.
+            If BtnSearch.Visible Then BtnImpData.Visible = False
+            If Not BtnSearch.Visible Then BtnImpData.Visible = True
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString(), Strings.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub DGV1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1.GotFocus, DGV1.GotFocus
+        Try
+            For Each objContrl As Control In Me.Controls
+                objContrl.TabStop = False
+                If TypeOf (objContrl) Is GroupBox Or TypeOf (objContrl) Is FlowLayoutPanel Then
+                    For Each subobj As Control In objContrl.Controls
+                        subobj.TabStop = False
+                    Next
+                End If
+            Next
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Public Function UnitInfo(ByVal ItmNo As String, ByVal UnitName As String)
+
+        Try
+            ' Cleared first so that a blank item cell leaves it empty instead of holding an
+            ' earlier row's item.
+            ItmNoForUnits = ""
+            ' A cell whose Value is Nothing throws on ToString, and the Catch below logs the
+            ' error.
+            If Not Trim(DGV1.Rows(DGV1.CurrentRow.Index).Cells(1).Value.ToString) = "" Then
+
+                ItmNoForUnits = Trim(DGV1.Rows(DGV1.CurrentRow.Index).Cells(1).Value.ToString)
+                If Not Trim(UnitName) = "" Then
+                    Dim SqlConnection1 As New OleDb.OleDbConnection
+                    SqlConnection1 = New OleDb.OleDbConnection(SqlProviderStr)
+                    SqlConnection1.Open()
+                    ''البحث عن  I 
+                    Dim DataAdapter1 As New OleDb.OleDbDataAdapter
+                    Dim DataTable1 As New DataTable
+                    ' Brn_NO is joined into the table name to pick the branch's table. Only the
+                    ' first row in Dnum order is read below.
+                    DataAdapter1 = New OleDb.OleDbDataAdapter("SELECT * from itms" & Brn_NO & " WHERE Itmno = ? ORDER BY Dnum ASC", SqlConnection1)
+                    DataAdapter1.SelectCommand.Parameters.AddWithValue("?", ItmNo)
+                    DataTable1 = New DataTable("Cust27302bl")
+                    DataAdapter1.Fill(DataTable1)
+
+                    If DataTable1.Rows.Count > 0 Then
+
+                        ' A typed number from 1 to 5 picks a unit slot by position, so "3" selects
+                        ' ItmUNIT3 and ItmUnitF3. Val returns 0 for text that starts with a
+                        ' letter, so unit names go to the Else branch. A value such as 2.5 passes
+                        ' this range test but equals none of 1 to 5, so no cell is written and the
+                        ' second query runs.
+                        If Val(DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value) > 0 And Val(DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value) <= 5 Then
+                            If Val(DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value) = 1 Then
+
+                                If Not Trim(DataTable1.Rows(0).Item("ItmUNIT1").ToString) = "" Then
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(DataTable1.Rows(0).Item("ItmUNIT1").ToString)
+                                    If Not Trim(DataTable1.Rows(0).Item("ItmUnitF1").ToString) = "" Then
+                                        ' FormatNumber returns text rounded to DECIMAL_NO places.
+                                        ' With DECIMAL_NO = 2, a factor of 12 is stored as
+                                        ' "12.00", not as a number.
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(DataTable1.Rows(0).Item("ItmUnitF1"), DECIMAL_NO)
+                                    Else
+                                        ' A blank factor falls back to 1.
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                    End If
+                                Else
+                                    ' An empty slot clears the typed unit and resets the factor to
+                                    ' 1 rather than leaving the number in the cell.
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = ""
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                End If
+                                ' Exit Function skips the cleanup at the end of the block, so each
+                                ' branch closes the connection itself before leaving.
+                                SqlConnection1.Close()
+                                Exit Function
+
+                            ElseIf Val(DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value) = 2 Then
+                                If Not Trim(DataTable1.Rows(0).Item("ItmUNIT2").ToString) = "" Then
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(DataTable1.Rows(0).Item("ItmUNIT2").ToString)
+                                    If Not Trim(DataTable1.Rows(0).Item("ItmUnitF2").ToString) = "" Then
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(DataTable1.Rows(0).Item("ItmUnitF2"), DECIMAL_NO)
+                                    Else
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                    End If
+                                Else
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = ""
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                End If
+                                SqlConnection1.Close()
+                                Exit Function
+
+                            ElseIf Val(DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value) = 3 Then
+                                If Not Trim(DataTable1.Rows(0).Item("ItmUNIT3").ToString) = "" Then
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(DataTable1.Rows(0).Item("ItmUNIT3").ToString)
+                                    If Not Trim(DataTable1.Rows(0).Item("ItmUnitF3").ToString) = "" Then
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(DataTable1.Rows(0).Item("ItmUnitF3"), DECIMAL_NO)
+                                    Else
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                    End If
+                                Else
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = ""
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                End If
+                                SqlConnection1.Close()
+                                Exit Function
+
+                            ElseIf Val(DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value) = 4 Then
+                                If Not Trim(DataTable1.Rows(0).Item("ItmUNIT4").ToString) = "" Then
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(DataTable1.Rows(0).Item("ItmUNIT4").ToString)
+                                    If Not Trim(DataTable1.Rows(0).Item("ItmUnitF4").ToString) = "" Then
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(DataTable1.Rows(0).Item("ItmUnitF4"), DECIMAL_NO)
+                                    Else
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                    End If
+                                Else
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = ""
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                End If
+                                SqlConnection1.Close()
+                                Exit Function
+
+                            ElseIf Val(DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value) = 5 Then
+                                If Not Trim(DataTable1.Rows(0).Item("ItmUNIT5").ToString) = "" Then
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(DataTable1.Rows(0).Item("ItmUNIT5").ToString)
+                                    If Not Trim(DataTable1.Rows(0).Item("ItmUnitF5").ToString) = "" Then
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(DataTable1.Rows(0).Item("ItmUnitF5"), DECIMAL_NO)
+                                    Else
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                    End If
+                                Else
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = ""
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                End If
+                                SqlConnection1.Close()
+                                Exit Function
+                            End If
+
+                        Else 'العمود
+                            ' Name branch: slots are tried in the order 1 to 5, and the first one
+                            ' whose name contains the typed text wins. Contains is case-sensitive.
+                            ' UnitName is not trimmed here, so "box" typed against ItmUNIT1
+                            ' "boxes" and ItmUNIT2 "box" picks slot 1.
+                            If Not Trim(DataTable1.Rows(0).Item("ItmUNIT1").ToString) = "" Then
+                                If Trim(DataTable1.Rows(0).Item("ItmUNIT1").ToString).Contains(UnitName) Then
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(DataTable1.Rows(0).Item("ItmUNIT1").ToString)
+                                    If Not Trim(DataTable1.Rows(0).Item("ItmUnitF1").ToString) = "" Then
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(DataTable1.Rows(0).Item("ItmUnitF1"), DECIMAL_NO)
+                                    Else
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                    End If
+
+
+                                    SqlConnection1.Close()
+                                    Exit Function
+                                End If
+                            End If
+                            ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+                            If Not Trim(DataTable1.Rows(0).Item("ItmUNIT2").ToString) = "" Then
+                                If Trim(DataTable1.Rows(0).Item("ItmUNIT2").ToString).Contains(UnitName) Then
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(DataTable1.Rows(0).Item("ItmUNIT2").ToString)
+                                    If Not Trim(DataTable1.Rows(0).Item("ItmUnitF2").ToString) = "" Then
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(DataTable1.Rows(0).Item("ItmUnitF2"), DECIMAL_NO)
+                                    Else
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                    End If
+
+
+                                    SqlConnection1.Close()
+                                    Exit Function
+                                End If
+                            End If
+                            ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+                            If Not Trim(DataTable1.Rows(0).Item("ItmUNIT3").ToString) = "" Then
+                                If Trim(DataTable1.Rows(0).Item("ItmUNIT3").ToString).Contains(UnitName) Then
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(DataTable1.Rows(0).Item("ItmUNIT3").ToString)
+                                    If Not Trim(DataTable1.Rows(0).Item("ItmUnitF3").ToString) = "" Then
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(DataTable1.Rows(0).Item("ItmUnitF3"), DECIMAL_NO)
+                                    Else
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                    End If
+
+
+                                    SqlConnection1.Close()
+                                    Exit Function
+                                End If
+                            End If
+                            ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+                            If Not Trim(DataTable1.Rows(0).Item("ItmUNIT4").ToString) = "" Then
+                                If Trim(DataTable1.Rows(0).Item("ItmUNIT4").ToString).Contains(UnitName) Then
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(DataTable1.Rows(0).Item("ItmUNIT4").ToString)
+                                    If Not Trim(DataTable1.Rows(0).Item("ItmUnitF4").ToString) = "" Then
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(DataTable1.Rows(0).Item("ItmUnitF4"), DECIMAL_NO)
+                                    Else
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                    End If
+
+
+                                    SqlConnection1.Close()
+                                    Exit Function
+                                End If
+                            End If
+                            ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+                            If Not Trim(DataTable1.Rows(0).Item("ItmUNIT5").ToString) = "" Then
+                                If Trim(DataTable1.Rows(0).Item("ItmUNIT5").ToString).Contains(UnitName) Then
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(DataTable1.Rows(0).Item("ItmUNIT5").ToString)
+                                    If Not Trim(DataTable1.Rows(0).Item("ItmUnitF5").ToString) = "" Then
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(DataTable1.Rows(0).Item("ItmUnitF5"), DECIMAL_NO)
+                                    Else
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                    End If
+                                    SqlConnection1.Close()
+                                    Exit Function
+                                End If
+                            End If
+
+
+                        End If
+
+                    Else 'اذا كان  J
+                    End If
+
+                    ' Reached when no item row was found, when no slot name contained the typed
+                    ' text, or when the typed number was not a whole 1 to 5.
+                    DataTable1.Clear()
+                    DataAdapter1.Dispose()
+                    ''''''''''''''''''''''''
+                    ''''''''''''''''''''''''
+                    ''''''''''''''''''''''''
+                    DataAdapter1 = New OleDb.OleDbDataAdapter("SELECT * from itms" & Brn_NO & " WHERE Itmno = ? And ItmUNIT1 = ? or ItmUNIT2 = ?  or ItmUNIT3 = ? or ItmUNIT4 = ? or ItmUNIT5 = ? ORDER BY Dnum ASC", SqlConnection1)
+                    DataAdapter1.SelectCommand.Parameters.AddWithValue("?", ItmNo)
+                    DataAdapter1.SelectCommand.Parameters.AddWithValue("?", UnitName)
+                    DataAdapter1.SelectCommand.Parameters.AddWithValue("?", UnitName)
+                    DataAdapter1.SelectCommand.Parameters.AddWithValue("?", UnitName)
+                    DataAdapter1.SelectCommand.Parameters.AddWithValue("?", UnitName)
+                    DataAdapter1.SelectCommand.Parameters.AddWithValue("?", UnitName)
+                    DataTable1 = New DataTable("Cust27302bl")
+                    DataAdapter1.Fill(DataTable1)
+
+                    ' The lookup list opens only when this query returns no row. A returned row
+                    ' leaves the cells as they are.
+                    If DataTable1.Rows.Count > 0 Then
+
+                    Else
+                        ' The cell position is stored before the list opens, and the unit cell is
+                        ' cleared afterwards.
+                        QS_ROWNO = DGV1.CurrentRow.Index
+                        QS_COLNO = DGV1.CurrentCell.ColumnIndex
+                        C1.Text = ""
+                        C1.Visible = False
+                        ''ضافة الاسناد
+                        form27list = 7302
+                        Form27.Show()
+                        ' Show does not block, so the code below runs at once. Disabling the MDI
+                        ' parent keeps input on the list in the meantime.
+                        Me.MdiParent.Enabled = False
+                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = ""
+                    End If
+
+                    DataTable1.Clear()
+                    DataAdapter1.Dispose()
+
+                    SqlConnection1.Close()
+                    Exit Function
+                End If
+
+            End If
+            Exit Function
+        Catch ex As Exception
+            Call ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Strings.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Strings.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+            Exit Function
+
+        End Try
+
+    End Function
+
+    Public Function CostName_info(ByVal CostName As String, ByVal Costform27list As Integer)
+
+        Try
+
+            If Not Trim(CostName) = "" Then
+
+                Dim SqlConnection1 As New OleDb.OleDbConnection
+                SqlConnection1 = New OleDb.OleDbConnection(SqlProviderStr)
+                SqlConnection1.Open()
+                ''البحث عن  I 
+                Dim DataAdapter1 As New OleDb.OleDbDataAdapter
+                Dim DataTable1 As New DataTable
+                DataAdapter1 = New OleDb.OleDbDataAdapter("SELECT * FROM cod" & Brn_NO & " WHERE " & _
+                            "dNAME = ? AND DSECONDRY = 0 ORDER BY dcode1", SqlConnection1)
+                DataAdapter1.SelectCommand.Parameters.AddWithValue("?", CostName)
+                DataTable1 = New DataTable("Cust27303bl")
+                DataAdapter1.Fill(DataTable1)
+
+                If DataTable1.Rows.Count > 0 Then
+
+                    If Not Trim(DataTable1.Rows(0).Item("dNAME").ToString) = "" Then
+                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(10).Value = DataTable1.Rows(0).Item("dname").ToString
+                    End If
+                Else
+                    QS_ROWNO = DGV1.CurrentRow.Index
+                    QS_COLNO = DGV1.CurrentCell.ColumnIndex
+                    C1.Visible = False
+                    ''ضافة الاسناد
+                    form27list = Costform27list
+                    Form27.Show()
+                    Me.MdiParent.Enabled = False
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(10).Value = ""
+                End If
+
+                DataTable1.Clear()
+                DataAdapter1.Dispose()
+
+                SqlConnection1.Close()
+                Exit Function
+
+            End If
+            Exit Function
+        Catch ex As Exception
+            Call ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Strings.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Strings.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+            Exit Function
+
+        End Try
+
+    End Function
+
+    Private Sub C1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles C1.KeyUp
+        Try
+
+
+            If (e.KeyCode = Keys.Tab) Then
+                ' Tab leaves the cell with its earlier value, because the text is cleared before
+                ' anything is written back.
+                C1.Text = ""
+                C1.Enabled = False
+                C1.Visible = False
+                Exit Sub
+            ElseIf (e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down) Then
+                ' The text goes into the cell before any lookup, so the cell keeps what was typed
+                ' even when no match is found.
+                DGV1.CurrentCell.Value = C1.Text
+                If DGV1.CurrentCell.ColumnIndex = 1 And Trim(C1.Text) <> "" Then
+                    Itm_No(C1.Text)
+                End If
+                If DGV1.CurrentCell.ColumnIndex = 3 And Trim(C1.Text) <> "" Then
+                    ItmName_info(C1.Text)
+                End If
+                If DGV1.CurrentCell.ColumnIndex = 10 And Trim(C1.Text) <> "" Then
+                    CostName_info(C1.Text, 7303)
+
+                End If
+                ' A unit lookup only runs once the row already has an item number in column 1.
+                If DGV1.CurrentCell.ColumnIndex = 5 And Trim(C1.Text) <> "" And Trim(DGV1.Rows(DGV1.CurrentRow.Index).Cells(1).Value) <> "" Then
+                    UnitInfo(Trim(DGV1.Rows(DGV1.CurrentRow.Index).Cells(1).Value), C1.Text)
+                End If
+
+                DGV1.Select()
+                C1.Visible = False
+                C1.Enabled = False
+                ' CalAmount checks the current column, not the row, so it only normalises cells
+                ' when the edit ended in a numeric column.
+                CalAmount(DGV1.CurrentRow.Index)
+                If DGV1.CurrentCell.ColumnIndex = 6 Or DGV1.CurrentCell.ColumnIndex = 7 Or DGV1.CurrentCell.ColumnIndex = 8 Or DGV1.CurrentCell.ColumnIndex = 9 Or DGV1.CurrentCell.ColumnIndex = 12 _
+                Or DGV1.CurrentCell.ColumnIndex = 13 Then
+                    CurrCharge(DGV1.CurrentRow.Index)
+                End If
+                DGV1.Select()
+            ElseIf e.KeyCode = Keys.F3 Then
+                ' On the first row, F3 leaves the editor text as it is.
+                If DGV1.CurrentRow.Index > 0 Then
+                    C1.Text = DGV1.Rows(DGV1.CurrentRow.Index - 1).Cells(DGV1.CurrentCell.ColumnIndex).Value
+                End If
+                If DGV1.CurrentCell.ColumnIndex = 1 Or DGV1.CurrentCell.ColumnIndex = 2 Then
+                    TOT_DBCR()
+                End If
+
+            End If
+            ' This runs after every key except Tab, including plain typing, so the totals are
+            ' refreshed on each keystroke.
+            TOT_DBCR()
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub CmbSalesAcc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbCostCenter.KeyDown
+        Try
+            If e.KeyCode = Keys.F2 Then
+                If Trim(sender.name) = "CmbCustName" Then
+                    Call BtnCustSearch_Click(sender, e)
+                ElseIf Trim(sender.name) = "CmbSalesAcc" Then
+                    Call BtnSalesSearch_Click(sender, e)
+                ElseIf Trim(sender.name) = "CmbCostCenter" Then
+                    Call BtnCCSearch_Click(sender, e)
+                End If
+            End If
+        Catch ex As Exception
+
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Strings.Right(New System.Diagnostics.StackTrace(ex, True).ToString, Len(New System.Diagnostics.StackTrace(ex, True).ToString) - New System.Diagnostics.StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub CmbCostCenter_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbCostCenter.SelectedIndexChanged
+        Try
+            LblCostCenterNo.Text = ""
+            If Trim(CmbCostCenter.Text) = "" Then Exit Sub
+            ' Single quotes are doubled so the name stays one SQL literal. The table name carries
+            ' the branch number Brn_NO. The Dcode1 column is the value returned.
+            LblCostCenterNo.Text = GetGeneralString("", "CCCod", "Select dcode1 , Dname from Cod" & Brn_NO & " Where DName = '" & Replace(Trim(CmbCostCenter.Text), "'", "''") & "' ", "Dcode1")
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub CmbCurrency_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbCurrency.SelectedIndexChanged
+        Try
+            DGV1.CurrentRow.Cells(12).Value = GetChangePrice(Trim(CmbCurrency.Text))
+            CurrCharge(DGV1.CurrentRow.Index)
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description + "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Microsoft.VisualBasic.Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+
+        End Try
+    End Sub
+
+    Private Sub CmbCustName_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbCustName.SelectedIndexChanged
+        Try
+            TxtCustNo.Text = ""
+            TxtCustNo.Text = GET_ACCNO(Trim(CmbCustName.Text), 0)
+        Catch ex As Exception
+            Dim st = New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub CmbSalesAcc_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbSalesAcc.SelectedIndexChanged
+        Try
+            ' Cleared first so a blank or unmatched account never leaves an earlier code showing.
+            LblSalesAccNo.Text = ""
+            If Trim(CmbSalesAcc.Text) = "" Then Exit Sub
+            LblSalesAccNo.Text = GET_ACCNO(Trim(CmbSalesAcc.Text), 0)
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub CmbSalesMan_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbSalesMan.SelectedIndexChanged
+        Try
+            LblSalesManNo.Text = ""
+            If Trim(CmbSalesMan.Text) = "" Then Exit Sub
+            ' Only cards with Ftype '001' whose name matches are looked up. DNum is returned.
+            LblSalesManNo.Text = GetGeneralString("", "defcard", "Select ftype , name , Dnum From DefCard" & Brn_NO & " Where Ftype = '001' And Name = '" & Replace(Trim(CmbSalesMan.Text), "'", "''") & "' ", "DNum")
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub TXTNO_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TXTNO.KeyPress, CombNo.KeyPress
+        Try
+            Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
+            Dim S As String = Chr(KeyAscii)
+
+            ' Only digits, "." and backspace get through. Any other key is set to Chr(0) and
+            ' marked handled, so nothing is inserted. CombNo shares this handler.
+            If ((S < "0" Or S > "9")) And S <> Chr(8) And S <> "." Then
+                KeyAscii = 0
+            End If
+
+            eventArgs.KeyChar = Chr(KeyAscii)
+            If KeyAscii = 0 Then
+                eventArgs.Handled = True
+            End If
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub DGV1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV1.CellDoubleClick
+        Try
+            Call mouse_Dclick_dgv1()
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description + "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Microsoft.VisualBasic.Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+
+    End Sub
+
+    Private Sub DGV1_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV1.CellValueChanged
+        Try
+            TOT_DBCR()
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub DGV1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGV1.LostFocus
+        Try
+            For Each objContrl As Control In Me.Controls
+                objContrl.TabStop = True
+                If TypeOf (objContrl) Is GroupBox Then
+                    For Each subobj As Control In objContrl.Controls
+                        If TypeOf (subobj) Is Button Then
+                            subobj.TabStop = False
+                        Else
+                            subobj.TabStop = True
+                        End If
+                    Next
+                End If
+            Next
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub DGV1_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DGV1.RowValidating
+        ' Always writes into the first cell of the grid's last row, whichever row is validating,
+        ' numbering it with the row count. With 5 rows, the last row gets 5.
+        DGV1.Rows(DGV1.RowCount - 1).Cells(0).Value = DGV1.RowCount
+    End Sub
+
+    Private Sub Form93_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+        Try
+            If e.Button = Windows.Forms.MouseButtons.Right Then
+                ' MousePosition is in screen coordinates, which is what Show expects, so the menu
+                ' opens at the cursor.
+                PopUpMenu.Show(MousePosition)
+            End If
+        Catch ex As Exception
+            Dim st As Object = New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub Form4_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        Dim a As Boolean
+    End Sub
+
+    Private Sub MskFDATE_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MskFDATE.GotFocus
+        Try
+
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            Call ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub MskFDATE_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MskFDATE.LostFocus
+        Try
+            ' IsDate parses with the current culture. Focus is pulled back, so the field keeps
+            ' asking until the text is a valid date.
+            If Not IsDate(MskFDATE.Text) Then
+                MsgBox("خطا بصيغة التاريخ" & vbCrLf & " Error in date format ", MsgBoxStyle.Critical, "رساله تنبيه .. Alarm Message")
+                MskFDATE.Select()
+                Exit Sub
+            End If
+
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString(), Strings.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub TXTNO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TXTNO.GotFocus
+        Try
+            If Trim(TXTNO.Text) <> "" Then
+                TXTNO.SelectionStart = 0
+                TXTNO.SelectionLength = TXTNO.TextLength
+            End If
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,1225 @@
+Imports System.Data.OleDb
+Imports System.Reflection
+Imports System.Math
+Imports System.Drawing.Printing
+Imports System.Drawing.Imaging
+Imports System.Drawing.Drawing2D
+Imports System.Data.SqlClient
+Imports System.Data.Sql
+Imports System
+Imports ADODB
+Imports System.Drawing.Text
+Imports System.Reflection.BindingFlags
+Imports Zen.Barcode
+Imports System.IO
+Imports System.Type
+Imports System.Windows.Forms
+
+Partial Public Class Form76
+    Inherits System.Windows.Forms.Form
+
+    Private Function ChangeCase76()
+
+        ChangeCase76 = True
+        If DocSavChng = True Then
+            If SmethngChnged76 = True Then
+                Dim MSG_RES As Integer
+                MSG_RES = MsgBox(MSGS76(33) & vbNewLine & MSGS76(34), vbYesNo, MSGS76(0))
+                ' A result of 7 is No in the Yes/No box. The caller is told not to proceed, and
+                ' the radio button of the current mode is checked again, which undoes the mode
+                ' switch. The change flag is not reset here.
+                If MSG_RES = 7 Then
+                    ChangeCase76 = False
+                    If BTN_STAT = 1 Then
+                        BtnNew.Checked = True
+                    ElseIf BTN_STAT = 2 Then
+                        BtnEdit.Checked = True
+                    ElseIf BTN_STAT = 3 Then
+                        BtnReview.Checked = True
+                    End If
+                End If
+            End If
+        End If
+
+    End Function
+
+    Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
+        Try
+            ' Only modes 1 and 2 ask ChangeCase38 before closing. Any other mode closes at once.
+            If BTN_STAT = 1 Or BTN_STAT = 2 Then
+                Dim TOREXIT As Boolean = ChangeCase76()
+                If TOREXIT = True Then Me.Close()
+            Else
+                Me.Close()
+            End If
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim([MethodBase].GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString(), Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub ButonsSize()
+
+    End Sub
+
+    Private Sub CalcDiscountAmount()
+        Try
+            If ImpoerdataCase = True Then Exit Sub
+
+            If Trim(TxtDiscVar.Text) = "" Then TxtDiscVar.Text = 0.0
+            If Trim(LblAmontBDisc.Text) = "" Then LblAmontBDisc.Text = 0.0
+
+            ' Index 0 takes a percentage of LblAmontBDisc and leaves the result unrounded. Index 1
+            ' takes TxtDiscVar as a fixed amount, formatted to DECIMAL_NO places with digit
+            ' grouping. Any other index, including no selection, keeps the previous TxtDiscNet but
+            ' still recomputes the total.
+            If CmbDiscType.SelectedIndex = 0 Then
+
+                If Trim(TxtDiscVar.Text) <> "" Then
+                    TxtDiscNet.Text = CDbl(LblAmontBDisc.Text) * CDbl(TxtDiscVar.Text) / 100
+                Else
+                    TxtDiscNet.Text = 0
+                End If
+            ElseIf CmbDiscType.SelectedIndex = 1 Then
+                TxtDiscNet.Text = FormatNumber(TxtDiscVar.Text, DECIMAL_NO, TriState.True, TriState.False, TriState.True)
+            End If
+            ' Setting TxtAmntTot raises its TextChanged handler. For example, 1,000 before
+            ' discount with a 5 percent discount gives a discount of 50 and a total of 950.
+            TxtAmntTot.Text = FormatNumber(CDbl(LblAmontBDisc.Text) - CDbl(TxtDiscNet.Text), DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub SomethingChanged()
+        ' Only New (1) and Edit (2) mode mark the screen as changed. Review (3) never does.
+        If BTN_STAT = 1 Or BTN_STAT = 2 Then SmethngChnged76 = True
+    End Sub
+
+    Private Sub CheckChange()
+        For Each ctl As Control In Me.Controls
+            If TypeOf ctl Is CheckBox Then
+            ElseIf TypeOf ctl Is RadioButton Then
+            ElseIf TypeOf ctl Is TextBox Then
+                AddHandler DirectCast(ctl, TextBox).TextChanged, AddressOf SomethingChanged
+            ElseIf TypeOf ctl Is DataGridView Then
+                AddHandler DirectCast(ctl, DataGridView).TextChanged, AddressOf SomethingChanged
+            Else
+            End If
+
+        Next
+    End Sub
+
+    Private Sub LOCK_OBJECTS()
+        Try
+            If TXTNO.ReadOnly = False Then TXTNO.ReadOnly = True
+            If CombNo.Enabled = True Then CombNo.Enabled = False
+            TxtNotes.ReadOnly = True
+            TxtNotes.ReadOnly = True
+            ' Disabling the grid, rather than making it read-only, also blocks selection and
+            ' scrolling.
+            If DGV1.Enabled = True Then DGV1.Enabled = False
+            TxtRef.ReadOnly = True
+            ' TxtInvCost is locked here but UNLOCK_OBJECTS does not reopen it, so it stays
+            ' read-only after an unlock.
+            TxtInvCost.ReadOnly = True
+        Catch ex As Exception
+            Dim st As New System.Diagnostics.StackTrace(ex, True)
+
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", CStr(Err.Number), Trim(Microsoft.VisualBasic.Right(st.ToString, Microsoft.VisualBasic.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BDN_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BDN.Click
+        Try
+            If CombNo.Items.Count = 0 Or CombNo.SelectedIndex >= CombNo.Items.Count - 1 Then Exit Sub
+            ' With no selection, moving down starts at the first item.
+            If CombNo.SelectedIndex = -1 Then CombNo.SelectedIndex = 0 : Exit Sub
+            CombNo.SelectedIndex = CombNo.SelectedIndex + 1
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim([MethodBase].GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString(), Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BUP_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BUP.Click
+        Try
+            If CombNo.Items.Count = 0 Or CombNo.SelectedIndex = 0 Then Exit Sub
+            ' SelectedIndex is -1 when the typed text matches no item, so moving up then starts
+            ' from the last item.
+            If CombNo.SelectedIndex = -1 Then CombNo.SelectedIndex = CombNo.Items.Count - 1 : Exit Sub
+            CombNo.SelectedIndex = CombNo.SelectedIndex - 1
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim([MethodBase].GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString(), Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnCCSearch_Click(sender As Object, e As EventArgs) Handles BtnCCSearch.Click
+        Try
+            form27list = 7704
+            Form27.Show()
+            Me.MdiParent.Enabled = False
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnCustSearch_Click(sender As Object, e As EventArgs) Handles BtnCustSearch.Click
+        Try
+            ' The code 7706 goes into the shared list variables before any search window opens.
+            form15list = 7706
+            If StockSearchType = 1 Then
+            Else
+                form6list = 7706
+                Form45.searchTxt.Text = ""
+                Form45.searchTxt.Focus()
+                Form45.searchTxt.Select()
+                MDIParent1.Enabled = False
+                Form45.Show()
+            End If
+            ' The parent is disabled even when StockSearchType is 1 and no window is shown.
+            ' Nothing here enables it again.
+            Me.MdiParent.Enabled = False
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnNew_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnNew.CheckedChanged, BtnSave.CheckedChanged, BtnReview.CheckedChanged, BtnEdit.CheckedChanged, BtnDelete.CheckedChanged, Btnprint.CheckedChanged
+        Try
+            Dim rb As System.Windows.Forms.RadioButton
+            rb = CType(sender, RadioButton)
+            ' In a radio group, CheckedChanged fires for both the newly checked and the unchecked
+            ' button, so both are restyled. Checked is bold 12pt white on olive; unchecked is
+            ' regular 10pt black on light blue.
+            If rb.Checked = True Then
+                rb.ForeColor = Color.White
+                rb.Font = New Font(rb.Font.Name, 12, FontStyle.Bold)
+                rb.BackColor = Color.Olive
+            ElseIf rb.Checked = False Then
+                rb.ForeColor = Color.Black
+                rb.Font = New Font(rb.Font.Name, 10, FontStyle.Regular)
+                rb.BackColor = Color.LightBlue
+            End If
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString(), Strings.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+
+    End Sub
+
+    Private Sub BtnImpData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnImpData.Click
+        Try
+
+            Form27list = 1811
+            Form2701list = Trim(Me.Tag)
+            Form27.Show()
+            Me.MdiParent.Enabled = False
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString(), Strings.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnSalesSearch_Click(sender As Object, e As EventArgs) Handles BtnSalesSearch.Click
+        Try
+            form15list = 7707
+            If StockSearchType = 1 Then
+            Else
+                form6list = 7707
+                Form45.searchTxt.Text = ""
+                Form45.searchTxt.Focus()
+                Form45.searchTxt.Select()
+                MDIParent1.Enabled = False
+                Form45.Show()
+            End If
+            Me.MdiParent.Enabled = False
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
+        SAVEE(0)
+    End Sub
+
+    Private Sub B2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSearch.Click
+
+        Try
+            ' Search and import both open Form27 and differ only by the list code, 1810 here and
+            ' 1811 for import.
+            Form27list = 1810
+            Form2701list = Trim(Me.Tag)
+            Form27.Show()
+            Me.MdiParent.Enabled = False
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString(), Strings.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnSearch_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSearch.VisibleChanged
+        Try
+            ' Keeps exactly one of BtnSearch and BtnImpData visible.
+            If BtnSearch.Visible Then BtnImpData.Visible = False
+            If Not BtnSearch.Visible Then BtnImpData.Visible = True
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString(), Strings.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub DGV1_GotFocus(sender As Object, e As EventArgs) Handles DGV1.GotFocus, C1.GotFocus
+        Try
+            For Each Ctrl As Control In Me.Controls
+                Ctrl.TabStop = False
+                If TypeOf Ctrl Is GroupBox Or TypeOf Ctrl Is FlowLayoutPanel Then
+                    For Each ctl As Control In Ctrl.Controls
+                        ctl.TabStop = False
+                    Next
+                End If
+            Next
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Public Function UnitInfo(ByVal ItmNo As String, ByVal UnitName As String)
+
+        Try
+            ' Cleared first so that a blank item cell leaves it empty instead of holding an
+            ' earlier row's item.
+            ItmNoForUnits = ""
+            ' A cell whose Value is Nothing throws on ToString, and the Catch below logs the
+            ' error.
+            If Not Trim(DGV1.Rows(DGV1.CurrentRow.Index).Cells(1).Value.ToString) = "" Then
+
+                ItmNoForUnits = Trim(DGV1.Rows(DGV1.CurrentRow.Index).Cells(1).Value.ToString)
+                If Not Trim(UnitName) = "" Then
+                    Dim SqlConnection1 As New OleDb.OleDbConnection
+                    SqlConnection1 = New OleDb.OleDbConnection(SqlProviderStr)
+                    SqlConnection1.Open()
+                    ''البحث عن  I 
+                    Dim DataAdapter1 As New OleDb.OleDbDataAdapter
+                    Dim DataTable1 As New DataTable
+                    ' Brn_NO is joined into the table name to pick the branch's table. Only the
+                    ' first row in Dnum order is read below.
+                    DataAdapter1 = New OleDb.OleDbDataAdapter("SELECT * from itms" & Brn_NO & " WHERE Itmno = ? ORDER BY Dnum ASC", SqlConnection1)
+                    DataAdapter1.SelectCommand.Parameters.AddWithValue("?", ItmNo)
+                    DataTable1 = New DataTable("Cust27302bl")
+                    DataAdapter1.Fill(DataTable1)
+
+                    If DataTable1.Rows.Count > 0 Then
+
+                        ' A typed number from 1 to 5 picks a unit slot by position, so "3" selects
+                        ' ItmUNIT3 and ItmUnitF3. Val returns 0 for text that starts with a
+                        ' letter, so unit names go to the Else branch. A value such as 2.5 passes
+                        ' this range test but equals none of 1 to 5, so no cell is written and the
+                        ' second query runs.
+                        If Val(DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value) > 0 And Val(DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value) <= 5 Then
+                            If Val(DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value) = 1 Then
+
+                                If Not Trim(DataTable1.Rows(0).Item("ItmUNIT1").ToString) = "" Then
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(DataTable1.Rows(0).Item("ItmUNIT1").ToString)
+                                    If Not Trim(DataTable1.Rows(0).Item("ItmUnitF1").ToString) = "" Then
+                                        ' FormatNumber returns text rounded to DECIMAL_NO places.
+                                        ' With DECIMAL_NO = 2, a factor of 12 is stored as
+                                        ' "12.00", not as a number.
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(DataTable1.Rows(0).Item("ItmUnitF1"), DECIMAL_NO)
+                                    Else
+                                        ' A blank factor falls back to 1.
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                    End If
+                                Else
+                                    ' An empty slot clears the typed unit and resets the factor to
+                                    ' 1 rather than leaving the number in the cell.
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = ""
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                End If
+                                ' Exit Function skips the cleanup at the end of the block, so each
+                                ' branch closes the connection itself before leaving.
+                                SqlConnection1.Close()
+                                Exit Function
+
+                            ElseIf Val(DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value) = 2 Then
+                                If Not Trim(DataTable1.Rows(0).Item("ItmUNIT2").ToString) = "" Then
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(DataTable1.Rows(0).Item("ItmUNIT2").ToString)
+                                    If Not Trim(DataTable1.Rows(0).Item("ItmUnitF2").ToString) = "" Then
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(DataTable1.Rows(0).Item("ItmUnitF2"), DECIMAL_NO)
+                                    Else
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                    End If
+                                Else
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = ""
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                End If
+                                SqlConnection1.Close()
+                                Exit Function
+
+                            ElseIf Val(DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value) = 3 Then
+                                If Not Trim(DataTable1.Rows(0).Item("ItmUNIT3").ToString) = "" Then
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(DataTable1.Rows(0).Item("ItmUNIT3").ToString)
+                                    If Not Trim(DataTable1.Rows(0).Item("ItmUnitF3").ToString) = "" Then
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(DataTable1.Rows(0).Item("ItmUnitF3"), DECIMAL_NO)
+                                    Else
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                    End If
+                                Else
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = ""
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                End If
+                                SqlConnection1.Close()
+                                Exit Function
+
+                            ElseIf Val(DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value) = 4 Then
+                                If Not Trim(DataTable1.Rows(0).Item("ItmUNIT4").ToString) = "" Then
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(DataTable1.Rows(0).Item("ItmUNIT4").ToString)
+                                    If Not Trim(DataTable1.Rows(0).Item("ItmUnitF4").ToString) = "" Then
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(DataTable1.Rows(0).Item("ItmUnitF4"), DECIMAL_NO)
+                                    Else
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                    End If
+                                Else
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = ""
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                End If
+                                SqlConnection1.Close()
+                                Exit Function
+
+                            ElseIf Val(DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value) = 5 Then
+                                If Not Trim(DataTable1.Rows(0).Item("ItmUNIT5").ToString) = "" Then
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(DataTable1.Rows(0).Item("ItmUNIT5").ToString)
+                                    If Not Trim(DataTable1.Rows(0).Item("ItmUnitF5").ToString) = "" Then
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(DataTable1.Rows(0).Item("ItmUnitF5"), DECIMAL_NO)
+                                    Else
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                    End If
+                                Else
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = ""
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                End If
+                                SqlConnection1.Close()
+                                Exit Function
+                            End If
+
+                        Else 'العمود
+                            ' Name branch: slots are tried in the order 1 to 5, and the first one
+                            ' whose name contains the typed text wins. Contains is case-sensitive.
+                            ' UnitName is not trimmed here, so "box" typed against ItmUNIT1
+                            ' "boxes" and ItmUNIT2 "box" picks slot 1.
+                            If Not Trim(DataTable1.Rows(0).Item("ItmUNIT1").ToString) = "" Then
+                                If Trim(DataTable1.Rows(0).Item("ItmUNIT1").ToString).Contains(UnitName) Then
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(DataTable1.Rows(0).Item("ItmUNIT1").ToString)
+                                    If Not Trim(DataTable1.Rows(0).Item("ItmUnitF1").ToString) = "" Then
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(DataTable1.Rows(0).Item("ItmUnitF1"), DECIMAL_NO)
+                                    Else
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                    End If
+
+
+                                    SqlConnection1.Close()
+                                    Exit Function
+                                End If
+                            End If
+                            ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+                            If Not Trim(DataTable1.Rows(0).Item("ItmUNIT2").ToString) = "" Then
+                                If Trim(DataTable1.Rows(0).Item("ItmUNIT2").ToString).Contains(UnitName) Then
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(DataTable1.Rows(0).Item("ItmUNIT2").ToString)
+                                    If Not Trim(DataTable1.Rows(0).Item("ItmUnitF2").ToString) = "" Then
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(DataTable1.Rows(0).Item("ItmUnitF2"), DECIMAL_NO)
+                                    Else
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                    End If
+
+
+                                    SqlConnection1.Close()
+                                    Exit Function
+                                End If
+                            End If
+                            ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+                            If Not Trim(DataTable1.Rows(0).Item("ItmUNIT3").ToString) = "" Then
+                                If Trim(DataTable1.Rows(0).Item("ItmUNIT3").ToString).Contains(UnitName) Then
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(DataTable1.Rows(0).Item("ItmUNIT3").ToString)
+                                    If Not Trim(DataTable1.Rows(0).Item("ItmUnitF3").ToString) = "" Then
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(DataTable1.Rows(0).Item("ItmUnitF3"), DECIMAL_NO)
+                                    Else
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                    End If
+
+
+                                    SqlConnection1.Close()
+                                    Exit Function
+                                End If
+                            End If
+                            ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+                            If Not Trim(DataTable1.Rows(0).Item("ItmUNIT4").ToString) = "" Then
+                                If Trim(DataTable1.Rows(0).Item("ItmUNIT4").ToString).Contains(UnitName) Then
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(DataTable1.Rows(0).Item("ItmUNIT4").ToString)
+                                    If Not Trim(DataTable1.Rows(0).Item("ItmUnitF4").ToString) = "" Then
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(DataTable1.Rows(0).Item("ItmUnitF4"), DECIMAL_NO)
+                                    Else
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                    End If
+
+
+                                    SqlConnection1.Close()
+                                    Exit Function
+                                End If
+                            End If
+                            ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+                            If Not Trim(DataTable1.Rows(0).Item("ItmUNIT5").ToString) = "" Then
+                                If Trim(DataTable1.Rows(0).Item("ItmUNIT5").ToString).Contains(UnitName) Then
+                                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(DataTable1.Rows(0).Item("ItmUNIT5").ToString)
+                                    If Not Trim(DataTable1.Rows(0).Item("ItmUnitF5").ToString) = "" Then
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(DataTable1.Rows(0).Item("ItmUnitF5"), DECIMAL_NO)
+                                    Else
+                                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = 1
+                                    End If
+                                    SqlConnection1.Close()
+                                    Exit Function
+                                End If
+                            End If
+
+
+                        End If
+
+                    Else 'اذا كان  J
+                    End If
+
+                    ' Reached when no item row was found, when no slot name contained the typed
+                    ' text, or when the typed number was not a whole 1 to 5.
+                    DataTable1.Clear()
+                    DataAdapter1.Dispose()
+                    ''''''''''''''''''''''''
+                    ''''''''''''''''''''''''
+                    ''''''''''''''''''''''''
+                    DataAdapter1 = New OleDb.OleDbDataAdapter("SELECT * from itms" & Brn_NO & " WHERE Itmno = ? And ItmUNIT1 = ? or ItmUNIT2 = ?  or ItmUNIT3 = ? or ItmUNIT4 = ? or ItmUNIT5 = ? ORDER BY Dnum ASC", SqlConnection1)
+                    DataAdapter1.SelectCommand.Parameters.AddWithValue("?", ItmNo)
+                    DataAdapter1.SelectCommand.Parameters.AddWithValue("?", UnitName)
+                    DataAdapter1.SelectCommand.Parameters.AddWithValue("?", UnitName)
+                    DataAdapter1.SelectCommand.Parameters.AddWithValue("?", UnitName)
+                    DataAdapter1.SelectCommand.Parameters.AddWithValue("?", UnitName)
+                    DataAdapter1.SelectCommand.Parameters.AddWithValue("?", UnitName)
+                    DataTable1 = New DataTable("Cust27302bl")
+                    DataAdapter1.Fill(DataTable1)
+
+                    ' The lookup list opens only when this query returns no row. A returned row
+                    ' leaves the cells as they are.
+                    If DataTable1.Rows.Count > 0 Then
+
+                    Else
+                        ' The cell position is stored before the list opens, and the unit cell is
+                        ' cleared afterwards.
+                        QS_ROWNO = DGV1.CurrentRow.Index
+                        QS_COLNO = DGV1.CurrentCell.ColumnIndex
+                        C1.Text = ""
+                        C1.Visible = False
+                        ''ضافة الاسناد
+                        form27list = 7302
+                        Form27.Show()
+                        ' Show does not block, so the code below runs at once. Disabling the MDI
+                        ' parent keeps input on the list in the meantime.
+                        Me.MdiParent.Enabled = False
+                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = ""
+                    End If
+
+                    DataTable1.Clear()
+                    DataAdapter1.Dispose()
+
+                    SqlConnection1.Close()
+                    Exit Function
+                End If
+
+            End If
+            Exit Function
+        Catch ex As Exception
+            Call ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Strings.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Strings.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+            Exit Function
+
+        End Try
+
+    End Function
+
+    Private Sub TOT_DBCR()
+        Try
+            LblAmWithoutDisc.Text = ""
+            LblAmontBDisc.Text = ""
+            Dim TDISCAm As Double = 0
+            Dim TVatAm As Double = 0
+            Dim TTHPrice As Double = 0
+            Dim ITMQNT As Double = 0
+            For I As Integer = 0 To DGV1.RowCount - 1
+                ' Blanks are set to 0 in every row, including rows with no item number, so the
+                ' sums below do not fail on empty cells.
+                If Trim(DGV1.Rows(I).Cells(9).Value) = "" Then DGV1.Rows(I).Cells(9).Value = 0
+                If Trim(DGV1.Rows(I).Cells(38).Value) = "" Then DGV1.Rows(I).Cells(38).Value = 0
+                If Trim(DGV1.Rows(I).Cells(6).Value) = "" Then DGV1.Rows(I).Cells(6).Value = 0
+                If Trim(DGV1.Rows(I).Cells(7).Value) = "" Then DGV1.Rows(I).Cells(7).Value = 0
+                If Trim(DGV1.Rows(I).Cells(8).Value) = "" Then DGV1.Rows(I).Cells(8).Value = 0
+
+                TDISCAm += (DGV1.Rows(I).Cells(9).Value)
+                ' Cost is column 38 times quantity. For example, a cost of 4 and a quantity of 2
+                ' add 8.
+                TTHPrice += (DGV1.Rows(I).Cells(38).Value * DGV1.Rows(I).Cells(6).Value)
+                ' Amount without discount is quantity times price. For example, 2 at 10 adds 20.
+                TVatAm += (DGV1.Rows(I).Cells(6).Value * DGV1.Rows(I).Cells(7).Value)
+                ' Rows without an item number are still counted in the discount, cost and amount
+                ' totals. They are left out of the quantity total only.
+                If DGV1.Rows(I).Cells(1).Value Is Nothing OrElse DGV1.Rows(I).Cells(1).Value Is DBNull.Value OrElse String.IsNullOrEmpty(DGV1.Rows(I).Cells(1).Value.ToString()) Then Continue For
+                ITMQNT += (DGV1.Rows(I).Cells(6).Value)
+
+            Next I
+            TxtItmQnt.Text = ITMQNT
+            ' This total is shown unformatted, unlike the others.
+            LblAmWithoutDisc.Text = TVatAm
+            TxtInvCost.Text = FormatNumber(TTHPrice, DECIMAL_NO)
+            LblAmontBDisc.Text = FormatNumber(TDISCAm, DECIMAL_NO)
+            ' TxtAmntTot shows the discount total, taken from the label's already formatted text.
+            TxtAmntTot.Text = FormatNumber(LblAmontBDisc.Text, DECIMAL_NO)
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub CalAmount(ByVal TRowno As Integer)
+        Try
+
+            If DGV1.CurrentCell.ColumnIndex = 6 Or DGV1.CurrentCell.ColumnIndex = 7 Or DGV1.CurrentCell.ColumnIndex = 8 Or DGV1.CurrentCell.ColumnIndex = 9 Or DGV1.CurrentCell.ColumnIndex = 12 _
+        Or DGV1.CurrentCell.ColumnIndex = 13 Then
+                If Trim(DGV1.Rows(TRowno).Cells(6).Value) <> "" Then
+                    DGV1.Rows(TRowno).Cells(6).Value = FormatNumber(DGV1.Rows(TRowno).Cells(6).Value, DECIMAL_NO)
+                Else
+                    ' A blank quantity defaults to 1, not 0, so the row still has an amount.
+                    DGV1.Rows(TRowno).Cells(6).Value = 1
+                End If
+
+                If Trim(DGV1.Rows(TRowno).Cells(7).Value) <> "" Then
+                    DGV1.Rows(TRowno).Cells(7).Value = FormatNumber(DGV1.Rows(TRowno).Cells(7).Value, DECIMAL_NO)
+                Else
+                    DGV1.Rows(TRowno).Cells(7).Value = 0
+                End If
+
+                If Trim(DGV1.Rows(TRowno).Cells(8).Value) <> "" Then
+                    DGV1.Rows(TRowno).Cells(8).Value = FormatNumber(DGV1.Rows(TRowno).Cells(8).Value, DECIMAL_NO)
+                Else
+                    DGV1.Rows(TRowno).Cells(8).Value = 0
+                End If
+                If Trim(DGV1.Rows(TRowno).Cells(9).Value) <> "" Then
+                    DGV1.Rows(TRowno).Cells(9).Value = FormatNumber(DGV1.Rows(TRowno).Cells(9).Value, DECIMAL_NO)
+                Else
+                    DGV1.Rows(TRowno).Cells(9).Value = 0
+                End If
+                If Trim(DGV1.Rows(TRowno).Cells(12).Value) <> "" Then
+                    DGV1.Rows(TRowno).Cells(12).Value = FormatNumber(DGV1.Rows(TRowno).Cells(12).Value, DECIMAL_NO)
+                Else
+                    ' Column 12 also defaults to 1 when blank. The other numeric columns default
+                    ' to 0.
+                    DGV1.Rows(TRowno).Cells(12).Value = 1
+                End If
+                If Trim(DGV1.Rows(TRowno).Cells(13).Value) <> "" Then
+                    DGV1.Rows(TRowno).Cells(13).Value = FormatNumber(DGV1.Rows(TRowno).Cells(13).Value, DECIMAL_NO)
+                Else
+                    DGV1.Rows(TRowno).Cells(13).Value = 0
+                End If
+            End If
+
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Public Function CostName_info(ByVal CostName As String, ByVal Costform27list As Integer)
+
+        Try
+
+            If Not Trim(CostName) = "" Then
+
+                Dim SqlConnection1 As New OleDb.OleDbConnection
+                SqlConnection1 = New OleDb.OleDbConnection(SqlProviderStr)
+                SqlConnection1.Open()
+                ''البحث عن  I 
+                Dim DataAdapter1 As New OleDb.OleDbDataAdapter
+                Dim DataTable1 As New DataTable
+                DataAdapter1 = New OleDb.OleDbDataAdapter("SELECT * FROM cod" & Brn_NO & " WHERE " & _
+                            "dNAME = ? AND DSECONDRY = 0 ORDER BY dcode1", SqlConnection1)
+                DataAdapter1.SelectCommand.Parameters.AddWithValue("?", CostName)
+                DataTable1 = New DataTable("Cust27303bl")
+                DataAdapter1.Fill(DataTable1)
+
+                If DataTable1.Rows.Count > 0 Then
+
+                    If Not Trim(DataTable1.Rows(0).Item("dNAME").ToString) = "" Then
+                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(10).Value = DataTable1.Rows(0).Item("dname").ToString
+                    End If
+                Else
+                    QS_ROWNO = DGV1.CurrentRow.Index
+                    QS_COLNO = DGV1.CurrentCell.ColumnIndex
+                    C1.Visible = False
+                    ''ضافة الاسناد
+                    form27list = Costform27list
+                    Form27.Show()
+                    Me.MdiParent.Enabled = False
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(10).Value = ""
+                End If
+
+                DataTable1.Clear()
+                DataAdapter1.Dispose()
+
+                SqlConnection1.Close()
+                Exit Function
+
+            End If
+            Exit Function
+        Catch ex As Exception
+            Call ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Strings.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Strings.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+            Exit Function
+
+        End Try
+
+    End Function
+
+    Private Sub C1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles C1.KeyUp
+        Try
+
+
+            If (e.KeyCode = Keys.Tab) Then
+                ' Tab leaves the cell with its earlier value, because the text is cleared before
+                ' anything is written back.
+                C1.Text = ""
+                C1.Enabled = False
+                C1.Visible = False
+                Exit Sub
+            ElseIf (e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down) Then
+                ' The text goes into the cell before any lookup, so the cell keeps what was typed
+                ' even when no match is found.
+                DGV1.CurrentCell.Value = C1.Text
+                If DGV1.CurrentCell.ColumnIndex = 1 And Trim(C1.Text) <> "" Then
+                    Itm_No(C1.Text)
+                End If
+                If DGV1.CurrentCell.ColumnIndex = 3 And Trim(C1.Text) <> "" Then
+                    ItmName_info(C1.Text)
+                End If
+                If DGV1.CurrentCell.ColumnIndex = 10 And Trim(C1.Text) <> "" Then
+                    CostName_info(C1.Text, 7303)
+
+                End If
+                ' A unit lookup only runs once the row already has an item number in column 1.
+                If DGV1.CurrentCell.ColumnIndex = 5 And Trim(C1.Text) <> "" And Trim(DGV1.Rows(DGV1.CurrentRow.Index).Cells(1).Value) <> "" Then
+                    UnitInfo(Trim(DGV1.Rows(DGV1.CurrentRow.Index).Cells(1).Value), C1.Text)
+                End If
+
+                DGV1.Select()
+                C1.Visible = False
+                C1.Enabled = False
+                ' CalAmount checks the current column, not the row, so it only normalises cells
+                ' when the edit ended in a numeric column.
+                CalAmount(DGV1.CurrentRow.Index)
+                If DGV1.CurrentCell.ColumnIndex = 6 Or DGV1.CurrentCell.ColumnIndex = 7 Or DGV1.CurrentCell.ColumnIndex = 8 Or DGV1.CurrentCell.ColumnIndex = 9 Or DGV1.CurrentCell.ColumnIndex = 12 _
+                Or DGV1.CurrentCell.ColumnIndex = 13 Then
+                    CurrCharge(DGV1.CurrentRow.Index)
+                End If
+                DGV1.Select()
+            ElseIf e.KeyCode = Keys.F3 Then
+                ' On the first row, F3 leaves the editor text as it is.
+                If DGV1.CurrentRow.Index > 0 Then
+                    C1.Text = DGV1.Rows(DGV1.CurrentRow.Index - 1).Cells(DGV1.CurrentCell.ColumnIndex).Value
+                End If
+                If DGV1.CurrentCell.ColumnIndex = 1 Or DGV1.CurrentCell.ColumnIndex = 2 Then
+                    TOT_DBCR()
+                End If
+
+            End If
+            ' This runs after every key except Tab, including plain typing, so the totals are
+            ' refreshed on each keystroke.
+            TOT_DBCR()
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub DGV1_LostFocus(sender As Object, e As EventArgs) Handles DGV1.LostFocus, C1.LostFocus
+        Try
+            For Each Ctrl As Control In Me.Controls
+                Ctrl.TabStop = True
+                If TypeOf Ctrl Is GroupBox Then
+                    For Each ctl As Control In Ctrl.Controls
+                        If TypeOf ctl Is Button Then
+                            ctl.TabStop = False
+                        Else
+                            ctl.TabStop = True
+                        End If
+                    Next
+                End If
+            Next
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub CmbSalesAcc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbVendorName.KeyDown, CmbCostCenter.KeyDown, CmbPurAcc.KeyDown
+        Try
+            If e.KeyCode = Windows.Forms.Keys.F2 Then
+                ' The search is chosen by the sender's Name, so renaming a control changes which
+                ' window F2 opens. A name matching no branch does nothing.
+                If Trim(sender.name) = "CmbCustName" Then
+                    BtnCustSearch_Click(sender, e)
+                ElseIf Trim(sender.name) = "CmbSalesAcc" Then
+                    BtnSalesSearch_Click(sender, e)
+                ElseIf Trim(sender.name) = "CmbCostCenter" Then
+                    BtnCCSearch_Click(sender, e)
+                Else
+                    Exit Sub
+                End If
+            Else
+                Exit Sub
+            End If
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ' With file information, the trace ends in ":line N", so the text after its last "e"
+            ' is the trailing number.
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub CmbCostCenter_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbCostCenter.SelectedIndexChanged
+        Try
+            LblCostCenterNo.Text = ""
+            If Trim(CmbCostCenter.Text) = "" Then Exit Sub
+            LblCostCenterNo.Text = GET_CostNO(Trim(CmbCostCenter.Text), 0)
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub CmbCurrency_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CmbCurrency.KeyPress
+        Try
+            If e.KeyChar = Convert.ToChar(Keys.Return) Then
+                DGV1.CurrentCell.Value = CmbCurrency.Text
+                CmbCurrency.Visible = False
+
+                Dim i, bb As Integer
+                i = DGV1.CurrentCell.ColumnIndex
+
+                bb = DGV1.CurrentRow.Index
+                ' The lookups read C1.Text, not the combo text. DGV1_Click clears C1 so an old
+                ' value is not looked up again.
+                If i = 3 And Trim(C1.Text) <> "" Then
+                    Call Itm_No(C1.Text)
+                End If
+
+                If i = 4 And Trim(C1.Text) <> "" Then
+                    Call ItmName_info(C1.Text)
+                End If
+                If i = 10 And Trim(C1.Text) <> "" Then
+                    Call CostName_info(C1.Text, 7103)
+                End If
+
+                If DGV1.CurrentCell.ColumnIndex = 11 Then
+
+                End If
+
+                ' r is the offset to the right of column i. The search skips read-only and hidden
+                ' cells.
+                Dim r As Integer = 1
+
+                Do
+                    ' Past the last column the search wraps to the next row. Because i is reset to
+                    ' 0 and r to 1, the first cell tried there is column 1, never column 0.
+                    If i + r = DGV1.ColumnCount Then
+                        If DGV1.CurrentRow.Index = DGV1.RowCount - 1 Then
+                            ' When the wrap happens on the last row, a row is added. The current
+                            ' row's values are copied into the row before it, and the current row
+                            ' is blanked.
+                            DGV1.Rows.Add()
+                            For q As Integer = 0 To DGV1.ColumnCount - 1
+                                DGV1.Rows(DGV1.CurrentRow.Index - 1).Cells(q).Value = DGV1.Rows(DGV1.CurrentRow.Index).Cells(q).Value
+                                DGV1.Rows(DGV1.CurrentRow.Index).Cells(q).Value = ""
+                            Next
+
+                        End If
+                        i = 0
+                        r = 1
+                        bb = bb + 1
+
+                    End If
+                    If DGV1.Rows(bb).Cells(i + r).ReadOnly = False And DGV1.Rows(bb).Cells(i + r).Visible = True Then
+                        DGV1.Rows(bb).Cells(i + r).Selected = True
+                        Exit Do
+                    End If
+
+                    r = r + 1
+                Loop
+
+                ' Runs the same routine as a double-click, on the newly selected cell.
+                Call mouse_Dclick_dgv1()
+
+
+            ElseIf e.KeyChar = Convert.ToChar(Keys.Down) Then
+                CmbCurrency.Visible = False
+
+                ' On the last row a new row is added and the combo text is not written. On any
+                ' other row the text goes into the current cell.
+                If DGV1.CurrentRow.Index = DGV1.Rows.Count - 1 Then
+                    DGV1.Rows.Add()
+                Else
+                    DGV1.CurrentCell.Value = CmbCurrency.Text
+                End If
+                DGV1.Select()
+                DGV1.Refresh()
+
+
+            ElseIf e.KeyChar = Convert.ToChar(Keys.Escape) Then
+                CmbCurrency.Visible = False
+                ' Escape hides and disables the combo without writing its text to the grid.
+                CmbCurrency.Enabled = False
+                DGV1.Select()
+                DGV1.Refresh()
+
+            End If
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description + "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Microsoft.VisualBasic.Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+
+    End Sub
+
+    Private Sub CmbCurrency_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbCurrency.SelectedIndexChanged
+        Try
+            DGV1.CurrentRow.Cells(12).Value = GetChangePrice(Trim(CmbCurrency.Text))
+            CurrCharge(DGV1.CurrentRow.Index)
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description + "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Microsoft.VisualBasic.Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+
+        End Try
+    End Sub
+
+    Private Sub CmbSalesAcc_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbPurAcc.SelectedIndexChanged
+        Try
+            ' The label is cleared first so an empty selection or a failed lookup never leaves the
+            ' previous account number showing.
+            LblPurAccNo.Text = ""
+            If Trim(CmbPurAcc.Text) = "" Then Exit Sub
+            LblPurAccNo.Text = GET_ACCNO(Trim(CmbPurAcc.Text), 0)
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub CmbSalesMan_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbSalesMan.SelectedIndexChanged
+        Try
+            LblSalesManNo.Text = ""
+            If Trim(CmbSalesMan.Text) = "" Then Exit Sub
+
+            ' Quotes in the name are doubled to keep it inside the SQL literal. The table name
+            ' depends on Brn_NO.
+            LblSalesManNo.Text = GetGeneralString("", "defcard" & Brn_NO & " ", "Select ftype , name , Dnum From DefCard" & Brn_NO & " Where Ftype = '001' And Name = '" & Replace(Trim(CmbSalesMan.Text), "'", "''") & "' ", "DNum")
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub CmbCustName_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbVendorName.SelectedIndexChanged
+        Try
+            ' The number is cleared first so that a failed lookup does not leave the previous
+            ' vendor's number in place.
+            TxtVendorNo.Text = ""
+            TxtVendorNo.Text = GET_ACCNO(Trim(CmbVendorName.Text), 0)
+
+
+        Catch ex As Exception
+
+            ' Errors are reported through ERROR_CODE with the form caption and method name instead
+            ' of escaping the event handler.
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Strings.Right(New System.Diagnostics.StackTrace(ex, True).ToString, Len(New System.Diagnostics.StackTrace(ex, True).ToString) - New System.Diagnostics.StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub TXTNO_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TXTNO.KeyPress, CombNo.KeyPress
+        Try
+            Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
+            Dim S As String = Chr(KeyAscii)
+
+            ' Only digits, "." and backspace get through. Any other key is set to Chr(0) and
+            ' marked handled, so nothing is inserted. CombNo shares this handler.
+            If ((S < "0" Or S > "9")) And S <> Chr(8) And S <> "." Then
+                KeyAscii = 0
+            End If
+
+            eventArgs.KeyChar = Chr(KeyAscii)
+            If KeyAscii = 0 Then
+                eventArgs.Handled = True
+            End If
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub DGV1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV1.CellDoubleClick
+        Try
+            Call mouse_Dclick_dgv1()
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description + "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Microsoft.VisualBasic.Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+
+    End Sub
+
+    Private Sub DGV1_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DGV1.CellValueChanged
+        Try
+            TOT_DBCR()
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub DGV1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DGV1.Click
+        Try
+            If C1.Visible = True Then C1.Visible = False
+            If CmbCurrency.Visible = True Then CmbCurrency.Visible = False
+            If C1.Enabled = True Then C1.Enabled = False
+            C1.Text = ""
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description + "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Microsoft.VisualBasic.Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub DataGridView1_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles DGV1.EditingControlShowing
+        Try
+            ' Remembers which row an editor was opened on.
+            m_EditingRow = DGV1.CurrentRow.Index
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), CStr(""), CStr(Err.Number), Trim(Strings.Right(st.ToString(), Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub DGV1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGV1.KeyDown
+        Try
+            If DGV1.CurrentCell Is Nothing Then
+                Exit Sub
+            End If
+
+            If e.Control And e.KeyCode = Keys.Tab Then
+                C1.Text = "" : C1.Enabled = False : C1.Visible = False : TxtDiscVar.Select() : TxtDiscVar.Focus() : Exit Sub
+            End If
+            With DGV1.Columns
+                ' colFirst is where navigation wraps to when moving past the last column.
+                Dim colFirst As DataGridViewColumn = .GetFirstColumn(DataGridViewElementStates.Visible)
+                Dim colLast As DataGridViewColumn = .GetLastColumn(DataGridViewElementStates.Visible, DataGridViewElementStates.None)
+                ' Ctrl+Delete asks for confirmation, showing the current row index and the last
+                ' row index.
+                If e.Control And e.KeyCode = Keys.Delete Then
+                    Dim K As Integer = MsgBox(MSGS76(24) & vbCrLf & DGV1.CurrentRow.Index & "--" & DGV1.RowCount - 1 & vbCrLf & MSGS76(25), MsgBoxStyle.OkCancel, MSGS76(0))
+                    If K = vbOK Then
+                        ' The uncommitted new row cannot be removed from a DataGridView, so its
+                        ' cells are blanked instead.
+                        If DGV1.CurrentRow.IsNewRow Then
+                            For jj As Integer = 0 To DGV1.ColumnCount - 1
+                                DGV1.Rows(DGV1.RowCount - 1).Cells(jj).Value = ""
+                            Next
+                        Else
+                            If Not DGV1.CurrentRow.IsNewRow Then
+                                DGV1.Rows.Remove(DGV1.CurrentRow)
+                            End If
+                        End If
+                        ' Serial numbers in column 0 are rewritten from 1 after every deletion, so
+                        ' they always run without gaps.
+                        If DGV1.Columns(0).Visible = True Then
+                            For Cnt1 As Integer = 0 To DGV1.RowCount - 1
+                                DGV1.Rows(Cnt1).Cells(0).Value = Cnt1 + 1
+                            Next
+                        End If
+                        ' Totals are recalculated only after a confirmed deletion; Cancel changes
+                        ' nothing.
+                        Call TOT_DBCR()
+                    End If
+                    Exit Sub
+                End If
+                If e.KeyCode > 48 OrElse e.KeyCode < 57 Then
+                    If e.KeyCode > 96 OrElse e.KeyCode < 105 Then
+                        If e.KeyCode <> 8 Then
+                            If Not e.KeyCode = Keys.Left And Not e.KeyCode = Keys.Down And Not e.KeyCode = Keys.Right And Not e.KeyCode = Keys.Up _
+                                And Not e.KeyCode = Keys.End And Not e.KeyCode = Keys.Home And Not e.KeyCode = Keys.PageDown And Not e.KeyCode = Keys.PageUp _
+                            And Not e.KeyCode = Keys.F3 And Not e.KeyCode = Keys.F4 _
+                            And Not e.KeyCode = Keys.ControlKey And Not e.KeyCode = Keys.Delete And Not e.KeyCode = Keys.Escape Then
+
+                                Dim col As Integer = Me.DGV1.ColumnCount, row As Integer = Me.DGV1.RowCount
+                                Dim currentCell As DataGridViewCell = DGV1.CurrentCell
+                                ' On the last column the cursor wraps to the first visible column
+                                ' of the next row. On the last row it stays put.
+                                If currentCell.ColumnIndex = col - 1 Then
+                                    If currentCell.RowIndex < row - 1 Then
+                                        DGV1.CurrentCell = DGV1.Item(colFirst.Index, currentCell.RowIndex + 1)
+                                    End If
+                                Else
+                                    DGV1.CurrentCell = DGV1.Item(currentCell.ColumnIndex, currentCell.RowIndex)
+                                End If
+                                ' Marking the key handled stops the grid's own handling of it,
+                                ' such as Enter moving down a row.
+                                e.Handled = True
+                                Call mouse_Dclick_dgv1()
+
+                            End If
+                        End If
+                    End If
+                End If
+            End With
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), CStr(""), CStr(Err.Number), Trim(Strings.Right(st.ToString(), Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub DGV1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles DGV1.KeyPress
+        Try
+            If e.KeyChar = Convert.ToChar(Keys.Tab) Then
+                ' Tab leaves the grid for the discount box instead of moving between cells.
+                C1.Text = "" : C1.Enabled = False : C1.Visible = False : TxtDiscVar.Select() : TxtDiscVar.Focus() : Exit Sub
+            End If
+            If e.KeyChar = Convert.ToChar(Keys.Enter) Or e.KeyChar = Convert.ToChar(Keys.Back) Then
+                If DGV1.CurrentCell.ColumnIndex = 11 Then
+                Else : C1.Text = C1.Text : C1.SelectionLength = Len(C1.Text)
+                End If
+            Else
+                If Not e.KeyChar = Convert.ToChar(Keys.Enter) Then
+                    ' Column 11 is edited through the currency combo, not C1.
+                    If DGV1.CurrentCell.ColumnIndex = 11 Then
+                        CmbCurrency.Select() : Exit Sub
+                    End If
+                    ' The first typed character seeds C1 with the caret after it, so that
+                    ' keystroke is not lost when the editor opens.
+                    C1.Text = e.KeyChar
+                    C1.SelectionStart = Len(C1.Text) + Len(e.KeyChar)
+                End If
+            End If
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), CStr(""), CStr(Err.Number), Trim(Strings.Right(st.ToString(), Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub DGV1_RowValidating(sender As Object, e As DataGridViewCellCancelEventArgs) Handles DGV1.RowValidating
+        ' This writes only the last row's first cell, setting it to RowCount, so earlier rows keep
+        ' their numbers and deleting a row does not renumber the rest. For example, with three
+        ' rows the last row gets 3. Changing the cell raises CellValueChanged, which reruns
+        ' TOT_DBCR.
+        DGV1.Rows(DGV1.RowCount - 1).Cells(0).Value = DGV1.RowCount
+    End Sub
+
+    Private Sub DGV1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles DGV1.Scroll
+        Try
+            ' A scrolled grid no longer lines up with the floating C1 box, so it is hidden and
+            ' focus goes back to the grid.
+            C1.Visible = False
+            C1.Enabled = False
+            DGV1.Select()
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), CStr(""), CStr(Err.Number), Trim(Strings.Right(st.ToString(), Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub Form60_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+        Try
+            Dim ht As System.Windows.Forms.DataGridView.HitTestInfo = Me.DGV1.HitTest(e.X, e.Y)
+            If e.Button = Windows.Forms.MouseButtons.Right Then
+                Me.DGV1.ClearSelection()
+                ' MousePosition is in screen coordinates, which is what
+                ' ContextMenuStrip.Show(Point) takes. The selection is cleared before the menu
+                ' opens.
+                PopUpMenu.Show(MousePosition)
+            End If
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            Call ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub Form4_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        Dim a As Boolean
+    End Sub
+
+    Private Sub MskFDATE_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MskFDATE.GotFocus
+        Try
+
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            Call ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub MskFDATE_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MskFDATE.LostFocus
+        Try
+            ' IsDate parses with the current culture. Focus is pulled back, so the field keeps
+            ' asking until the text is a valid date.
+            If Not IsDate(MskFDATE.Text) Then
+                MsgBox("خطا بصيغة التاريخ" & vbCrLf & " Error in date format ", MsgBoxStyle.Critical, "رساله تنبيه .. Alarm Message")
+                MskFDATE.Select()
+                Exit Sub
+            End If
+
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString(), Strings.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub TXTNO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TXTNO.GotFocus
+        Try
+            If Trim(TXTNO.Text) <> "" Then
+                TXTNO.SelectionStart = 0
+                TXTNO.SelectionLength = TXTNO.TextLength
+            End If
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub TxtAmntTot_TextChanged(sender As Object, e As EventArgs) Handles TxtAmntTot.TextChanged
+        Try
+            ' While ImpoerdataCase is True, the amount handlers leave the boxes untouched.
+            If ImpoerdataCase = True Then Exit Sub
+            ' Blank boxes become 0 so later numeric conversions do not throw. Writing the 0 raises
+            ' this handler once more, and that pass finds the text non-blank and stops.
+            If Trim(TxtAmntTot.Text) = "" Then TxtAmntTot.Text = 0
+            If Trim(TxtInvCost.Text) = "" Then TxtInvCost.Text = 0
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub TxtDiscVar_lostFocus(sender As Object, e As EventArgs) Handles TxtDiscVar.LostFocus
+        Try
+            CalcDiscountAmount()
+
+            If Trim(TxtDiscNet.Text) = "" Then TxtDiscNet.Text = 0
+            If Trim(TxtItmTotDisc.Text) = "" Then TxtItmTotDisc.Text = 0
+
+            ' Double.Parse accepts the group separators that FormatNumber inserts. For example, a
+            ' discount of 50 plus item discounts of 20 gives 70.
+            TxtDiscTot.Text = Double.Parse(TxtDiscNet.Text) + Double.Parse(TxtItmTotDisc.Text)
+            TOT_DBCR()
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+End Class
