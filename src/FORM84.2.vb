@@ -2,8 +2,8 @@ Imports System.Data.OleDb
 Partial Public Class Form84
     Inherits System.Windows.Forms.Form
 
-    Private WithEvents DocToPrint01 As System.Drawing.Printing.PrintDocument
-    Private WithEvents PPD As System.Windows.Forms.PrintPreviewDialog
+    Private WithEvents DocToPrint01 As New System.Drawing.Printing.PrintDocument
+    Private WithEvents PPD As New System.Windows.Forms.PrintPreviewDialog
 
     ''' <summary>
     ''' On close the screen returns to the home page. A failure there is only logged.

@@ -22,7 +22,6 @@ Public Class Form47
             DGV1.Columns(4).ReadOnly = True
             GFILL_cmbbox("", "Select * from COD" & Brn_NO & " WHERE DSECONDRY = 0 Order by DNum Asc", If(LANG = 0, "Dname", "Dname2"), C1)
             C1.Visible = False
-            form6list = 4701
             LoadEntry()
         Catch ex As Exception
             ShowErr(ex, "Form47_Load")

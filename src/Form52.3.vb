@@ -124,7 +124,7 @@ Partial Public Class Form52
         Try
             ' Both globals are set before Form27.Show, so they hold these values by the time
             ' Form27 opens.
-            form27list = 4802
+            form27list = 5202
             form2701list = Trim(Me.Tag)
             Form27.Show()
             ' The whole MDI parent stays disabled after this line until something turns it back

@@ -56,13 +56,13 @@ Partial Public Class Form54
         Try
 
             'Code to call SELECTION SCREEN
-            form15list = 7806
+            form15list = 5406
             ' form15list is set in both branches, but Form45 is opened only when StockSearchType
             ' is not 1.
             If StockSearchType = 1 Then
             Else
 
-                form6list = 7806
+                form6list = 5406
 
                 ' The search box is cleared so that text from an earlier lookup is not reused.
                 Form45.searchTxt.Text = ""
@@ -108,7 +108,7 @@ Partial Public Class Form54
     Private Sub BtnImpData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnImpData.Click
         Try
 
-            Form27list = 1811
+            Form27list = 5411
             Form2701list = Trim(Me.Tag)
             Form27.Show()
             Me.MdiParent.Enabled = False
@@ -126,7 +126,7 @@ Partial Public Class Form54
         Try
             ' Both globals are set before Form27.Show, so they hold these values by the time
             ' Form27 opens.
-            form27list = 4802
+            form27list = 5410
             form2701list = Trim(Me.Tag)
             Form27.Show()
             ' The whole MDI parent stays disabled after this line until something turns it back

@@ -552,7 +552,7 @@ Public Class Form62
 
                 Case 9202
                     Dim TFormObj As Form92 = CType(Application.OpenForms("form92"), Form92)
-                    TFormObj.TxtSqlCond1.Text = CondSyntaxFinal
+                    TFormObj.TxtSqlCond2.Text = CondSyntaxFinal
 
                 Case 9203
                     Dim TFormObj As Form92 = CType(Application.OpenForms("form92"), Form92)

@@ -147,7 +147,7 @@ Partial Public Class Form69
 
     Private Sub BtnCCSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCCSearch.Click
         Try
-            form27list = 7104
+            form27list = 6904
             Form27.Show()
             MdiParent.Enabled = False
         Catch ex As Exception
@@ -158,10 +158,10 @@ Partial Public Class Form69
     Private Sub BtnCustSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCustSearch.Click
         Try
             ' Set before any branch, so it holds this value even when StockSearchType is 1.
-            form15list = 7106
+            form15list = 6906
             If StockSearchType = 1 Then
             Else
-                form6list = 7106
+                form6list = 6906
                 Form45.searchTxt.Text = ""
                 Form45.searchTxt.Focus()
                 Form45.searchTxt.Select()
@@ -201,7 +201,7 @@ Partial Public Class Form69
     Private Sub BtnImpData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnImpData.Click
         Try
 
-            Form27list = 1811
+            Form27list = 6911
             Form2701list = Trim(Me.Tag)
             Form27.Show()
             Me.MdiParent.Enabled = False
@@ -213,10 +213,10 @@ Partial Public Class Form69
 
     Private Sub BtnSalesSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSalesSearch.Click
         Try
-            form15list = 7107
+            form15list = 6907
             If StockSearchType = 1 Then
             Else
-                form6list = 7107
+                form6list = 6907
                 Form45.searchTxt.Text = ""
                 Form45.searchTxt.Focus()
                 Form45.searchTxt.Select()
@@ -236,9 +236,9 @@ Partial Public Class Form69
     Private Sub B2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSearch.Click
 
         Try
-            ' Search and import both open Form27 and differ only by the list code, 1810 here and
-            ' 1811 for import.
-            Form27list = 1810
+            ' Search and import both open Form27 and differ only by the list code, 6910 here and
+            ' 6911 for import.
+            Form27list = 6910
             Form2701list = Trim(Me.Tag)
             Form27.Show()
             Me.MdiParent.Enabled = False
@@ -505,7 +505,7 @@ Partial Public Class Form69
                         C1.Text = ""
                         C1.Visible = False
                         ''ضافة الاسناد
-                        form27list = 7302
+                        form27list = 6902
                         Form27.Show()
                         ' Show does not block, so the code below runs at once. Disabling the MDI
                         ' parent keeps input on the list in the meantime.
@@ -650,7 +650,7 @@ Partial Public Class Form69
                     ItmName_info(C1.Text)
                 End If
                 If DGV1.CurrentCell.ColumnIndex = 10 And Trim(C1.Text) <> "" Then
-                    CostName_info(C1.Text, 7303)
+                    CostName_info(C1.Text, 6903)
 
                 End If
                 ' A unit lookup only runs once the row already has an item number in column 1.
@@ -707,7 +707,7 @@ Partial Public Class Form69
         End Try
     End Sub
 
-    Private Sub CmbSalesAcc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbCostCenter.KeyDown
+    Private Sub CmbSalesAcc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbCostCenter.KeyDown, CmbCustName.KeyDown, CmbSalesAcc.KeyDown
         Try
             If e.KeyCode = Windows.Forms.Keys.F2 Then
                 ' The search is chosen by the sender's Name, so renaming a control changes which
@@ -764,7 +764,7 @@ Partial Public Class Form69
                     Call ItmName_info(C1.Text)
                 End If
                 If i = 10 And Trim(C1.Text) <> "" Then
-                    Call CostName_info(C1.Text, 7103)
+                    Call CostName_info(C1.Text, 6903)
                 End If
 
                 If DGV1.CurrentCell.ColumnIndex = 11 Then

@@ -99,7 +99,7 @@ Partial Public Class Form69
             If ASD = 7 Then
                 MsgBox(MSGS69(12), MsgBoxStyle.Information, MSGS69(0))
             Else
-                DELETE_VOU(" SalInv" & Brn_NO & " ", "004", Trim(Me.Tag), Trim(CombNo.Text), Trim(LOC_TYPE & GetLocNo(LOC_TYPE)))
+                DELETE_INV("SalInv" & Brn_NO, "004", Trim(Me.Tag), Val(CombNo.Text), Trim(LOC_TYPE & GetLocNo(LOC_TYPE)), 1)
                 If CombNo.Visible Then CombNo.Text = ""
             End If
             Call BtnREVIEW_Click(BtnReview, EventArgs.Empty)

@@ -171,7 +171,7 @@ Partial Public Class Form71
     Private Sub BtnImpData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnImpData.Click
         Try
 
-            Form27list = 1811
+            Form27list = 7111
             Form2701list = Trim(Me.Tag)
             Form27.Show()
             Me.MdiParent.Enabled = False
@@ -188,9 +188,9 @@ Partial Public Class Form71
     Private Sub B2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSearch.Click
 
         Try
-            ' Search and import both open Form27 and differ only by the list code, 1810 here and
-            ' 1811 for import.
-            Form27list = 1810
+            ' Search and import both open Form27 and differ only by the list code, 7110 here and
+            ' 7111 for import.
+            Form27list = 7110
             Form2701list = Trim(Me.Tag)
             Form27.Show()
             Me.MdiParent.Enabled = False
@@ -281,7 +281,7 @@ Partial Public Class Form71
                     ItmName_info(C1.Text)
                 End If
                 If DGV1.CurrentCell.ColumnIndex = 10 And Trim(C1.Text) <> "" Then
-                    CostName_info(C1.Text, 7303)
+                    CostName_info(C1.Text, 7103)
 
                 End If
                 ' A unit lookup only runs once the row already has an item number in column 1.
@@ -319,7 +319,7 @@ Partial Public Class Form71
         End Try
     End Sub
 
-    Private Sub CmbSalesAcc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbCostCenter.KeyDown
+    Private Sub CmbSalesAcc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbCostCenter.KeyDown, CmbCustName.KeyDown, CmbSalesAcc.KeyDown
         Try
             If e.KeyCode = Windows.Forms.Keys.F2 Then
                 ' The search is chosen by the sender's Name, so renaming a control changes which

@@ -99,7 +99,7 @@ Partial Public Class Form71
             If ASD = 7 Then
                 MsgBox(MSGS71(12), MsgBoxStyle.Information, MSGS71(0))
             Else
-                DELETE_VOU(" SalInv" & Brn_NO & " ", "006", Trim(Me.Tag), Trim(CombNo.Text), Trim(LOC_TYPE & GetLocNo(LOC_TYPE)))
+                DELETE_INV("SalInv" & Brn_NO, "006", Trim(Me.Tag), Val(CombNo.Text), Trim(LOC_TYPE & GetLocNo(LOC_TYPE)), 0)
                 If CombNo.Visible Then CombNo.Text = ""
             End If
             Call BtnREVIEW_Click(BtnReview, EventArgs.Empty)

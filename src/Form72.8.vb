@@ -183,7 +183,7 @@ Partial Public Class Form72
 
     Private Sub BtnCCSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCCSearch.Click
         Try
-            form27list = 7104
+            form27list = 7204
             Form27.Show()
             MdiParent.Enabled = False
         Catch ex As Exception
@@ -194,10 +194,10 @@ Partial Public Class Form72
     Private Sub BtnCustSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCustSearch.Click
         Try
             ' Set before any branch, so it holds this value even when StockSearchType is 1.
-            form15list = 7106
+            form15list = 7206
             If StockSearchType = 1 Then
             Else
-                form6list = 7106
+                form6list = 7206
                 Form45.searchTxt.Text = ""
                 Form45.searchTxt.Focus()
                 Form45.searchTxt.Select()
@@ -237,7 +237,7 @@ Partial Public Class Form72
     Private Sub BtnImpData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnImpData.Click
         Try
 
-            Form27list = 1811
+            Form27list = 7211
             Form2701list = Trim(Me.Tag)
             Form27.Show()
             Me.MdiParent.Enabled = False
@@ -249,10 +249,10 @@ Partial Public Class Form72
 
     Private Sub BtnSalesSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSalesSearch.Click
         Try
-            form15list = 7107
+            form15list = 7207
             If StockSearchType = 1 Then
             Else
-                form6list = 7107
+                form6list = 7207
                 Form45.searchTxt.Text = ""
                 Form45.searchTxt.Focus()
                 Form45.searchTxt.Select()
@@ -272,9 +272,9 @@ Partial Public Class Form72
     Private Sub B2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSearch.Click
 
         Try
-            ' Search and import both open Form27 and differ only by the list code, 1810 here and
-            ' 1811 for import.
-            Form27list = 1810
+            ' Search and import both open Form27 and differ only by the list code, 7210 here and
+            ' 7211 for import.
+            Form27list = 7210
             Form2701list = Trim(Me.Tag)
             Form27.Show()
             Me.MdiParent.Enabled = False
@@ -541,7 +541,7 @@ Partial Public Class Form72
                         C1.Text = ""
                         C1.Visible = False
                         ''ضافة الاسناد
-                        form27list = 7302
+                        form27list = 7202
                         Form27.Show()
                         ' Show does not block, so the code below runs at once. Disabling the MDI
                         ' parent keeps input on the list in the meantime.
@@ -638,7 +638,7 @@ Partial Public Class Form72
                     ItmName_info(C1.Text)
                 End If
                 If DGV1.CurrentCell.ColumnIndex = 10 And Trim(C1.Text) <> "" Then
-                    CostName_info(C1.Text, 7303)
+                    CostName_info(C1.Text, 7203)
 
                 End If
                 ' A unit lookup only runs once the row already has an item number in column 1.
@@ -676,7 +676,7 @@ Partial Public Class Form72
         End Try
     End Sub
 
-    Private Sub CmbSalesAcc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbCostCenter.KeyDown
+    Private Sub CmbSalesAcc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbCostCenter.KeyDown, CmbCustName.KeyDown, CmbSalesAcc.KeyDown
         Try
             If e.KeyCode = Keys.F2 Then
                 If Trim(sender.name) = "CmbCustName" Then

@@ -123,7 +123,7 @@ Partial Public Class Form73
 
     Private Sub BtnCCSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCCSearch.Click
         Try
-            form27list = 7104
+            form27list = 7304
             Form27.Show()
             MdiParent.Enabled = False
         Catch ex As Exception
@@ -157,7 +157,7 @@ Partial Public Class Form73
     Private Sub BtnImpData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnImpData.Click
         Try
 
-            Form27list = 1811
+            Form27list = 7311
             Form2701list = Trim(Me.Tag)
             Form27.Show()
             Me.MdiParent.Enabled = False
@@ -174,9 +174,9 @@ Partial Public Class Form73
     Private Sub B2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSearch.Click
 
         Try
-            ' Search and import both open Form27 and differ only by the list code, 1810 here and
-            ' 1811 for import.
-            Form27list = 1810
+            ' Search and import both open Form27 and differ only by the list code, 7310 here and
+            ' 7311 for import.
+            Form27list = 7310
             Form2701list = Trim(Me.Tag)
             Form27.Show()
             Me.MdiParent.Enabled = False

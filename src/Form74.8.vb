@@ -154,7 +154,7 @@ Partial Public Class Form74
 
     Private Sub BtnCCSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCCSearch.Click
         Try
-            form27list = 7504
+            form27list = 7404
             Form27.Show()
             Me.MdiParent.Enabled = False
         Catch ex As Exception
@@ -164,11 +164,11 @@ Partial Public Class Form74
 
     Private Sub BtnCustSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCustSearch.Click
         Try
-            form15list = 7506
+            form15list = 7406
             '-------------NEW SEARCH METHOD ------------------
             If StockSearchType = 1 Then
             Else
-                form6list = 7506
+                form6list = 7406
                 Form45.searchTxt.Text = ""
                 Form45.searchTxt.Focus()
                 Form45.searchTxt.Select()
@@ -209,7 +209,7 @@ Partial Public Class Form74
     Private Sub BtnImpData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnImpData.Click
         Try
 
-            Form27list = 1811
+            Form27list = 7411
             Form2701list = Trim(Me.Tag)
             Form27.Show()
             Me.MdiParent.Enabled = False
@@ -221,11 +221,11 @@ Partial Public Class Form74
 
     Private Sub BtnSalesSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSalesSearch.Click
         Try
-            form15list = 7507
+            form15list = 7407
             '-------------NEW SEARCH METHOD ------------------
             If StockSearchType = 1 Then
             Else
-                form6list = 7507
+                form6list = 7407
                 Form45.searchTxt.Text = ""
                 Form45.searchTxt.Focus()
                 Form45.searchTxt.Select()
@@ -245,9 +245,9 @@ Partial Public Class Form74
     Private Sub B2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSearch.Click
 
         Try
-            ' Search and import both open Form27 and differ only by the list code, 1810 here and
-            ' 1811 for import.
-            Form27list = 1810
+            ' Search and import both open Form27 and differ only by the list code, 7410 here and
+            ' 7411 for import.
+            Form27list = 7410
             Form2701list = Trim(Me.Tag)
             Form27.Show()
             Me.MdiParent.Enabled = False
@@ -514,7 +514,7 @@ Partial Public Class Form74
                         C1.Text = ""
                         C1.Visible = False
                         ''ضافة الاسناد
-                        form27list = 7302
+                        form27list = 7402
                         Form27.Show()
                         ' Show does not block, so the code below runs at once. Disabling the MDI
                         ' parent keeps input on the list in the meantime.
@@ -701,7 +701,7 @@ Partial Public Class Form74
                     ItmName_info(C1.Text)
                 End If
                 If DGV1.CurrentCell.ColumnIndex = 10 And Trim(C1.Text) <> "" Then
-                    CostName_info(C1.Text, 7303)
+                    CostName_info(C1.Text, 7403)
 
                 End If
                 ' A unit lookup only runs once the row already has an item number in column 1.
@@ -817,7 +817,7 @@ Partial Public Class Form74
                     Call ItmName_info(C1.Text)
                 End If
                 If i = 10 And Trim(C1.Text) <> "" Then
-                    Call CostName_info(C1.Text, 7103)
+                    Call CostName_info(C1.Text, 7403)
                 End If
 
                 If DGV1.CurrentCell.ColumnIndex = 11 Then

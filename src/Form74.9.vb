@@ -99,7 +99,7 @@ Partial Public Class Form74
             If ASD = 7 Then
                 MsgBox(MSGS74(12), MsgBoxStyle.Information, MSGS74(0))
             Else
-                DELETE_VOU(" PurInv" & Brn_NO & " ", "011", Trim(Me.Tag), Trim(CombNo.Text), Trim(LOC_TYPE & GetLocNo(LOC_TYPE)))
+                DELETE_INV("PurInv" & Brn_NO, "011", Trim(Me.Tag), Val(CombNo.Text), Trim(LOC_TYPE & GetLocNo(LOC_TYPE)), 0)
                 If CombNo.Visible Then CombNo.Text = ""
             End If
             Call BtnREVIEW_Click(BtnReview, EventArgs.Empty)

@@ -158,7 +158,7 @@ Partial Public Class Form76
 
     Private Sub BtnCCSearch_Click(sender As Object, e As EventArgs) Handles BtnCCSearch.Click
         Try
-            form27list = 7704
+            form27list = 7604
             Form27.Show()
             Me.MdiParent.Enabled = False
         Catch ex As Exception
@@ -170,10 +170,10 @@ Partial Public Class Form76
     Private Sub BtnCustSearch_Click(sender As Object, e As EventArgs) Handles BtnCustSearch.Click
         Try
             ' The code 7706 goes into the shared list variables before any search window opens.
-            form15list = 7706
+            form15list = 7606
             If StockSearchType = 1 Then
             Else
-                form6list = 7706
+                form6list = 7606
                 Form45.searchTxt.Text = ""
                 Form45.searchTxt.Focus()
                 Form45.searchTxt.Select()
@@ -215,7 +215,7 @@ Partial Public Class Form76
     Private Sub BtnImpData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnImpData.Click
         Try
 
-            Form27list = 1811
+            Form27list = 7611
             Form2701list = Trim(Me.Tag)
             Form27.Show()
             Me.MdiParent.Enabled = False
@@ -227,10 +227,10 @@ Partial Public Class Form76
 
     Private Sub BtnSalesSearch_Click(sender As Object, e As EventArgs) Handles BtnSalesSearch.Click
         Try
-            form15list = 7707
+            form15list = 7607
             If StockSearchType = 1 Then
             Else
-                form6list = 7707
+                form6list = 7607
                 Form45.searchTxt.Text = ""
                 Form45.searchTxt.Focus()
                 Form45.searchTxt.Select()
@@ -251,9 +251,9 @@ Partial Public Class Form76
     Private Sub B2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSearch.Click
 
         Try
-            ' Search and import both open Form27 and differ only by the list code, 1810 here and
-            ' 1811 for import.
-            Form27list = 1810
+            ' Search and import both open Form27 and differ only by the list code, 7610 here and
+            ' 7611 for import.
+            Form27list = 7610
             Form2701list = Trim(Me.Tag)
             Form27.Show()
             Me.MdiParent.Enabled = False
@@ -521,7 +521,7 @@ Partial Public Class Form76
                         C1.Text = ""
                         C1.Visible = False
                         ''ضافة الاسناد
-                        form27list = 7302
+                        form27list = 7602
                         Form27.Show()
                         ' Show does not block, so the code below runs at once. Disabling the MDI
                         ' parent keeps input on the list in the meantime.
@@ -708,7 +708,7 @@ Partial Public Class Form76
                     ItmName_info(C1.Text)
                 End If
                 If DGV1.CurrentCell.ColumnIndex = 10 And Trim(C1.Text) <> "" Then
-                    CostName_info(C1.Text, 7303)
+                    CostName_info(C1.Text, 7603)
 
                 End If
                 ' A unit lookup only runs once the row already has an item number in column 1.
@@ -822,7 +822,7 @@ Partial Public Class Form76
                     Call ItmName_info(C1.Text)
                 End If
                 If i = 10 And Trim(C1.Text) <> "" Then
-                    Call CostName_info(C1.Text, 7103)
+                    Call CostName_info(C1.Text, 7603)
                 End If
 
                 If DGV1.CurrentCell.ColumnIndex = 11 Then

@@ -99,7 +99,7 @@ Partial Public Class Form76
             If ASD = 7 Then
                 MsgBox(MSGS76(12), MsgBoxStyle.Information, MSGS76(0))
             Else
-                DELETE_VOU(" PurInv" & Brn_NO & " ", "013", Trim(Me.Tag), Trim(CombNo.Text), Trim(LOC_TYPE & GetLocNo(LOC_TYPE)))
+                DELETE_INV("PurInv" & Brn_NO, "013", Trim(Me.Tag), Val(CombNo.Text), Trim(LOC_TYPE & GetLocNo(LOC_TYPE)), 1)
                 If CombNo.Visible Then CombNo.Text = ""
             End If
             Call BtnREVIEW_Click(BtnReview, EventArgs.Empty)

@@ -99,7 +99,7 @@ Partial Public Class Form78
             If ASD = 7 Then
                 MsgBox(MSGS78(12), MsgBoxStyle.Information, MSGS78(0))
             Else
-                DELETE_VOU(" PurInv" & Brn_NO & " ", "052", Trim(Me.Tag), Trim(CombNo.Text), Trim(LOC_TYPE & GetLocNo(LOC_TYPE)))
+                DELETE_INV("PurInv" & Brn_NO, "052", Trim(Me.Tag), Val(CombNo.Text), Trim(LOC_TYPE & GetLocNo(LOC_TYPE)), 0)
                 If CombNo.Visible Then CombNo.Text = ""
             End If
             Call BtnREVIEW_Click(BtnReview, EventArgs.Empty)

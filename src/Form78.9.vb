@@ -132,7 +132,7 @@ Partial Public Class Form78
     Private Sub BtnImpData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnImpData.Click
         Try
 
-            Form27list = 1811
+            Form27list = 7811
             Form2701list = Trim(Me.Tag)
             Form27.Show()
             Me.MdiParent.Enabled = False
@@ -149,9 +149,9 @@ Partial Public Class Form78
     Private Sub B2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSearch.Click
 
         Try
-            ' Search and import both open Form27 and differ only by the list code, 1810 here and
-            ' 1811 for import.
-            Form27list = 1810
+            ' Search and import both open Form27 and differ only by the list code, 7810 here and
+            ' 7811 for import.
+            Form27list = 7810
             Form2701list = Trim(Me.Tag)
             Form27.Show()
             Me.MdiParent.Enabled = False
@@ -403,7 +403,7 @@ Partial Public Class Form78
                         C1.Text = ""
                         C1.Visible = False
                         ''ضافة الاسناد
-                        form27list = 7302
+                        form27list = 7802
                         Form27.Show()
                         ' Show does not block, so the code below runs at once. Disabling the MDI
                         ' parent keeps input on the list in the meantime.
@@ -500,7 +500,7 @@ Partial Public Class Form78
                     ItmName_info(C1.Text)
                 End If
                 If DGV1.CurrentCell.ColumnIndex = 10 And Trim(C1.Text) <> "" Then
-                    CostName_info(C1.Text, 7303)
+                    CostName_info(C1.Text, 7803)
 
                 End If
                 ' A unit lookup only runs once the row already has an item number in column 1.
@@ -558,7 +558,7 @@ Partial Public Class Form78
                     Call ItmName_info(C1.Text)
                 End If
                 If i = 10 And Trim(C1.Text) <> "" Then
-                    Call CostName_info(C1.Text, 7103)
+                    Call CostName_info(C1.Text, 7803)
                 End If
 
                 If DGV1.CurrentCell.ColumnIndex = 11 Then

@@ -48,7 +48,7 @@ Partial Public Class Form79
 
     Private Sub BtnCCSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCCSearch.Click
         Try
-            form27list = 7104
+            form27list = 7904
             Form27.Show()
             MdiParent.Enabled = False
         Catch ex As Exception
@@ -140,7 +140,7 @@ Partial Public Class Form79
     Private Sub BtnImpData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnImpData.Click
         Try
 
-            Form27list = 1811
+            Form27list = 7911
             Form2701list = Trim(Me.Tag)
             Form27.Show()
             Me.MdiParent.Enabled = False
@@ -157,9 +157,9 @@ Partial Public Class Form79
     Private Sub B2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSearch.Click
 
         Try
-            ' Search and import both open Form27 and differ only by the list code, 1810 here and
-            ' 1811 for import.
-            Form27list = 1810
+            ' Search and import both open Form27 and differ only by the list code, 7910 here and
+            ' 7911 for import.
+            Form27list = 7910
             Form2701list = Trim(Me.Tag)
             Form27.Show()
             Me.MdiParent.Enabled = False
@@ -431,7 +431,7 @@ Partial Public Class Form79
                         C1.Text = ""
                         C1.Visible = False
                         ''ضافة الاسناد
-                        form27list = 7302
+                        form27list = 7902
                         Form27.Show()
                         ' Show does not block, so the code below runs at once. Disabling the MDI
                         ' parent keeps input on the list in the meantime.
@@ -528,7 +528,7 @@ Partial Public Class Form79
                     ItmName_info(C1.Text)
                 End If
                 If DGV1.CurrentCell.ColumnIndex = 10 And Trim(C1.Text) <> "" Then
-                    CostName_info(C1.Text, 7303)
+                    CostName_info(C1.Text, 7903)
 
                 End If
                 ' A unit lookup only runs once the row already has an item number in column 1.
@@ -678,7 +678,7 @@ Partial Public Class Form79
                 ''''''''''''''''''''''''''''''''''''''''''''''''''''''
                 ''' ''ضافة الاسناد COST CENTER
                 If SelectedColumn = 10 And Not Trim(C1.Text) = "" Then
-                    CostName_info(C1.Text, 7303)
+                    CostName_info(C1.Text, 7903)
                 End If
                 ''''''''''''''''''''''''''''''''''''''''''''''''''''''
                 ''''''''''''''''''''''''''''''''''''

@@ -176,7 +176,7 @@ Partial Public Class Form92
         Me.Close()
     End Sub
 
-    Private Sub Form92_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub Form92_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Try
 
             HomePageShow()
@@ -189,7 +189,7 @@ Partial Public Class Form92
         End Try
     End Sub
 
-    Private Sub Form92_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form92_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         windno(92) = 1
         BtnCond1.Enabled = False

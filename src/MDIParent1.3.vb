@@ -254,7 +254,7 @@ Partial Public Class MDIParent1
         End Try
     End Sub
 
-    Private Sub مراجعةالتسجيلاتToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles RecRevSTM.Click
+    Private Sub مراجعةالتسجيلاتToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles RecRevSTM.Click, RecoredRevTSM.Click
         Try
             DbMaintenance()
         Catch ex As Exception
