@@ -12,7 +12,7 @@ Partial Public Class Form27
     ''' 6003, and text with no leading number gives 0. A code that matches no branch leaves the
     ''' form's own title, items and columns in place, and FILL_LIST still runs.
     ''' </summary>
-    Private Sub Form27_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub Form27_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Try
             ' The grid only lists results to pick from, so its cells cannot be edited.
             DGV1.ReadOnly = True

@@ -67,7 +67,7 @@ Partial Public Class Form27
   ''' Up and Down move the selection to the next visible row, skipping rows hidden by the filter.
   ''' Lbl2 shows the index of the newly selected row.
   ''' </summary>
-  Private Sub TXTSEARCH_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+  Private Sub TXTSEARCH_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TXTSEARCH.KeyDown
     Try
       Dim G As Integer
       If DGV1.RowCount = 0 Then Exit Sub
@@ -105,7 +105,7 @@ Partial Public Class Form27
     End Try
   End Sub
 
-  Private Sub TXTSEARCH_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+  Private Sub TXTSEARCH_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TXTSEARCH.KeyPress
     Try
       If e.KeyChar = Convert.ToChar(Keys.Return) Then
         ' Enter picks the row, the same as a double click.
@@ -117,7 +117,7 @@ Partial Public Class Form27
     End Try
   End Sub
 
-  Private Sub TXTADDRESS_TextChanged(sender As System.Object, e As System.EventArgs)
+  Private Sub TXTADDRESS_TextChanged(sender As System.Object, e As System.EventArgs) Handles TXTSEARCH.TextChanged
     Try
       ' The combo lists grid columns from column 1 on, hence the +1. Column 0 is never searched.
       showHideRowsByObject(TXTSEARCH, DGV1, CombBrn.SelectedIndex + 1)
@@ -130,7 +130,7 @@ Partial Public Class Form27
     End Try
   End Sub
 
-  Private Sub B2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub B2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDn.Click
     Try
       ' The next search starts one row after the last match. If that would pass the last row, only
       ' the end message is shown.
@@ -147,7 +147,7 @@ Partial Public Class Form27
     End Try
   End Sub
 
-  Private Sub B1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub B1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUp.Click
     Try
       If EndSearchRow = 0 Then
         MsgBox("بدايه البحث")
@@ -282,11 +282,11 @@ Partial Public Class Form27
     End Try
   End Sub
 
-  Private Sub DGV1_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+  Private Sub DGV1_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV1.CellClick
 
   End Sub
 
-  Private Sub DGV1_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+  Private Sub DGV1_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV1.CellDoubleClick
     Try
       B3_Click(sender, e)
     Catch ex As Exception
@@ -295,7 +295,7 @@ Partial Public Class Form27
     End Try
   End Sub
 
-  Private Sub TXTSEARCH_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+  Private Sub TXTSEARCH_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TXTSEARCH.KeyUp
     Try
       If e.KeyCode = Keys.Enter Then
       End If
@@ -305,7 +305,7 @@ Partial Public Class Form27
     End Try
   End Sub
 
-  Private Sub B4_Click(sender As System.Object, e As System.EventArgs)
+  Private Sub B4_Click(sender As System.Object, e As System.EventArgs) Handles B4.Click
     Try
       ' The parent window is enabled again so it accepts input once this window closes.
       MDIParent1.Enabled = True

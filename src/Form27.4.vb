@@ -11,7 +11,7 @@ Partial Public Class Form27
     ''' open. Failures include a caller form that is not open, no selected row, an out-of-range row
     ''' index, or a DBNull cell value that cannot convert to String for a Text property.
     ''' </summary>
-    Private Sub B3_Click(sender As Object, e As EventArgs)
+    Private Sub B3_Click(sender As Object, e As EventArgs) Handles B3.Click
         Try
             ' The parent is re-enabled before the Select Case, so it is usable again even when a
             ' branch throws and this dialog stays open.

@@ -1,12 +1,12 @@
 Partial Public Class Form27
     Inherits System.Windows.Forms.Form
 
-    Private Sub CombBrn_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CombBrn_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CombBrn.SelectedIndexChanged
 
     End Sub
 
 
-    Private Sub DGV1_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub DGV1_KeyDown(sender As Object, e As KeyEventArgs) Handles DGV1.KeyDown
         Try
             If e.KeyCode = Keys.Enter Then
                 B3_Click(sender, e)
@@ -19,7 +19,7 @@ Partial Public Class Form27
         End Try
     End Sub
 
-    Private Sub Form6_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub Form6_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Try
 
             ' This runs on every repaint, so focus returns to the search box each time.
@@ -31,7 +31,7 @@ Partial Public Class Form27
         End Try
     End Sub
 
-    Private Sub Form6_Shown(sender As Object, e As EventArgs)
+    Private Sub Form6_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Try
             TXTSEARCH.Select()
         Catch ex As Exception
@@ -40,7 +40,7 @@ Partial Public Class Form27
         End Try
     End Sub
 
-    Private Sub Lbl2_Click(sender As Object, e As EventArgs)
+    Private Sub Lbl2_Click(sender As Object, e As EventArgs) Handles Lbl2.Click
         Try
             Dim ROW As DataGridViewRowCollection = DGV1.Rows
             ' GetFirstRow returns -1 when no row is visible, so the next line throws and the error

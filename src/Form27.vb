@@ -3,7 +3,7 @@ Partial Public Class Form27
 
     Friend WithEvents TXTSEARCH As System.Windows.Forms.TextBox
 
-    Private Sub Form6_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form6_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Try
             TXTSEARCH.Select()
         Catch ex As Exception
@@ -15,7 +15,7 @@ Partial Public Class Form27
     ''' <summary>
     ''' Also selecting on deactivation leaves the cursor in the search box when focus returns.
     ''' </summary>
-    Private Sub Form6_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form6_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         Try
             TXTSEARCH.Select()
         Catch ex As Exception
@@ -25,7 +25,7 @@ Partial Public Class Form27
     End Sub
 
 
-    Private Sub Form6_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub Form6_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         Try
             ' Re-enables the main window so it takes input again once this window has closed.

@@ -91,7 +91,7 @@ Partial Public Class Form54
                 CntD.Open()
                 Dim CmdD As New OleDbCommand("DELETE FROM MntOrd" & Brn_NO & " WHERE CODE2 = ? AND DocNo = ?", CntD)
                 CmdD.Parameters.AddWithValue("@CODE2", Trim(LOC_TYPE & GetLocNo(LOC_TYPE)))
-                CmdD.Parameters.AddWithValue("@DocNo", Val(CombNo.Text))
+                CmdD.Parameters.AddWithValue("@DocNo", CStr(Val(CombNo.Text)))
                 CmdD.ExecuteNonQuery()
                 CmdD.Dispose() : CntD.Close()
                 If CombNo.Visible Then CombNo.Text = ""
