@@ -4,11 +4,12 @@ Partial Public Class Form18
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Saves the stocktake document (033) shown: one SecPurInv row per grid line with an item,
-    ''' in the columns Fill_Grid reads back (OriFTYPE '033', FTYPE the form's Tag, ONUMBER, CODE2
-    ''' the location). The document notes and reference ride on every row (GDocNotes from
-    ''' TxtEntryData, GDocRef from TxtIvtName); a line's own notes and reference (columns 14 and
-    ''' 15) fall back to TxtNotes and TxtRef. In edit mode the stored rows are removed first.
+    ''' Saves the stocktake document (033) shown: its lines go to SecPurInv through SAVE_Itm01
+    ''' (OriFTYPE '033', FTYPE the form's Tag, ONUMBER, CODE2 the location), in the columns
+    ''' Fill_Grid reads back, with the stock effect of the lines; the document notes and reference
+    ''' ride on every row (GDocNotes from TxtEntryData, GDocRef from TxtIvtName) and TxtNotes and
+    ''' TxtRef fill the lines' own notes and reference where those are blank. In edit mode the
+    ''' stored document is removed first, as BtnDelete does (DELETE_INV).
     ''' </summary>
     Private Sub SAVEE(ByVal TCase As Integer)
         Try
@@ -25,56 +26,33 @@ Partial Public Class Form18
                     TXTNO.Text = SERIAL_VOU("SecPurInv" & Brn_NO & " ", "033", Trim(Me.Tag), TLoc)
                     Exit Sub
                 End If
-            ElseIf vou_DUPLICATE_NO(" SecPurInv" & Brn_NO & " ", "033", Trim(Me.Tag), DocNo, TLoc) Then
-                DELETE_VOU(" SecPurInv" & Brn_NO & " ", "033", Trim(Me.Tag), DocNo, TLoc)
+            Else
+                DELETE_INV("SecPurInv" & Brn_NO, "033", Trim(Me.Tag), DocNo, TLoc, 1)
             End If
-            SaveInvLines("SecPurInv" & Brn_NO, "033", DocNo, TLoc, 0, Trim(TxtEntryData.Text), Trim(TxtIvtName.Text), "")
+            Dim FDate As Date = DateValue(MskFDATE.Text)
+            Dim EstDate As Date = If(IsDate(MskUDateA.Text), DateValue(MskUDateA.Text), Now.Date)
+            Dim EstTime As Date = If(IsDate(MskUTimeA.Text), CDate(MskUTimeA.Text), Now)
+            SAVE_Itm01(DGV1, "033", Trim(Me.Tag), "", "SecPurInv" & Brn_NO, DocNo, TLoc, FDate, Val(TxtEstUserNo.Text), Trim(TxtEstUserName.Text),
+                       "", "", 0, "", "", "", "", 0, EstDate, EstTime, Now.Date, Now, 0, USERNO, USERNAME, Val(LOC_TYPE), 1, Trim(Me.Text),
+                       Trim(TxtEntryData.Text), Trim(TxtIvtName.Text), "", "", "", "", "", "", DTPFTime.Value)
+            Dim Conn As New OleDbConnection(SqlProviderStr)
+            Conn.Open()
+            For Each Fld As String() In {New String() {"DocNotes", Trim(TxtNotes.Text)}, New String() {"DocRef", Trim(TxtRef.Text)}}
+                Dim Cmd As New OleDbCommand("UPDATE SecPurInv" & Brn_NO & " SET " & Fld(0) & " = ? WHERE OriFTYPE = '033' And FTYPE = ? And ONUMBER = ? And CODE2 = ? And (" & Fld(0) & " = '' Or " & Fld(0) & " Is Null)", Conn)
+                Cmd.Parameters.AddWithValue("?", Fld(1))
+                Cmd.Parameters.AddWithValue("?", Trim(Me.Tag))
+                Cmd.Parameters.AddWithValue("?", DocNo)
+                Cmd.Parameters.AddWithValue("?", TLoc)
+                Cmd.ExecuteNonQuery()
+                Cmd.Dispose()
+            Next
+            Conn.Close()
             SmethngChnged18 = False
+            Call BtnREVIEW_Click(BtnReview, EventArgs.Empty)
+            BtnReview.Checked = True
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
         End Try
-    End Sub
-
-    ''' <summary>
-    ''' Inserts one row per grid line with an item number into TTbl, the grid's columns 1 to 38
-    ''' going to the columns the document loader reads them from.
-    ''' </summary>
-    Private Sub SaveInvLines(ByVal TTbl As String, ByVal TOriFType As String, ByVal DocNo As Integer, ByVal TLoc As String, ByVal InOut As Integer, ByVal GNotes As String, ByVal GRef As String, ByVal GCost As String)
-        Dim Cols() As String = {"", "ItmNo", "ItmName1", "ItmName2", "ItmName3", "UNITName", "QUAN", "Price", "ItmDISC", "AMOUNT", "CostCenter", "CurrName", "SarfPrice", "AMOUNT2", "DocNotes", "DocRef",
-                                "Itmlength", "Itmwidth", "ItmHight", "Itmweight", "AddQuan", "ItmTxt1", "ItmTxt2", "ItmTxt3", "ItmTxt4", "OrderNo", "ItmShad", "EXPDATE", "ItmTxt5",
-                                "totAmntBfDisc", "ItmDiscAmount", "VatPer", "VatAmnt", "TotAmntAfVat", "VatAccNo", "VatAccNAme", "VatClassNo", "VatClassName", "ItmCost"}
-        Dim NumCols() As Integer = {6, 7, 8, 9, 12, 13, 16, 17, 18, 19, 20, 29, 30, 31, 32, 33, 38}
-        Dim FDate As Date = DateValue(MskFDATE.Text)
-        Dim EstDate As Date = If(IsDate(MskUDateA.Text), DateValue(MskUDateA.Text), Now.Date)
-        Dim Conn As New OleDbConnection(SqlProviderStr)
-        Conn.Open()
-        For I As Integer = 0 To DGV1.Rows.Count - 1
-            Dim Row As DataGridViewRow = DGV1.Rows(I)
-            If Row.IsNewRow Or Row.Cells.Count < Cols.Length Then Continue For
-            If Trim(Row.Cells(1).Value & "") = "" Then Continue For
-            Dim Names As New List(Of String)({"OriFTYPE", "FTYPE", "ONUMBER", "CODE2", "FDATE", "FTIME", "USER_NO", "USERNAME", "UDATEA", "UTIMEA", "UDATEE", "UTIMEE", "UUSERNO", "UUSERNAME", "DocTypeName", "GDocNotes", "GDocRef", "GCostCenter", "InOutCase"})
-            Dim Vals As New List(Of Object)({TOriFType, Trim(Me.Tag), DocNo, TLoc, FDate, Now, Val(TxtEstUserNo.Text), Trim(TxtEstUserName.Text), EstDate, Now, Now.Date, Now, USERNO, USERNAME, Trim(Me.Text), GNotes, GRef, GCost, InOut})
-            For C As Integer = 1 To Cols.Length - 1
-                Dim V As String = Trim(Row.Cells(C).Value & "")
-                If C = 14 And V = "" Then V = Trim(TxtNotes.Text)
-                If C = 15 And V = "" Then V = Trim(TxtRef.Text)
-                Names.Add(Cols(C))
-                If Array.IndexOf(NumCols, C) >= 0 Then
-                    Vals.Add(Val(Replace(V, ",", "")))
-                ElseIf C = 27 Then
-                    Vals.Add(If(IsDate(V), CObj(CDate(V)), DBNull.Value))
-                Else
-                    Vals.Add(V)
-                End If
-            Next
-            Dim Cmd As New OleDbCommand("INSERT INTO " & TTbl & " (" & String.Join(" , ", Names) & ") VALUES (" & String.Join(" , ", Enumerable.Repeat("?", Names.Count)) & ")", Conn)
-            For Each V As Object In Vals
-                Cmd.Parameters.AddWithValue("?", V)
-            Next
-            Cmd.ExecuteNonQuery()
-            Cmd.Dispose()
-        Next
-        Conn.Close()
     End Sub
 
 End Class

@@ -30,8 +30,8 @@ Partial Public Class Form27
                     Next
                 Case 8901, 2002, 2502, 4804, 4904, 4905, 5204, 5404
                     For Each R As DataRow In Query27("SELECT * FROM DefCars" & Trim(Brn_NO) & " ORDER BY DNUM").Rows
-                        Rows.Add({Rows.Count + 1, Col27(R, "CarNo", "DNUM"), Col27(R, "CarType"), Col27(R, "CarLwhaNo"), Col27(R, "CarVehicleNo", "CarShasiNo"), Col27(R, "OwnerName", "CustName"),
-                                  Col27(R, "OwnerMobile", "CustMobile"), Col27(R, "CarYear"), Col27(R, "OwnerType")})
+                        Rows.Add({Rows.Count + 1, Col27(R, "DocNo", "DNUM"), Col27(R, "CarType"), Col27(R, "CarLwhaNo"), Col27(R, "CarVehicleNo"), Col27(R, "OwnerName"),
+                                  Col27(R, "OwnerMobile"), Col27(R, "CarYear"), Col27(R, "OwnerType")})
                     Next
                 Case 6002, 6902, 7002, 7102, 7202, 7402, 7502, 7602, 7702, 7802, 7902, 1802
                     Dim Caller As Object = Application.OpenForms("form" & (TCode \ 100))

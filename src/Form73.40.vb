@@ -4,11 +4,11 @@ Partial Public Class Form73
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Saves the delivery voucher (032) shown. Its lines go into SalInv (SAVE_Itm01, one row per grid line with
-    ''' an item, the quantities going out of the warehouse's stock). One Vou row (VouArrangeNo 1)
-    ''' keeps the document's totals and notes; it names no account and posts nothing.
-    ''' The lines' FCODE/TCODE name the same accounts as Vou row 1. In edit mode the stored document
-    ''' is removed first as BtnDelete does (DELETE_INV). The form then goes back to review mode.
+    ''' Saves the delivery voucher (032) shown. Its lines go into SalInv (SAVE_Itm01, one row per
+    ''' grid line with an item, the quantities going out of the warehouse's stock). One Vou row
+    ''' (VouArrangeNo 1) keeps the document's totals and notes; it names no account and posts
+    ''' nothing. The lines' FCODE/FNAME name the party. In edit mode the stored document is removed
+    ''' first as BtnDelete does (DELETE_INV). The form then goes back to review mode.
     ''' </summary>
     Private Sub SAVEE(ByVal TCase As Integer)
         Try

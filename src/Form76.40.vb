@@ -4,14 +4,14 @@ Partial Public Class Form76
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Saves the cash purchase return (013) shown. Its lines go into PurInv (SAVE_Itm01, one row per grid line with
-    ''' an item, the quantities going out of the warehouse's stock). Its journal goes into Vou
-    ''' (SAVE_VOU): row 1 the vendor (debit) against the purchases account (credit) for the net
-    ''' amount after the invoice discount, carrying the document's totals; then one row per VAT
-    ''' account of the lines (INV_VAT_ACCS) against the vendor for the VAT. Each row's accounts get
-    ''' their movements (ADD_MOVMENT).
-    ''' The lines' FCODE/TCODE name the same accounts as Vou row 1. In edit mode the stored document
-    ''' is removed first as BtnDelete does (DELETE_INV). The form then goes back to review mode.
+    ''' Saves the cash purchase return (013) shown. Its lines go into PurInv (SAVE_Itm01, one row
+    ''' per grid line with an item, the quantities going out of the warehouse's stock). Its journal
+    ''' goes into Vou (SAVE_VOU): row 1 the vendor (debit) against the purchases account (credit)
+    ''' for the net amount after the invoice discount, carrying the document's totals; then one row
+    ''' per VAT account of the lines (INV_VAT_ACCS) against the vendor for the VAT. Each row's
+    ''' accounts get their movements (ADD_MOVMENT). The lines' FCODE/TCODE name the same accounts as
+    ''' Vou row 1. In edit mode the stored document is removed first as BtnDelete does (DELETE_INV).
+    ''' The form then goes back to review mode.
     ''' </summary>
     Private Sub SAVEE(ByVal TCase As Integer)
         Try

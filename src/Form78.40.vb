@@ -4,11 +4,11 @@ Partial Public Class Form78
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Saves the purchase order (052) shown. Its lines go into PurInv (SAVE_Itm01, one row per grid line with
-    ''' an item; this type moves no stock). One Vou row (VouArrangeNo 1) keeps the document's
-    ''' totals, discount and notes; it names no account and posts nothing.
-    ''' The lines' FCODE/TCODE name the same accounts as Vou row 1. In edit mode the stored document
-    ''' is removed first as BtnDelete does (DELETE_INV). The form then goes back to review mode.
+    ''' Saves the purchase order (052) shown. Its lines go into PurInv (SAVE_Itm01, one row per grid
+    ''' line with an item; this type moves no stock). One Vou row (VouArrangeNo 1) keeps the
+    ''' document's totals, discount and notes; it names no account and posts nothing. The lines'
+    ''' FCODE/FNAME name the party and TCODE/TNAME the account. In edit mode the stored document is
+    ''' removed first as BtnDelete does (DELETE_INV). The form then goes back to review mode.
     ''' </summary>
     Private Sub SAVEE(ByVal TCase As Integer)
         Try

@@ -235,7 +235,7 @@ Partial Public Class Form89
                 M.Text = ""
             Next
             TxtPurAmount.Text = "" : TxtcarDep.Text = "" : TxtCarCurrAmount.Text = ""
-            MskFDATE.Text = Format(Now.Date, "dd/MM/yyyy")
+            MskFDATE.Text = Now.Date
             TxtEstUserNo.Text = USERNO
             TxtEstUserName.Text = USERNAME
         Catch ex As Exception
@@ -283,7 +283,7 @@ Partial Public Class Form89
             Next
             Dim Dates() As MaskedTextBox = CarDateBoxes()
             For I As Integer = 0 To Dates.Length - 1
-                Dates(I).Text = If(IsDate(R0.Item(CarDateCols(I))), Format(CDate(R0.Item(CarDateCols(I))), "dd/MM/yyyy"), "")
+                Dates(I).Text = If(IsDate(R0.Item(CarDateCols(I))), CStr(CDate(R0.Item(CarDateCols(I))).Date), "")
             Next
             TxtPurAmount.Text = FormatNumber(Val(R0.Item("PurAmount").ToString), DECIMAL_NO)
             TxtcarDep.Text = R0.Item("CarDep").ToString

@@ -906,6 +906,7 @@ Partial Class Form93
         Me.TabControl1.Controls.Add(Me.TP4)
         Me.TabControl1.Controls.Add(Me.TP5)
         Me.TabControl1.Font = New System.Drawing.Font("Tahoma", 9.0!)
+        Me.TabControl1.ImageList = Me.ImageList1
         Me.TabControl1.Location = New System.Drawing.Point(0, 405)
         Me.TabControl1.Name = "TabControl1"
         Me.TabControl1.RightToLeft = System.Windows.Forms.RightToLeft.Yes

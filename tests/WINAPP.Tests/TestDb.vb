@@ -121,16 +121,16 @@ Public Module TestDb
     ''' </summary>
     Public Class MessageAnswerer
         Implements IDisposable
-        Private WithEvents Tick As New Timer With {.Interval = 50}
+        Private WithEvents Ticker As New System.Windows.Forms.Timer With {.Interval = 50}
         Private ReadOnly Answer As DialogResult
         Public ReadOnly Texts As New List(Of String)
 
         Public Sub New(answer As DialogResult)
             Me.Answer = answer
-            Tick.Start()
+            Ticker.Start()
         End Sub
 
-        Private Sub Tick_Tick(sender As Object, e As EventArgs) Handles Tick.Tick
+        Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick
             For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                 If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
                     Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
@@ -141,8 +141,8 @@ Public Module TestDb
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            Tick.Stop()
-            Tick.Dispose()
+            Ticker.Stop()
+            Ticker.Dispose()
         End Sub
     End Class
 End Module
