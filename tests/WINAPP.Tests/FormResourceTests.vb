@@ -1,7 +1,11 @@
 Imports System.Reflection
 Imports WINAPP
 
-''' <summary>Every form of the program is created and shown without a resource error.</summary>
+''' <summary>
+''' Every form of the program is created and shown without a resource error. The splash screen and
+''' the activation window (Form35) are only created: showing them runs the protection checks, which
+''' end the program here.
+''' </summary>
 Public Class FormResourceTests
 
     <Fact>
@@ -13,7 +17,7 @@ Public Class FormResourceTests
                      For Each t In GetType(MDIParent1).Assembly.GetTypes().Where(Function(x) GetType(Form).IsAssignableFrom(x) AndAlso Not x.IsAbstract).OrderBy(Function(x) x.Name)
                          Try
                              Dim f = CType(Activator.CreateInstance(t), Form)
-                             If t IsNot GetType(SplashScreen1) Then
+                             If t IsNot GetType(SplashScreen1) AndAlso t IsNot GetType(Form35) Then
                                  f.Show()
                                  Application.DoEvents()
                                  f.Close()

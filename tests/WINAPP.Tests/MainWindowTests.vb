@@ -6,12 +6,15 @@ Public Class MainWindowTests
     Public Sub MainWindowOpensWithMenusAndStartPage()
         NewDatabase()
         OnUi(Sub()
-                 Dim main = WINAPP.My.MyProject.Forms.MDIParent1
-                 main.Show()
-                 Application.DoEvents()
-                 Assert.Contains(main.MdiChildren, Function(f) TypeOf f Is Form31)
-                 Assert.True(main.BrnchsTSM.DropDownItems.Count > 0)
-                 Assert.Empty(ErrorWindows())
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     Dim main = WINAPP.My.MyProject.Forms.MDIParent1
+                     main.Show()
+                     Application.DoEvents()
+                     Assert.Empty(answers.Texts)
+                     Assert.Contains(Application.OpenForms.Cast(Of Form), Function(f) TypeOf f Is Form30 AndAlso f.MdiParent Is main)
+                     Assert.True(main.BrnchsTSM.DropDownItems.Count > 0)
+                     Assert.Empty(ErrorWindows())
+                 End Using
              End Sub)
     End Sub
 
