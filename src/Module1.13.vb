@@ -134,17 +134,18 @@ Partial Module Module1
                         If TLocation = 4 Then
                             If InOutItmCase = 0 Then
                                 ' For an incoming movement, the row quantity is added to InQnt.
-                                ' Blnc is then recomputed as OpenQnt + InQnt - OutQnt. For
-                                ' example, opening 10, in 5 and out 2 give a balance of 13.
-                                SqlStr = " Update " & "WHS" & Brn_NO & " set " & "InQnt" & LOC_TYPE & WrHouse_NO & "  = " & "InQnt" & LOC_TYPE & WrHouse_NO & " +  " & FormatNumber(Dgv.Rows(X).Cells(6).Value, -1, TriState.False, TriState.False, TriState.False) & " , " & "Blnc" & LOC_TYPE & WrHouse_NO & " = " & "OpenQnt" & LOC_TYPE & WrHouse_NO & " + " & "InQnt" & LOC_TYPE & WrHouse_NO & " - " & "OutQnt" & LOC_TYPE & WrHouse_NO & " Where " & "ItmNO = ?  "
+                                ' Blnc is recomputed as OpenQnt + InQnt - OutQnt with the row's
+                                ' quantity added in, as the SET reads the old InQnt. For example,
+                                ' opening 10, in 5 and out 2 give a balance of 13.
+                                SqlStr = " Update " & "WHS" & Brn_NO & " set " & "InQnt" & LOC_TYPE & WrHouse_NO & "  = " & "InQnt" & LOC_TYPE & WrHouse_NO & " +  " & FormatNumber(Dgv.Rows(X).Cells(6).Value, -1, TriState.False, TriState.False, TriState.False) & " , " & "Blnc" & LOC_TYPE & WrHouse_NO & " = " & "OpenQnt" & LOC_TYPE & WrHouse_NO & " + " & "InQnt" & LOC_TYPE & WrHouse_NO & " + " & FormatNumber(Dgv.Rows(X).Cells(6).Value, -1, TriState.False, TriState.False, TriState.False) & " - " & "OutQnt" & LOC_TYPE & WrHouse_NO & " Where " & "ItmNO = ?  "
                             ElseIf InOutItmCase = 1 Then
-                                SqlStr = " Update " & "WHS" & Brn_NO & " set " & "OutQnt" & LOC_TYPE & WrHouse_NO & "  = " & "OutQnt" & LOC_TYPE & WrHouse_NO & " +  " & FormatNumber(Dgv.Rows(X).Cells(6).Value, -1, TriState.False, TriState.False, TriState.False) & " , " & "Blnc" & LOC_TYPE & WrHouse_NO & " = " & "OpenQnt" & LOC_TYPE & WrHouse_NO & " + " & "InQnt" & LOC_TYPE & WrHouse_NO & " - " & "OutQnt" & LOC_TYPE & WrHouse_NO & " Where " & "ItmNO = ?   "
+                                SqlStr = " Update " & "WHS" & Brn_NO & " set " & "OutQnt" & LOC_TYPE & WrHouse_NO & "  = " & "OutQnt" & LOC_TYPE & WrHouse_NO & " +  " & FormatNumber(Dgv.Rows(X).Cells(6).Value, -1, TriState.False, TriState.False, TriState.False) & " , " & "Blnc" & LOC_TYPE & WrHouse_NO & " = " & "OpenQnt" & LOC_TYPE & WrHouse_NO & " + " & "InQnt" & LOC_TYPE & WrHouse_NO & " - " & "OutQnt" & LOC_TYPE & WrHouse_NO & " - " & FormatNumber(Dgv.Rows(X).Cells(6).Value, -1, TriState.False, TriState.False, TriState.False) & " Where " & "ItmNO = ?   "
                             End If
                         ElseIf TLocation = 5 Then
                             If InOutItmCase = 0 Then
-                                SqlStr = " Update " & "WHS" & Brn_NO & " set " & "InQnt" & LOC_TYPE & ShRoom_NO & "  = " & "InQnt" & LOC_TYPE & ShRoom_NO & " +  " & FormatNumber(Dgv.Rows(X).Cells(6).Value, -1, TriState.False, TriState.False, TriState.False) & " , " & "Blnc" & LOC_TYPE & ShRoom_NO & " = " & "OpenQnt" & LOC_TYPE & ShRoom_NO & " + " & "inQnt" & LOC_TYPE & ShRoom_NO & " - " & "OutQnt" & LOC_TYPE & ShRoom_NO & " Where " & "ItmNO = ?  "
+                                SqlStr = " Update " & "WHS" & Brn_NO & " set " & "InQnt" & LOC_TYPE & ShRoom_NO & "  = " & "InQnt" & LOC_TYPE & ShRoom_NO & " +  " & FormatNumber(Dgv.Rows(X).Cells(6).Value, -1, TriState.False, TriState.False, TriState.False) & " , " & "Blnc" & LOC_TYPE & ShRoom_NO & " = " & "OpenQnt" & LOC_TYPE & ShRoom_NO & " + " & "inQnt" & LOC_TYPE & ShRoom_NO & " + " & FormatNumber(Dgv.Rows(X).Cells(6).Value, -1, TriState.False, TriState.False, TriState.False) & " - " & "OutQnt" & LOC_TYPE & ShRoom_NO & " Where " & "ItmNO = ?  "
                             ElseIf InOutItmCase = 1 Then
-                                SqlStr = " Update " & "WHS" & Brn_NO & " set " & "OutQnt" & LOC_TYPE & ShRoom_NO & "  = " & "OutQnt" & LOC_TYPE & ShRoom_NO & " +  " & FormatNumber(Dgv.Rows(X).Cells(6).Value, -1, TriState.False, TriState.False, TriState.False) & " , " & "Blnc" & LOC_TYPE & ShRoom_NO & " = " & "OpenQnt" & LOC_TYPE & ShRoom_NO & " + " & "inQnt" & LOC_TYPE & ShRoom_NO & " - " & "OutQnt" & LOC_TYPE & ShRoom_NO & " Where " & "ItmNO = ?   "
+                                SqlStr = " Update " & "WHS" & Brn_NO & " set " & "OutQnt" & LOC_TYPE & ShRoom_NO & "  = " & "OutQnt" & LOC_TYPE & ShRoom_NO & " +  " & FormatNumber(Dgv.Rows(X).Cells(6).Value, -1, TriState.False, TriState.False, TriState.False) & " , " & "Blnc" & LOC_TYPE & ShRoom_NO & " = " & "OpenQnt" & LOC_TYPE & ShRoom_NO & " + " & "inQnt" & LOC_TYPE & ShRoom_NO & " - " & "OutQnt" & LOC_TYPE & ShRoom_NO & " - " & FormatNumber(Dgv.Rows(X).Cells(6).Value, -1, TriState.False, TriState.False, TriState.False) & " Where " & "ItmNO = ?   "
 
                             End If
                         End If
@@ -166,7 +167,7 @@ Partial Module Module1
         CONNECTION_STRING.Close()
         NewConnectionString.Close()
 
-        If Not (DOCNO = "051" Or DOCNO = "052" Or DOCNO = "033") Then
+        If Not (OriFTYPE = "051" Or OriFTYPE = "052" Or OriFTYPE = "033") Then
             ' With StokSys 1, the average purchase cost is recalculated once, after every row of
             ' the grid has been inserted. Other StokSys values do neither step.
             If StokSys = 0 Then

@@ -39,22 +39,24 @@ Partial Module Module1
 					If InOutItmCase = 0 Then
 						' The updated column names are built as prefix & LOC_TYPE & location
 						' number, in table WHS & Brn_NO; Blnc is recomputed as OpenQnt + InQnt -
-						' OutQnt in the same statement.
-						SqlStr = " Update WHS" & Brn_NO & " set InQnt" & LOC_TYPE & WrHouse_NO & "  = InQnt" & LOC_TYPE & WrHouse_NO & " -  ? , Blnc" & LOC_TYPE & "" & WrHouse_NO & " = OpenQnt" & LOC_TYPE & "" & WrHouse_NO & " + InQnt" & LOC_TYPE & "" & WrHouse_NO & " - OutQnt" & LOC_TYPE & "" & WrHouse_NO & "  Where ItmNO = ?  "
+						' OutQnt in the same statement, with the quantity taken off there too, as the
+						' SET reads the old values.
+						SqlStr = " Update WHS" & Brn_NO & " set InQnt" & LOC_TYPE & WrHouse_NO & "  = InQnt" & LOC_TYPE & WrHouse_NO & " -  ? , Blnc" & LOC_TYPE & "" & WrHouse_NO & " = OpenQnt" & LOC_TYPE & "" & WrHouse_NO & " + InQnt" & LOC_TYPE & "" & WrHouse_NO & " - ? - OutQnt" & LOC_TYPE & "" & WrHouse_NO & "  Where ItmNO = ?  "
 					ElseIf InOutItmCase = 1 Then
-						SqlStr = " Update WHS" & Brn_NO & " set OutQnt" & LOC_TYPE & WrHouse_NO & "  = OutQnt" & LOC_TYPE & WrHouse_NO & " -  ? , Blnc" & LOC_TYPE & "" & WrHouse_NO & " = OpenQnt" & LOC_TYPE & "" & WrHouse_NO & " + InQnt" & LOC_TYPE & "" & WrHouse_NO & " - OutQnt" & LOC_TYPE & "" & WrHouse_NO & " Where ItmNO = ?   "
+						SqlStr = " Update WHS" & Brn_NO & " set OutQnt" & LOC_TYPE & WrHouse_NO & "  = OutQnt" & LOC_TYPE & WrHouse_NO & " -  ? , Blnc" & LOC_TYPE & "" & WrHouse_NO & " = OpenQnt" & LOC_TYPE & "" & WrHouse_NO & " + InQnt" & LOC_TYPE & "" & WrHouse_NO & " - OutQnt" & LOC_TYPE & "" & WrHouse_NO & " + ? Where ItmNO = ?   "
                     End If
                 ElseIf TLocation = 5 Then
                     If InOutItmCase = 0 Then
-                        SqlStr = " Update WHS" & Brn_NO & " set InQnt" & LOC_TYPE & ShRoom_NO & "  = InQnt" & LOC_TYPE & ShRoom_NO & " -  ? , Blnc" & LOC_TYPE & "" & ShRoom_NO & " = OpenQnt" & LOC_TYPE & "" & ShRoom_NO & " + InQnt" & LOC_TYPE & "" & ShRoom_NO & " - OutQnt" & LOC_TYPE & "" & ShRoom_NO & " Where ItmNO = ?  "
+                        SqlStr = " Update WHS" & Brn_NO & " set InQnt" & LOC_TYPE & ShRoom_NO & "  = InQnt" & LOC_TYPE & ShRoom_NO & " -  ? , Blnc" & LOC_TYPE & "" & ShRoom_NO & " = OpenQnt" & LOC_TYPE & "" & ShRoom_NO & " + InQnt" & LOC_TYPE & "" & ShRoom_NO & " - ? - OutQnt" & LOC_TYPE & "" & ShRoom_NO & " Where ItmNO = ?  "
                     ElseIf InOutItmCase = 1 Then
-                        SqlStr = " Update WHS" & Brn_NO & " set OutQnt" & LOC_TYPE & ShRoom_NO & "  = OutQnt" & LOC_TYPE & ShRoom_NO & " -  ? , Blnc" & LOC_TYPE & "" & ShRoom_NO & " = OpenQnt" & LOC_TYPE & "" & ShRoom_NO & " + InQnt" & LOC_TYPE & "" & ShRoom_NO & " - OutQnt" & LOC_TYPE & "" & ShRoom_NO & " Where ItmNO = ?   "
+                        SqlStr = " Update WHS" & Brn_NO & " set OutQnt" & LOC_TYPE & ShRoom_NO & "  = OutQnt" & LOC_TYPE & ShRoom_NO & " -  ? , Blnc" & LOC_TYPE & "" & ShRoom_NO & " = OpenQnt" & LOC_TYPE & "" & ShRoom_NO & " + InQnt" & LOC_TYPE & "" & ShRoom_NO & " - OutQnt" & LOC_TYPE & "" & ShRoom_NO & " + ? Where ItmNO = ?   "
                     End If
                 End If
                 ' Only TLocation 4 or 5 combined with InOutItmCase 0 or 1 assigns SqlStr, so
                 ' callers must pass one of those combinations.
                 CmdNewTotcq = New OleDbCommand(SqlStr, NewConnection)
-                ' Positional order: the quantity fills the first ?, the item number the second.
+                ' Positional order: the quantity fills the first two ?, the item number the last.
+                CmdNewTotcq.Parameters.AddWithValue("?", Dt.Rows(I)("Quan"))
                 CmdNewTotcq.Parameters.AddWithValue("?", Dt.Rows(I)("Quan"))
                 CmdNewTotcq.Parameters.AddWithValue("?", Trim(Dt.Rows(I)("Itmno").ToString))
                 CmdNewTotcq.ExecuteNonQuery()

@@ -80,7 +80,7 @@ Public Module TestDb
         OriDATA_PATH = DATA_PATH
         DES_PATH = Path.Combine(Folder, "DES")
         PHOTO_PATH = Path.Combine(Folder, "PHOTO")
-        Img_PATH = PHOTO_PATH
+        Img_PATH = Path.Combine(BaseDir, "Images")
         Temp_Path = Path.Combine(Folder, "Temp")
         BAk_PATH = Path.Combine(Folder, "Bak")
         Update_PATH = Path.Combine(Folder, "Update")

@@ -1,0 +1,154 @@
+Imports System.Reflection
+Imports WINAPP
+
+''' <summary>
+''' Items and sales from the main window: warehouse setup (form68), the item card (Form93), the
+''' sales invoice (Form69), sales return, quotation and delivery voucher, on branch 1.
+''' </summary>
+Public Class SalesTests
+
+    ''' <summary>A new database, a logged-in user and branch 1 chosen as Form23 chooses a branch node.</summary>
+    Private Shared Function OpenBranch() As MDIParent1
+        NewDatabase()
+        SYS_ENTER_OK = 1
+        RoomNo = 2 : LOC_TYPE = "0" : Brn_NO = "1" : Brn_name = "Branch 1"
+        Dim main = WINAPP.My.MyProject.Forms.MDIParent1
+        Using New MessageAnswerer(DialogResult.OK)
+            main.Show()
+            Application.DoEvents()
+        End Using
+        Return main
+    End Function
+
+    ''' <summary>
+    ''' A new database with what the setup screens store for warehouse 1 of branch 1 (its Wshow row
+    ''' and Whs1 columns, as form68 adds them), item 100 with 10 in stock there (Itms1, Whs1), a
+    ''' customer and a sales account (Cod1), and the screen's grid layout and messages (design
+    ''' table rows, task 102 and 900). Then the user chooses the warehouse as Form23 does.
+    ''' </summary>
+    Private Shared Function OpenWarehouse(design As String) As MDIParent1
+        Dim main = OpenBranch()
+        Sql("Insert Into Wshow (FTYPE, BRAN, CODE, NAME) Values ('4', '1', '1', 'Main store')")
+        For Each c In {"OpenQnt", "InQnt", "OutQnt", "Blnc"}
+            Sql("Alter Table Whs1 Add " & c & "41 REAL DEFAULT 0")
+        Next
+        Sql("Alter Table Whs1 Add RackNo41 NVARCHAR(255) DEFAULT ''")
+        Sql("Insert Into Itms1 (ItmNo, ItmName1, ItmName2, ItmUnit1, ItmUnitF1, ItmSPrice1, ItmType, ChkPVat, ChkRVat, ItmCost) Values ('100', 'Bolt', 'Bolt', 'PC', '1', 5, 0, 0, 0, 2)")
+        Sql("Insert Into Whs1 (ItmNo, ItmName1, ItmName2, OpenQnt41, Blnc41) Values ('100', 'Bolt', 'Bolt', 10, 10)")
+        Account("1", "", "Assets", "1", "0", "0")
+        Account("12", "1", "Customers", "1", "0", "3")
+        Account("1201", "12", "Customer A", "1", "1", "3")
+        Account("3", "", "Revenue", "3", "0", "0")
+        Account("31", "3", "Sales", "3", "1", "0")
+        For i = 0 To 39
+            Sql("Insert Into " & design & " (TASK, FIELD, DISINDEX, TABINDEX, WIDTH, SDIS, READONLY, BAKCOLOR, MAXLEN) Values ('102', ?, ?, ?, 60, 1, 0, NULL, 0)", CStr(i), i, i)
+            Sql("Insert Into " & design & " (TASK, INDXNO, PIC, OBJNOTES) Values ('900', ?, ?, ?)", i, "msg" & i, "msg" & i)
+        Next
+        Dim store = Sql("Select DNUM From Wshow Where FTYPE = '4' And BRAN = '1' And CODE = '1'")
+        RoomNo = CInt(store.Rows(0)(0)) : LOC_TYPE = "4" : WrHouse_NO = "1" : WrHouse_name = "Main store" : ShRoom_NO = ""
+        USERNO = 1 : USERNAME = "admin" : LANG = 1
+        Return main
+    End Function
+
+    Private Shared Sub Account(no As String, parent As String, name As String, type0 As String, type As String, type2 As String)
+        Sql("Insert Into Cod1 (DCODE1, DCODE2, DNAME, DNAME2, DACC_TYPE0, DACC_TYPE, DACC_TYPE2, DSECONDRY) Values (?, ?, ?, ?, ?, ?, ?, 0)", no, parent, name, name, type0, type, type2)
+    End Sub
+
+    ''' <summary>
+    ''' Types a value into a cell of an invoice grid: double-click opens the cell editor (C1), the
+    ''' text is typed and the Down key writes it back (and looks up the item on column 1).
+    ''' </summary>
+    Private Shared Sub TypeCell(f As Form, row As Integer, col As Integer, text As String)
+        Dim g = CType(f.Controls.Find("DGV1", True)(0), DataGridView)
+        Dim c1 = CType(f.Controls.Find("C1", True)(0), TextBox)
+        g.CurrentCell = g.Rows(row).Cells(col)
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(col, row)})
+        Assert.True(c1.Visible, "cell editor opens on " & col)
+        c1.Text = text
+        GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c1, {New KeyEventArgs(Keys.Down)})
+    End Sub
+
+    Private Shared Function Whs(col As String) As Double
+        Return CDbl(Sql("Select " & col & " From Whs1 Where ItmNo = '100'").Rows(0)(0))
+    End Function
+
+    Private Shared Function Child(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
+
+    <Fact>
+    Public Sub WarehouseSetupAddsTheWarehouseAndItsStockColumns()
+        OnUi(Sub()
+                 Dim main = OpenBranch()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.WhsMenu.PerformClick()
+                     Dim f = Child(Of form68)()
+                     Assert.Equal("1", f.TxtCode.Text)
+                     f.TxtName.Text = "Main store"
+                     f.BtnSave.PerformClick()
+                     Assert.Equal(1, f.DGV1.Rows.Count)
+                     Assert.Equal("2", f.TxtCode.Text)
+                     Assert.Empty(answers.Texts)
+                     Assert.Empty(ErrorWindows())
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Equal("Main store", Sql("SELECT NAME FROM Wshow WHERE FTYPE = '4' AND BRAN = '1' AND CODE = '1'").Rows(0)(0))
+        Sql("SELECT OpenQnt41, InQnt41, OutQnt41, Blnc41, RackNo41 FROM Whs1")
+    End Sub
+
+    <Fact>
+    Public Sub CreditSaleSavesStockOutAndPostingReviewsAndDeletes()
+        OnUi(Sub()
+                 Dim main = OpenWarehouse("DesSalCR")
+                 Using answers As New MessageAnswerer(DialogResult.Yes)
+                     main.SalesCreditTSM.PerformClick()
+                     Dim f = Child(Of Form69)()
+                     f.BtnNew.PerformClick()
+                     Assert.Equal("1", f.TXTNO.Text)
+                     f.CmbCustName.SelectedIndex = f.CmbCustName.FindStringExact("Customer A")
+                     f.CmbSalesAcc.SelectedIndex = f.CmbSalesAcc.FindStringExact("Sales")
+                     Assert.Equal("1201", f.TxtCustNo.Text)
+                     Assert.Equal("31", f.LblSalesAccNo.Text)
+                     TypeCell(f, 0, 1, "100")
+                     Assert.Equal("Bolt", f.DGV1.Rows(0).Cells(2).Value)
+                     TypeCell(f, 0, 6, "4")
+                     TypeCell(f, 0, 7, "5")
+                     Assert.Equal(20, INV_NUM(f.TxtAmntTot.Text))
+                     f.BtnSave.PerformClick()
+                     Assert.Empty(ErrorWindows())
+                     Assert.Empty(answers.Texts)
+
+                     Dim inv = Sql("Select ItmNo, QUAN, PRICE, CODE2, FCODE, TCODE, InOutCase From SalInv1 Where OriFTYPE = '004' And ONUMBER = 1")
+                     Assert.Equal(1, inv.Rows.Count)
+                     Assert.Equal(4.0, CDbl(inv.Rows(0)("QUAN")))
+                     Assert.Equal("41", inv.Rows(0)("CODE2"))
+                     Assert.Equal(4.0, Whs("OutQnt41"))
+                     Assert.Equal(6.0, Whs("Blnc41"))
+                     Dim vou = Sql("Select FCODE, TCODE, AMOUNT From Vou1 Where OriFTYPE = '004' And ONUMBER = 1")
+                     Assert.Equal(1, vou.Rows.Count)
+                     Assert.Equal("1201", vou.Rows(0)("FCODE"))
+                     Assert.Equal("31", vou.Rows(0)("TCODE"))
+                     Assert.Equal(20.0, CDbl(vou.Rows(0)("AMOUNT")))
+
+                     ' Review: the saved invoice comes back by its number.
+                     f.BtnReview.PerformClick()
+                     f.CombNo.SelectedIndex = f.CombNo.FindStringExact("1")
+                     Assert.Equal("1201", f.TxtCustNo.Text)
+                     Assert.Equal("100", f.DGV1.Rows(0).Cells(1).Value)
+                     Assert.Equal(4, INV_NUM(f.DGV1.Rows(0).Cells(6).Value))
+                     Assert.Equal(20, INV_NUM(f.TxtAmntTot.Text))
+
+                     ' Delete: the rows go and the stock and posting are taken back.
+                     f.BtnDelete.PerformClick()
+                     Assert.Empty(ErrorWindows())
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Equal(0, Sql("Select * From SalInv1").Rows.Count)
+        Assert.Equal(0, Sql("Select * From Vou1").Rows.Count)
+        Assert.Equal(0.0, Whs("OutQnt41"))
+        Assert.Equal(10.0, Whs("Blnc41"))
+    End Sub
+
+End Class
