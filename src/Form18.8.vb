@@ -275,11 +275,19 @@ Partial Public Class Form18
         End Try
     End Sub
 
-    Private Sub DGV1_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV1.CellValueChanged
+    ''' <summary>True while TOT_DBCR runs from here: the cells it fills in raise this event again.</summary>
+    Private InTotDbCr As Boolean = False
 
+    Private Sub DGV1_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV1.CellValueChanged
+        ' TOT_DBCR (and CurrCharge under it) write cells, and each write raises this event again;
+        ' without this check it would call itself without end.
+        If InTotDbCr Then Exit Sub
         Try
+            InTotDbCr = True
             TOT_DBCR()
+            InTotDbCr = False
         Catch ex As Exception
+            InTotDbCr = False
 
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Strings.Right(New System.Diagnostics.StackTrace(ex, True).ToString, Len(New System.Diagnostics.StackTrace(ex, True).ToString) - New System.Diagnostics.StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
         End Try

@@ -119,7 +119,7 @@ Partial Public Class Form26
         cn.Open(SqlProviderStr)
         Dim rs As New Recordset
         With rs
-            .Open("SELECT * FROM Itmtree WHERE DCODE1 = '" + Replace(Trim(Txtaccno.Text), "'", "''") + "' ", cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockPessimistic)
+            .Open("SELECT * FROM costCOD WHERE DCODE1 = '" + Replace(Trim(Txtaccno.Text), "'", "''") + "' ", cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockPessimistic)
             If .BOF And .EOF Then
             Else
                 MsgBox(MSGS_FTRE(1), MsgBoxStyle.Critical, MSGS_FTRE(13))

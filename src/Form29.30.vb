@@ -7,6 +7,8 @@ Partial Public Class Form29
 
     Private Sub Ftree_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
+            ' The screen's messages are the TASK '900' rows of its design table, as Form54's Load reads them.
+            MSGS29 = GFilListStrngForMsgs(DES_PATH & "\DesDelvVou.MDB", " DesDelvVou", "SELECT PIC , TASK  , DNum , ObjNotes FROM DesDelvVou WHERE TASK= '900' ORDER BY IndxNO ASC", "PIC", "ObjNotes")
             GForm_DESIGN("DesDelvVou", "DesDelvVou", Me, 1)
             '===============================================================================================
             GDataGV_PREPARE("DesDelvVou", "DesDelvVou", Me, DGV1, "تجهيز شبكة التحويل المحلي", "102")

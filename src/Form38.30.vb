@@ -10,6 +10,8 @@ Partial Public Class Form38
     ''' </summary>
     Private Sub Ftree_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
+            ' The screen's messages are the TASK '900' rows of its design table, as Form54's Load reads them.
+            MSGS38 = GFilListStrngForMsgs(DES_PATH & "\DsCplxRe.MDB", " DsCplxRe", "SELECT PIC , TASK  , DNum , ObjNotes FROM DsCplxRe WHERE TASK= '900' ORDER BY IndxNO ASC", "PIC", "ObjNotes")
             GForm_DESIGN("DsCplxRe", "DsCplxRe", Me, 1)
             GDataGV_PREPARE("DsCplxRe", "DsCplxRe", Me, DGV1, "تجهيز شبكة سند القبض المتعدد", "102")
             C1.Visible = False

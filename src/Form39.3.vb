@@ -23,50 +23,16 @@ Imports System.Windows.Forms
 Partial Public Class Form39
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>
+    ''' The currency amount of one voucher line, in the columns the screen saves and reviews: the
+    ''' amount (column 1) divided by the line's rate (column 10) into the currency amount (11). A
+    ''' line with no rate keeps what column 11 holds.
+    ''' </summary>
     Private Function CurrCharge(ByVal CurrRowNo As Integer)
         Try
-
-            ' Blank cells are filled before any arithmetic because an empty string cannot be
-            ' multiplied. A blank SQTY becomes 1, so the division at the end never gets a blank
-            ' divisor.
-            If Trim(DGV1.Rows(CurrRowNo).Cells(6).Value) = "" Then 'REM QTY
-                DGV1.Rows(CurrRowNo).Cells(6).Value = FormatNumber(1, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-            End If
-            If Trim(DGV1.Rows(CurrRowNo).Cells(7).Value) = "" Then 'REM PRICE
-                DGV1.Rows(CurrRowNo).Cells(7).Value = FormatNumber(0, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-            End If
-            If Trim(DGV1.Rows(CurrRowNo).Cells(8).Value) = "" Then
-                DGV1.Rows(CurrRowNo).Cells(8).Value = FormatNumber(0, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-            End If
-            If Trim(DGV1.Rows(CurrRowNo).Cells(9).Value) = "" Then   'REM TOTAL
-                DGV1.Rows(CurrRowNo).Cells(9).Value = FormatNumber(0, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-            End If
-            If Trim(DGV1.Rows(CurrRowNo).Cells(12).Value) = "" Then 'REM SQTY
-                DGV1.Rows(CurrRowNo).Cells(12).Value = FormatNumber(1, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-            End If
-            If Trim(DGV1.Rows(CurrRowNo).Cells(13).Value) = "" Then         'REM SPRICE
-                DGV1.Rows(CurrRowNo).Cells(13).Value = FormatNumber(0, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-            End If
-            ' Gross line value comes first, and the discount step below subtracts from it.
-            DGV1.Rows(CurrRowNo).Cells(9).Value = FormatNumber(DGV1.Rows(CurrRowNo).Cells(6).Value * DGV1.Rows(CurrRowNo).Cells(7).Value, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-
-            If Trim(DGV1.Rows(CurrRowNo).Cells(8).Value) = "" Or DGV1.Rows(CurrRowNo).Cells(8).Value = 0 Then
-            Else
-                ' The discount in column 8 is a percentage of the gross line value. Qty 2 at price
-                ' 50 with discount 10 gives 100 - (100 / 100) * 10 = 90.
-                DGV1.Rows(CurrRowNo).Cells(9).Value = FormatNumber(DGV1.Rows(CurrRowNo).Cells(9).Value - (DGV1.Rows(CurrRowNo).Cells(6).Value * DGV1.Rows(CurrRowNo).Cells(7).Value / 100) * DGV1.Rows(CurrRowNo).Cells(8).Value, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-            End If
-            ' A discount entered as zero puts the line back to plain qty times price.
-            If Not Trim(DGV1.Rows(CurrRowNo).Cells(8).Value.ToString) = "" And Val(DGV1.Rows(CurrRowNo).Cells(8).Value) = 0 Then
-                DGV1.Rows(CurrRowNo).Cells(9).Value = FormatNumber(DGV1.Rows(CurrRowNo).Cells(6).Value * DGV1.Rows(CurrRowNo).Cells(7).Value, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-            Else
-
-            End If
-
-            ' This reads and writes the grid's current row, not CurrRowNo, so callers must pass
-            ' the current row's index. It sets SPRICE to the line total per SQTY: a total of 90
-            ' with SQTY 3 gives 30.
-            DGV1.Rows(DGV1.CurrentRow.Index).Cells(13).Value = FormatNumber(DGV1.Rows(DGV1.CurrentRow.Index).Cells(9).Value / DGV1.Rows(DGV1.CurrentRow.Index).Cells(12).Value, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+            Dim Rate As Double = Val(Replace(DGV1.Rows(CurrRowNo).Cells(10).Value & "", ",", ""))
+            If Rate = 0 Then Exit Function
+            DGV1.Rows(CurrRowNo).Cells(11).Value = FormatNumber(Val(Replace(DGV1.Rows(CurrRowNo).Cells(1).Value & "", ",", "")) / Rate, DECIMAL_NO)
         Catch ex As Exception
             ERROR_CODE("'" + Err.Description + "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", CStr(Err.Number), Trim(Microsoft.VisualBasic.Right(New System.Diagnostics.StackTrace(ex, True).ToString, Len(New System.Diagnostics.StackTrace(ex, True).ToString) - (New System.Diagnostics.StackTrace(ex, True).ToString.LastIndexOf("e")) - 1)))
         End Try
@@ -179,9 +145,9 @@ Partial Public Class Form39
 
     Private Sub CmbCurrency_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbCurrency.SelectedIndexChanged
         Try
-            ' Cell 12 gets the rate for the selected currency before CurrCharge runs on the same
+            ' Cell 10 gets the rate for the selected currency before CurrCharge runs on the same
             ' row. With no current row the error is logged and nothing changes.
-            DGV1.CurrentRow.Cells(12).Value = GetChangePrice(Trim(CmbCurrency.Text))
+            DGV1.CurrentRow.Cells(10).Value = GetChangePrice(Trim(CmbCurrency.Text))
             CurrCharge(DGV1.CurrentRow.Index)
         Catch ex As Exception
             Dim st As Object = New StackTrace(ex, True)
@@ -198,11 +164,19 @@ Partial Public Class Form39
         End Try
     End Sub
 
-    Private Sub DGV1_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV1.CellValueChanged
+    ''' <summary>True while TOT_DBCR runs from here: the cells it fills in raise this event again.</summary>
+    Private InTotDbCr As Boolean = False
 
+    Private Sub DGV1_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV1.CellValueChanged
+        ' TOT_DBCR (and CurrCharge under it) write cells, and each write raises this event again;
+        ' without this check it would call itself without end.
+        If InTotDbCr Then Exit Sub
         Try
+            InTotDbCr = True
             TOT_DBCR()
+            InTotDbCr = False
         Catch ex As Exception
+            InTotDbCr = False
 
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Strings.Right(New System.Diagnostics.StackTrace(ex, True).ToString, Len(New System.Diagnostics.StackTrace(ex, True).ToString) - New System.Diagnostics.StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
         End Try

@@ -10,6 +10,8 @@ Partial Public Class Form39
     ''' </summary>
     Private Sub Ftree_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
+            ' The screen's messages are the TASK '900' rows of its design table, as Form54's Load reads them.
+            MSGS39 = GFilListStrngForMsgs(DES_PATH & "\DsCplxPe.MDB", " DsCplxPe", "SELECT PIC , TASK  , DNum , ObjNotes FROM DsCplxPe WHERE TASK= '900' ORDER BY IndxNO ASC", "PIC", "ObjNotes")
             GForm_DESIGN("DsCplxPe", "DsCplxPe", Me, 1)
             GDataGV_PREPARE("DsCplxPe", "DsCplxPe", Me, DGV1, "تجهيز شبكة سند الصرف المتعدد", "102")
             C1.Visible = False

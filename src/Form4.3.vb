@@ -115,84 +115,37 @@ Partial Public Class Form4
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The currency amounts of one journal line: the debit (column 1) and credit (column 2)
+    ''' divided by the line's rate (column 12) into the currency debit and credit (13, 14). A
+    ''' line with no rate is left as it is.
+    ''' </summary>
     Private Function CurrCharge(ByVal CurrRowNo As Integer)
         Try
-
-            ' Blank cells are filled before any arithmetic because an empty string cannot be
-            ' multiplied. A blank SQTY becomes 1, so the division at the end never gets a blank
-            ' divisor.
-            If Trim(DGV1.Rows(CurrRowNo).Cells(6).Value) = "" Then 'REM QTY
-                DGV1.Rows(CurrRowNo).Cells(6).Value = FormatNumber(1, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-            End If
-            If Trim(DGV1.Rows(CurrRowNo).Cells(7).Value) = "" Then 'REM PRICE
-                DGV1.Rows(CurrRowNo).Cells(7).Value = FormatNumber(0, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-            End If
-            If Trim(DGV1.Rows(CurrRowNo).Cells(8).Value) = "" Then
-                DGV1.Rows(CurrRowNo).Cells(8).Value = FormatNumber(0, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-            End If
-            If Trim(DGV1.Rows(CurrRowNo).Cells(9).Value) = "" Then   'REM TOTAL
-                DGV1.Rows(CurrRowNo).Cells(9).Value = FormatNumber(0, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-            End If
-            If Trim(DGV1.Rows(CurrRowNo).Cells(12).Value) = "" Then 'REM SQTY
-                DGV1.Rows(CurrRowNo).Cells(12).Value = FormatNumber(1, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-            End If
-            If Trim(DGV1.Rows(CurrRowNo).Cells(13).Value) = "" Then         'REM SPRICE
-                DGV1.Rows(CurrRowNo).Cells(13).Value = FormatNumber(0, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-            End If
-            ' Gross line value comes first, and the discount step below subtracts from it.
-            DGV1.Rows(CurrRowNo).Cells(9).Value = FormatNumber(DGV1.Rows(CurrRowNo).Cells(6).Value * DGV1.Rows(CurrRowNo).Cells(7).Value, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-
-            If Trim(DGV1.Rows(CurrRowNo).Cells(8).Value) = "" Or DGV1.Rows(CurrRowNo).Cells(8).Value = 0 Then
-            Else
-                ' The discount in column 8 is a percentage of the gross line value. Qty 2 at price
-                ' 50 with discount 10 gives 100 - (100 / 100) * 10 = 90.
-                DGV1.Rows(CurrRowNo).Cells(9).Value = FormatNumber(DGV1.Rows(CurrRowNo).Cells(9).Value - (DGV1.Rows(CurrRowNo).Cells(6).Value * DGV1.Rows(CurrRowNo).Cells(7).Value / 100) * DGV1.Rows(CurrRowNo).Cells(8).Value, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-            End If
-            ' A discount entered as zero puts the line back to plain qty times price.
-            If Not Trim(DGV1.Rows(CurrRowNo).Cells(8).Value.ToString) = "" And Val(DGV1.Rows(CurrRowNo).Cells(8).Value) = 0 Then
-                DGV1.Rows(CurrRowNo).Cells(9).Value = FormatNumber(DGV1.Rows(CurrRowNo).Cells(6).Value * DGV1.Rows(CurrRowNo).Cells(7).Value, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-            Else
-
-            End If
-
-            ' This reads and writes the grid's current row, not CurrRowNo, so callers must pass
-            ' the current row's index. It sets SPRICE to the line total per SQTY: a total of 90
-            ' with SQTY 3 gives 30.
-            DGV1.Rows(DGV1.CurrentRow.Index).Cells(13).Value = FormatNumber(DGV1.Rows(DGV1.CurrentRow.Index).Cells(9).Value / DGV1.Rows(DGV1.CurrentRow.Index).Cells(12).Value, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+            Dim Rate As Double = Val(Replace(DGV1.Rows(CurrRowNo).Cells(12).Value & "", ",", ""))
+            If Rate = 0 Then Exit Function
+            DGV1.Rows(CurrRowNo).Cells(13).Value = FormatNumber(Val(Replace(DGV1.Rows(CurrRowNo).Cells(1).Value & "", ",", "")) / Rate, DECIMAL_NO)
+            DGV1.Rows(CurrRowNo).Cells(14).Value = FormatNumber(Val(Replace(DGV1.Rows(CurrRowNo).Cells(2).Value & "", ",", "")) / Rate, DECIMAL_NO)
         Catch ex As Exception
             ERROR_CODE("'" + Err.Description + "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", CStr(Err.Number), Trim(Microsoft.VisualBasic.Right(New System.Diagnostics.StackTrace(ex, True).ToString, Len(New System.Diagnostics.StackTrace(ex, True).ToString) - (New System.Diagnostics.StackTrace(ex, True).ToString.LastIndexOf("e")) - 1)))
         End Try
     End Function
 
+    ''' <summary>
+    ''' The journal's totals: debit (column 1) and credit (column 2) over all lines and their
+    ''' difference. It writes no cell, so it does not raise DGV1.CellValueChanged, whose handler
+    ''' calls it.
+    ''' </summary>
     Private Sub TOT_DBCR()
         Try
-            Dim I2 As Integer
-            Dim NO_TOT_CR As Double = 0
-
-            For I2 = 0 To DGV1.RowCount - 1
-                If Trim(DGV1.Rows(I2).Cells(2).Value) <> "" Then
-                    If Trim(DGV1.Rows(I2).Cells(1).Value) = "" Then
-                        DGV1.Rows(I2).Cells(1).Value = 0
-                    Else
-                        ' Only rows with a value in column 2 are counted. A blank column 1 is set
-                        ' to 0 instead of being added. With amounts 100, blank and 250.5, the
-                        ' total is 350.5. Text that is not a number throws, and the totals are
-                        ' then left unchanged.
-                        NO_TOT_CR = NO_TOT_CR + DGV1.Rows(I2).Cells(1).Value
-                    End If
-                    If Trim(DGV1.Rows(I2).Cells(11).Value) = "" Then
-                        ' A blank column 11 defaults to 1, formatted to DECIMAL_NO places.
-                        DGV1.Rows(I2).Cells(11).Value = FormatNumber(1, DECIMAL_NO)
-                    Else
-                    End If
-                    CurrCharge(DGV1.CurrentRow.Index)
-                Else
-                End If
+            Dim TotDb As Double = 0, TotCr As Double = 0
+            For I2 As Integer = 0 To DGV1.RowCount - 1
+                TotDb += Val(Replace(DGV1.Rows(I2).Cells(1).Value & "", ",", ""))
+                TotCr += Val(Replace(DGV1.Rows(I2).Cells(2).Value & "", ",", ""))
             Next
-            TXTTOTCR.Text = FormatNumber(NO_TOT_CR, DECIMAL_NO)
-            ' Only the credit side is totalled. Debit and difference are always shown as 0.
-            TXTTOTDB.Text = FormatNumber(0, DECIMAL_NO)
-            TXTDFRNT.Text = FormatNumber(0, DECIMAL_NO)
+            TXTTOTDB.Text = FormatNumber(TotDb, DECIMAL_NO)
+            TXTTOTCR.Text = FormatNumber(TotCr, DECIMAL_NO)
+            TXTDFRNT.Text = FormatNumber(TotDb - TotCr, DECIMAL_NO)
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
         End Try

@@ -445,7 +445,8 @@ Public Class Form62
         Next
 
 
-        DGV2.Rows.Add(Trim(CondTitle), (Trim(CondSyntaxtest)))
+        ' DGV2 has the one title column (Dgv2Prepare); the syntax is kept in CondSyntaxFinal.
+        DGV2.Rows.Add(Trim(CondTitle))
         CondSyntaxFinal += " " + CondSyntaxtest
         TxtCondSyntax.Text = CondSyntaxFinal.Trim
         If DGV2.RowCount >= 1 Then
@@ -569,23 +570,23 @@ Public Class Form62
 
             End Select
 
-            Dim SqlConn5 As New SqlClient.SqlConnection
-            Dim Cmd5 As New SqlClient.SqlCommand
-            SqlConn5 = New SqlClient.SqlConnection("Data Source=sqloledb;Data Source=" + Trim(SqlServer_Name) + ";Initial Catalog=" + Trim(SqlDb_Name) + ";Integrated Security=SSPI;")
+            Dim SqlConn5 As New OleDb.OleDbConnection
+            Dim Cmd5 As New OleDb.OleDbCommand
+            SqlConn5 = New OleDb.OleDbConnection(SqlProviderStr)
             SqlConn5.Open()
-            Cmd5 = New SqlClient.SqlCommand("Delete From AddCond Where DesDbName = @DesDbName ", SqlConn5)
+            Cmd5 = New OleDb.OleDbCommand("Delete From AddCond Where DesDbName = ? ", SqlConn5)
             Cmd5.Parameters.AddWithValue("DesDbName", Trim(TxtDesFile.Text))
             Cmd5.ExecuteNonQuery()
             Cmd5.Dispose()
 
             For Ifor As Integer = 0 To DGV2.RowCount - 1
-                Cmd5 = New SqlClient.SqlCommand("Insert Into AddCond(DType,DesDbName,RowNo,CondTitle,CondSyntax,FormNo) Values (@DType,@DesDbName, @RowNo, @CondTitle, @CondSyntax, @FormNo)", SqlConn5)
-                Cmd5.Parameters.Add(New SqlClient.SqlParameter("DType", 0))
+                Cmd5 = New OleDb.OleDbCommand("Insert Into AddCond(DType,DesDbName,RowNo,CondTitle,CondSyntax,FormNo) Values (?, ?, ?, ?, ?, ?)", SqlConn5)
+                Cmd5.Parameters.AddWithValue("DType", 0)
                 Cmd5.Parameters.AddWithValue("DesDbName", Trim(TxtDesFile.Text))
-                Cmd5.Parameters.Add(New SqlClient.SqlParameter("RowNo", Ifor))
-                Cmd5.Parameters.Add(New SqlClient.SqlParameter("CondTitle", DGV2.Rows(Ifor).Cells(0).Value.ToString))
-                Cmd5.Parameters.Add(New SqlClient.SqlParameter("CondSyntax", Trim(TxtCondSyntax.Text)))
-                Cmd5.Parameters.Add(New SqlClient.SqlParameter("FormNo", Trim(TxtForm.Text)))
+                Cmd5.Parameters.AddWithValue("RowNo", Ifor)
+                Cmd5.Parameters.AddWithValue("CondTitle", DGV2.Rows(Ifor).Cells(0).Value.ToString)
+                Cmd5.Parameters.AddWithValue("CondSyntax", Trim(TxtCondSyntax.Text))
+                Cmd5.Parameters.AddWithValue("FormNo", Trim(TxtForm.Text))
                 Cmd5.ExecuteNonQuery()
                 Cmd5.Dispose()
 

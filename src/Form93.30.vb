@@ -14,6 +14,8 @@ Partial Public Class Form93
             If BtnDelete.Enabled = True Then BtnDelete.Enabled = False
             If BtnSave.Enabled = True Then BtnSave.Enabled = False
             TxtCode.ReadOnly = True
+            FILL_cmbbox01("", "Select VatClassName From VatPrep" & Brn_NO & " Order By VatClass", "VatClassName", CmbRVatName)
+            FILL_cmbbox01("", "Select VatClassName From VatPrep" & Brn_NO & " Order By VatClass", "VatClassName", CmbPVatName)
             CombNo.Visible = False
             CombNoCopy01.Visible = False
             BDN.Visible = False
@@ -173,5 +175,67 @@ Partial Public Class Form93
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
         End Try
     End Sub
+
+    ''' <summary>
+    ''' A chosen sales VAT class brings its class number, names, rate and account from VatPrep,
+    ''' the values SAVEE stores and checks.
+    ''' </summary>
+    Private Sub CmbRVatName_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbRVatName.SelectedIndexChanged
+        Try
+            Dim Tb As DataTable = VatClassRow(Trim(CmbRVatName.Text))
+            If Tb.Rows.Count = 0 Then Exit Sub
+            LblVatRNo.Text = Tb.Rows(0).Item("VatClass").ToString
+            LblRVatArName.Text = Trim(Tb.Rows(0).Item("VatArName").ToString)
+            LblRVatEnName.Text = Trim(Tb.Rows(0).Item("VatEnName").ToString)
+            TxtRVatPer.Text = FormatNumber(Val(Tb.Rows(0).Item("VatPer").ToString), DECIMAL_NO)
+            TxtRVatAccNo.Text = Trim(Tb.Rows(0).Item("VatAccNo").ToString)
+            TxtRVatAccName.Text = Trim(Tb.Rows(0).Item("VatAccName").ToString)
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The same for the purchase VAT class.
+    ''' </summary>
+    Private Sub CmbPVatName_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbPVatName.SelectedIndexChanged
+        Try
+            Dim Tb As DataTable = VatClassRow(Trim(CmbPVatName.Text))
+            If Tb.Rows.Count = 0 Then Exit Sub
+            LblVatPNo.Text = Tb.Rows(0).Item("VatClass").ToString
+            LblPVatArName.Text = Trim(Tb.Rows(0).Item("VatArName").ToString)
+            LblPVatEnName.Text = Trim(Tb.Rows(0).Item("VatEnName").ToString)
+            TxtPVatPer.Text = FormatNumber(Val(Tb.Rows(0).Item("VatPer").ToString), DECIMAL_NO)
+            TxtPVatAccNo.Text = Trim(Tb.Rows(0).Item("VatAccNo").ToString)
+            TxtPVatAccName.Text = Trim(Tb.Rows(0).Item("VatAccName").ToString)
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' In new mode a code that another item already has is refused (ITM_DUPLICATE_NO), as SAVEE
+    ''' refuses it.
+    ''' </summary>
+    Private Sub TxtCode_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtCode.LostFocus
+        Try
+            If BTN_STAT <> 1 Or Trim(TxtCode.Text) = "" Then Exit Sub
+            If Module1.ITM_DUPLICATE_NO(Trim(TxtCode.Text)) = True Then
+                MsgBox("كود الصنف مكرر", MsgBoxStyle.Critical, MSGS93(1))
+                TxtCode.Select()
+            End If
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Function VatClassRow(ByVal TName As String) As DataTable
+        Dim da As New System.Data.OleDb.OleDbDataAdapter("Select * From VatPrep" & Brn_NO & " Where VatClassName = ?", New System.Data.OleDb.OleDbConnection(SqlProviderStr))
+        da.SelectCommand.Parameters.AddWithValue("?", TName)
+        Dim Tb As New DataTable("VatTbl")
+        da.Fill(Tb)
+        da.Dispose()
+        Return Tb
+    End Function
 
 End Class

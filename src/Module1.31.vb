@@ -343,8 +343,9 @@ Partial Module Module1
 
         cnSql.Close()
 
-        ' The bar moves once per form, then it and the status text are cleared.
-        MDIParent1.TPrg1.Value = MDIParent1.TPrg1.Value + 1
+        ' The bar moves one Step (set to 1 above) per form, stopping at its Maximum, then it and
+        ' the status text are cleared.
+        MDIParent1.TPrg1.PerformStep()
         MDIParent1.TlSp9.Text = ""
         MDIParent1.TPrg1.Visible = False
 

@@ -15,9 +15,6 @@ Public Class AccountsTests
     Private Shared Function OpenBranch() As MDIParent1
         NewDatabase()
         Sql("INSERT INTO Path (DataPath, DesPath, PhotoPath, TempPath, BakPath, UpdatePath) VALUES (?, ?, ?, ?, ?, ?)", DATA_PATH, DES_PATH, PHOTO_PATH, Temp_Path, BAk_PATH, Update_PATH)
-        For Each c In Sql("SELECT DISTINCT AccVldtyNo FROM DesDeskTop WHERE AccVldtyNo <> ''").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0)).ToUpper()).Except(Sql("PRAGMA table_info(UserValdty)").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("name")).ToUpper())).ToList() ' TEMP until the schema has them
-            Sql("ALTER TABLE UserValdty ADD COLUMN " & c & " BIT DEFAULT 0")
-        Next
         Dim rights = Sql("PRAGMA table_info(UserValdty)").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("name"))).Where(Function(n) n.StartsWith("CHK"))
         Sql("INSERT INTO UserValdty (UserNo, UserName, ftype, code, bran) VALUES (1, 'admin', '0', '1', '1')")
         Sql("UPDATE UserValdty SET " & String.Join(", ", rights.Select(Function(n) n & " = 1")))
@@ -27,6 +24,7 @@ Public Class AccountsTests
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      main = WINAPP.My.MyProject.Forms.MDIParent1
+                     CloseChildren(main)
                      main.Show()
                      Application.DoEvents()
                      SYS_ENTER_OK = 1
@@ -66,6 +64,7 @@ Public Class AccountsTests
         For Each f In main.MdiChildren
             If Not TypeOf f Is Form30 Then f.Close()
         Next
+        If WINAPP.My.MyProject.Forms.Form8.Visible Then WINAPP.My.MyProject.Forms.Form8.Close()
     End Sub
 
     <Fact>

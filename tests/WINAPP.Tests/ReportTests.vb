@@ -16,12 +16,15 @@ Public Class ReportTests
         Brn_name = "Branch 1"
         Dim main As MDIParent1 = Nothing
         OnUi(Sub()
-                 main = WINAPP.My.MyProject.Forms.MDIParent1
-                 For Each f In main.MdiChildren
-                     f.Close()
-                 Next
-                 If WINAPP.My.MyProject.Forms.Form8.Visible Then WINAPP.My.MyProject.Forms.Form8.Close()
-                 main.Show()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main = WINAPP.My.MyProject.Forms.MDIParent1
+                     For Each f In main.MdiChildren
+                         If Not TypeOf f Is Form30 Then f.Close()
+                     Next
+                     If WINAPP.My.MyProject.Forms.Form8.Visible Then WINAPP.My.MyProject.Forms.Form8.Close()
+                     main.Show()
+                     Application.DoEvents()
+                 End Using
              End Sub)
         Return main
     End Function
@@ -145,6 +148,250 @@ Public Class ReportTests
                  Assert.Equal("50.00", rows(0)(13))
                  Assert.Empty(ErrorWindows())
              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SalesmenListSavesANewSalesmanAndRenamesHim()
+        Dim main = Start()
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.SalManTSM.PerformClick()
+                     Dim f = Child(Of form86)(main)
+                     Assert.Equal("1", f.TxtSmanNo.Text)
+                     f.TxtSmanName.Text = "Hassan"
+                     f.BtnSave.PerformClick()
+                     Assert.Equal("2", f.TxtSmanNo.Text)
+                     f.TxtSmanNo.Text = "1"
+                     f.TxtSmanName.Text = "Hassan Ali"
+                     f.ChkSecond.Checked = True
+                     f.BtnSave.PerformClick()
+                     Assert.Equal(1, f.DGV1.Rows.Count)
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+        Dim t = Sql("SELECT DNUM, NAME, WORKTYPE, BRNNO FROM DefCard1 WHERE FTYPE = '001'")
+        Assert.Equal(1, t.Rows.Count)
+        Assert.Equal({"1", "Hassan Ali", "1", "1"}, t.Rows(0).ItemArray.Select(Function(v) v.ToString()).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub SalesmensSalesReportListsTheChosenSalesmansInvoices()
+        Dim main = Start()
+        Sql("INSERT INTO DefCard1 (FTYPE, BRNNO, DNUM, NAME, WORKTYPE) VALUES ('001', '1', '1', 'Hassan', 0), ('001', '1', '2', 'Samir', 0)")
+        For Each v In {New Object() {"003", 1, "Hassan", 100.0}, New Object() {"004", 2, "Samir", 40.0}, New Object() {"003", 3, "Hassan", 25.0}}
+            Sql("INSERT INTO Vou1 (OriFTYPE, FTYPE, ONUMBER, FDATE, FCODE, FNAME, AMOUNT, SELLERNAME, VOUARRANGENO, DOCTYPENAME) VALUES (?, ?, ?, '2024-05-01', '11', 'Ali', ?, ?, '0', 'Sales')",
+                v(0), v(0), v(1), v(3), v(2))
+        Next
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.SManSalesTSM.PerformClick()
+                     Dim f = Child(Of Form87)(main)
+                     f.ChkCashSale.Checked = True
+                     f.ChkCreditSale.Checked = True
+                     f.RdSelect.Checked = True
+                     f.CmbSmanName.Text = "Hassan"
+                     f.BtnExe.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim rows = Shown()
+                 Assert.Equal(3, rows.Count)
+                 Assert.Contains("100.00", rows(0))
+                 Assert.Contains("25.00", rows(1))
+                 Assert.Equal("***", rows(2)(0))
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AccrualsSaveOneJournalVoucherPerMonth()
+        Dim main = Start()
+        AddAcc("51", "Rent", "")
+        AddAcc("21", "Prepaid rent", "")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.CarlineTSM.PerformClick()
+                     Dim f = Child(Of Form90)(main)
+                     f.CmbDbAcc.Text = "Rent"
+                     f.CmbCrAcc.Text = "Prepaid rent"
+                     Assert.Equal("51", f.TxtDbAccNo.Text)
+                     f.TxtAmount.Text = "100"
+                     f.TxtMonths.Text = "3"
+                     f.MskFDATE.Text = "31/01/2024"
+                     f.BtnSave.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+        Dim t = Sql("SELECT ONUMBER, FDATE, FCODE, TCODE, AMOUNT FROM Vou1 WHERE OriFTYPE = '018' ORDER BY ONUMBER, DNUM")
+        Assert.Equal(6, t.Rows.Count)
+        Assert.Equal("51", t.Rows(0)("FCODE"))
+        Assert.Equal("21", t.Rows(1)("TCODE"))
+        Assert.Equal(33.33, CDbl(t.Rows(0)("AMOUNT")), 2)
+        Assert.Equal(33.34, CDbl(t.Rows(5)("AMOUNT")), 2)
+        Assert.Equal(New Date(2024, 2, 29), CDate(t.Rows(2)("FDATE")).Date)
+        Assert.Equal(3L, CLng(t.Rows(5)("ONUMBER")))
+    End Sub
+
+    <Fact>
+    Public Sub YearlyBalancingSetsTheTotalsUpToTheDateThroughTheParents()
+        Dim main = Start()
+        AddAcc("1", "Assets", "", secondary:=True)
+        AddAcc("11", "Cash", "1", oldDb:=5)
+        AddAcc("4", "Income", "", secondary:=True)
+        AddAcc("41", "Sales", "4")
+        AddVou("018", 1, "2024-06-01", "11", "41", 80)
+        AddVou("018", 2, "2025-01-02", "11", "41", 1000)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.Tarseed01TSM.PerformClick()
+                     Dim f = Child(Of Form56)(main)
+                     Assert.StartsWith("1 - ", f.CmbFromBrn.Text)
+                     f.MskTO.Text = "31/12/2024"
+                     f.BtnExe.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+        Dim t = Sql("SELECT DCODE1, DDACC, DCACC FROM Cod1 ORDER BY DCODE1")
+        Assert.Equal({"1:80:0", "11:80:0", "4:0:80", "41:0:80"}, t.Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1) & ":" & r(2)).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub JournalReportListsTheChosenDocumentsLines()
+        Dim main = Start()
+        AddVou("018", 1, "2024-01-05", "11", "41", 80)
+        AddVou("055", 2, "2024-01-06", "11", "12", 15)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.RepJeTSM.PerformClick()
+                     Dim f = Child(Of Form16)(main)
+                     CType(f.GRB2.Controls("018"), CheckBox).Checked = True
+                     f.B4.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim rows = Shown()
+                 Assert.Equal(3, rows.Count)
+                 Assert.Contains("11", rows(0))
+                 Assert.Contains("41", rows(1))
+                 Assert.Equal("***", rows(2)(0))
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
+    ''' <summary>A document's total row in Vou1 (VouArrangeNo '1'), as the invoice screens store it.</summary>
+    Private Shared Sub AddInvoiceTotal(ftype As String, no As Integer, day As String, cust As String, amount As Double, vat As Double, cost As Double)
+        Sql("INSERT INTO Vou1 (OriFTYPE, FTYPE, ONUMBER, FDATE, FCODE, FNAME, AMOUNT, VATAMNT, INVCOST, CUST2NAME, VOUARRANGENO, DOCTYPENAME) VALUES (?, ?, ?, ?, '11', 'Ali', ?, ?, ?, ?, '1', 'Invoice')",
+            ftype, ftype, no, day, amount, vat, cost, cust)
+    End Sub
+
+    <Fact>
+    Public Sub SalesActivityShowsTheChosenInvoicesOfThePeriodWithTheirProfit()
+        Dim main = Start()
+        AddInvoiceTotal("003", 1, "2024-05-10", "Ali", 115, 15, 60)
+        AddInvoiceTotal("004", 2, "2024-07-01", "Omar", 50, 0, 10)
+        AddInvoiceTotal("011", 3, "2024-05-11", "Supplier", 80, 0, 0)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.CommActivityTSM.PerformClick()
+                     Dim f = Child(Of Form80)(main)
+                     f.ChkCashSales.Checked = True
+                     f.ChkCreditSales.Checked = True
+                     f.RdInd.Checked = True
+                     f.MskFrom.Text = "01/05/2024"
+                     f.MskTo.Text = "31/05/2024"
+                     f.BtnSaleExe.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim rows = Shown()
+                 Assert.Equal(2, rows.Count)
+                 Assert.Equal({"10/05/2024", "1", "Ali", "100.00", "15.00", "115.00", "60.00", "40.00"}, {rows(0)(0), rows(0)(2), rows(0)(3), rows(0)(6), rows(0)(8), rows(0)(9), rows(0)(10), rows(0)(11)})
+                 Assert.Equal({"***", "40.00"}, {rows(1)(0), rows(1)(11)})
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseActivityShowsOnlyThePurchaseDocuments()
+        Dim main = Start()
+        AddInvoiceTotal("003", 1, "2024-05-10", "Ali", 115, 15, 60)
+        AddInvoiceTotal("011", 3, "2024-05-11", "Supplier", 80, 0, 0)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.PurActivityTSM.PerformClick()
+                     Dim f = Child(Of Form80)(main)
+                     f.ChkPurCa.Checked = True
+                     f.ChkPurCr.Checked = True
+                     f.BtnPurExe.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim rows = Shown()
+                 Assert.Equal(2, rows.Count)
+                 Assert.Equal({"Supplier", "80.00"}, {rows(0)(3), rows(0)(6)})
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
+
+    <Fact>
+    Public Sub ItemsMovementListsTheChosenItemsSalesAndPurchases()
+        Dim main = Start()
+        Dim line = "INSERT INTO {0} (OriFTYPE, FTYPE, ONUMBER, FDATE, ITMNO, ITMNAME1, QUAN, PRICE, AMOUNT, CUST2NAME, DOCTYPENAME) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, 'Doc')"
+        Sql(String.Format(line, "SalInv1"), "003", "003", 7, "2024-05-02", "A1", "Bolt", 3, 10, 30, "Ali")
+        Sql(String.Format(line, "SalInv1"), "003", "003", 8, "2024-05-03", "B2", "Nut", 1, 5, 5, "Ali")
+        Sql(String.Format(line, "PurInv1"), "011", "011", 4, "2024-05-01", "A1", "Bolt", 10, 6, 60, "")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.MovItmTSM.PerformClick()
+                     Dim f = Child(Of Form81)(main)
+                     f.ChkCashSales.Checked = True
+                     f.ChkCashPur.Checked = True
+                     f.RdAll.Checked = True
+                     f.Chk02.Checked = True
+                     f.TxtItmNo.Text = "A1"
+                     f.B4.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim rows = Shown()
+                 Assert.Equal(3, rows.Count)
+                 Assert.Equal({"01/05/2024", "4", "A1", "60.00", "10.00", "0.00"}, {rows(0)(0), rows(0)(2), rows(0)(3), rows(0)(7), rows(0)(8), rows(0)(9)})
+                 Assert.Equal({"02/05/2024", "7", "30.00", "0.00", "3.00"}, {rows(1)(0), rows(1)(2), rows(1)(7), rows(1)(8), rows(1)(9)})
+                 Assert.Equal({"***", "90.00", "10.00", "3.00"}, {rows(2)(0), rows(2)(7), rows(2)(8), rows(2)(9)})
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
+
+    <Fact>
+    Public Sub ReportConditionWindowFiltersTheJournalReport()
+        Dim main = Start()
+        AddVou("018", 1, "2024-01-05", "11", "41", 80)
+        AddVou("018", 2, "2024-01-06", "12", "41", 15)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.RepJeTSM.PerformClick()
+                     Dim f = Child(Of Form16)(main)
+                     CType(f.GRB2.Controls("018"), CheckBox).Checked = True
+                     f.ChkCond.Checked = True
+                     f.BtnCond.PerformClick()
+                     Dim c = WINAPP.My.MyProject.Forms.Form62
+                     Assert.True(c.Visible)
+                     c.CmbFields.SelectedIndex = c.CmbFields.Items.Cast(Of Object).ToList().FindIndex(Function(i) i.ToString() = "مدين")
+                     c.CmbFun.SelectedIndex = 2
+                     c.TxtValue.Text = "50"
+                     c.BtnAddCond.PerformClick()
+                     c.BtnCondExe.PerformClick()
+                     Assert.False(c.Visible)
+                     Assert.Equal("DEBITE  > 50", f.TxtSqlCond.Text.Trim())
+                     f.B4.PerformClick()
+                     Assert.Single(answers.Texts)
+                 End Using
+                 Dim rows = Shown()
+                 Assert.Equal(2, rows.Count)
+                 Assert.Equal({"11", "80.00"}, {rows(0)(3), rows(0)(5)})
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+        Assert.Equal("DEBITE  > 50", Sql("SELECT CONDSYNTAX FROM AddCond WHERE DESDBNAME = 'JeDes01'").Rows(0)(0).ToString().Trim())
     End Sub
 
 End Class

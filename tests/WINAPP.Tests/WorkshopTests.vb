@@ -139,8 +139,13 @@ Public Class WorkshopTests
         Sql("INSERT INTO RecCar1 (DocNo, CODE2, DocDate, CarDocNo, CarLwhano, CustId, CustName, CustMobile, FuelName, MaintName, MntOrdRelat) VALUES ('4', '51', '2024-01-02', '7', 'ABC 123', '1101', 'Ali', '0500', 'Diesel', 'Normal', '0')")
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
+                     IO.File.AppendAllText("/tmp/tshop_mark.txt", "a" & vbLf)
+                     Main()
+                     IO.File.AppendAllText("/tmp/tshop_mark.txt", "b" & vbLf)
                      Dim f = Open(Of Form54)(Main().MaintOrderTSM)
+                     IO.File.AppendAllText("/tmp/tshop_mark.txt", "c" & vbLf)
                      f.BtnNew.PerformClick()
+                     IO.File.AppendAllText("/tmp/tshop_mark.txt", "d" & vbLf)
                      Assert.Equal("1", f.TXTNO.Text)
                      Assert.True(f.CmbRecImp.Items.Count > 0, "DBG " & String.Join("|", ErrorWindows().Distinct()))
                      f.ChkImpRecCar.Checked = True

@@ -1,0 +1,106 @@
+Imports MoveResizeControl
+
+Partial Public Class Form29
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Opens the re-design window (Form85) for this screen (the delivery voucher layout it was
+    ''' copied from, DesDelvVou) and makes its controls movable, as Form71 does.
+    ''' </summary>
+    Private Sub ReDesWindowTSM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReDesWindow73TSM.Click
+        oList73.Clear()
+        oList73 = FindAllChildren(Me)
+        Form85.BringToFront()
+        Form85.TopMost = True
+        Form85.TxtTFormName.Text = Me.Name
+        Form85.TxtDsnFile.Text = "DesDelvVou"
+        Form85.TxtDsnTbl.Text = "DesDelvVou"
+        Form85.Show()
+        For Each myObj In oList73
+            myObj.Enabled = True
+            If Not (Trim(myObj.Name) = "BtnNew" Or Trim(myObj.Name) = "BtnEdit" Or Trim(myObj.Name) = "BtnDelete" Or Trim(myObj.Name) = "BtnReview" Or Trim(myObj.Name) = "BtnSave" Or Trim(myObj.Name) = "Btnprint" Or Trim(myObj.Name) = "BtnExit") Then
+                If TypeOf (myObj) Is Label Or TypeOf (myObj) Is CheckBox Then
+                    rc73 = New ResizeableControl(myObj)
+                Else
+                    worker.boundControls.Add(New controlHandler.boundControl(myObj.Parent, myObj))
+                End If
+            End If
+        Next
+        worker.bindControls()
+    End Sub
+
+    Private Sub DGV1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGV1.KeyUp
+
+        Try
+            If e.KeyCode = Keys.F4 Then
+                ' F4 needs an item code in column 1. Nothing, DBNull or an empty string ends it
+                ' here.
+                If (DGV1.Rows(DGV1.CurrentRow.Index).Cells(1).Value IsNot Nothing AndAlso _
+                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(1).Value IsNot System.DBNull.Value AndAlso _
+                         Not String.IsNullOrEmpty(DGV1.Rows(DGV1.CurrentRow.Index).Cells(1).Value.ToString)) = False Then Exit Sub
+
+                Call DGVItmOpPrepare(Form66.DGV1, Brn_NO)
+                ' The item's balances are read from the branch's own file, e.g. Brn_NO 2 opens
+                ' "WHS2.Mdb" under DATA_PATH.
+                GetItmOpenBalanceForDgv(DATA_PATH & "\WHS" & Brn_NO & ".Mdb", DGV1.Rows(DGV1.CurrentRow.Index).Cells(1).Value.ToString, Form66.DGV1)
+                ' Form66 is shown modeless, so the parent window is disabled to block other input
+                ' while it is open.
+                Me.MdiParent.Enabled = False
+                Form66.Show()
+
+                Exit Sub
+            End If
+            ' Backspace on key-up leaves the caret at the end of C1's text.
+            If e.KeyCode = Keys.Back Then
+                If (e.KeyCode = Keys.Back) Then
+                    C1.Text = (C1.Text)
+                    C1.SelectionStart = Strings.Len(C1.Text)
+                End If
+                mouse_Dclick_dgv1()
+            Else
+                If e.KeyCode = Keys.F3 Then
+
+                    ' F3 copies from the row above. Past column 4 only the current cell is copied.
+                    ' Columns 1 and 2, or 3 and 4, are copied as a pair. The first row has nothing
+                    ' above and is left as it is.
+                    If DGV1.CurrentCell.ColumnIndex > 4 Then
+                        If DGV1.CurrentRow.Index > 0 Then DGV1.CurrentCell.Value = DGV1.Rows(DGV1.CurrentRow.Index - 1).Cells(DGV1.CurrentCell.ColumnIndex).Value
+                    ElseIf DGV1.CurrentCell.ColumnIndex = 1 Or DGV1.CurrentCell.ColumnIndex = 2 Then
+                        If DGV1.CurrentRow.Index > 0 Then DGV1.Rows(DGV1.CurrentRow.Index).Cells(1).Value = DGV1.Rows(DGV1.CurrentRow.Index - 1).Cells(1).Value
+                        If DGV1.CurrentRow.Index > 0 Then DGV1.Rows(DGV1.CurrentRow.Index).Cells(2).Value = DGV1.Rows(DGV1.CurrentRow.Index - 1).Cells(2).Value
+                        ' Only the 1/2 pair changes the totals, so only that copy recomputes them.
+                        TOT_DBCR()
+                    ElseIf DGV1.CurrentCell.ColumnIndex = 3 Or DGV1.CurrentCell.ColumnIndex = 4 Then
+                        If DGV1.CurrentRow.Index > 0 Then DGV1.Rows(DGV1.CurrentRow.Index).Cells(3).Value = DGV1.Rows(DGV1.CurrentRow.Index - 1).Cells(3).Value
+                        If DGV1.CurrentRow.Index > 0 Then DGV1.Rows(DGV1.CurrentRow.Index).Cells(4).Value = DGV1.Rows(DGV1.CurrentRow.Index - 1).Cells(4).Value
+                    End If
+
+                Else
+                    If e.KeyCode = Keys.F4 Then
+                    ElseIf e.KeyCode = Keys.Down Then
+                        '-----------چود لاضافه سطر جديد اذا كان اخر سطر
+                        If DGV1.CurrentRow.Index = DGV1.RowCount - 1 And Not Trim(DGV1.Rows(DGV1.CurrentRow.Index).Cells(1).Value) = "" Then
+                            DGV1.Rows.Add()
+                        End If
+                        ' If the row before the last is empty in columns 1 and 2, the last row's
+                        ' values move up into it and the last row is blanked. This keeps the empty
+                        ' row at the bottom.
+                        If Not Trim(DGV1.Rows(DGV1.RowCount - 1).Cells(1).Value) = "" Then
+                            If Trim(DGV1.Rows(DGV1.RowCount - 2).Cells(1).Value) = "" And Trim(DGV1.Rows(DGV1.RowCount - 2).Cells(2).Value) = "" Then
+                                For I = 0 To DGV1.ColumnCount - 1
+                                    DGV1.Rows(DGV1.RowCount - 2).Cells(I).Value = DGV1.Rows(DGV1.RowCount - 1).Cells(I).Value
+                                    DGV1.Rows(DGV1.RowCount - 1).Cells(I).Value = ""
+                                Next
+                            End If
+                        End If
+
+                    End If
+                End If
+            End If
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString(), Strings.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+End Class

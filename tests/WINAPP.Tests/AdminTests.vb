@@ -1,0 +1,283 @@
+Imports System.Drawing
+Imports System.IO
+Imports System.Reflection
+Imports WINAPP
+
+''' <summary>
+''' Administration and the outside-code jobs, driven from the main window's menus: choosing the
+''' branch, the users and their permissions, the backup, the re-design of a voucher screen, the
+''' item import from Excel and the item label's Code 128 barcode.
+''' </summary>
+Public Class AdminTests
+
+    ''' <summary>A new database, logged in, at the accounts of branch 1 (Wshow DNUM 2).</summary>
+    Private Shared Sub AtBranch()
+        NewDatabase()
+        SYS_ENTER_OK = 1
+        USERNO = 1 : USERNAME = "admin"
+        RoomNo = 2
+        LOC_TYPE = 0
+        Brn_NO = "1" : Brn_name = "Branch 1"
+        WrHouse_NO = "" : WrHouse_name = ""
+        ShRoom_NO = "" : ShRoom_name = ""
+    End Sub
+
+    Private Shared Function Main() As MDIParent1
+        Dim m = WINAPP.My.MyProject.Forms.MDIParent1
+        If Not m.Visible Then m.Show()
+        Return m
+    End Function
+
+    ''' <summary>Clicks the menu item and returns the child window of type T it opened.</summary>
+    Private Shared Function Open(Of T As Form)(item As ToolStripMenuItem) As T
+        Dim m = Main()
+        item.PerformClick()
+        Application.DoEvents()
+        Return m.MdiChildren.OfType(Of T)().Last()
+    End Function
+
+    ''' <summary>Closes the windows left open, as a user does before switching branch.</summary>
+    Private Shared Sub CloseOtherWindows()
+        Dim m = Main()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f Is m OrElse TypeOf f Is Form30 OrElse f.Name = "" Then Continue For
+            f.Close()
+        Next
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Runs the action and then puts the main window's menus back as they were: choosing a branch
+    ''' and closing the permissions window re-read the user's rights (RepValidty), which disable
+    ''' every menu item for a user with no rights rows, and the branch choice hides some.
+    ''' </summary>
+    Private Shared Sub KeepingMenus(action As Action)
+        Dim items As New List(Of ToolStripItem)
+        Dim walk As Action(Of ToolStripItem) = Nothing
+        walk = Sub(i)
+                   items.Add(i)
+                   If TypeOf i Is ToolStripMenuItem Then
+                       For Each c As ToolStripItem In CType(i, ToolStripMenuItem).DropDownItems
+                           walk(c)
+                       Next
+                   End If
+               End Sub
+        For Each i As ToolStripItem In Main().MenuStrip01.Items
+            walk(i)
+        Next
+        Dim states = items.Select(Function(i) New Boolean() {i.Enabled, i.Available}).ToList()
+        Try
+            action()
+        Finally
+            For n = 0 To items.Count - 1
+                items(n).Enabled = states(n)(0)
+                items(n).Available = states(n)(1)
+            Next
+        End Try
+    End Sub
+
+    ''' <summary>Raises a left-button mouse event on the control, as the mouse does.</summary>
+    Private Shared Sub Mouse(c As Control, what As String, x As Integer, y As Integer)
+        GetType(Control).GetMethod("OnMouse" & what, BindingFlags.NonPublic Or BindingFlags.Instance).
+            Invoke(c, New Object() {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+    End Sub
+
+    Private Shared Sub Click(c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub ChoosingTheBranchSetsItAndShowsItsWorkspace()
+        AtBranch()
+        Brn_NO = "" : Brn_name = "" : RoomNo = 0
+        OnUi(Sub()
+                 KeepingMenus(Sub()
+                                  Using answers As New MessageAnswerer(DialogResult.OK)
+                                      CloseOtherWindows()
+                                      Dim f = Open(Of Form23)(Main().ChangeBranchTSM)
+                                      ' The branch's accounts node (image 0) under the branch (key "0" & BRAN).
+                                      f.TrV1.SelectedNode = f.TrV1.Nodes("01").Nodes("2")
+                                      f.Button2.PerformClick()
+                                      Assert.Empty(answers.Texts)
+                                      Assert.True(f.IsDisposed)
+                                      Assert.True(FORMZ.Visible)
+                                      Assert.True(FORMZ.TabControl1.Visible)
+                                      Assert.Equal("1", FORMZ.LblLocNo.Text)
+                                  End Using
+                              End Sub)
+             End Sub)
+        Assert.Empty(ErrorWindows())
+        Assert.Equal("1", Brn_NO)
+        Assert.Equal(2, RoomNo)
+        Assert.Equal("0", LOC_TYPE)
+    End Sub
+
+    <Fact>
+    Public Sub UserIsAddedAndATakenNameIsRefused()
+        AtBranch()
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     Dim f = Open(Of Form61)(Main().RegUsersTSM)
+                     Assert.Equal("1", f.TxtUserNo.Text)
+                     f.TxtUserName.Text = "ali"
+                     f.BtnSave.PerformClick()
+                     Assert.Empty(answers.Texts)
+                     Assert.Equal(1, f.DGV1.Rows.Count)
+                     Assert.Equal("2", f.TxtUserNo.Text)
+                     f.TxtUserName.Text = "ali"
+                     f.BtnSave.PerformClick()
+                     Assert.Single(answers.Texts)
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+        Dim rows = Sql("SELECT USERNO, USERNAME, FTYPE, CODE, BRAN FROM UserValdty")
+        Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal("ali", rows.Rows(0)("USERNAME"))
+    End Sub
+
+    <Fact>
+    Public Sub PermissionIsTickedSavedAndReadBack()
+        AtBranch()
+        Sql("INSERT INTO UserValdty (USERNO, USERNAME, FTYPE, CODE, BRAN) VALUES (5, 'ali', '0', '0', '0')")
+        Dim column As String = ""
+        OnUi(Sub()
+                 KeepingMenus(Sub()
+                                  Using answers As New MessageAnswerer(DialogResult.OK)
+                                      Dim f = Open(Of Form22)(Main().MnuUser)
+                                      f.CmbName.SelectedIndex = 0
+                                      f.Button1.PerformClick()
+                                      Assert.True(f.GRB4.Visible)
+                                      Dim chk = f.TabCtrl00.TabPages(0).Controls.OfType(Of CheckBox)().First()
+                                      Assert.False(chk.Checked)
+                                      column = Mid(chk.Name, 1, 3) & Mid(chk.Name, 5, 3)
+                                      chk.Checked = True
+                                      f.BtnSave00.PerformClick()
+                                      Assert.False(f.GRB4.Visible)
+
+                                      Dim again = Open(Of Form22)(Main().MnuUser)
+                                      again.CmbName.SelectedIndex = 0
+                                      again.Button1.PerformClick()
+                                      Dim boxes = again.TabCtrl00.TabPages(0).Controls.OfType(Of CheckBox)()
+                                      Assert.True(boxes.First().Checked)
+                                      Assert.False(boxes.Last().Checked)
+                                      Assert.Empty(answers.Texts)
+                                      again.Close()
+                                      f.Close()
+                                  End Using
+                              End Sub)
+             End Sub)
+        Assert.Empty(ErrorWindows())
+        Dim rows = Sql("SELECT " & column & " FROM UserValdty WHERE USERNO = 5 AND FTYPE = '0' AND CODE = '0' AND BRAN = '0'")
+        Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal(1L, Convert.ToInt64(rows.Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub BackupWritesTheDatabaseIntoAZipAndKeepsTheDate()
+        AtBranch()
+        Sql("INSERT INTO Path (DataPath) VALUES (?)", DATA_PATH)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     Dim f = Open(Of Form96)(Main().BakupTSM)
+                     Assert.Equal(BAk_PATH, f.TxtBakPath.Text)
+                     f.BtnBakUp.PerformClick()
+                     Application.DoEvents()
+                     Assert.Single(answers.Texts)
+                     Assert.NotEqual("", f.LblLastBkp.Text)
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+        Dim zips = Directory.GetFiles(BAk_PATH, "Bkp*.ZIP")
+        Assert.Single(zips)
+        Dim bytes = File.ReadAllBytes(zips(0))
+        Assert.Equal("PK", System.Text.Encoding.ASCII.GetString(bytes, 0, 2))
+        Assert.Contains("WINAPP.db", System.Text.Encoding.ASCII.GetString(bytes))
+        Assert.False(IsDBNull(Sql("SELECT LstBkpDate FROM Path").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub ReDesignedVoucherScreenKeepsTheMovedControl()
+        AtBranch()
+        Dim moved As Point, width As Integer
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     Dim f = Open(Of Form4)(Main().MnuJV)
+                     f.ReDesWindow04TSM.PerformClick()
+                     Dim des = WINAPP.My.MyProject.Forms.Form85
+                     Assert.True(des.Visible)
+                     ' A new layout table: the screen's controls are added to it first.
+                     des.ChkSaveNewControl.Checked = True
+                     Click(des.ChkSaveNewControl)
+                     Dim start = f.TXTNO.Location
+                     Mouse(f.TXTNO, "Down", 10, 5)
+                     Mouse(f.TXTNO, "Move", 40, 25)
+                     Mouse(f.TXTNO, "Up", 40, 25)
+                     Dim wk = GetType(Form4).GetField("worker", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+                     Assert.Equal("", wk.boundControls.Count & " " & answers.Texts.Count & " " & f.TXTNO.Enabled & f.TXTNO.Location.ToString & String.Join(";", answers.Texts.Select(Function(t) t.Split(CChar(vbCr))(0))))
+                     Assert.Equal(New Point(start.X + 30, start.Y + 20), f.TXTNO.Location)
+                     Dim w = f.TXTNO.Width
+                     Mouse(f.TXTNO, "Down", w - 2, 5)
+                     Mouse(f.TXTNO, "Move", w + 18, 5)
+                     Mouse(f.TXTNO, "Up", w + 18, 5)
+                     Assert.Equal(w + 20, f.TXTNO.Width)
+                     moved = f.TXTNO.Location : width = f.TXTNO.Width
+                     des.BtnDsnSave.PerformClick()
+                     des.Close()
+                     f.Close()
+
+                     Dim again = Open(Of Form4)(Main().MnuJV)
+                     Assert.Equal(moved, again.TXTNO.Location)
+                     Assert.Equal(width, again.TXTNO.Width)
+                     again.Close()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+        Dim row = Sql("SELECT LEFTA, XTOP, WIDTH FROM DsJvc WHERE FIELD = 'TXTNO' AND TASK = '101'").Rows(0)
+        Assert.Equal(CLng(moved.X), Convert.ToInt64(row("LEFTA")))
+        Assert.Equal(CLng(moved.Y), Convert.ToInt64(row("XTOP")))
+        Assert.Equal(CLng(width), Convert.ToInt64(row("WIDTH")))
+    End Sub
+
+    <Fact>
+    Public Sub ItemsAreImportedFromAnExcelSheet()
+        AtBranch()
+        Dim book = Path.Combine(Folder, "items.xlsx")
+        Dim xl As New Microsoft.Office.Interop.Excel.Application
+        Dim wb = xl.Workbooks.Add()
+        Dim ws = wb.ActiveSheet
+        Dim rows = {New Object() {"Code", "Name", "Name EN", "Cost", "Unit", "Price", "Min", "VAT"},
+                    New Object() {"A100", "قلم", "Pen", 2.5, "pcs", 4, 3, 15},
+                    New Object() {"A101", "دفتر", "Book", 5, "pcs", 8, 7, 0}}
+        For r = 0 To rows.Length - 1
+            For c = 0 To 7
+                ws.Cells(r + 1, c + 1) = rows(r)(c)
+            Next
+        Next
+        wb.SaveAs(book)
+        wb.Close()
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     Dim f = Open(Of Form95)(Main().ImportItemFromExcelTSM)
+                     ' The file the user picks in the open dialog lands in the path box.
+                     f.TxtSelectXlsFile.Text = book
+                     f.BtnRead.PerformClick()
+                     Assert.Equal("A101", f.DGV1.Rows(2).Cells(0).Value)
+                     f.BtnSave.PerformClick()
+                     f.BtnSave.PerformClick()
+                     Assert.Equal(Color.Purple, f.DGV1.Rows(1).DefaultCellStyle.BackColor)
+                     Assert.Empty(answers.Texts)
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+        Dim items = Sql("SELECT ItmNo, ItmName2, ItmSPRICE1, VatRPer FROM Itms1 ORDER BY ItmNo")
+        Assert.Equal(2, items.Rows.Count)
+        Assert.Equal("Pen", items.Rows(0)("ItmName2"))
+        Assert.Equal(4.0, Convert.ToDouble(items.Rows(0)("ItmSPRICE1")))
+        Assert.Equal(15.0, Convert.ToDouble(items.Rows(0)("VatRPer")))
+        Assert.Equal(2, Sql("SELECT * FROM Whs1").Rows.Count)
+    End Sub
+
+End Class
