@@ -81,9 +81,12 @@ Partial Public Class Form48
             Dim TOTCREDITAMNT As Double = 0
             Dim TOTAMTDISCNT As Double = 0
             Dim TOTVATAMT As Double = 0
-            ' Sums column 6 over every row. Blank cells are written back as 0, so totalling
-            ' changes the grid. For example, 2 and 3.5 total 5.5.
+            ' Sums column 6 over every row but the new-row placeholder (under Mono a value set on
+            ' it is not kept while CellValueChanged still fires, which would call this again
+            ' without end). Blank cells are written back as 0, so totalling changes the grid. For
+            ' example, 2 and 3.5 total 5.5.
             For I As Integer = 0 To DGV1.RowCount - 1
+                If DGV1.Rows(I).IsNewRow Then Continue For
                 If Trim(DGV1.Rows(I).Cells(6).Value) = "" Then DGV1.Rows(I).Cells(6).Value = 0 'CURR
                 TOTALAMNT = TOTALAMNT + DGV1.Rows(I).Cells(6).Value
             Next

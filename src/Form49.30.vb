@@ -72,6 +72,9 @@ Partial Public Class Form49
             TxtKmFrom.ReadOnly = Not ChkTestKm.Checked : TxtKmTo.ReadOnly = Not ChkTestKm.Checked
             TxtSearchCard.Enabled = ChkMaintcard.Checked
             If MaintRepcase = 55 Then
+                ' The kept page is chosen before the first one goes: Mono shows no page when the
+                ' selected one is removed.
+                Tab1.SelectedTab = TP3
                 Tab1.TabPages.Remove(TP1) : Tab1.TabPages.Remove(TP2)
             Else
                 Tab1.TabPages.Remove(TP3) : Tab1.TabPages.Remove(TP4)

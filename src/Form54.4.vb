@@ -88,8 +88,9 @@ Partial Public Class Form54
         F54Validty()
         Me.Cursor = System.Windows.Forms.Cursors.Arrow
         ' Image.FromFile throws if CarTemp.jpg is missing from Img_PATH. While the image is in
-        ' use, the file stays open.
-        GRB41.BackgroundImage = Image.FromFile(Trim(Img_PATH & "\" & "CarTemp.jpg"))
+        ' use, the file stays open. GDI+ is handed the path as it is (MONO_IOMAP does not reach
+        ' it), so it is joined with the system's own separator.
+        GRB41.BackgroundImage = Image.FromFile(Trim(IO.Path.Combine(Img_PATH, "CarTemp.jpg")))
         GRB41.BackgroundImageLayout = ImageLayout.Stretch
         FILL_cmbbox01("", "Select * From Defcard" & (Trim(Brn_NO)) & " Where FType = '921' And Pic = '" & (Trim(LOC_TYPE)) & Trim(ShRoom_NO) & "'  ", "Name", CmbFuelType)
         CmbMaintKind.Items.Clear()

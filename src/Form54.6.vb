@@ -194,9 +194,11 @@ Partial Public Class Form54
             Dim TOT_Qnt As Double = 0
 
 
-            ' Blank cells get defaults first so the sums below add numbers. If the grid allows
-            ' adding rows, RowCount includes the new-row placeholder, which also gets them.
+            ' Blank cells get defaults first so the sums below add numbers. The new-row placeholder
+            ' is passed over: it holds no line, and under Mono a value set on it is not kept while
+            ' CellValueChanged still fires, which would call this again without end.
             For I As Integer = 0 To DGV1.RowCount - 1
+                If DGV1.Rows(I).IsNewRow Then Continue For
                 If Trim(DGV1.Rows(I).Cells(6).Value) = "" Then DGV1.Rows(I).Cells(6).Value = 0
                 If Trim(DGV1.Rows(I).Cells(4).Value) = "" Then DGV1.Rows(I).Cells(4).Value = 1
                 If Trim(DGV1.Rows(I).Cells(5).Value) = "" Then DGV1.Rows(I).Cells(5).Value = 0

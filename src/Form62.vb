@@ -518,54 +518,54 @@ Public Class Form62
         Try
             Select Case TCondNo
                 Case 8701
-                    Dim TFormObj As Form87 = CType(Application.OpenForms("form87"), Form87)
+                    Dim TFormObj As Form87 = CType(Application.OpenForms("Form87"), Form87)
                     TFormObj.TxtSqlCond.Text = CondSyntaxFinal
                 Case 1601
-                    Dim TFormObj As Form16 = CType(Application.OpenForms("form16"), Form16)
+                    Dim TFormObj As Form16 = CType(Application.OpenForms("Form16"), Form16)
                     TFormObj.TxtSqlCond.Text = CondSyntaxFinal
                 Case 701
-                    Dim TFormObj As Form7 = CType(Application.OpenForms("form7"), Form7)
+                    Dim TFormObj As Form7 = CType(Application.OpenForms("Form7"), Form7)
                     TFormObj.TxtSqlCond.Text = CondSyntaxFinal
 
                 Case 8301, 8302
-                    Dim TFormObj As Form83 = CType(Application.OpenForms("form83"), Form83)
+                    Dim TFormObj As Form83 = CType(Application.OpenForms("Form83"), Form83)
                     TFormObj.TxtSqlCond.Text = CondSyntaxFinal
 
                 Case 8801
-                    Dim TFormObj As Form88 = CType(Application.OpenForms("form88"), Form88)
+                    Dim TFormObj As Form88 = CType(Application.OpenForms("Form88"), Form88)
                     TFormObj.TxtSqlCond.Text = CondSyntaxFinal
                 Case 6301
-                    Dim TFormObj As Form63 = CType(Application.OpenForms("form63"), Form63)
+                    Dim TFormObj As Form63 = CType(Application.OpenForms("Form63"), Form63)
                     TFormObj.TxtSqlCond.Text = CondSyntaxFinal
                 Case 8001
-                    Dim TFormObj As Form80 = CType(Application.OpenForms("form80"), Form80)
+                    Dim TFormObj As Form80 = CType(Application.OpenForms("Form80"), Form80)
                     TFormObj.TxtSqlCond.Text = CondSyntaxFinal
                 Case 8101
-                    Dim TFormObj As Form81 = CType(Application.OpenForms("form81"), Form81)
+                    Dim TFormObj As Form81 = CType(Application.OpenForms("Form81"), Form81)
                     TFormObj.TxtSqlCond.Text = CondSyntaxFinal
                 Case 8201
-                    Dim TFormObj As Form82 = CType(Application.OpenForms("form82"), Form82)
+                    Dim TFormObj As Form82 = CType(Application.OpenForms("Form82"), Form82)
                     TFormObj.TxtSqlCond.Text = CondSyntaxFinal
 
                 Case 9201
-                    Dim TFormObj As Form92 = CType(Application.OpenForms("form92"), Form92)
+                    Dim TFormObj As Form92 = CType(Application.OpenForms("Form92"), Form92)
                     TFormObj.TxtSqlCond1.Text = CondSyntaxFinal
 
                 Case 9202
-                    Dim TFormObj As Form92 = CType(Application.OpenForms("form92"), Form92)
+                    Dim TFormObj As Form92 = CType(Application.OpenForms("Form92"), Form92)
                     TFormObj.TxtSqlCond2.Text = CondSyntaxFinal
 
                 Case 9203
-                    Dim TFormObj As Form92 = CType(Application.OpenForms("form92"), Form92)
+                    Dim TFormObj As Form92 = CType(Application.OpenForms("Form92"), Form92)
                     TFormObj.TxtSqlCond3.Text = CondSyntaxFinal
 
 
                 Case 9204
-                    Dim TFormObj As Form92 = CType(Application.OpenForms("form92"), Form92)
+                    Dim TFormObj As Form92 = CType(Application.OpenForms("Form92"), Form92)
                     TFormObj.TxtSqlCond4.Text = CondSyntaxFinal
 
                 Case 9205
-                    Dim TFormObj As Form92 = CType(Application.OpenForms("form92"), Form92)
+                    Dim TFormObj As Form92 = CType(Application.OpenForms("Form92"), Form92)
                     TFormObj.TxtSqlCond5.Text = CondSyntaxFinal
 
             End Select

@@ -549,7 +549,10 @@ Partial Public Class Form74
             Dim ITMQNT As Double = 0
             For I As Integer = 0 To DGV1.RowCount - 1
                 ' Blanks are set to 0 in every row, including rows with no item number, so the
-                ' sums below do not fail on empty cells.
+                ' sums below do not fail on empty cells. The grid's empty new row is left alone:
+                ' on Mono a value written into it adds another row, and its CellValueChanged
+                ' brings this back for that row without end.
+                If DGV1.Rows(I).IsNewRow Then Continue For
                 If Trim(DGV1.Rows(I).Cells(9).Value) = "" Then DGV1.Rows(I).Cells(9).Value = 0
                 If Trim(DGV1.Rows(I).Cells(38).Value) = "" Then DGV1.Rows(I).Cells(38).Value = 0
                 If Trim(DGV1.Rows(I).Cells(6).Value) = "" Then DGV1.Rows(I).Cells(6).Value = 0

@@ -124,14 +124,13 @@ Partial Public Class MDIParent1
             Dim objchild = New Form92()
             FORMZ.Hide()
             objchild.MdiParent = Me
-            ' Same trimming as RecRep, but the first four passes take index 0. With six pages,
-            ' passes 0 to 4 remove pages 0, 1, 2, 3 and then 5, which leaves the page that started
-            ' at index 4. That page survives only when TC1 has at least five pages; with four,
-            ' page 3 is left.
+            ' Same trimming as RecRep, but the first three passes take index 0. With TC1's five
+            ' pages, passes 0 to 3 remove pages 0, 1, 2 and then 4, which leaves the maintenance
+            ' orders page TP4 (index 3).
             For Kx As Integer = 0 To objchild.TC1.TabPages.Count - 2
-                If Kx < 4 Then
+                If Kx < 3 Then
                     objchild.TC1.TabPages.Remove(objchild.TC1.TabPages(0))
-                ElseIf Kx >= 4 Then
+                ElseIf Kx >= 3 Then
                     objchild.TC1.TabPages.Remove(objchild.TC1.TabPages(1))
                 End If
             Next

@@ -87,6 +87,13 @@ Public Class form68
                     If HasWhsCol(c & "4" & TCode) Then Continue For
                     Exe("Alter Table Whs" & Brn_NO & " Add " & c & "4" & TCode & If(c = "RackNo", " NVARCHAR(255) DEFAULT ''", " REAL DEFAULT 0"))
                 Next
+                ' The item's sale price at this warehouse, which the invoice grids read (Sal0Price4 and
+                ' the warehouse number, FillDgvWithItemNo).
+                Dim HasPrice As Boolean = False
+                For Each c As String In ReadTblFielsInList("Itms" & Brn_NO)
+                    If c.ToUpper = ("Sal0Price4" & TCode).ToUpper Then HasPrice = True
+                Next
+                If Not HasPrice Then Exe("Alter Table Itms" & Brn_NO & " Add Sal0Price4" & TCode & " REAL DEFAULT 0")
             End If
             FillList()
         Catch ex As Exception

@@ -3,8 +3,9 @@
 ' uses: ISNULL -> IFNULL, LEN -> LENGTH, Val(x), GETDATE(), [dbo]./dbo., TOP n -> LIMIT n, Jet's
 ' "delete * from", #date# and 'MM/dd/yyyy [HH:mm:ss]' date literals (dates are stored as
 ' 'yyyy-MM-dd[ HH:mm:ss]'), IDENTITY(s,i) columns (a plain column filled by a trigger), ADD DEFAULT
-' ... FOR col, SELECT ... INTO, UPDATE a INNER JOIN b ON ... SET ..., sys.databases (the .db files of
-' the folder), CREATE/DROP DATABASE (create/delete FOLDER/<name>.db) and syscolumns/object_id.
+' ... FOR col, SELECT ... INTO, UPDATE a INNER JOIN b ON ... SET ... and UPDATE x SET ... FROM a x
+' INNER JOIN b y ON ..., sys.databases (the .db files of the folder), CREATE/DROP DATABASE
+' (create/delete FOLDER/<name>.db) and syscolumns/object_id.
 Imports System.Globalization
 Imports System.IO
 Imports System.Text
@@ -308,18 +309,27 @@ Namespace Global.System.Data.OleDb
                 Return RunSql(conn, tr, Unmask("CREATE TABLE " & Q(newT) & " AS SELECT " & cols & " FROM " & oldT & rest, lits), values)
             End If
 
-            ' UPDATE a INNER JOIN b ON cond SET ... [WHERE ...] (Jet): one update per joined pair, as Jet does.
+            ' UPDATE a INNER JOIN b ON cond SET ... [WHERE ...] (Jet), and SQL Server's UPDATE x SET ...
+            ' FROM a [AS] x INNER JOIN b [AS] y ON cond [WHERE ...]: one update per joined pair, as Jet does.
             m = Regex.Match(sql, "^\s*update\s+" & NameRx & "\s+inner\s+join\s+" & NameRx & "\s+on\s+(.*?)\s+set\s+(.*?)(?:\s+where\s+(.*?))?\s*;?\s*$", RxOpt)
-            If m.Success Then
-                Dim a As String = m.Groups(1).Value, b As String = m.Groups(2).Value
+            Dim ms As Match = Regex.Match(sql, "^\s*update\s+(\w+)\s+set\s+(.*?)\s+from\s+" & NameRx & "\s+(?:as\s+)?(\w+)\s+inner\s+join\s+" & NameRx & "\s+(?:as\s+)?(\w+)\s+on\s+(.*?)(?:\s+where\s+(.*?))?\s*;?\s*$", RxOpt)
+            If m.Success OrElse (ms.Success AndAlso String.Equals(ms.Groups(1).Value, ms.Groups(4).Value, StringComparison.OrdinalIgnoreCase)) Then
+                ' a, b: the tables as named in FROM; ra, rb: the names their rowids are taken by.
+                Dim a As String = m.Groups(1).Value, b As String = m.Groups(2).Value, ra As String = a, rb As String = b
+                Dim cond As String = m.Groups(3).Value, setList As String = m.Groups(4).Value, whr As Group = m.Groups(5)
+                If Not m.Success Then
+                    a = ms.Groups(3).Value & " AS " & ms.Groups(4).Value : ra = ms.Groups(4).Value
+                    b = ms.Groups(5).Value & " AS " & ms.Groups(6).Value : rb = ms.Groups(6).Value
+                    cond = ms.Groups(7).Value : setList = ms.Groups(2).Value : whr = ms.Groups(8)
+                End If
                 Dim sets As New List(Of String)
-                For Each s As String In SplitTop(m.Groups(4).Value)
+                For Each s As String In SplitTop(setList)
                     Dim eq As Integer = s.IndexOf("="c)
                     Dim lhs As String = s.Substring(0, eq).Trim
                     If lhs.Contains(".") Then lhs = lhs.Substring(lhs.LastIndexOf("."c) + 1)
                     sets.Add(lhs & " = " & s.Substring(eq + 1).Trim)
                 Next
-                Dim pairSql As String = Unmask("SELECT " & a & ".rowid, " & b & ".rowid FROM " & a & " INNER JOIN " & b & " ON " & m.Groups(3).Value & If(m.Groups(5).Success, " WHERE " & m.Groups(5).Value, ""), lits)
+                Dim pairSql As String = Unmask("SELECT " & ra & ".rowid, " & rb & ".rowid FROM " & a & " INNER JOIN " & b & " ON " & cond & If(whr.Success, " WHERE " & whr.Value, ""), lits)
                 Dim pairs As New List(Of Long())
                 Using c As SqliteCommand = NewCommand(conn, tr, pairSql, values)
                     Using r As SqliteDataReader = c.ExecuteReader
@@ -328,7 +338,7 @@ Namespace Global.System.Data.OleDb
                         End While
                     End Using
                 End Using
-                Dim updSql As String = Unmask("UPDATE " & a & " SET " & String.Join(", ", sets) & " FROM " & b & " WHERE " & a & ".rowid = @ra AND " & b & ".rowid = @rb", lits)
+                Dim updSql As String = Unmask("UPDATE " & a & " SET " & String.Join(", ", sets) & " FROM " & b & " WHERE " & ra & ".rowid = @ra AND " & rb & ".rowid = @rb", lits)
                 Dim ownTr As SqliteTransaction = Nothing
                 If tr Is Nothing Then ownTr = conn.Inner.BeginTransaction()
                 Try

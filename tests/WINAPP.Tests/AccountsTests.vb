@@ -37,11 +37,13 @@ Public Class AccountsTests
         Return main
     End Function
 
-    ''' <summary>Two accounts under one main account, written as the chart of accounts writes them.</summary>
+    ''' <summary>Cash and bank under assets, a customer under customers, written as the chart of accounts writes them.</summary>
     Private Shared Sub AddAccounts()
         Sql("INSERT INTO Cod1 (DCODE1, DNAME, DNAME2, DCODE2, DLEVEL, DSECONDRY) VALUES ('1', 'Assets', 'Assets', '', 1, 1)")
         Sql("INSERT INTO Cod1 (DCODE1, DNAME, DNAME2, DCODE2, DLEVEL, DSECONDRY) VALUES ('11', 'Cash', 'Cash', '1', 2, 0)")
         Sql("INSERT INTO Cod1 (DCODE1, DNAME, DNAME2, DCODE2, DLEVEL, DSECONDRY) VALUES ('12', 'Bank', 'Bank', '1', 2, 0)")
+        Sql("INSERT INTO Cod1 (DCODE1, DNAME, DNAME2, DCODE2, DLEVEL, DSECONDRY) VALUES ('2', 'Customers', 'Customers', '', 1, 1)")
+        Sql("INSERT INTO Cod1 (DCODE1, DNAME, DNAME2, DCODE2, DLEVEL, DSECONDRY) VALUES ('21', 'Customer A', 'Customer A', '2', 2, 0)")
     End Sub
 
     ''' <summary>The grid layout of a screen's design table: visible columns 0 to Count - 1.</summary>
@@ -55,8 +57,12 @@ Public Class AccountsTests
     Private Shared Sub Type(f As Form, grid As DataGridView, editor As TextBox, row As Integer, col As Integer, text As String)
         grid.CurrentCell = grid(col, row)
         editor.Text = text
-        Dim onKeyUp = GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        onKeyUp.Invoke(editor, New Object() {New KeyEventArgs(Keys.Down)})
+        Raise(editor, "OnKeyUp", New KeyEventArgs(Keys.Down))
+    End Sub
+
+    ''' <summary>Raises a control's event as the user's action does (OnLostFocus, OnKeyUp, ...).</summary>
+    Private Shared Sub Raise(c As Control, method As String, e As EventArgs)
+        GetType(Control).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {e})
         Application.DoEvents()
     End Sub
 
@@ -100,6 +106,198 @@ Public Class AccountsTests
         Assert.Equal("11", rows.Rows(0)("FCODE"))
         Assert.Equal("12", rows.Rows(1)("TCODE"))
         Assert.Equal(150.0, CDbl(rows.Rows(1)("AMOUNT")))
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptVoucherSavesItsLineAndPostsBothSides()
+        Dim main = OpenBranch()
+        AddAccounts()
+        GridLayout("DsCplxRe", "102", 18)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.CmplxRecMenu.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form38)().Single()
+                     f.BtnNew.PerformClick()
+                     Assert.Equal("1", f.TXTNO.Text)
+                     f.Combdbacc.Text = "Cash"
+                     Raise(f.Combdbacc, "OnLostFocus", EventArgs.Empty)
+                     Assert.Equal("11", f.Txtdbaccno.Text)
+                     Type(f, f.DGV1, f.C1, 0, 1, "200")
+                     Type(f, f.DGV1, f.C1, 0, 2, "21")
+                     Assert.Equal("Customer A", f.DGV1.Rows(0).Cells(3).Value)
+                     Assert.Equal("200.00", f.TXTTOTCR.Text)
+                     f.BtnSave.PerformClick()
+                     Assert.Empty(answers.Texts)
+                     Assert.Empty(ErrorWindows())
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+        Dim rows = Sql("SELECT FCODE, TCODE, AMOUNT, REMARK FROM Vou1 WHERE OriFTYPE = '056' AND ONUMBER = 1")
+        Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal("11", rows.Rows(0)("FCODE"))
+        Assert.Equal("21", rows.Rows(0)("TCODE"))
+        Assert.Equal(200.0, CDbl(rows.Rows(0)("AMOUNT")))
+        Assert.Equal("", rows.Rows(0)("REMARK"))
+        Assert.Equal(200.0, CDbl(Sql("SELECT DDACC FROM Cod1 WHERE DCODE1 = '1'").Rows(0)(0)))
+        Assert.Equal(200.0, CDbl(Sql("SELECT DCACC FROM Cod1 WHERE DCODE1 = '2'").Rows(0)(0)))
+    End Sub
+
+    ''' <summary>One journal line pair of branch 1, as the voucher screens store it (debit row FCODE, credit row TCODE).</summary>
+    Private Shared Sub AddVou(ftype As String, no As Integer, day As String, dbAcc As String, crAcc As String, amount As Double)
+        For Each side In {New String() {dbAcc, ""}, New String() {"", crAcc}}
+            Sql("INSERT INTO Vou1 (OriFTYPE, FTYPE, ONUMBER, CODE2, FDATE, FCODE, TCODE, AMOUNT, DOCTYPENAME) VALUES (?, ?, ?, '01', ?, ?, ?, ?, 'Journal')",
+                ftype, ftype, no, day, side(0), side(1), amount)
+        Next
+    End Sub
+
+    ''' <summary>The rows the report window Form8 shows, as cell texts.</summary>
+    Private Shared Function Shown() As List(Of String())
+        Dim l As New List(Of String())
+        For Each r As DataGridViewRow In WINAPP.My.MyProject.Forms.Form8.DGV1.Rows
+            If r.IsNewRow Then Continue For
+            l.Add(r.Cells.Cast(Of DataGridViewCell).Select(Function(c) If(c.Value Is Nothing, "", c.Value.ToString)).ToArray())
+        Next
+        Return l
+    End Function
+
+    <Fact>
+    Public Sub StatementOfAccountListsTheLinesAfterTheOpeningBalance()
+        Dim main = OpenBranch()
+        AddAccounts()
+        Sql("UPDATE Cod1 SET DOLDACC1 = 50 WHERE DCODE1 = '21'")
+        AddVou("018", 1, "2024-01-05", "21", "12", 100)
+        AddVou("056", 1, "2024-01-10", "11", "21", 30)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.SFAMenu.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form7)().Single()
+                     f.Combaccname.SelectedItem = "Customer A"
+                     Assert.Equal("21", f.Txtaccno.Text)
+                     f.BtnShow.PerformClick()
+                     Assert.Empty(answers.Texts)
+                     Assert.Empty(ErrorWindows())
+                     Dim rows = Shown()
+                     Assert.Equal(4, rows.Count)
+                     Assert.Equal({"21", "50.00", "0.00"}, {rows(0)(3), rows(0)(5), rows(0)(6)})
+                     Assert.Equal({"05/01/2024", "100.00", "0.00"}, {rows(1)(0), rows(1)(5), rows(1)(6)})
+                     Assert.Equal({"10/01/2024", "0.00", "30.00"}, {rows(2)(0), rows(2)(5), rows(2)(6)})
+                     Assert.Equal({"***", "150.00", "30.00"}, {rows(3)(0), rows(3)(5), rows(3)(6)})
+                     Assert.Contains("120.00", WINAPP.My.MyProject.Forms.Form8.Lbl1.Text)
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TrialBalanceShowsTheMainAccountsMovementsAndBalances()
+        Dim main = OpenBranch()
+        AddAccounts()
+        AddVou("018", 1, "2024-01-05", "21", "12", 100)
+        AddVou("056", 1, "2024-01-10", "11", "21", 30)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.PTBRMenu.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form43)().Single()
+                     f.BTNTrailRep.PerformClick()
+                     Assert.Empty(answers.Texts)
+                     Assert.Empty(ErrorWindows())
+                     Dim rows = Shown()
+                     Assert.Equal(3, rows.Count)
+                     Assert.Equal({"1", "Assets", "30.00", "100.00", "70.00"}, {rows(0)(0), rows(0)(1), rows(0)(4), rows(0)(5), rows(0)(8)})
+                     Assert.Equal({"2", "Customers", "100.00", "30.00", "(70.00)"}, {rows(1)(0), rows(1)(1), rows(1)(4), rows(1)(5), rows(1)(8)})
+                     Assert.Equal({"***", "130.00", "130.00"}, {rows(2)(0), rows(2)(4), rows(2)(5)})
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ChartOfAccountsAddsAMainAccountAndAnAccountUnderIt()
+        Dim main = OpenBranch()
+        For Each t In {"Assets", "Liabilities", "Revenues", "Expenses"}
+            Sql("INSERT INTO AccTypes (TASK, ACC_TYPEAR, ACC_TYPEER) VALUES ('0', ?, ?)", t, t)
+        Next
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.AccountsTreeMnu.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form3)().Single()
+                     f.BtnRoot.PerformClick()
+                     Assert.Equal("001", f.Txtaccno.Text)
+                     f.Txtaccar.Text = "Current assets"
+                     f.Combtype0.SelectedIndex = 0
+                     f.BtnSave.PerformClick()
+                     Assert.Equal("001", f.TrV1.SelectedNode.Name)
+                     f.BtnNew.PerformClick()
+                     Assert.Equal("00101", f.Txtaccno.Text)
+                     Assert.Equal("Current assets", f.Txtparaccname.Text)
+                     f.Txtaccar.Text = "Cash"
+                     f.TxtOpBDb.Text = "75"
+                     f.BtnSave.PerformClick()
+                     Assert.Empty(answers.Texts)
+                     Assert.Empty(ErrorWindows())
+                     Assert.Equal("00101", f.TrV1.SelectedNode.Name)
+                     Assert.Equal("001", f.TrV1.SelectedNode.Parent.Name)
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+        Dim rows = Sql("SELECT DCODE1, DNAME, DCODE2, DLEVEL, DSECONDRY, DACC_TYPE0, DOLDACC1 FROM Cod1 ORDER BY DCODE1")
+        ' The opening debit of the new account is carried to its main account (ADD_DOLDACC).
+        Assert.Equal({"001|Current assets||1|True|1|75", "00101|Cash|001|2|False|1|75"}, rows.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub PaymentVoucherSavesItsLineAndPostsBothSides()
+        Dim main = OpenBranch()
+        AddAccounts()
+        GridLayout("DsCplxPe", "102", 18)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.CmplxPeMenu.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form39)().Single()
+                     f.BtnNew.PerformClick()
+                     Assert.Equal("1", f.TXTNO.Text)
+                     f.CombCrAcc.Text = "Bank"
+                     Raise(f.CombCrAcc, "OnLostFocus", EventArgs.Empty)
+                     Assert.Equal("12", f.TxtCrAccno.Text)
+                     Type(f, f.DGV1, f.C1, 0, 1, "60")
+                     Type(f, f.DGV1, f.C1, 0, 2, "21")
+                     Assert.Equal("Customer A", f.DGV1.Rows(0).Cells(3).Value)
+                     Assert.Equal("60.00", f.TXTTOTDB.Text)
+                     f.BtnSave.PerformClick()
+                     Assert.Empty(answers.Texts)
+                     Assert.Empty(ErrorWindows())
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+        Dim rows = Sql("SELECT FCODE, TCODE, AMOUNT, REMARK FROM Vou1 WHERE OriFTYPE = '067' AND ONUMBER = 1")
+        Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal({"21", "12", "60", ""}, {rows.Rows(0)("FCODE"), rows.Rows(0)("TCODE"), CStr(rows.Rows(0)("AMOUNT")), rows.Rows(0)("REMARK")})
+        Assert.Equal(60.0, CDbl(Sql("SELECT DDACC FROM Cod1 WHERE DCODE1 = '2'").Rows(0)(0)))
+        Assert.Equal(60.0, CDbl(Sql("SELECT DCACC FROM Cod1 WHERE DCODE1 = '1'").Rows(0)(0)))
+    End Sub
+
+    ''' <summary>
+    ''' The stock count's line total (CurrCharge) and document total (TOT_DBCR) are worked out
+    ''' from the cells typed; their own writes raise DGV1.CellValueChanged again, which must not
+    ''' start them over without end.
+    ''' </summary>
+    <Fact>
+    Public Sub StockCountTotalsATypedLineOnce()
+        Dim main = OpenBranch()
+        GridLayout("DesIvt", "102", 40)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.IvtStokTSM.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form18)().Single()
+                     f.BtnNew.PerformClick()
+                     Type(f, f.DGV1, f.C1, 0, 6, "3")
+                     Type(f, f.DGV1, f.C1, 0, 7, "5")
+                     Assert.Equal("15.00", f.DGV1.Rows(0).Cells(9).Value)
+                     Assert.Equal("15.00", f.TxtAmntTot.Text)
+                     Assert.Empty(ErrorWindows())
+                     CloseChildren(main)
+                 End Using
+             End Sub)
     End Sub
 
 End Class

@@ -200,6 +200,10 @@ Public Class AdminTests
     <Fact>
     Public Sub ReDesignedVoucherScreenKeepsTheMovedControl()
         AtBranch()
+        ' The journal grid's columns, as a working install's layout table holds them.
+        For i = 0 To 21
+            Sql("INSERT INTO DsJvc (TASK, FIELD, DISINDEX, WIDTH, SDIS, MAXLEN) VALUES ('102', ?, ?, 80, 1, 50)", CStr(i), i)
+        Next
         Dim moved As Point, width As Integer
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
@@ -214,8 +218,6 @@ Public Class AdminTests
                      Mouse(f.TXTNO, "Down", 10, 5)
                      Mouse(f.TXTNO, "Move", 40, 25)
                      Mouse(f.TXTNO, "Up", 40, 25)
-                     Dim wk = GetType(Form4).GetField("worker", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
-                     Assert.Equal("", wk.boundControls.Count & " " & answers.Texts.Count & " " & f.TXTNO.Enabled & f.TXTNO.Location.ToString & String.Join(";", answers.Texts.Select(Function(t) t.Split(CChar(vbCr))(0))))
                      Assert.Equal(New Point(start.X + 30, start.Y + 20), f.TXTNO.Location)
                      Dim w = f.TXTNO.Width
                      Mouse(f.TXTNO, "Down", w - 2, 5)
@@ -223,6 +225,8 @@ Public Class AdminTests
                      Mouse(f.TXTNO, "Up", w + 18, 5)
                      Assert.Equal(w + 20, f.TXTNO.Width)
                      moved = f.TXTNO.Location : width = f.TXTNO.Width
+                     ' The save button is on the tools tab.
+                     des.TabControl1.SelectedTab = des.TabPage3
                      des.BtnDsnSave.PerformClick()
                      des.Close()
                      f.Close()

@@ -34,9 +34,9 @@ Public Class ReportTests
     End Function
 
     ''' <summary>An account of branch 1: customers are DACC_TYPE0 '1' and DACC_TYPE '1'.</summary>
-    Private Shared Sub AddAcc(no As String, name As String, parent As String, Optional secondary As Boolean = False, Optional type0 As String = "", Optional type As String = "", Optional oldDb As Double = 0, Optional oldCr As Double = 0)
-        Sql("INSERT INTO Cod1 (DCODE1, DCODE2, DNAME, DNAME2, DSECONDRY, DACC_TYPE0, DACC_TYPE, DOLDACC1, DOLDACC2, DOLDACC, DLEVEL) VALUES (?,?,?,?,?,?,?,?,?,?,?)",
-            no, parent, name, name, If(secondary, 1, 0), type0, type, oldDb, oldCr, oldCr - oldDb, If(parent = "", 1, 2))
+    Private Shared Sub AddAcc(no As String, name As String, parent As String, Optional secondary As Boolean = False, Optional type0 As String = "", Optional type As String = "", Optional oldDb As Double = 0, Optional oldCr As Double = 0, Optional type2 As String = "")
+        Sql("INSERT INTO Cod1 (DCODE1, DCODE2, DNAME, DNAME2, DSECONDRY, DACC_TYPE0, DACC_TYPE, DACC_TYPE2, DOLDACC1, DOLDACC2, DOLDACC, DLEVEL) VALUES (?,?,?,?,?,?,?,?,?,?,?,?)",
+            no, parent, name, name, If(secondary, 1, 0), type0, type, type2, oldDb, oldCr, oldCr - oldDb, If(parent = "", 1, 2))
     End Sub
 
     ''' <summary>A voucher of branch 1 as the voucher screens store it: one row with the debit (FCODE) and one with the credit (TCODE) side.</summary>
@@ -381,8 +381,9 @@ Public Class ReportTests
                      c.TxtValue.Text = "50"
                      c.BtnAddCond.PerformClick()
                      c.BtnCondExe.PerformClick()
+                     Assert.Empty(ErrorWindows())
                      Assert.False(c.Visible)
-                     Assert.Equal("DEBITE  > 50", f.TxtSqlCond.Text.Trim())
+                     Assert.Equal("DEBITE > 50", f.TxtSqlCond.Text.Trim())
                      f.B4.PerformClick()
                      Assert.Single(answers.Texts)
                  End Using
@@ -391,7 +392,257 @@ Public Class ReportTests
                  Assert.Equal({"11", "80.00"}, {rows(0)(3), rows(0)(5)})
                  Assert.Empty(ErrorWindows())
              End Sub)
-        Assert.Equal("DEBITE  > 50", Sql("SELECT CONDSYNTAX FROM AddCond WHERE DESDBNAME = 'JeDes01'").Rows(0)(0).ToString().Trim())
+        Assert.Equal("DEBITE > 50", Sql("SELECT CONDSYNTAX FROM AddCond WHERE DESDBNAME = 'JeDes01'").Rows(0)(0).ToString().Trim())
+    End Sub
+
+
+    <Fact>
+    Public Sub CustomersDataReportListsTheWorkshopCustomersWithTheirBalances()
+        Dim main = Start()
+        AddAcc("11", "Ali", "", type0:="1", type:="1", type2:="3", oldDb:=20)
+        AddAcc("12", "Omar", "", type0:="1", type:="1", type2:="1")
+        Sql("UPDATE Cod1 SET DDACC = 100, DCACC = 30, DPHONE = '5550' WHERE DCODE1 = '11'")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.CustInfoRepTSM.PerformClick()
+                     Dim f = Child(Of Form92)(main)
+                     f.Btn02Exe.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim rows = Shown()
+                 Assert.Equal(2, rows.Count)
+                 Assert.Equal({"11", "Ali", "5550", "20.00", "100.00", "30.00", "-90.00"}, {rows(0)(0), rows(0)(1), rows(0)(2), rows(0)(6), rows(0)(8), rows(0)(9), rows(0)(10)})
+                 Assert.Equal("***", rows(1)(0))
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
+
+    <Fact>
+    Public Sub AssetExclusionPostsTheDisposalVoucherAndTheRegisterRow()
+        Dim main = Start()
+        AddAcc("15", "Car", "")
+        AddAcc("16", "Car depreciation", "")
+        AddAcc("11", "Cash", "")
+        AddAcc("45", "Profit and loss", "")
+        Sql("UPDATE Cod1 SET DDACC = 1000 WHERE DCODE1 = '15'")
+        Sql("UPDATE Cod1 SET DCACC = 300 WHERE DCODE1 = '16'")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.ExcFix.PerformClick()
+                     Dim f = Child(Of Form36)(main)
+                     f.Combaccname.Text = "Car"
+                     f.CmbDbAccName1.Text = "Car depreciation"
+                     f.CmbDbAccName2.Text = "Cash"
+                     f.CmbPLAccName.Text = "Profit and loss"
+                     Assert.Equal({"15", "1000.00", "16", "300.00"}, {f.Txtaccno.Text, f.TxtAssetCost.Text, f.CmbDbAccNo1.Text, f.TxtDbAmount1.Text})
+                     f.TxtDbAmount2.Text = "500"
+                     Assert.Equal("200.00", f.TxtPLAmount.Text)
+                     f.MskFDATE.Text = "30/06/2024"
+                     f.BtnSave.PerformClick()
+                     Assert.Single(answers.Texts)
+                 End Using
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+        Dim t = Sql("SELECT FCODE, TCODE, AMOUNT FROM Vou1 WHERE OriFTYPE = '018' AND ONUMBER = 1 ORDER BY DNUM")
+        Assert.Equal({"16::300", "11::500", "45::200", ":15:1000"}, t.Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1) & ":" & r(2)).ToArray())
+        Dim a = Sql("SELECT FTYPE, FIX_ACCNO, FIX_AMOUNT, DEP_AMOUNT FROM ARFix1")
+        Assert.Equal({"036", "15", "-1000", "300"}, a.Rows(0).ItemArray.Select(Function(v) v.ToString()).ToArray())
+    End Sub
+
+
+    <Fact>
+    Public Sub TrialBalanceBooksTheAssetsDepreciationToTheExpenseAndAccumulatedAccounts()
+        Dim main = Start()
+        AddAcc("15", "Car", "")
+        AddAcc("16", "Car depreciation", "")
+        AddAcc("52", "Depreciation expense", "")
+        Sql("UPDATE Cod1 SET DDEP_CODE = '52', ACCUMULATECODE = '16', DOLDACC1 = 1000, DOLDACC = -1000 WHERE DCODE1 = '15'")
+        Sql("INSERT INTO ARFix1 (FTYPE, FIX_ACCNO, FIX_AMOUNT, FIXDATE, DEP_PER) VALUES ('035', '15', 1000, ?, 10)", Date.Today.AddDays(-365).ToString("yyyy-MM-dd"))
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.PTBRMenu.PerformClick()
+                     Dim f = Child(Of Form43)(main)
+                     f.RdAll.Checked = True
+                     f.BTNTrailRep.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Assert.Empty(ErrorWindows())
+                 Dim rows = Shown()
+                 Assert.Equal({"0.00", "100.00"}, rows.Single(Function(r) r(0) = "16").Skip(4).Take(2).ToArray())
+                 Assert.Equal({"100.00", "0.00"}, rows.Single(Function(r) r(0) = "52").Skip(4).Take(2).ToArray())
+                 Assert.Equal({"0.00", "0.00"}, rows.Single(Function(r) r(0) = "15").Skip(4).Take(2).ToArray())
+             End Sub)
+    End Sub
+
+
+    <Fact>
+    Public Sub ReceptionsReportListsTheReceptionsOfThePeriod()
+        Dim main = Start()
+        Dim rec = "INSERT INTO RecCar1 (DocNo, CODE2, DocDate, CarLwhano, CustName, MaintName, CarProblem) VALUES (?, '0', ?, ?, ?, 'Normal', ?)"
+        Sql(rec, "1", "2024-03-01", "ABC 1", "Ali", "Noise")
+        Sql(rec, "2", "2024-04-10", "XYZ 2", "Omar", "Brakes")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.RecRepTSM.PerformClick()
+                     Dim f = Child(Of Form92)(main)
+                     f.Rd03Ind.Checked = True
+                     f.Msk03From.Text = "01/04/2024"
+                     f.Msk03To.Text = "30/04/2024"
+                     f.Btn03Exe.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim rows = Shown()
+                 Assert.Equal({"2", "10/04/2024", "XYZ 2", "", "Omar"}, rows(0).Take(5).ToArray())
+                 Assert.Equal("Brakes", rows(0)(7))
+                 Assert.True(rows.Skip(1).All(Function(r) r.All(Function(c) c = "")))
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
+
+    <Fact>
+    Public Sub MaintenanceOrdersReportListsTheOrdersWithTheirTotal()
+        Dim main = Start()
+        Dim ord = "INSERT INTO MntOrd1 (DocNo, CODE2, DocDate, CarLwhano, CustName, EngName, TotalAmount) VALUES (?, '0', ?, ?, ?, 'Sami', ?)"
+        Sql(ord, "1", "2024-03-01", "ABC 1", "Ali", 250)
+        Sql(ord, "2", "2024-03-05", "XYZ 2", "Omar", 100)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.MntOrdRepTSM.PerformClick()
+                     Dim f = Child(Of Form92)(main)
+                     f.Btn04Exe.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim rows = Shown()
+                 Assert.Equal(3, rows.Count)
+                 Assert.Equal({"1", "01/03/2024", "ABC 1", "Ali"}, rows(0).Take(4).ToArray())
+                 Assert.Equal({"Sami", "250.00"}, {rows(0)(6), rows(0)(9)})
+                 Assert.Equal({"***", "350.00"}, {rows(2)(0), rows(2)(9)})
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
+
+    <Fact>
+    Public Sub EventsReportListsTheChosenOrdersEvents()
+        Dim main = Start()
+        Dim evt = "INSERT INTO MaintEvents1 (DocNo, DocDate, CarLwhano, EventName, TechName, ItmName, DGV4Quntity, DGV4Price, DGV4Amount) VALUES (?, '2024-03-01', 'ABC 1', ?, 'Sami', ?, ?, ?, ?)"
+        Sql(evt, "1", "Oil change", "Oil", 4, 10, 40)
+        Sql(evt, "2", "Inspection", "Check", 1, 50, 50)
+        Sql(evt, "1", "Filter", "Filter", 1, 25, 25)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.EvtRepTSM.PerformClick()
+                     Dim f = Child(Of Form92)(main)
+                     f.ChkMaintcard.Checked = True
+                     f.TxtCardNo.Text = "1"
+                     f.Btn05Exe.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim rows = Shown()
+                 Assert.Equal(3, rows.Count)
+                 Assert.Equal({"1", "Oil change", "40.00"}, {rows(0)(0), rows(0)(3), rows(0)(9)})
+                 Assert.Equal({"Filter", "25.00"}, {rows(1)(3), rows(1)(9)})
+                 Assert.Equal({"***", "65.00"}, {rows(2)(0), rows(2)(9)})
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
+
+    <Fact>
+    Public Sub CarsDataReportListsTheCarsOfTheChosenType()
+        Dim main = Start()
+        Dim car = "INSERT INTO DefCars1 (DOCNO, FDATE, CARLWHANO, CARTYPE, OWNERNAME) VALUES (?, '2024-02-01', ?, ?, ?)"
+        Sql(car, "1", "ABC 1", "Toyota", "Ali")
+        Sql(car, "2", "XYZ 2", "Nissan", "Omar")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.CarsDefDaraTSM.PerformClick()
+                     Dim f = Child(Of Form92)(main)
+                     f.ChkCarType.Checked = True
+                     f.CmbCarType.Text = "Nissan"
+                     f.Btn01Exe.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim rows = Shown()
+                 Assert.Equal({"2", "01/02/2024", "XYZ 2", "", "Nissan"}, rows(0).Take(5).ToArray())
+                 Assert.Equal("Omar", rows(0)(9))
+                 Assert.True(rows.Skip(1).All(Function(r) r.All(Function(c) c = "")))
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
+
+    <Fact>
+    Public Sub VatStatementShowsTheSalesAndPurchaseTaxAndTheNet()
+        Dim main = Start()
+        Sql("INSERT INTO VatPrep1 (VATCLASS, VATACCNO, VATACCNAME) VALUES (101, '2301', 'Output VAT'), (201, '2302', 'Input VAT')")
+        Dim line = "INSERT INTO {0} (OriFTYPE, FTYPE, ONUMBER, CODE2, FDATE, AMOUNT, VATAMNT, VATCLASSNO, VATCLASSNAME) VALUES (?, ?, ?, '0', ?, ?, ?, ?, 'Standard')"
+        Sql(String.Format(line, "SalInv1"), "003", "003", 5, "2024-05-02", 200, 30, "101")
+        Sql(String.Format(line, "PurInv1"), "011", "011", 2, "2024-05-01", 100, 15, "201")
+        Sql("INSERT INTO Vou1 (OriFTYPE, FTYPE, ONUMBER, CODE2, FDATE, FCODE, FNAME, AMOUNT, VOUARRANGENO) VALUES ('003', '003', 5, '0', '2024-05-02', '11', 'Ali', 230, '1')")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.DetailVatStatmentTSM.PerformClick()
+                     Dim f = Child(Of Form88)(main)
+                     f.BtnExe.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim rows = Shown()
+                 Assert.Equal(3, rows.Count)
+                 Assert.Equal({"01/05/2024", "2", "100.00", "15.00", "-15.00"}, {rows(0)(0), rows(0)(2), rows(0)(6), rows(0)(8), rows(0)(10)})
+                 Assert.Equal({"5", "Ali", "200.00", "30.00", "30.00"}, {rows(1)(2), rows(1)(3), rows(1)(7), rows(1)(9), rows(1)(10)})
+                 Assert.Equal({"***", "15.00"}, {rows(2)(0), rows(2)(10)})
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
+
+    <Fact>
+    Public Sub TrialBalanceStopsTheDepreciationOfAnExcludedAssetAtItsExclusion()
+        Dim main = Start()
+        AddAcc("15", "Car", "")
+        AddAcc("16", "Car depreciation", "")
+        AddAcc("52", "Depreciation expense", "")
+        Sql("UPDATE Cod1 SET DDEP_CODE = '52', ACCUMULATECODE = '16' WHERE DCODE1 = '15'")
+        Sql("INSERT INTO ARFix1 (FTYPE, FIX_ACCNO, FIX_AMOUNT, FIXDATE, DEP_PER) VALUES ('035', '15', 1000, ?, 10)", Date.Today.AddDays(-730).ToString("yyyy-MM-dd"))
+        Sql("INSERT INTO ARFix1 (FTYPE, FIX_ACCNO, FIX_AMOUNT, FIXDATE, DEP_PER) VALUES ('036', '15', -1000, ?, 0)", Date.Today.AddDays(-365).ToString("yyyy-MM-dd"))
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.PTBRMenu.PerformClick()
+                     Child(Of Form43)(main).BTNTrailRep.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Assert.Equal("100.00", Shown().Single(Function(r) r(0) = "52")(4))
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
+
+    <Fact>
+    Public Sub BranchTransferCarriesTheClosingBalancesIntoTheOtherBranchesOpeningBalances()
+        Dim main = Start()
+        AddAcc("1", "Assets", "", secondary:=True)
+        AddAcc("11", "Cash", "1", oldDb:=5)
+        AddAcc("41", "Sales", "")
+        AddVou("018", 1, "2024-06-01", "11", "41", 80)
+        Sql("INSERT INTO Wshow (DNUM, FTYPE, BRAN, CODE, NAME) VALUES (3, '0', '2', '2', 'Branch 2')")
+        Sql("CREATE TABLE Cod2 AS SELECT * FROM Cod1")
+        Sql("UPDATE Cod2 SET DOLDACC1 = 0, DOLDACC2 = 0, DOLDACC = 0")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.MovedataTSM.PerformClick()
+                     Dim f = Child(Of Form56)(main)
+                     f.CmbToBrn.SelectedIndex = f.CmbToBrn.Items.IndexOf("2 - Branch 2")
+                     f.MskTO.Text = "31/12/2024"
+                     f.BtnExe.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+        Dim t = Sql("SELECT DCODE1, DOLDACC1, DOLDACC2, DOLDACC FROM Cod2 ORDER BY DCODE1")
+        Assert.Equal({"1:85:0:-85", "11:85:0:-85", "41:0:80:80"}, t.Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1) & ":" & r(2) & ":" & r(3)).ToArray())
     End Sub
 
 End Class

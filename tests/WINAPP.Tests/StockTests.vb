@@ -10,8 +10,8 @@ Public Class StockTests
 
     ''' <summary>
     ''' A new database with what the setup screens store for one warehouse (Wshow row 4/1/2 and its
-    ''' Whs1 columns, as form68 adds them), one item (Itms1 and its Whs1 row), a vendor and a
-    ''' purchases account with their parents (Cod1), and the grid layouts and messages (design
+    ''' Whs1 and Itms1 columns, as form68 adds them), one item (Itms1 and its Whs1 row), a cash box, a
+    ''' vendor and a purchases account with their parents (Cod1), and the grid layouts and messages (design
     ''' tables, task 102 and 900). Then the user is logged in and has chosen warehouse 2 of branch
     ''' 1, as Form23 sets the globals.
     ''' </summary>
@@ -24,15 +24,19 @@ Public Class StockTests
                 Sql("Alter Table Whs1 Add " & c & "4" & w & " REAL DEFAULT 0")
             Next
             Sql("Alter Table Whs1 Add RackNo4" & w & " NVARCHAR(255) DEFAULT ''")
+            Sql("Alter Table Itms1 Add Sal0Price4" & w & " REAL DEFAULT 0")
         Next
         Sql("Insert Into Itms1 (ItmNo, ItmName1, ItmName2, ItmUnit1, ItmUnitF1, ItmSPrice1, ItmType, ChkPVat, ChkRVat, ItmCost) Values ('100', 'Bolt', 'Bolt', 'PC', '1', 5, 0, 0, 0, 0)")
         Sql("Insert Into Whs1 (ItmNo, ItmName1, ItmName2) Values ('100', 'Bolt', 'Bolt')")
-        Account("2", "", "Liabilities", "0", "0", "0")
-        Account("21", "2", "Vendors", "1", "0", "1")
-        Account("2101", "21", "Vendor A", "1", "1", "1")
+        Account("1", "", "Assets", "1", "0", "0")
+        Account("11", "1", "Cash", "1", "0", "1")
+        Account("1101", "11", "Cash Box", "1", "1", "1")
+        Account("2", "", "Liabilities", "2", "0", "0")
+        Account("21", "2", "Vendors", "2", "0", "4")
+        Account("2101", "21", "Vendor A", "2", "1", "4")
         Account("4", "", "Expenses", "4", "0", "0")
         Account("41", "4", "Purchases", "4", "1", "0")
-        For Each t In {"DesPurCash", "DesPurCredit", "DesPurReCa", "DesPurReCr", "DesPo", "DsItm", "IAIDES", "IAIDES01"}
+        For Each t In {"DesPurCash", "DesPurReCa", "DesPurReCr", "DesPo", "DesDelvVou", "DesIvt"}
             For i = 0 To 39
                 Sql("Insert Into " & t & " (TASK, FIELD, DISINDEX, TABINDEX, WIDTH, SDIS, READONLY, BAKCOLOR, MAXLEN) Values ('102', ?, ?, ?, 60, 1, 0, NULL, 0)", CStr(i), i, i)
             Next
@@ -76,6 +80,35 @@ Public Class StockTests
         GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c1, {New KeyEventArgs(Keys.Down)})
     End Sub
 
+    Private Shared ReadOnly Steps As New List(Of String)
+    Private Shared Sub Stepp(s As String)
+        SyncLock Steps
+            Steps.Add(s)
+        End SyncLock
+    End Sub
+
+    ''' <summary>
+    ''' Runs the test body on the UI thread; a screen that stops there (a dialog nobody answers)
+    ''' fails the test after two minutes, naming the last step reached and the open windows.
+    ''' </summary>
+    Private Sub Ui(action As Action)
+        Steps.Clear()
+        Dim t = Threading.Tasks.Task.Run(Sub() OnUi(action))
+        If Not t.Wait(TimeSpan.FromSeconds(120)) Then
+            Dim names As New List(Of String)
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                If TypeOf f Is FRMERR Then
+                    Dim e = CType(f, FRMERR)
+                    names.Add("ERR " & e.DGV1.Rows(0).Cells(1).Value & " @ " & e.DGV1.Rows(1).Cells(1).Value)
+                Else
+                    names.Add(f.GetType().Name)
+                End If
+            Next
+            Throw New TimeoutException("stopped after " & String.Join(" > ", Steps) & " ; open: " & String.Join(", ", names.Distinct().Take(8)))
+        End If
+        t.GetAwaiter().GetResult()
+    End Sub
+
     Private Function Child(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().Last()
     End Function
@@ -84,61 +117,215 @@ Public Class StockTests
         Return CDbl(Sql("Select " & col & " From Whs1 Where ItmNo = '100'").Rows(0)(0))
     End Function
 
+    Private Function Ctl(Of T As Control)(f As Form, name As String) As T
+        Return CType(f.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Sub Pick(f As Form, combo As String, text As String)
+        Dim c = Ctl(Of ComboBox)(f, combo)
+        c.SelectedIndex = c.FindStringExact(text)
+    End Sub
+
+    Private Sub Click(f As Form, button As String)
+        Dim b As Object = Ctl(Of Control)(f, button)
+        b.PerformClick()
+    End Sub
+
+    ''' <summary>Opens a document screen from its menu item and starts a new document.</summary>
+    Private Function NewDoc(Of T As Form)(menu As ToolStripMenuItem) As T
+        Stepp(menu.Name)
+        menu.PerformClick()
+        Dim f = Child(Of T)()
+        Click(f, "BtnNew")
+        Return f
+    End Function
+
+    ''' <summary>One grid line of item 100: the item number, the quantity and the price.</summary>
+    Private Sub OneLine(f As Form, qty As String, price As String)
+        Stepp("line " & f.Name)
+        TypeCell(f, 0, 1, "100")
+        Assert.Equal("Bolt", Ctl(Of DataGridView)(f, "DGV1").Rows(0).Cells(2).Value)
+        TypeCell(f, 0, 6, qty)
+        TypeCell(f, 0, 7, price)
+    End Sub
+
+    Private Sub Save(f As Form)
+        Stepp("save " & f.Name)
+        Click(f, "BtnSave")
+        Assert.Empty(ErrorWindows())
+    End Sub
+
+    ''' <summary>Review mode, then the document chosen by its number.</summary>
+    Private Sub Review(f As Form, no As String)
+        Stepp("review " & f.Name)
+        Click(f, "BtnReview")
+        Pick(f, "CombNo", no)
+    End Sub
+
+    Private Function Rows(table As String, oriFtype As String) As DataTable
+        Return Sql("Select * From " & table & " Where OriFTYPE = ? Order By DNUM", oriFtype)
+    End Function
+
+    ''' <summary>Opening stock of item 100 in a store, as the opening-stock entry stores it.</summary>
+    Private Sub Opening(store As String, qty As Double)
+        Sql("Update Whs1 Set OpenQnt4" & store & " = ?, Blnc4" & store & " = ? Where ItmNo = '100'", qty, qty)
+    End Sub
+
     <Fact>
     Public Sub PurchaseInvoiceSavesStockAndPostingReviewsAndDeletes()
         NewWarehouse()
-        OnUi(Sub()
-                 Using answers As New MessageAnswerer(DialogResult.Yes)
-                     Dim main = WINAPP.My.MyProject.Forms.MDIParent1
-                     main.Show()
-                     main.PurCashTSM.PerformClick()
-                     Dim f = Child(Of Form74)()
-                     f.BtnNew.PerformClick()
-                     Assert.Equal("1", f.TXTNO.Text)
-                     f.CmbVendorName.SelectedIndex = f.CmbVendorName.FindStringExact("Vendor A")
-                     f.CmbPurAcc.SelectedIndex = f.CmbPurAcc.FindStringExact("Purchases")
-                     Assert.Equal("2101", f.TxtVendorNo.Text)
-                     Assert.Equal("41", f.LblPurAccNo.Text)
-                     TypeCell(f, 0, 1, "100")
-                     Assert.Equal("Bolt", f.DGV1.Rows(0).Cells(2).Value)
-                     TypeCell(f, 0, 6, "4")
-                     TypeCell(f, 0, 7, "2.5")
-                     Assert.Equal(10, INV_NUM(f.TxtAmntTot.Text))
-                     f.BtnSave.PerformClick()
-                     Assert.Empty(ErrorWindows())
-                     Assert.Empty(answers.Texts)
+        Ui(Sub()
+               Using answers As New MessageAnswerer(DialogResult.Yes)
+                   Dim main = WINAPP.My.MyProject.Forms.MDIParent1
+                   main.Show()
+                   Dim f = NewDoc(Of Form74)(main.PurCashTSM)
+                   Assert.Equal("1", f.TXTNO.Text)
+                   Pick(f, "CmbVendorName", "Cash Box")
+                   Pick(f, "CmbPurAcc", "Purchases")
+                   Assert.Equal("1101", f.TxtVendorNo.Text)
+                   Assert.Equal("41", f.LblPurAccNo.Text)
+                   OneLine(f, "4", "2.5")
+                   Assert.Equal(10, INV_NUM(f.TxtAmntTot.Text))
+                   Save(f)
+                   Assert.Empty(answers.Texts)
 
-                     Dim inv = Sql("Select ItmNo, QUAN, PRICE, CODE2, FCODE, TCODE From PurInv1 Where OriFTYPE = '011' And ONUMBER = 1")
-                     Assert.Equal(1, inv.Rows.Count)
-                     Assert.Equal(4.0, CDbl(inv.Rows(0)("QUAN")))
-                     Assert.Equal("42", inv.Rows(0)("CODE2"))
-                     Assert.Equal(4.0, Whs("InQnt42"))
-                     Assert.Equal(4.0, Whs("Blnc42"))
-                     Dim vou = Sql("Select FCODE, TCODE, AMOUNT From Vou1 Where OriFTYPE = '011' And ONUMBER = 1")
-                     Assert.Equal(1, vou.Rows.Count)
-                     Assert.Equal("41", vou.Rows(0)("FCODE"))
-                     Assert.Equal("2101", vou.Rows(0)("TCODE"))
-                     Assert.Equal(10.0, CDbl(vou.Rows(0)("AMOUNT")))
-                     Assert.Equal(10.0, CDbl(Sql("Select DCACC From Cod1 Where DCODE1 = '21'").Rows(0)(0)))
+                   Dim inv = Rows("PurInv1", "011")
+                   Assert.Equal(1, inv.Rows.Count)
+                   Assert.Equal(4.0, CDbl(inv.Rows(0)("QUAN")))
+                   Assert.Equal("42", inv.Rows(0)("CODE2"))
+                   Assert.Equal(4.0, Whs("InQnt42"))
+                   Assert.Equal(4.0, Whs("Blnc42"))
+                   Dim vou = Rows("Vou1", "011")
+                   Assert.Equal(1, vou.Rows.Count)
+                   Assert.Equal("41", vou.Rows(0)("FCODE"))
+                   Assert.Equal("1101", vou.Rows(0)("TCODE"))
+                   Assert.Equal(10.0, CDbl(vou.Rows(0)("AMOUNT")))
+                   Assert.Equal(10.0, CDbl(Sql("Select DCACC From Cod1 Where DCODE1 = '11'").Rows(0)(0)))
+                   Assert.Equal(10.0, CDbl(Sql("Select DDACC From Cod1 Where DCODE1 = '4'").Rows(0)(0)))
 
-                     ' Review: the saved invoice comes back by its number.
-                     f.BtnReview.PerformClick()
-                     f.CombNo.SelectedIndex = f.CombNo.FindStringExact("1")
-                     Assert.Equal("2101", f.TxtVendorNo.Text)
-                     Assert.Equal("100", f.DGV1.Rows(0).Cells(1).Value)
-                     Assert.Equal(4, INV_NUM(f.DGV1.Rows(0).Cells(6).Value))
-                     Assert.Equal(10, INV_NUM(f.TxtAmntTot.Text))
+                   Review(f, "1")
+                   Assert.Equal("1101", f.TxtVendorNo.Text)
+                   Assert.Equal("100", f.DGV1.Rows(0).Cells(1).Value)
+                   Assert.Equal(4, INV_NUM(f.DGV1.Rows(0).Cells(6).Value))
+                   Assert.Equal(10, INV_NUM(f.TxtAmntTot.Text))
 
-                     ' Delete: the rows go and the stock and postings are taken back.
-                     f.BtnDelete.PerformClick()
-                     Assert.Empty(ErrorWindows())
-                     f.Close()
-                 End Using
-             End Sub)
+                   Stepp("delete")
+                   f.BtnDelete.PerformClick()
+                   Assert.Empty(ErrorWindows())
+                   f.Close()
+               End Using
+           End Sub)
         Assert.Equal(0, Sql("Select * From PurInv1").Rows.Count)
         Assert.Equal(0, Sql("Select * From Vou1").Rows.Count)
         Assert.Equal(0.0, Whs("InQnt42"))
         Assert.Equal(0.0, Whs("Blnc42"))
+        Assert.Equal(0.0, CDbl(Sql("Select DCACC From Cod1 Where DCODE1 = '11'").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseInvoiceWithoutVendorIsRefused()
+        NewWarehouse()
+        Ui(Sub()
+               Using answers As New MessageAnswerer(DialogResult.OK)
+                   Dim main = WINAPP.My.MyProject.Forms.MDIParent1
+                   main.Show()
+                   Dim f = NewDoc(Of Form74)(main.PurCashTSM)
+                   Pick(f, "CmbPurAcc", "Purchases")
+                   OneLine(f, "4", "2.5")
+                   Save(f)
+                   Assert.Single(answers.Texts)
+                   f.Close()
+               End Using
+           End Sub)
+        Assert.Equal(0, Sql("Select * From PurInv1").Rows.Count)
+        Assert.Equal(0.0, Whs("InQnt42"))
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseReturnsTakeStockOutAndDebitTheVendor()
+        NewWarehouse()
+        Opening("2", 10)
+        Ui(Sub()
+               Using answers As New MessageAnswerer(DialogResult.Yes)
+                   Dim main = WINAPP.My.MyProject.Forms.MDIParent1
+                   main.Show()
+                   Dim f = NewDoc(Of Form76)(main.PurReCashTSM)
+                   Pick(f, "CmbVendorName", "Cash Box")
+                   Pick(f, "CmbPurAcc", "Purchases")
+                   OneLine(f, "3", "2")
+                   Save(f)
+                   f.Close()
+                   Dim g = NewDoc(Of Form77)(main.PurReCreditTSM)
+                   Pick(g, "CmbVendorName", "Vendor A")
+                   Pick(g, "CmbPurAcc", "Purchases")
+                   OneLine(g, "2", "2")
+                   Save(g)
+                   Review(g, "1")
+                   Assert.Equal(2, INV_NUM(g.DGV1.Rows(0).Cells(6).Value))
+                   g.Close()
+                   Assert.Empty(answers.Texts)
+               End Using
+           End Sub)
+        Assert.Equal(3.0, CDbl(Rows("PurInv1", "013").Rows(0)("QUAN")))
+        Assert.Equal(2.0, CDbl(Rows("PurInv1", "014").Rows(0)("QUAN")))
+        Assert.Equal(5.0, Whs("OutQnt42"))
+        Assert.Equal(5.0, Whs("Blnc42"))
+        Dim cash = Rows("Vou1", "013")
+        Assert.Equal("1101", cash.Rows(0)("FCODE"))
+        Assert.Equal("41", cash.Rows(0)("TCODE"))
+        Assert.Equal(6.0, CDbl(cash.Rows(0)("AMOUNT")))
+        Dim credit = Rows("Vou1", "014")
+        Assert.Equal("2101", credit.Rows(0)("FCODE"))
+        Assert.Equal(4.0, CDbl(credit.Rows(0)("AMOUNT")))
+        Assert.Equal(4.0, CDbl(Sql("Select DDACC From Cod1 Where DCODE1 = '21'").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseOrderKeepsItsLinesWithoutStockOrPosting()
+        NewWarehouse()
+        Ui(Sub()
+               Using answers As New MessageAnswerer(DialogResult.Yes)
+                   Dim main = WINAPP.My.MyProject.Forms.MDIParent1
+                   main.Show()
+                   Dim f = NewDoc(Of Form78)(main.PurOrderTSM)
+                   Pick(f, "CmbVendorName", "Vendor A")
+                   OneLine(f, "6", "2")
+                   Save(f)
+                   Review(f, "1")
+                   Assert.Equal("2101", f.TxtVendorNo.Text)
+                   Assert.Equal(6, INV_NUM(f.DGV1.Rows(0).Cells(6).Value))
+                   f.Close()
+                   Assert.Empty(answers.Texts)
+               End Using
+           End Sub)
+        Assert.Equal(6.0, CDbl(Rows("PurInv1", "052").Rows(0)("QUAN")))
+        Assert.Equal(0.0, Whs("InQnt42"))
+        Assert.Equal(0.0, CDbl(Sql("Select DCACC From Cod1 Where DCODE1 = '21'").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub GoodsReceiptPutsStockInWithoutPosting()
+        NewWarehouse()
+        Ui(Sub()
+               Using answers As New MessageAnswerer(DialogResult.Yes)
+                   Dim main = WINAPP.My.MyProject.Forms.MDIParent1
+                   main.Show()
+                   Dim f = NewDoc(Of Form79)(main.ReceiveVouTSM)
+                   f.TxtCustNo.Text = "2101"
+                   f.CmbCustName.Text = "Vendor A"
+                   OneLine(f, "7", "1")
+                   Save(f)
+                   Review(f, "1")
+                   Assert.Equal("2101", f.TxtCustNo.Text)
+                   Assert.Equal(7, INV_NUM(f.DGV1.Rows(0).Cells(6).Value))
+                   f.Close()
+                   Assert.Empty(answers.Texts)
+               End Using
+           End Sub)
+        Assert.Equal(7.0, CDbl(Rows("PurInv1", "031").Rows(0)("QUAN")))
+        Assert.Equal(7.0, Whs("InQnt42"))
+        Assert.Equal(7.0, Whs("Blnc42"))
+        Assert.Equal("", Rows("Vou1", "031").Rows(0)("FCODE"))
         Assert.Equal(0.0, CDbl(Sql("Select DCACC From Cod1 Where DCODE1 = '21'").Rows(0)(0)))
     End Sub
 

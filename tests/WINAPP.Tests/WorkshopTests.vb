@@ -17,6 +17,12 @@ Public Class WorkshopTests
         Brn_NO = "1" : Brn_name = "Branch 1"
         WrHouse_NO = "" : WrHouse_name = ""
         ShRoom_NO = "1" : ShRoom_name = "Branch 1"
+        ' No screen or error window of an earlier test stays open (an error window keeps the main window disabled).
+        OnUi(Sub()
+                 For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) TypeOf x Is FRMERR OrElse (x.IsMdiChild AndAlso Not TypeOf x Is Form30)).ToList()
+                     f.Close()
+                 Next
+             End Sub)
     End Sub
 
     Private Shared Function Main() As MDIParent1
@@ -30,12 +36,9 @@ Public Class WorkshopTests
         Dim m = Main()
         item.PerformClick()
         Application.DoEvents()
-        Return m.MdiChildren.OfType(Of T)().Last()
-    End Function
-
-    ''' <summary>The messages the screens showed (the start page's "OkKK" on an empty desktop table left out).</summary>
-    Private Shared Function Said(answers As MessageAnswerer) As List(Of String)
-        Return answers.Texts.Where(Function(t) t <> "OkKK").ToList()
+        Dim f = m.MdiChildren.OfType(Of T)().LastOrDefault()
+        Assert.True(f IsNot Nothing, GetType(T).Name & " did not open: " & String.Join(" | ", ErrorWindows()))
+        Return f
     End Function
 
     Private Shared Sub NewCar(f As Form89, plate As String, chassis As String)
@@ -54,9 +57,9 @@ Public Class WorkshopTests
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      Dim f = Open(Of Form89)(Main().CarsTSM)
                      NewCar(f, "ABC 123", "CH-1")
-                     Assert.Empty(Said(answers))
+                     Assert.Empty(answers.Texts)
                      NewCar(f, "ABC 123", "CH-2")
-                     Assert.Contains("Plate used", Assert.Single(Said(answers)))
+                     Assert.Contains("Plate used", Assert.Single(answers.Texts))
                      f.Close()
                  End Using
              End Sub)
@@ -80,7 +83,7 @@ Public Class WorkshopTests
                      Assert.Equal("XYZ 9", f.TxtLwhano.Text)
                      Assert.Equal("CH-2", f.TxtShasiNo.Text)
                      f.BtnDelete.PerformClick()
-                     Assert.Contains("Delete this car card", Assert.Single(Said(answers)))
+                     Assert.Contains("Delete this car card", Assert.Single(answers.Texts))
                      f.Close()
                  End Using
              End Sub)
@@ -104,7 +107,7 @@ Public Class WorkshopTests
                      f.TxtCustAccName.Text = "Ali"
                      f.TxtCarProblem.Text = "Brakes"
                      f.BtnSave.PerformClick()
-                     Assert.Empty(Said(answers))
+                     Assert.Empty(answers.Texts)
                      f.Close()
                  End Using
              End Sub)
@@ -117,13 +120,6 @@ Public Class WorkshopTests
         Assert.Equal("0", rows.Rows(0)("MntOrdRelat"))
     End Sub
 
-    ''' <summary>The car template picture the order screen draws the car's marks on (a user's photo folder holds it).</summary>
-    Private Shared Sub CarTemplate()
-        Using b As New Drawing.Bitmap(40, 20)
-            b.Save(IO.Path.Combine(PHOTO_PATH, "CarTemp.jpg"), Drawing.Imaging.ImageFormat.Jpeg)
-        End Using
-    End Sub
-
     ''' <summary>The grid layout a screen reads from its design table: visible columns 0 to Count - 1.</summary>
     Private Shared Sub GridLayout(table As String, task As String, count As Integer)
         For i = 0 To count - 1
@@ -134,20 +130,13 @@ Public Class WorkshopTests
     <Fact>
     Public Sub MaintenanceOrderImportsAReceptionAndTakesIt()
         AtWorkshop()
-        CarTemplate()
         GridLayout("DesMntOrd", "102", 40)
         Sql("INSERT INTO RecCar1 (DocNo, CODE2, DocDate, CarDocNo, CarLwhano, CustId, CustName, CustMobile, FuelName, MaintName, MntOrdRelat) VALUES ('4', '51', '2024-01-02', '7', 'ABC 123', '1101', 'Ali', '0500', 'Diesel', 'Normal', '0')")
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
-                     IO.File.AppendAllText("/tmp/tshop_mark.txt", "a" & vbLf)
-                     Main()
-                     IO.File.AppendAllText("/tmp/tshop_mark.txt", "b" & vbLf)
                      Dim f = Open(Of Form54)(Main().MaintOrderTSM)
-                     IO.File.AppendAllText("/tmp/tshop_mark.txt", "c" & vbLf)
                      f.BtnNew.PerformClick()
-                     IO.File.AppendAllText("/tmp/tshop_mark.txt", "d" & vbLf)
                      Assert.Equal("1", f.TXTNO.Text)
-                     Assert.True(f.CmbRecImp.Items.Count > 0, "DBG " & String.Join("|", ErrorWindows().Distinct()))
                      f.ChkImpRecCar.Checked = True
                      f.CmbRecImp.SelectedIndex = f.CmbRecImp.FindStringExact("4")
                      f.BtnRecImp.PerformClick()
@@ -155,8 +144,11 @@ Public Class WorkshopTests
                      Assert.Equal("Ali", f.TxtCustAccName.Text)
                      f.TxtKmRead.Text = "12000"
                      f.BtnSave.PerformClick()
-                     Assert.Empty(Said(answers))
+                     Assert.Empty(answers.Texts)
                      f.Close()
+                     Dim again = Open(Of Form54)(Main().MaintOrderTSM)
+                     Assert.Equal(0, again.CmbRecImp.Items.Count)
+                     again.Close()
                  End Using
              End Sub)
         Assert.Empty(ErrorWindows())
@@ -169,6 +161,120 @@ Public Class WorkshopTests
         Dim rec = Sql("SELECT MntOrdRelat, MntOrdNo FROM RecCar1")
         Assert.Equal("1", rec.Rows(0)("MntOrdRelat"))
         Assert.Equal("1", rec.Rows(0)("MntOrdNo"))
+    End Sub
+
+    <Fact>
+    Public Sub PeriodicMaintenanceCardIsSavedWithItsLinesAndReviewed()
+        AtWorkshop()
+        GridLayout("DesperMaint", "102", 30)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     Dim f = Open(Of Form48)(Main().PerListMainTSM)
+                     f.BtnNew.PerformClick()
+                     Assert.Equal("1", f.TXTNO.Text)
+                     f.TxtserNo.Text = "7"
+                     f.TxtLwhaNo.Text = "ABC 123"
+                     f.TxtKmRead.Text = "15000"
+                     f.TxtItmNo.Text = "S1"
+                     f.TxtItmName.Text = "Oil change"
+                     f.TxtMaintDayes.Text = "90"
+                     f.TxtMaintKM.Text = "5000"
+                     f.MskStartDate.Text = "01/03/2024"
+                     For Each c In {1, 2, 5, 6, 7, 9}
+                         f.DGV1.Rows(0).Cells(c).Value = {"", "P1", "Oil filter", "", "", "Piece", "2", "15", "", "30"}(c)
+                     Next
+                     f.BtnSave.PerformClick()
+                     Assert.Empty(answers.Texts)
+                     f.BtnReview.PerformClick()
+                     f.CombNo.SelectedIndex = 0
+                     Assert.Equal("ABC 123", f.TxtLwhaNo.Text)
+                     Assert.Equal("Oil change", f.TxtItmName.Text)
+                     Assert.Equal("P1", f.DGV1.Rows(0).Cells(1).Value)
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+        Dim rows = Sql("SELECT DocNo, CODE2, CarLwhano, KmRead, ServItmName, MaintDays, MaintKm, StartDate, LineNo, ItmNo, Quan, Amount FROM PerMaint1")
+        Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal("51", rows.Rows(0)("CODE2"))
+        Assert.Equal(15000L, rows.Rows(0)("KmRead"))
+        Assert.Equal(90L, rows.Rows(0)("MaintDays"))
+        Assert.Equal(New Date(2024, 3, 1), CDate(rows.Rows(0)("StartDate")))
+        Assert.Equal("P1", rows.Rows(0)("ItmNo"))
+        Assert.Equal(30.0, rows.Rows(0)("Amount"))
+    End Sub
+
+    <Fact>
+    Public Sub MaintenanceProcedureIsRecordedForAnOrder()
+        AtWorkshop()
+        Sql("INSERT INTO MntOrd1 (DocNo, CODE2, DocDate, CarDocNo, CarLwhano, CarVehicleNo, CustName, KmRead, MaintName, LastEvntIndx) VALUES ('3', '51', '2024-02-01', '7', 'ABC 123', 'CH-1', 'Ali', 12000, 'عادية', 0)")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     Dim f = Open(Of Form49)(Main().NorMainRepTSM)
+                     f.Btn03Excute.PerformClick()
+                     Assert.Equal(1, f.DGV3.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                     f.DGV3.CurrentCell = f.DGV3.Rows(0).Cells(0)
+                     f.Btn03EventExec.PerformClick()
+                     Assert.True(f.GRB33.Visible)
+                     Assert.Equal(1, f.Cmb03Event.SelectedIndex)
+                     f.Btn03SaveEvent.PerformClick()
+                     Assert.Empty(answers.Texts)
+                     Assert.False(f.GRB33.Visible)
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+        Dim ev = Sql("SELECT DocNo, CarLwhano, EventNameEn, EventKmRead, ServiceType FROM MaintEvents1")
+        Assert.Equal(1, ev.Rows.Count)
+        Assert.Equal("3", ev.Rows(0)("DocNo"))
+        Assert.Equal("Receipt process", ev.Rows(0)("EventNameEn"))
+        Assert.Equal(12000L, ev.Rows(0)("EventKmRead"))
+        Assert.Equal(1L, Sql("SELECT LastEvntIndx FROM MntOrd1").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub CarsReportListsTheCarsOfTheChosenModel()
+        AtWorkshop()
+        Sql("INSERT INTO DefCars1 (DocNo, FDate, CarModel, CarLwhano, CarVehicleNo, OwnerName) VALUES (1, '2024-01-02', 'Corolla', 'ABC 123', 'CH-1', 'Ali')")
+        Sql("INSERT INTO DefCars1 (DocNo, FDate, CarModel, CarLwhano, CarVehicleNo, OwnerName) VALUES (2, '2024-01-03', 'Camry', 'XYZ 9', 'CH-2', 'Omar')")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     Dim report = WINAPP.My.MyProject.Forms.Form8
+                     If report.Visible Then report.Close()
+                     Dim f = Open(Of Form92)(Main().CarsDefDaraTSM)
+                     f.ChkCarModel.Checked = True
+                     f.CmbCarModel.Text = "Camry"
+                     f.Btn01Exe.PerformClick()
+                     Assert.Empty(answers.Texts)
+                     Dim plates = report.DGV1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow AndAlso r.Cells(0).Value IsNot Nothing).Select(Function(r) CStr(r.Cells(2).Value)).ToList()
+                     Assert.Equal({"XYZ 9"}, plates)
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+    End Sub
+
+    <Fact>
+    Public Sub WorkshopListKeepsItsTechniciansForTheWorkshop()
+        AtWorkshop()
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     Dim f = Open(Of Form19)(Main().MnuListsTSM)
+                     f.CmbList.SelectedIndex = 1
+                     f.DGV1.Rows.Add("Hassan")
+                     f.DGV1.Rows.Add("Karim")
+                     f.BtnSave.PerformClick()
+                     Assert.Contains("Saved", Assert.Single(answers.Texts))
+                     f.CmbList.SelectedIndex = 0
+                     Assert.Equal(0, f.DGV1.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                     f.CmbList.SelectedIndex = 1
+                     Assert.Equal("Karim", f.DGV1.Rows(1).Cells(0).Value)
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+        Dim rows = Sql("SELECT Name FROM DefCard1 WHERE FType = '920' AND Pic = '51' ORDER BY DefSer")
+        Assert.Equal({"Hassan", "Karim"}, rows.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
     End Sub
 
 End Class

@@ -1,0 +1,406 @@
+Imports System.Data.OleDb
+
+Partial Public Class Form13
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Prepares the simple payment voucher (066) as the multi-line payment voucher (Form39)
+    ''' prepares its own: the messages of the payment vouchers' design table (DsCplxPe, TASK '900'),
+    ''' the individual accounts, cost centres and sales men in their lists, every box locked until
+    ''' a mode button is pressed. BTN_STAT is 0 idle, 1 new, 2 edit, 3 review.
+    ''' </summary>
+    Private Sub Form13_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Try
+            MSGS13 = GFilListStrngForMsgs(DES_PATH & "\DsCplxPe.MDB", " DsCplxPe", "SELECT PIC , TASK  , DNum , ObjNotes FROM DsCplxPe WHERE TASK= '900' ORDER BY IndxNO ASC", "PIC", "ObjNotes")
+            For Each Cmb As ComboBox In New ComboBox() {Combdbacc, Combcracc}
+                Cmb.Items.Clear()
+                GFILL_cmbbox("", "SELECT * FROM Cod" & Brn_NO & " WHERE DSECONDRY = 0 ORDER BY DNUM ASC", If(LANG = 1, "DNAME2", "DNAME"), Cmb)
+                Cmb.Text = ""
+            Next
+            Combcostcntr.Items.Clear()
+            FillCostCenters(Combcostcntr)
+            Combcostcntr.Text = ""
+            Combsalename.Items.Clear()
+            FILL_SalesMan(Combsalename, Brn_NO)
+            Combsalename.Text = ""
+            TXTNO.Visible = False
+            CombNo.Visible = False
+            BDN.Visible = False
+            BUP.Visible = False
+            BtnSave.Enabled = False
+            BtnDelete.Enabled = False
+            KeyPreview = True
+            windno(13) = 1
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString(), Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub CLEAR_ALL()
+        For Each T As TextBox In New TextBox() {Txtdbaccno, Txtcraccno, Txtdbamount, Txtcramount, Txtdbomla2, Txtceomla2, Txtdbsarf, Txtcrsarf, txtamount, txtpayno, Txtsaleno, Txtref, Txtnots, TxtGregNo, TxtLandNo, TxtLandName}
+            T.Text = ""
+        Next
+        For Each C As ComboBox In New ComboBox() {Combdbacc, Combcracc, Combpaytpe, Combcostcntr, Combsalename, Combinvno, CmbCurrencyDB}
+            C.Text = ""
+        Next
+        MskFDATE.Text = Format(Date.Today, "dd/MM/yyyy")
+        Mskpay.Text = ""
+        MskUDateA.Text = Format(Date.Today, "dd/MM/yyyy")
+        MskUTimeA.Text = TimeOfDay
+        TxtEstUserNo.Text = USERNO
+        TxtEstUserName.Text = USERNAME
+    End Sub
+
+    ''' <summary>
+    ''' A new voucher: the next free number for this type and location, today's date.
+    ''' </summary>
+    Private Sub BtnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnNew.Click
+        Try
+            BTN_STAT = 1
+            CombNo.Visible = False : BDN.Visible = False : BUP.Visible = False
+            TXTNO.Visible = True
+            CLEAR_ALL()
+            TXTNO.Text = SERIAL_VOU("Vou" & Brn_NO & " ", "066", Trim(Me.Tag), Trim(LOC_TYPE & GetLocNo(LOC_TYPE)))
+            TxtGregNo.Text = SERIAL_GRegNo()
+            BtnSave.Enabled = True
+            BtnDelete.Enabled = False
+            TXTNO.Select()
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
+        SHOW_LIST(2)
+    End Sub
+
+    Private Sub BtnReview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnReview.Click
+        SHOW_LIST(3)
+    End Sub
+
+    ''' <summary>
+    ''' Edit (2) and review (3) pick a stored voucher of this type and location from CombNo; the
+    ''' first one is shown at once. Saving is open only when editing.
+    ''' </summary>
+    Private Sub SHOW_LIST(ByVal TStat As Integer)
+        Try
+            BTN_STAT = TStat
+            TXTNO.Visible = False
+            CombNo.Visible = True : BDN.Visible = True : BUP.Visible = True
+            CLEAR_ALL()
+            CombNo.DataSource = Nothing
+            Dim da As New OleDbDataAdapter("SELECT DISTINCT ONUMBER FROM Vou" & Brn_NO & " WHERE CODE2 = ? AND OriFTYPE = '066' AND FTYPE = ? ORDER BY ONUMBER", New OleDbConnection(SqlProviderStr))
+            da.SelectCommand.Parameters.AddWithValue("?", Trim(LOC_TYPE & GetLocNo(LOC_TYPE)))
+            da.SelectCommand.Parameters.AddWithValue("?", Trim(Me.Tag))
+            Dim DT As New DataTable("VouTbl")
+            da.Fill(DT)
+            da.Dispose()
+            CombNo.Items.Clear()
+            For Each R As DataRow In DT.Rows
+                CombNo.Items.Add(R.Item("ONUMBER").ToString)
+            Next
+            BtnSave.Enabled = (TStat = 2)
+            BtnDelete.Enabled = True
+            If CombNo.Items.Count > 0 Then CombNo.SelectedIndex = 0
+            CombNo.Select()
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub CombNo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CombNo.SelectedIndexChanged
+        If BTN_STAT <> 1 And Trim(CombNo.Text) <> "" Then
+            CLEAR_ALL()
+            IMPORTDATA()
+        End If
+    End Sub
+
+    Private Sub CombNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CombNo.KeyDown
+        ' Enter reloads the number typed or selected.
+        If e.KeyCode = Keys.Enter Then CombNo_SelectedIndexChanged(sender, e)
+    End Sub
+
+    Private Sub CombNo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CombNo.LostFocus
+        ' A typed number that is not the one shown is loaded on leaving the box.
+        If Trim(CombNo.Text) <> "" And Val(CombNo.Text) <> Val(Prnt13DocNo) Then CombNo_SelectedIndexChanged(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Shows the stored voucher chosen in CombNo: the columns SAVEE writes through SAVE_VOU.
+    ''' </summary>
+    Private Sub IMPORTDATA()
+        Try
+            Dim da As New OleDbDataAdapter("SELECT * FROM Vou" & Brn_NO & " WHERE OriFTYPE = '066' And FTYPE = ? And ONUMBER = ? And CODE2 = ? ORDER BY DNum", New OleDbConnection(SqlProviderStr))
+            da.SelectCommand.Parameters.AddWithValue("?", Trim(Me.Tag))
+            da.SelectCommand.Parameters.AddWithValue("?", Val(CombNo.Text))
+            da.SelectCommand.Parameters.AddWithValue("?", Trim(LOC_TYPE & GetLocNo(LOC_TYPE)))
+            Dim dt As New DataTable("VouTbl")
+            da.Fill(dt)
+            da.Dispose()
+            If dt.Rows.Count = 0 Then Exit Sub
+            Dim R As DataRow = dt.Rows(0)
+            Prnt13DocNo = Val(CombNo.Text)
+            If IsDate(R.Item("FDATE")) Then MskFDATE.Text = Format(CDate(R.Item("FDATE")), "dd/MM/yyyy")
+            Txtdbaccno.Text = Trim(R.Item("FCODE").ToString)
+            Combdbacc.Text = Trim(R.Item("FNAME").ToString)
+            Txtcraccno.Text = Trim(R.Item("TCODE").ToString)
+            Combcracc.Text = Trim(R.Item("TNAME").ToString)
+            txtamount.Text = FormatNumber(Val(R.Item("AMOUNT").ToString), DECIMAL_NO)
+            Txtdbamount.Text = txtamount.Text
+            Txtcramount.Text = txtamount.Text
+            Txtnots.Text = Trim(R.Item("REMARK").ToString)
+            Txtref.Text = Trim(R.Item("REF").ToString)
+            txtpayno.Text = Trim(R.Item("CHK_NO").ToString)
+            If IsDate(R.Item("CHK_DATE")) Then Mskpay.Text = Format(CDate(R.Item("CHK_DATE")), "dd/MM/yyyy")
+            Combcostcntr.Text = Trim(R.Item("COST_CENTER").ToString)
+            Combpaytpe.Text = Trim(R.Item("BANK_NAME").ToString)
+            Combsalename.Text = Trim(R.Item("SELLERNAME").ToString)
+            Txtsaleno.Text = Trim(R.Item("SELLER").ToString)
+            If Val(R.Item("INVOICE_NO").ToString) <> 0 Then Combinvno.Text = R.Item("INVOICE_NO").ToString
+            TxtGregNo.Text = R.Item("GRegNo").ToString
+            CmbCurrencyDB.Text = Trim(R.Item("CurrName").ToString)
+            Txtdbomla2.Text = R.Item("AMOUNT2").ToString
+            Txtdbsarf.Text = R.Item("CH_RATE2").ToString
+            Txtceomla2.Text = R.Item("AMOUNT3").ToString
+            TxtLandNo.Text = Trim(R.Item("LandNo").ToString)
+            TxtLandName.Text = Trim(R.Item("LandName").ToString)
+            TxtEstUserNo.Text = R.Item("USER_NO").ToString
+            TxtEstUserName.Text = R.Item("USERNAME").ToString
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the voucher shown, after a Yes: its postings are reversed and its row removed, as
+    ''' the voucher screens (Form39) delete theirs.
+    ''' </summary>
+    Private Sub BtnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDelete.Click
+        Try
+            If (BTN_STAT <> 2 And BTN_STAT <> 3) Or Trim(CombNo.Text) = "" Then Exit Sub
+            If MsgBox(If(LANG = 1, "Delete this voucher?", "هل تريد حذف السند ؟"), MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
+            Dim DocNo As Integer = Val(CombNo.Text)
+            Dim TLoc As String = Trim(LOC_TYPE & GetLocNo(LOC_TYPE))
+            Dim da As New OleDbDataAdapter("SELECT * FROM Vou" & Brn_NO & " WHERE OriFTYPE = '066' And FTYPE = ? And ONUMBER = ? And CODE2 = ?", New OleDbConnection(SqlProviderStr))
+            da.SelectCommand.Parameters.AddWithValue("?", Trim(Me.Tag))
+            da.SelectCommand.Parameters.AddWithValue("?", DocNo)
+            da.SelectCommand.Parameters.AddWithValue("?", TLoc)
+            Dim Old As New DataTable("VouTbl")
+            da.Fill(Old)
+            da.Dispose()
+            For Each R As DataRow In Old.Rows
+                ADD_MOVMENT(Trim(R.Item("FCODE").ToString), -Val(R.Item("AMOUNT").ToString), 0, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
+                ADD_MOVMENT(Trim(R.Item("TCODE").ToString), 0, -Val(R.Item("AMOUNT").ToString), "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
+            Next
+            If Old.Rows.Count > 0 Then DELETE_VOU(" Vou" & Brn_NO & " ", "066", Trim(Me.Tag), DocNo, TLoc)
+            SHOW_LIST(BTN_STAT)
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The account chosen by name gets its number beside it.
+    ''' </summary>
+    Private Sub Combdbacc_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Combdbacc.SelectedIndexChanged, Combdbacc.LostFocus
+        Txtdbaccno.Text = AccNoByName(Combdbacc.Text, Txtdbaccno.Text)
+    End Sub
+
+    Private Sub Combcracc_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Combcracc.SelectedIndexChanged, Combcracc.LostFocus
+        Txtcraccno.Text = AccNoByName(Combcracc.Text, Txtcraccno.Text)
+    End Sub
+
+    ''' <summary>
+    ''' The number of the individual account with this name (Arabic or English); a name not found
+    ''' keeps the number already shown (one picked in the account search).
+    ''' </summary>
+    Private Function AccNoByName(ByVal TName As String, ByVal TOld As String) As String
+        If Trim(TName) = "" Then Return TOld
+        Dim da As New OleDbDataAdapter("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DSECONDRY = 0 And (DNAME = ? Or DNAME2 = ?)", New OleDbConnection(SqlProviderStr))
+        da.SelectCommand.Parameters.AddWithValue("?", Trim(TName))
+        da.SelectCommand.Parameters.AddWithValue("?", Trim(TName))
+        Dim dt As New DataTable("CodTbl")
+        da.Fill(dt)
+        da.Dispose()
+        If dt.Rows.Count > 0 Then Return Trim(dt.Rows(0).Item("DCODE1").ToString)
+        Return TOld
+    End Function
+
+    ''' <summary>
+    ''' The sales man's number (DefCard) beside his name.
+    ''' </summary>
+    Private Sub Combsalename_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Combsalename.SelectedIndexChanged
+        Try
+            Dim da As New OleDbDataAdapter("SELECT DNum FROM DefCard" & Brn_NO & " WHERE Ftype = '001' And Name = ?", New OleDbConnection(SqlProviderStr))
+            da.SelectCommand.Parameters.AddWithValue("?", Trim(Combsalename.Text))
+            Dim dt As New DataTable("DefTbl")
+            da.Fill(dt)
+            da.Dispose()
+            Txtsaleno.Text = If(dt.Rows.Count > 0, Trim(dt.Rows(0).Item("DNum").ToString), "")
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The amount is shown to DECIMAL_NO places on both sides of the voucher.
+    ''' </summary>
+    Private Sub txtamount_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtamount.LostFocus
+        If Trim(txtamount.Text) = "" Then Exit Sub
+        txtamount.Text = FormatNumber(Val(Replace(txtamount.Text, ",", "")), DECIMAL_NO)
+        Txtdbamount.Text = txtamount.Text
+        Txtcramount.Text = txtamount.Text
+    End Sub
+
+    ''' <summary>
+    ''' The foreign-currency amount of a side is the amount at its exchange rate.
+    ''' </summary>
+    Private Sub Txtdbsarf_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txtdbsarf.LostFocus
+        If Val(Txtdbsarf.Text) <> 0 Then Txtdbomla2.Text = FormatNumber(Val(Replace(txtamount.Text, ",", "")) / Val(Txtdbsarf.Text), DECIMAL_NO)
+    End Sub
+
+    Private Sub Txtcrsarf_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txtcrsarf.LostFocus
+        If Val(Txtcrsarf.Text) <> 0 Then Txtceomla2.Text = FormatNumber(Val(Replace(txtamount.Text, ",", "")) / Val(Txtcrsarf.Text), DECIMAL_NO)
+    End Sub
+
+    Private Sub TXTNO_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TXTNO.LostFocus
+        Try
+            ' A taken number is replaced with the next serial, as Form39 does.
+            If BTN_STAT <> 1 Or TXTNO.Visible = False Then Exit Sub
+            If vou_DUPLICATE_NO(" Vou" & Brn_NO & " ", "066", Trim(Me.Tag), Val(TXTNO.Text), Trim(LOC_TYPE & GetLocNo(LOC_TYPE))) Then
+                MsgBox(MSGS13(10), MsgBoxStyle.Critical, MSGS13(7))
+                TXTNO.Text = SERIAL_VOU("Vou" & Brn_NO & " ", "066", Trim(Me.Tag), Trim(LOC_TYPE & GetLocNo(LOC_TYPE)))
+                TXTNO.Select()
+            End If
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The account search (Form45): list 1301 writes the chosen account into the credit side,
+    ''' 1302 into the debit side.
+    ''' </summary>
+    Private Sub BtnCrSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCrSearch.Click
+        form6list = 1301
+        Form45.searchTxt.Text = ""
+        MDIParent1.Enabled = False
+        Form45.Show()
+    End Sub
+
+    Private Sub BtnDbSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDbSearch.Click
+        form6list = 1302
+        Form45.searchTxt.Text = ""
+        MDIParent1.Enabled = False
+        Form45.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Prints the shown voucher (066) with the print layout chosen for its type, as Form39 prints.
+    ''' </summary>
+    Private Sub pdocCoreSample_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdocCoreSample.PrintPage
+        Try
+            Dim PDocNo As String = If(CombNo.Visible, Trim(CombNo.Text), Trim(TXTNO.Text))
+            Dim PFile As String = "PDes" & Trim(GetGeneralString("", " PrntPrep ", "Select * From PrntPrep Where DesType = '066' ", "PFileNo"))
+            g_pdocCoreSample_PrintPage(PFile, PFile, "Vou" & Brn_NO, "Vou" & Brn_NO, "OriFType = '066' And FType = '" & Replace(Trim(Me.Tag), "'", "''") & "' And ONumber = " & Val(PDocNo) & " And CODE2 = '" & Replace(Trim(LOC_TYPE & GetLocNo(LOC_TYPE)), "'", "''") & "' ", e)
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub Btnprint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnprint.Click
+        Try
+            If Trim(CombNo.Text) = "" And Trim(TXTNO.Text) = "" Then Exit Sub
+            Dim PrvDlg As New PrintPreviewDialog
+            PrvDlg.Document = pdocCoreSample
+            PrvDlg.ShowDialog()
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
+        SAVEE(0)
+    End Sub
+
+    ''' <summary>
+    ''' Saves the simple payment voucher (066) shown as one Vou row (SAVE_VOU): the debit account
+    ''' (Txtdbaccno) against the credit account (Txtcraccno) for the amount, with the payment kind,
+    ''' cheque, cost centre, salesman, land, currency and the invoice it pays (Combinvno). The
+    ''' account movements (ADD_MOVMENT) are posted; in edit mode the stored voucher's postings are
+    ''' reversed and its row removed first, as the voucher screens (Form39) do.
+    ''' </summary>
+    Private Sub SAVEE(ByVal TCase As Integer)
+        Try
+            If BTN_STAT <> 1 And BTN_STAT <> 2 Then Exit Sub
+            Dim DocNo As Integer = Val(If(BTN_STAT = 1, TXTNO.Text, CombNo.Text))
+            Dim TLoc As String = Trim(LOC_TYPE & GetLocNo(LOC_TYPE))
+            Dim Amnt As Double = Val(Replace(txtamount.Text, ",", ""))
+            If Amnt = 0 Then Amnt = Val(Replace(Txtdbamount.Text, ",", ""))
+            If DocNo <= 0 Or Trim(Txtdbaccno.Text) = "" Or Trim(Txtcraccno.Text) = "" Or Amnt <= 0 Or Not IsDate(MskFDATE.Text) Then
+                MsgBox(MSGS13(10), MsgBoxStyle.Critical, MSGS13(7))
+                Exit Sub
+            End If
+            If BTN_STAT = 1 Then
+                If vou_DUPLICATE_NO(" Vou" & Brn_NO & " ", "066", Trim(Me.Tag), DocNo, TLoc) Then
+                    MsgBox(MSGS13(10), MsgBoxStyle.Critical, MSGS13(7))
+                    TXTNO.Text = SERIAL_VOU("Vou" & Brn_NO & " ", "066", Trim(Me.Tag), TLoc)
+                    Exit Sub
+                End If
+            Else
+                Dim da As New OleDbDataAdapter("SELECT * FROM Vou" & Brn_NO & " WHERE OriFTYPE = '066' And FTYPE = ? And ONUMBER = ? And CODE2 = ?", New OleDbConnection(SqlProviderStr))
+                da.SelectCommand.Parameters.AddWithValue("?", Trim(Me.Tag))
+                da.SelectCommand.Parameters.AddWithValue("?", DocNo)
+                da.SelectCommand.Parameters.AddWithValue("?", TLoc)
+                Dim Old As New DataTable("VouTbl")
+                da.Fill(Old)
+                da.Dispose()
+                For Each R As DataRow In Old.Rows
+                    ADD_MOVMENT(Trim(R.Item("FCODE").ToString), -Val(R.Item("AMOUNT").ToString), 0, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
+                    ADD_MOVMENT(Trim(R.Item("TCODE").ToString), 0, -Val(R.Item("AMOUNT").ToString), "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
+                Next
+                If Old.Rows.Count > 0 Then DELETE_VOU(" Vou" & Brn_NO & " ", "066", Trim(Me.Tag), DocNo, TLoc)
+            End If
+            Dim FDate As Date = DateValue(MskFDATE.Text)
+            Dim EstDate As Date = If(IsDate(MskUDateA.Text), DateValue(MskUDateA.Text), Now.Date)
+            Dim ChkDate As Date = If(IsDate(Mskpay.Text), DateValue(Mskpay.Text), FDate)
+            SAVE_VOU("Vou" & Brn_NO, "066", Trim(Me.Tag), DocNo, TLoc, FDate, Trim(Txtdbaccno.Text), Trim(Txtcraccno.Text), Trim(Combdbacc.Text), Trim(Combcracc.Text),
+                     Amnt, USERNO, USERNAME, Trim(Txtnots.Text), Trim(Txtref.Text), Trim(txtpayno.Text),
+                     Trim(Combcostcntr.Text), "", Val(Replace(Txtdbomla2.Text, ",", "")), Val(Txtdbsarf.Text), "", ChkDate, Trim(Combpaytpe.Text), Trim(Combsalename.Text), Trim(Txtsaleno.Text),
+                     Val(Combinvno.Text), EstDate, Now, Trim(TxtEstUserNo.Text), Trim(TxtEstUserName.Text), Now.Date, Now, Val(TxtGregNo.Text),
+                     Trim(CmbCurrencyDB.Text), Val(Replace(Txtceomla2.Text, ",", "")), "", Trim(TxtLandNo.Text), Trim(TxtLandName.Text), Trim(Me.Text), "", "", "1",
+                     0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, "", "", "", "", "", "", "", "",
+                     "", "", "", "", Now)
+            ADD_MOVMENT(Trim(Txtdbaccno.Text), Amnt, 0, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
+            ADD_MOVMENT(Trim(Txtcraccno.Text), 0, Amnt, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    Private Sub Form13_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        ' Enter moves to the next box.
+        If e.KeyCode = Keys.Enter Then Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+    End Sub
+
+    Private Sub Form13_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+        If e.Button = Windows.Forms.MouseButtons.Right Then PopUpMenu.Show(MousePosition)
+    End Sub
+
+    Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Form13_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Try
+            HomePageShow()
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+End Class
