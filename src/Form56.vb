@@ -75,7 +75,7 @@ Public Class Form56
                 OldDb(TNo) = Val(r.Item("DOLDACC1").ToString)
                 OldCr(TNo) = Val(r.Item("DOLDACC2").ToString)
                 SumDb(TNo) = 0 : SumCr(TNo) = 0
-                If Val(r.Item("DSECONDRY").ToString) = 0 Then Leaf.Add(TNo)
+                If Not CBool(r.Item("DSECONDRY")) Then Leaf.Add(TNo)
             Next
             Prg1.Value = 20
             For Each r As DataRow In Qry("Select FCODE , TCODE , AMOUNT , FDATE From Vou" & FBrn).Rows

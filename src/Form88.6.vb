@@ -245,9 +245,8 @@ Partial Public Class Form88
         ConStr2.Close()
         Prg1.Value = 70
 
-        ' Invoice AMOUNT goes into AMOUNTCr and VatAmnt goes into Recebt. The next INSERT copies
-        ' the same rows again with AMOUNTDb and Paid, so every matching invoice appears twice in
-        ' the temporary table.
+        ' Sales invoice AMOUNT goes into AMOUNTCr and VatAmnt into Recebt; the next INSERT puts
+        ' the purchase invoices' AMOUNT into AMOUNTDb and VatAmnt into Paid, as BtnExe does.
         StrInsertSql = " OriFtype , Ftype , DocTypeName , ONumber , FDATE  , AMOUNT   , VatClassNo , VatClassName , SELLER     , DocNotes , DocRef , USER_NO , UserName , VatAmnt, UDATEA   , UTIMEA   , UDATEE   , UTIMEE   , DNum , VatAccNo , VatAccName , Code2 "
         StrInsertSql2 = "   OriFtype , Ftype , DoctypeName , DNUMBER , FDATE  , AMOUNTCr , VatClassNo , VatClassName , SELLERNAME , REMARK   ,  REF   , USER_NO , USERNAME ,  Recebt, U_DATE_A , U_TIME_A , U_DATE_E , U_TIME_E , DNum , VatAccNo , VatAccName , Code2 "
         ' This works only because RtnTran is never empty here. The GRB2 check guarantees at least
@@ -260,7 +259,7 @@ Partial Public Class Form88
 
         StrInsertSql = " OriFtype , Ftype , DocTypeName , ONumber , FDATE  , AMOUNT   , VatClassNo , VatClassName , SELLER     , DocNotes , DocRef , USER_NO , UserName , VatAmnt, UDATEA   , UTIMEA   , UDATEE   , UTIMEE   , DNum , VatAccNo , VatAccName , Code2 "
         StrInsertSql2 = "   OriFtype , Ftype , DoctypeName , DNUMBER , FDATE  , AMOUNTDb , VatClassNo , VatClassName , SELLERNAME , REMARK   ,  REF   , USER_NO , USERNAME ,  Paid  , U_DATE_A , U_TIME_A , U_DATE_E , U_TIME_E , DNum , VatAccNo , VatAccName , Code2 "
-        InsertStr = "INSERT INTO " & TheVatTmpName.Trim & " (" & StrInsertSql2 & ") SELECT " & StrInsertSql & " FROM SalInv" & Brn_NO & " Where VatClassNo <> '' " & TmprtnTran & " And " & RtnTran & "  "
+        InsertStr = "INSERT INTO " & TheVatTmpName.Trim & " (" & StrInsertSql2 & ") SELECT " & StrInsertSql & " FROM PurInv" & Brn_NO & " Where VatClassNo <> '' " & TmprtnTran & " And " & RtnTran & "  "
         InsertCmd = New OleDbCommand(InsertStr, ConStr)
         InsertCmd.ExecuteNonQuery()
         InsertCmd.Dispose()

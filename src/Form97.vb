@@ -104,10 +104,12 @@ Public Class Form97
                 oRange = oSheet.UsedRange
                 If oRange.Columns.Count > 0 Then
                     If oRange.Rows.Count > 0 Then
-                        .RowCount = oRange.Rows.Count
+                        ' One grid row per sheet row besides the grid's new row, which keeps no
+                        ' value set on it.
+                        .RowCount = oRange.Rows.Count + 1
                         ' Value rises by one per sheet row, so it reaches Maximum exactly when the
                         ' last row is copied.
-                        Prg1.Maximum = .RowCount
+                        Prg1.Maximum = oRange.Rows.Count
                         For rowind = 1 To oRange.Rows.Count
                             ' The grid has 18 columns from Dgv1Prepare, so the sheet is expected
                             ' to use at most 18 columns.

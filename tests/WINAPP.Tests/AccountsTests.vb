@@ -287,7 +287,7 @@ Public Class AccountsTests
         GridLayout("DesIvt", "102", 40)
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
-                     main.IvtStokTSM.PerformClick()
+                     main.IvtStok() ' as the warehouse desktop's icon opens it
                      Dim f = main.MdiChildren.OfType(Of Form18)().Single()
                      f.BtnNew.PerformClick()
                      Type(f, f.DGV1, f.C1, 0, 6, "3")

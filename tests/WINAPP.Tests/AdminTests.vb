@@ -244,23 +244,27 @@ Public Class AdminTests
         Assert.Equal(CLng(width), Convert.ToInt64(row("WIDTH")))
     End Sub
 
+    ''' <summary>Writes the rows into the first sheet of a new workbook, through the Excel stand-in.</summary>
+    Private Shared Sub WriteSheet(file As String, rows As Object()())
+        Dim xl As New Microsoft.Office.Interop.Excel.Application
+        Dim wb = xl.Workbooks.Add()
+        Dim ws = wb.ActiveSheet
+        For r = 0 To rows.Length - 1
+            For c = 0 To rows(r).Length - 1
+                ws.Cells(r + 1, c + 1) = rows(r)(c)
+            Next
+        Next
+        wb.SaveAs(file)
+        wb.Close()
+    End Sub
+
     <Fact>
     Public Sub ItemsAreImportedFromAnExcelSheet()
         AtBranch()
         Dim book = Path.Combine(Folder, "items.xlsx")
-        Dim xl As New Microsoft.Office.Interop.Excel.Application
-        Dim wb = xl.Workbooks.Add()
-        Dim ws = wb.ActiveSheet
-        Dim rows = {New Object() {"Code", "Name", "Name EN", "Cost", "Unit", "Price", "Min", "VAT"},
-                    New Object() {"A100", "قلم", "Pen", 2.5, "pcs", 4, 3, 15},
-                    New Object() {"A101", "دفتر", "Book", 5, "pcs", 8, 7, 0}}
-        For r = 0 To rows.Length - 1
-            For c = 0 To 7
-                ws.Cells(r + 1, c + 1) = rows(r)(c)
-            Next
-        Next
-        wb.SaveAs(book)
-        wb.Close()
+        WriteSheet(book, {New Object() {"Code", "Name", "Name EN", "Cost", "Unit", "Price", "Min", "VAT"},
+                          New Object() {"A100", "قلم", "Pen", 2.5, "pcs", 4, 3, 15},
+                          New Object() {"A101", "دفتر", "Book", 5, "pcs", 8, 7, 0}})
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      Dim f = Open(Of Form95)(Main().ImportItemFromExcelTSM)
@@ -282,6 +286,68 @@ Public Class AdminTests
         Assert.Equal(4.0, Convert.ToDouble(items.Rows(0)("ItmSPRICE1")))
         Assert.Equal(15.0, Convert.ToDouble(items.Rows(0)("VatRPer")))
         Assert.Equal(2, Sql("SELECT * FROM Whs1").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub PlateSheetIsReadAndPlatesOnFileAreMarked()
+        AtBranch()
+        Sql("INSERT INTO DefCars (CarLwhaNo) VALUES ('ABC 1')")
+        Dim book = Path.Combine(Folder, "plates.xlsx")
+        WriteSheet(book, {New Object() {"Plate", "Owner"}, New Object() {"Plate", "Owner"},
+                          New Object() {"ABC 1", "Ali"}, New Object() {"XYZ 2", "Omar"}})
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     Dim f = Open(Of Form97)(Main().CostCenterTestToolStripMenuItem)
+                     f.TxtSelectXlsFile.Text = book
+                     f.Button1.PerformClick()
+                     Assert.Equal("XYZ 2", f.DGV1.Rows(3).Cells(0).Value)
+                     Assert.Equal("Omar", f.DGV1.Rows(3).Cells(1).Value)
+                     f.BtnSave.PerformClick()
+                     Assert.Single(answers.Texts)
+                     Assert.Equal(Color.Purple, f.DGV1.Rows(2).DefaultCellStyle.BackColor)
+                     Assert.NotEqual(Color.Purple, f.DGV1.Rows(3).DefaultCellStyle.BackColor)
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+    End Sub
+
+    <Fact>
+    Public Sub ItemLabelCarriesTheItemCodeAsACode128Barcode()
+        AtBranch()
+        Sql("INSERT INTO Itms1 (ItmNo, ItmName1, ItmSPRICE1) VALUES ('A100', 'Pen', 4)")
+        Dim label As New Bitmap(400, 100)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     Dim f = Open(Of Form84)(Main().VatPrepTSM)
+                     f.TabControl01.SelectedTab = f.TP4
+                     ' The test label shows the item the search returned into TxtItmNo, only its barcode.
+                     f.ChkItm.Checked = True
+                     f.TxtItmNo.Text = "A100"
+                     For Each c In {f.Chk1, f.Chk3, f.Chk4, f.Chk5, f.Chk6, f.Chk7, f.Chk8, f.Chk201, f.Chk202, f.Chk203}
+                         c.Checked = False
+                     Next
+                     f.Chk2.Checked = True
+                     f.N010201.Value = 20 : f.N010202.Value = 10 : f.N010203.Value = 300 : f.N010204.Value = 60
+                     ' The label page as the preview or the printer draws it (this machine has no
+                     ' printer, which the preview needs).
+                     Dim doc = CType(GetType(Form84).GetProperty("DocToPrint01", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Printing.PrintDocument)
+                     Using g = Graphics.FromImage(label)
+                         g.Clear(Color.White)
+                         Dim page As New Rectangle(0, 0, label.Width, label.Height)
+                         GetType(Printing.PrintDocument).GetMethod("OnPrintPage", BindingFlags.NonPublic Or BindingFlags.Instance).
+                             Invoke(doc, New Object() {New Printing.PrintPageEventArgs(g, page, page, doc.DefaultPageSettings)})
+                     End Using
+                     Assert.Empty(answers.Texts)
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+        Dim reader As New ZXing.BarcodeReader()
+        reader.Options.PossibleFormats = New List(Of ZXing.BarcodeFormat) From {ZXing.BarcodeFormat.CODE_128}
+        Dim found = reader.Decode(label)
+        Assert.NotNull(found)
+        Assert.Equal("A100", found.Text)
     End Sub
 
 End Class

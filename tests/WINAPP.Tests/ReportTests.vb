@@ -645,4 +645,54 @@ Public Class ReportTests
         Assert.Equal({"1:85:0:-85", "11:85:0:-85", "41:0:80:80"}, t.Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1) & ":" & r(2) & ":" & r(3)).ToArray())
     End Sub
 
+
+    <Fact>
+    Public Sub RenamingTheReportsColumnsChangesTheHeadingsShown()
+        Dim main = Start()
+        AddVou("018", 1, "2024-01-05", "11", "41", 80)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.RepJeTSM.PerformClick()
+                     Dim f = Child(Of Form16)(main)
+                     CType(f.GRB2.Controls("018"), CheckBox).Checked = True
+                     f.B4.PerformClick()
+                     WINAPP.My.MyProject.Forms.Form8.BtnColNames.PerformClick()
+                     Dim r = WINAPP.My.MyProject.Forms.Form62
+                     Assert.True(r.Visible)
+                     Assert.Equal("نوع السند", r.DGV1.Rows(1).Cells(1).Value)
+                     r.DGV1.Rows(1).Cells(2).Value = "Voucher kind"
+                     r.BtnOKk.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim heads = WINAPP.My.MyProject.Forms.Form8.DGV1.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText).ToArray()
+                 Assert.Equal({"التاريخ", "Voucher kind", "رقم السند"}, heads.Take(3).ToArray())
+                 Assert.True(main.Enabled)
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
+
+    <Fact>
+    Public Sub VatStatementDetailsListEachInvoiceOnItsSide()
+        Dim main = Start()
+        Sql("INSERT INTO VatPrep1 (VATCLASS, VATACCNO, VATACCNAME) VALUES (101, '2301', 'Output VAT'), (201, '2302', 'Input VAT')")
+        Dim line = "INSERT INTO {0} (OriFTYPE, FTYPE, ONUMBER, CODE2, FDATE, AMOUNT, VATAMNT, VATCLASSNO, VATCLASSNAME) VALUES (?, ?, ?, '0', ?, ?, ?, ?, 'Standard')"
+        Sql(String.Format(line, "SalInv1"), "003", "003", 5, "2024-05-02", 200, 30, "101")
+        Sql(String.Format(line, "PurInv1"), "011", "011", 2, "2024-05-01", 100, 15, "201")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.DetailVatStatmentTSM.PerformClick()
+                     Dim f = Child(Of Form88)(main)
+                     f.RdDetails.Checked = True
+                     f.BtnExe.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim rows = Shown().Where(Function(r) r(0) <> "" And r(0) <> "***").ToList()
+                 Assert.Equal(2, rows.Count)
+                 Assert.Equal({"2", "100.00", "15.00"}, {rows(0)(2), rows(0)(6), rows(0)(8)})
+                 Assert.Equal({"5", "200.00", "30.00"}, {rows(1)(2), rows(1)(7), rows(1)(9)})
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
 End Class

@@ -76,6 +76,28 @@ Public Class SalesTests
         Return Application.OpenForms.OfType(Of T)().Last()
     End Function
 
+    ''' <summary>Closes each program window opened modally (ShowDialog) while in use, and keeps their names.</summary>
+    Private Class ModalCloser
+        Implements IDisposable
+        Private WithEvents Ticker As New System.Windows.Forms.Timer With {.Interval = 200}
+        Public ReadOnly Names As New List(Of String)
+        Public Sub New()
+            Ticker.Start()
+        End Sub
+        Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                If f.Modal AndAlso f.Visible AndAlso f.GetType().Name <> "MessageBoxForm" Then
+                    Names.Add(f.GetType().Name)
+                    f.DialogResult = DialogResult.Cancel
+                End If
+            Next
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Ticker.Stop()
+            Ticker.Dispose()
+        End Sub
+    End Class
+
     <Fact>
     Public Sub WarehouseSetupAddsTheWarehouseAndItsStockColumns()
         OnUi(Sub()
@@ -101,7 +123,7 @@ Public Class SalesTests
     Public Sub CreditSaleSavesStockOutAndPostingReviewsAndDeletes()
         OnUi(Sub()
                  Dim main = OpenWarehouse("DesSalCR")
-                 Using answers As New MessageAnswerer(DialogResult.Yes)
+                 Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
                      main.SalesCreditTSM.PerformClick()
                      Dim f = Child(Of Form69)()
                      f.BtnNew.PerformClick()
@@ -116,6 +138,7 @@ Public Class SalesTests
                      TypeCell(f, 0, 7, "5")
                      Assert.Equal(20, INV_NUM(f.TxtAmntTot.Text))
                      f.BtnSave.PerformClick()
+                     Assert.Empty(modals.Names)
                      Assert.Empty(ErrorWindows())
                      Assert.Empty(answers.Texts)
 

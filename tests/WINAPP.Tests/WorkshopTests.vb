@@ -19,9 +19,11 @@ Public Class WorkshopTests
         ShRoom_NO = "1" : ShRoom_name = "Branch 1"
         ' No screen or error window of an earlier test stays open (an error window keeps the main window disabled).
         OnUi(Sub()
-                 For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) TypeOf x Is FRMERR OrElse (x.IsMdiChild AndAlso Not TypeOf x Is Form30)).ToList()
-                     f.Close()
-                 Next
+                 Using New MessageAnswerer(DialogResult.OK)
+                     For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) TypeOf x Is FRMERR OrElse (x.IsMdiChild AndAlso Not TypeOf x Is Form30)).ToList()
+                         f.Close()
+                     Next
+                 End Using
              End Sub)
     End Sub
 
