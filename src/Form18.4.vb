@@ -41,7 +41,9 @@ Partial Public Class Form18
             ' their earlier text.
             DGV1.RowCount = 1
             If RS4.Rows.Count > 0 Then
-                DGV1.RowCount = RS4.Rows.Count
+                ' The grid's new-row placeholder is counted in RowCount, and under Mono values set
+                ' on it are not kept, so it comes on top of one row per line.
+                DGV1.RowCount = RS4.Rows.Count + If(DGV1.AllowUserToAddRows, 1, 0)
                 For X = 0 To RS4.Rows.Count - 1
                     ' Document-level notes and references are read only from the first line, the
                     ' one with the lowest Dnum.

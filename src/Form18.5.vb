@@ -81,6 +81,9 @@ Partial Public Class Form18
             Dim TTCost As Double = 0
             Dim TTQ As Double = 0
             For X As Integer = 0 To DGV1.RowCount - 1
+                ' The grid's new-row placeholder is skipped: under Mono a value set on it is not kept
+                ' while CellValueChanged still fires, which would call this again without end.
+                If DGV1.Rows(X).IsNewRow Then Continue For
                 REM BLANK VALUES
                 If Trim(DGV1.Rows(X).Cells(9).Value) = "" Then
                     DGV1.Rows(X).Cells(9).Value = 0

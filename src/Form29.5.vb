@@ -366,6 +366,9 @@ Partial Public Class Form29
             Dim TTHPrice As Double = 0
             Dim ITMQNT As Double = 0
             For I As Integer = 0 To DGV1.RowCount - 1
+                ' The grid's new-row placeholder is skipped: under Mono a value set on it is not kept
+                ' while CellValueChanged still fires, which would call this again without end.
+                If DGV1.Rows(I).IsNewRow Then Continue For
                 ' Blanks are set to 0 in every row, including rows with no item number, so the
                 ' sums below do not fail on empty cells.
                 If Trim(DGV1.Rows(I).Cells(9).Value) = "" Then DGV1.Rows(I).Cells(9).Value = 0

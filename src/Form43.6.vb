@@ -152,7 +152,7 @@ Partial Public Class Form43
             End If
             ' The count only decides whether at least one item exists, and the value is not used
             ' after the check below.
-            Qty_OpnOrLast = CDbl(GetGeneralDoble("", "Itms" & Brn_NO & " ", "Select Count(*) As ICt From Itms " & Brn_NO & " ", "ICt"))
+            Qty_OpnOrLast = CDbl(GetGeneralDoble("", "Itms" & Brn_NO & " ", "Select Count(*) As ICt From Itms" & Brn_NO & " ", "ICt"))
             ' Stock valuation runs only with at least one location and at least one item.
             ' Otherwise no '11' rows are inserted and the opening and closing stock lines show
             ' 0.00.

@@ -25,6 +25,9 @@ Partial Public Class Form60
             Dim TOT33EXVAT As Double = 0
 
             For R As Integer = 0 To DGV1.RowCount - 1
+                ' The grid's empty new row is left alone: on Mono a value written into it adds
+                ' another row, and its CellValueChanged brings this back for that row without end.
+                If DGV1.Rows(R).IsNewRow Then Continue For
 
                 ' Blank cells are filled before summing so the additions and products below do not
                 ' fail on empty text.

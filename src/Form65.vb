@@ -2,7 +2,7 @@ Imports System.Data.OleDb
 
 ''' <summary>
 ''' Item movement statement (menu "كشف الحركة لصنف"). ItmStatmentReport lists an item's
-''' movements (SalInv table of the branch, InOutCase 0 in / 1 out) in the chosen warehouses and
+''' movements (SalInv, PurInv, SecSalInv and SecPurInv of the branch, InOutCase 0 in / 1 out) in the chosen warehouses and
 ''' showrooms after their opening quantities (OpenQnt columns of the Whs table), and returns the
 ''' closing quantity; Form84 calls it for the book balance of a stock count. Form45 (code 6501)
 ''' returns a picked item into CombItmname and TxtItmNo.
@@ -140,7 +140,7 @@ Public Class Form65
 
     ''' <summary>
     ''' The movement of item TItmNo in the centers TCenters (location type and number, as in
-    ''' SalInv.CODE2 and the Whs columns OpenQnt + center). With TDateFound only TFromDate..TToDate
+    ''' the lines' CODE2 and the Whs columns OpenQnt + center). With TDateFound only TFromDate..TToDate
     ''' is listed and the earlier movements join the opening quantity; movements after TToDate are
     ''' left out. Quantities are QUAN * ItmShad (QUAN where ItmShad is not set); document types 051
     ''' and 052 move no stock. TRepCase 1 only returns the closing quantity; any other case also
@@ -176,15 +176,23 @@ Public Class Form65
             For I As Integer = 0 To TCenters.Count - 1
                 TCentCond = TCentCond & If(I = 0, "", " Or ") & "CODE2 = ?"
             Next
-            Dim SSQL As String = "SELECT FDATE , OriFTYPE , FTYPE , Onumber , DocTypeName , CODE2 , QUAN , ItmShad , InOutCase FROM SalInv" & Brn_NO & " WHERE ItmNo = ? And OriFTYPE <> '051' And OriFTYPE <> '052' And ( " & TCentCond & " ) "
-            If TDateFound Then SSQL = SSQL & " And FDATE <= ? "
+            ' Every document table whose lines move stock (SAVE_Itm01): sales, purchases and the
+            ' second inventory (transfers, stocktakes).
+            Dim TTbls() As String = {"SalInv", "PurInv", "SecSalInv", "SecPurInv"}
+            Dim SSQL As String = ""
+            For Each TTbl As String In TTbls
+                SSQL = SSQL & If(SSQL = "", "", " UNION ALL ") & "SELECT FDATE , FTime , OriFTYPE , FTYPE , Onumber , DocTypeName , CODE2 , QUAN , ItmShad , InOutCase FROM " & TTbl & Brn_NO & " WHERE ItmNo = ? And OriFTYPE <> '051' And OriFTYPE <> '052' And ( " & TCentCond & " ) "
+                If TDateFound Then SSQL = SSQL & " And FDATE <= ? "
+            Next
             SSQL = SSQL & " ORDER BY FDATE ASC , FTime ASC , Onumber ASC "
             Da = New OleDbDataAdapter(SSQL, Cn)
-            Da.SelectCommand.Parameters.AddWithValue("?", Trim(TItmNo))
-            For Each TCenter As String In TCenters
-                Da.SelectCommand.Parameters.AddWithValue("?", Trim(TCenter))
+            For Each TTbl As String In TTbls
+                Da.SelectCommand.Parameters.AddWithValue("?", Trim(TItmNo))
+                For Each TCenter As String In TCenters
+                    Da.SelectCommand.Parameters.AddWithValue("?", Trim(TCenter))
+                Next
+                If TDateFound Then Da.SelectCommand.Parameters.AddWithValue("?", TTo)
             Next
-            If TDateFound Then Da.SelectCommand.Parameters.AddWithValue("?", TTo)
             Dt = New DataTable("CustTbl")
             Da.Fill(Dt)
             Da.Dispose()

@@ -61,6 +61,9 @@ Partial Public Class Form71
             Dim InvCost As Double = 0 : Dim VAT As Double = 0 : Dim InvCOAFter As Double = 0 : Dim VatperItmAfDisc As Double = 0
             Dim VATForItm As Double = 0 : Dim VatItmB_H As Double = 0
             For J As Integer = 0 To DGV1.RowCount - 1
+                ' The grid's empty new row is left alone: on Mono a value written into it adds
+                ' another row, and its CellValueChanged brings this back for that row without end.
+                If DGV1.Rows(J).IsNewRow Then Continue For
                 If Trim(DGV1.Rows(J).Cells(9).Value) = "" Then DGV1.Rows(J).Cells(9).Value = 0
                 If Trim(DGV1.Rows(J).Cells(38).Value) = "" Then DGV1.Rows(J).Cells(38).Value = 0
                 ' A blank quantity becomes 1, not 0, so such a row counts as one unit in both

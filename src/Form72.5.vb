@@ -61,6 +61,9 @@ Partial Public Class Form72
             Dim TOT_NTSLS As Double = 0
             Dim TOT_NTOOLSVAT As Double = 0
             For I As Integer = 0 To DGV1.RowCount - 1
+                ' The grid's empty new row is left alone: on Mono a value written into it adds
+                ' another row, and its CellValueChanged brings this back for that row without end.
+                If DGV1.Rows(I).IsNewRow Then Continue For
                 ' Multiplier columns 6, 16, 17 and 18 default to 1. Amount columns default to 0.
                 If Trim(DGV1.Rows(I).Cells(9).Value) = "" Then DGV1.Rows(I).Cells(9).Value = 0
                 If Trim(DGV1.Rows(I).Cells(38).Value) = "" Then DGV1.Rows(I).Cells(38).Value = 0

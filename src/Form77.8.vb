@@ -79,6 +79,9 @@ Partial Public Class Form77
 
 
             For q = 0 To DGV1.RowCount - 1
+                ' The grid's new-row placeholder is skipped: under Mono a value set on it is not kept
+                ' while CellValueChanged still fires, which would call this again without end.
+                If DGV1.Rows(q).IsNewRow Then Continue For
 
                 ' Blank cells are written back into the grid, so every totals pass also changes
                 ' the row data. Quantity (6) and cells 16, 17 and 18 default to 1; the other cells

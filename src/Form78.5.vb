@@ -92,6 +92,9 @@ Partial Public Class Form78
 
 
             For I% = 0 To DGV1.RowCount - 1
+                ' The grid's new-row placeholder is skipped: under Mono a value set on it is not kept
+                ' while CellValueChanged still fires, which would call this again without end.
+                If DGV1.Rows(I%).IsNewRow Then Continue For
                 ' Empty cells are written back as 0 so the sums below do not fail on blank text.
                 ' Quantity (6) and columns 16 to 18 get 1 instead, so each untouched row adds 1 to
                 ' those three totals.

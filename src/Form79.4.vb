@@ -91,6 +91,9 @@ Partial Public Class Form79
             Dim GrandtotAmnt As Double = 0
             Dim ITM_QNT As Double = 0
             For i = 0 To DGV1.RowCount - 1
+                ' The grid's new-row placeholder is skipped: under Mono a value set on it is not kept
+                ' while CellValueChanged still fires, which would call this again without end.
+                If DGV1.Rows(i).IsNewRow Then Continue For
                 If Trim(DGV1.Rows(i).Cells(9).Value) = "" Then
                     DGV1.Rows(i).Cells(9).Value = 0
                 End If

@@ -115,7 +115,7 @@ Partial Public Class Form81
                 ' with SumStr "OpenQnt01 + OpenQnt02", an item with 4 and 6 gets IsOldQ = 10.
                 ' If there is no Whs row, or any of the columns is Null, DSD is empty and
                 ' IsOldQ stays 0.
-                D2 = New OleDb.OleDbDataAdapter("SELECT (" & Trim(SumStr) & ") As DSD FROM Whs Where ItmNo = '" & Trim(SQLDTbl.Rows(I)("ItmNo").ToString).Replace("'", "''") & "' ", Da2)
+                D2 = New OleDb.OleDbDataAdapter("SELECT (" & Trim(SumStr) & ") As DSD FROM Whs" & Brn_NO & " Where ItmNo = '" & Trim(SQLDTbl.Rows(I)("ItmNo").ToString).Replace("'", "''") & "' ", Da2)
                 DT2 = New DataTable("CustTbl")
                 D2.Fill(DT2)
 

@@ -6,7 +6,7 @@ Imports System.Drawing.Printing
 Partial Public Class Form93
     Inherits System.Windows.Forms.Form
 
-    Private Sub docToPrint01_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub docToPrint01_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles DocToPrint02.PrintPage
 
         ' Any failing statement is skipped and the next one runs, so a missing column, a bad font
         ' or a bad cast leaves that label object undrawn and raises no message.
@@ -237,7 +237,7 @@ Partial Public Class Form93
     ''' always prints. Levels 2 to 5 print only when their unit check box is ticked; otherwise
     ''' nothing happens and BrcPrntCase keeps its old value.
     ''' </summary>
-    Private Sub BtnPrnt01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrnt01.Click
+    Private Sub BtnPrnt01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrnt01.Click, BtnPrnt02.Click, BtnPrnt03.Click, BtnPrnt04.Click, BtnPrnt05.Click
         If sender.name = "BtnPrnt01" Then
             BrcPrntCase = 1
         ElseIf sender.name = "BtnPrnt02" Then

@@ -324,7 +324,11 @@ Partial Public Class MDIParent1
     Private Sub IvtStokTSM_Click(ByVal sender As Object, _
                            ByVal e As System.EventArgs) _
                            Handles IvtStokTSM.Click
+        ' Set before the call and cleared after, as the other document menus do; "033" reaches
+        ' Form18 as its Tag, the FTYPE its lines are saved under.
+        DocTypeNo = "033"
         IvtStok()
+        DocTypeNo = ""
     End Sub
 
     Sub IvtStok()
@@ -335,9 +339,8 @@ Partial Public Class MDIParent1
             objchild.MdiParent = Me
             objchild.WindowState = FormWindowState.Normal
 
-            ' The title depends on whatever DocTypeNo holds when IvtStok runs; this method does
-            ' not set it.
             objchild.Text = GetDocTitleByProcedure(DocTypeNo, objchild)
+            objchild.Tag = Trim(DocTypeNo)
 
             objchild.Show()
         Catch ex As Exception

@@ -3,7 +3,8 @@ Imports System.Data.OleDb
 Public Class form68
     ' The branch's warehouses: Wshow rows with FTYPE '4'. A new warehouse also gets its quantity
     ' columns in the branch's Whs table (OpenQnt, InQnt, OutQnt, Blnc and RackNo followed by "4"
-    ' and the warehouse number), which the item screens and stock reports read.
+    ' and the warehouse number), which the item screens and stock reports read, and its sale price
+    ' column in the branch's Itms table (Sal0Price followed by "4" and the number).
 
     Private Sub form68_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -42,8 +43,8 @@ Public Class form68
         cn.Close()
     End Sub
 
-    Private Function HasWhsCol(ByVal TCol As String) As Boolean
-        Dim Cols As List(Of String) = ReadTblFielsInList("Whs" & Brn_NO)
+    Private Function HasWhsCol(ByVal TCol As String, Optional ByVal TTbl As String = "Whs") As Boolean
+        Dim Cols As List(Of String) = ReadTblFielsInList(TTbl & Brn_NO)
         For Each c As String In Cols
             If c.ToUpper = TCol.ToUpper Then Return True
         Next
@@ -87,6 +88,7 @@ Public Class form68
                     If HasWhsCol(c & "4" & TCode) Then Continue For
                     Exe("Alter Table Whs" & Brn_NO & " Add " & c & "4" & TCode & If(c = "RackNo", " NVARCHAR(255) DEFAULT ''", " REAL DEFAULT 0"))
                 Next
+                If Not HasWhsCol("Sal0Price4" & TCode, "Itms") Then Exe("Alter Table Itms" & Brn_NO & " Add Sal0Price4" & TCode & " REAL DEFAULT 0")
                 ' The item's sale price at this warehouse, which the invoice grids read (Sal0Price4 and
                 ' the warehouse number, FillDgvWithItemNo).
                 Dim HasPrice As Boolean = False

@@ -5,12 +5,39 @@ Imports WINAPP
 ''' of accounts, journal, receipt and payment vouchers, account statement and trial balance.
 ''' </summary>
 Public Class AccountsTests
+    Implements IDisposable
+
+    ''' <summary>The main window's menu items as they were before the branch choice set them.</summary>
+    Private Shared ReadOnly MenuStates As New Dictionary(Of ToolStripMenuItem, Boolean())
+
+    Private Shared Iterator Function MenuItems(items As ToolStripItemCollection) As IEnumerable(Of ToolStripMenuItem)
+        For Each i In items.OfType(Of ToolStripMenuItem)()
+            Yield i
+            For Each c In MenuItems(i.DropDownItems)
+                Yield c
+            Next
+        Next
+    End Function
+
+    ''' <summary>
+    ''' Closes this test's windows and gives the menu items back the state they had before the
+    ''' branch choice and the user's rights set them, for the tests that open the main window
+    ''' without choosing a branch.
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        OnUi(Sub()
+                 CloseChildren(WINAPP.My.MyProject.Forms.MDIParent1)
+                 For Each kv In MenuStates
+                     kv.Key.Enabled = kv.Value(0)
+                     kv.Key.Available = kv.Value(1)
+                 Next
+             End Sub)
+    End Sub
 
     ''' <summary>
     ''' A new database with the data folder saved (as the path window does), a user with every
-    ''' right on branch 1 and on the given menus (the rights the control screens write), the main
-    ''' window open with that user logged in, and branch 1 chosen through the branches menu and
-    ''' the branch window.
+    ''' right on branch 1 (as the users' rights screen writes them), the main window open with that
+    ''' user logged in, and branch 1 chosen through the branches menu and the branch window.
     ''' </summary>
     Private Shared Function OpenBranch() As MDIParent1
         NewDatabase()
@@ -27,6 +54,11 @@ Public Class AccountsTests
                      CloseChildren(main)
                      main.Show()
                      Application.DoEvents()
+                     If MenuStates.Count = 0 Then
+                         For Each i In MenuItems(main.MainMenuStrip.Items)
+                             MenuStates(i) = {i.Enabled, i.Available}
+                         Next
+                     End If
                      SYS_ENTER_OK = 1
                      AddBrnsMenus()
                      main.BrnchsTSM.DropDownItems(0).PerformClick()
@@ -54,7 +86,7 @@ Public Class AccountsTests
     End Sub
 
     ''' <summary>Types Text into a grid cell through the screen's cell editor C1 and leaves it with Down.</summary>
-    Private Shared Sub Type(f As Form, grid As DataGridView, editor As TextBox, row As Integer, col As Integer, text As String)
+    Private Shared Sub Type(grid As DataGridView, editor As TextBox, row As Integer, col As Integer, text As String)
         grid.CurrentCell = grid(col, row)
         editor.Text = text
         Raise(editor, "OnKeyUp", New KeyEventArgs(Keys.Down))
@@ -81,16 +113,16 @@ Public Class AccountsTests
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      main.MnuJV.PerformClick()
-                     If Not main.MdiChildren.OfType(Of Form4)().Any() Then Throw New Exception(String.Join("|", answers.Texts) & " // " & String.Join("|", ErrorWindows()) & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name & ":" & x.GetType().Name)) & main.MnuJV.Enabled & main.MnuJV.Available & SYS_ENTER_OK & "/" & DocTypeNo)
                      Dim f = main.MdiChildren.OfType(Of Form4)().Single()
                      Assert.Equal("018", f.Tag)
                      f.BtnNew.PerformClick()
                      Assert.Equal("1", f.TXTNO.Text)
-                     Type(f, f.DGV1, f.C1, 0, 1, "150")
-                     Type(f, f.DGV1, f.C1, 0, 3, "11")
-                     Type(f, f.DGV1, f.C1, 1, 2, "150")
-                     Type(f, f.DGV1, f.C1, 1, 3, "12")
+                     Type(f.DGV1, f.C1, 0, 1, "150")
+                     Type(f.DGV1, f.C1, 0, 3, "11")
+                     Type(f.DGV1, f.C1, 1, 2, "150")
+                     Type(f.DGV1, f.C1, 1, 3, "12")
                      Assert.Equal("Cash", f.DGV1.Rows(0).Cells(4).Value)
+                     Assert.Equal({"150.00", "150.00", "0.00"}, {f.TXTTOTDB.Text, f.TXTTOTCR.Text, f.TXTDFRNT.Text})
                      f.BtnSave.PerformClick()
                      Assert.Empty(ErrorWindows())
                      f.CombNo.Text = "1"
@@ -122,8 +154,8 @@ Public Class AccountsTests
                      f.Combdbacc.Text = "Cash"
                      Raise(f.Combdbacc, "OnLostFocus", EventArgs.Empty)
                      Assert.Equal("11", f.Txtdbaccno.Text)
-                     Type(f, f.DGV1, f.C1, 0, 1, "200")
-                     Type(f, f.DGV1, f.C1, 0, 2, "21")
+                     Type(f.DGV1, f.C1, 0, 1, "200")
+                     Type(f.DGV1, f.C1, 0, 2, "21")
                      Assert.Equal("Customer A", f.DGV1.Rows(0).Cells(3).Value)
                      Assert.Equal("200.00", f.TXTTOTCR.Text)
                      f.BtnSave.PerformClick()
@@ -259,8 +291,8 @@ Public Class AccountsTests
                      f.CombCrAcc.Text = "Bank"
                      Raise(f.CombCrAcc, "OnLostFocus", EventArgs.Empty)
                      Assert.Equal("12", f.TxtCrAccno.Text)
-                     Type(f, f.DGV1, f.C1, 0, 1, "60")
-                     Type(f, f.DGV1, f.C1, 0, 2, "21")
+                     Type(f.DGV1, f.C1, 0, 1, "60")
+                     Type(f.DGV1, f.C1, 0, 2, "21")
                      Assert.Equal("Customer A", f.DGV1.Rows(0).Cells(3).Value)
                      Assert.Equal("60.00", f.TXTTOTDB.Text)
                      f.BtnSave.PerformClick()
@@ -290,11 +322,132 @@ Public Class AccountsTests
                      main.IvtStok() ' as the warehouse desktop's icon opens it
                      Dim f = main.MdiChildren.OfType(Of Form18)().Single()
                      f.BtnNew.PerformClick()
-                     Type(f, f.DGV1, f.C1, 0, 6, "3")
-                     Type(f, f.DGV1, f.C1, 0, 7, "5")
+                     Type(f.DGV1, f.C1, 0, 6, "3")
+                     Type(f.DGV1, f.C1, 0, 7, "5")
                      Assert.Equal("15.00", f.DGV1.Rows(0).Cells(9).Value)
                      Assert.Equal("15.00", f.TxtAmntTot.Text)
                      Assert.Empty(ErrorWindows())
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+    End Sub
+
+    ''' <summary>Types Text into a grid cell in the grid's own editor, as the user does.</summary>
+    Private Shared Sub EditCell(grid As DataGridView, row As Integer, col As Integer, text As String)
+        grid.CurrentCell = grid(col, row)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = text
+        grid.EndEdit()
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub OpeningEntrySetsTheOpeningBalancesOfTheAccountsAndTheirParents()
+        Dim main = OpenBranch()
+        AddAccounts()
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.OpnVouTSM.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form47)().Single()
+                     EditCell(f.DGV1, 0, 1, "500")
+                     EditCell(f.DGV1, 0, 3, "11")
+                     EditCell(f.DGV1, 1, 2, "500")
+                     EditCell(f.DGV1, 1, 3, "21")
+                     Assert.Equal("Customer A", f.DGV1.Rows(1).Cells(4).Value)
+                     f.BtnSave.PerformClick()
+                     Assert.Single(answers.Texts)
+                     Assert.Empty(ErrorWindows())
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+        Dim t = Sql("SELECT DCODE1, DOLDACC1, DOLDACC2, DOLDACC FROM Cod1 ORDER BY DCODE1")
+        Assert.Equal({"1:500:0:-500", "11:500:0:-500", "12:0:0:0", "2:0:500:500", "21:0:500:500"}, t.Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub OpeningEntryThatDoesNotBalanceIsKeptBackWhenTheUserSaysNo()
+        Dim main = OpenBranch()
+        AddAccounts()
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.No)
+                     main.OpnVouTSM.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form47)().Single()
+                     EditCell(f.DGV1, 0, 1, "500")
+                     EditCell(f.DGV1, 0, 3, "11")
+                     f.BtnSave.PerformClick()
+                     Assert.Single(answers.Texts)
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+        Assert.Equal(0.0, CDbl(Sql("SELECT SUM(DOLDACC1) FROM Cod1").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub AccountNumberChangeMovesTheAccountItsChildrenAndItsVoucherLines()
+        Dim main = OpenBranch()
+        AddAccounts()
+        AddVou("018", 1, "2024-01-05", "21", "12", 100)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.Yes)
+                     main.AccNoChangeMenu.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form37)().Single()
+                     f.Combaccname.SelectedItem = "Customers"
+                     Assert.Equal("2", f.Txtaccno.Text)
+                     f.TxtNewNo.Text = "3"
+                     f.BtnExe.PerformClick()
+                     Assert.Single(answers.Texts)
+                     f.Combaccname.SelectedItem = "Customer A"
+                     f.TxtNewNo.Text = "31"
+                     f.BtnExe.PerformClick()
+                     Assert.Equal("31", f.Txtaccno.Text)
+                     Assert.Empty(ErrorWindows())
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+        Assert.Equal("3", Sql("SELECT DCODE2 FROM Cod1 WHERE DNAME = 'Customer A'").Rows(0)(0))
+        Assert.Equal("31", Sql("SELECT DCODE1 FROM Cod1 WHERE DNAME = 'Customer A'").Rows(0)(0))
+        Assert.Equal(1, Sql("SELECT * FROM Vou1 WHERE FCODE = '31'").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AccountNumberChangeRefusesANumberAnotherAccountHas()
+        Dim main = OpenBranch()
+        AddAccounts()
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.Yes)
+                     main.AccNoChangeMenu.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form37)().Single()
+                     f.Combaccname.SelectedItem = "Customer A"
+                     f.TxtNewNo.Text = "12"
+                     f.BtnExe.PerformClick()
+                     Assert.Single(answers.Texts)
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+        Assert.Equal(1, Sql("SELECT * FROM Cod1 WHERE DCODE1 = '21'").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub IncomeListShowsRevenuesExpensesAndTheNetProfit()
+        Dim main = OpenBranch()
+        AddAccounts()
+        Sql("INSERT INTO Cod1 (DCODE1, DNAME, DNAME2, DCODE2, DLEVEL, DSECONDRY, DACC_TYPE0) VALUES ('4', 'Revenues', 'Revenues', '', 1, 1, '3')")
+        Sql("INSERT INTO Cod1 (DCODE1, DNAME, DNAME2, DCODE2, DLEVEL, DSECONDRY, DACC_TYPE0, DACC_TYPE) VALUES ('41', 'Sales', 'Sales', '4', 2, 0, '3', '1')")
+        Sql("INSERT INTO Cod1 (DCODE1, DNAME, DNAME2, DCODE2, DLEVEL, DSECONDRY, DACC_TYPE0) VALUES ('5', 'Expenses', 'Expenses', '', 1, 1, '4')")
+        Sql("INSERT INTO Cod1 (DCODE1, DNAME, DNAME2, DCODE2, DLEVEL, DSECONDRY, DACC_TYPE0, DACC_TYPE) VALUES ('51', 'Rent', 'Rent', '5', 2, 0, '4', '3')")
+        AddVou("018", 1, "2024-01-05", "11", "41", 300)
+        AddVou("018", 2, "2024-01-06", "51", "11", 120)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.IncomeListTSM.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form43)().Single()
+                     f.BtnIncmLst.PerformClick()
+                     Assert.Empty(answers.Texts)
+                     Assert.Empty(ErrorWindows())
+                     Dim rows = Shown().ToDictionary(Function(r) r(8))
+                     Assert.Equal("300.00", rows("Sales")(2))
+                     Assert.Equal("120.00", rows("Expenses")(2))
+                     Assert.Equal("180.00", rows("Net Profit")(3))
                      CloseChildren(main)
                  End Using
              End Sub)

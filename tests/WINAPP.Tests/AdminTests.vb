@@ -94,6 +94,14 @@ Public Class AdminTests
                  KeepingMenus(Sub()
                                   Using answers As New MessageAnswerer(DialogResult.OK)
                                       CloseOtherWindows()
+                                      ' Refused while another window is open.
+                                      Dim users = Open(Of Form61)(Main().RegUsersTSM)
+                                      Main().ChangeBranchTSM.PerformClick()
+                                      Assert.Single(answers.Texts)
+                                      Assert.Empty(Main().MdiChildren.OfType(Of Form23)())
+                                      users.Close()
+                                      answers.Texts.Clear()
+
                                       Dim f = Open(Of Form23)(Main().ChangeBranchTSM)
                                       ' The branch's accounts node (image 0) under the branch (key "0" & BRAN).
                                       f.TrV1.SelectedNode = f.TrV1.Nodes("01").Nodes("2")

@@ -14,6 +14,7 @@ Public Class ReportTests
         LOC_TYPE = 0
         Brn_NO = "1"
         Brn_name = "Branch 1"
+        LANG = 0
         Dim main As MDIParent1 = Nothing
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
@@ -22,6 +23,7 @@ Public Class ReportTests
                          If Not TypeOf f Is Form30 Then f.Close()
                      Next
                      If WINAPP.My.MyProject.Forms.Form8.Visible Then WINAPP.My.MyProject.Forms.Form8.Close()
+                     main.Enabled = True
                      main.Show()
                      Application.DoEvents()
                  End Using
@@ -691,6 +693,52 @@ Public Class ReportTests
                  Assert.Equal(2, rows.Count)
                  Assert.Equal({"2", "100.00", "15.00"}, {rows(0)(2), rows(0)(6), rows(0)(8)})
                  Assert.Equal({"5", "200.00", "30.00"}, {rows(1)(2), rows(1)(7), rows(1)(9)})
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
+
+    <Fact>
+    Public Sub CarCardShowsTheCarsBookValueAfterDepreciation()
+        Dim main = Start()
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.CarsTSM.PerformClick()
+                     Dim f = Child(Of Form89)(main)
+                     f.BtnNew.PerformClick()
+                     f.TxtPurAmount.Text = "12000"
+                     f.TxtcarDep.Text = "10"
+                     f.MskPurDate.Text = Date.Today.AddDays(-730).ToString("dd/MM/yyyy")
+                     f.TxtPurAmount.Focus()
+                     f.TxtcarDep.Focus()
+                     Assert.Equal(FormatNumber(9600, 2), f.TxtCarCurrAmount.Text)
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
+
+    <Fact>
+    Public Sub ItemAnalysisShowsEachItemsOpeningMovementsAndClosingQuantity()
+        Dim main = Start()
+        Sql("INSERT INTO Wshow (DNUM, FTYPE, BRAN, CODE, NAME) VALUES (3, '4', '1', '1', 'Main store')")
+        Sql("ALTER TABLE Whs1 ADD OPENQNT41 REAL DEFAULT 0")
+        Sql("INSERT INTO Whs1 (ITMNO, OPENQNT41) VALUES ('A1', 5)")
+        Sql("INSERT INTO Itms1 (ITMNO, ITMNAME1, ITMTYPE, ITMCPRICE) VALUES ('A1', 'Bolt', 0, 4)")
+        Dim line = "INSERT INTO {0} (OriFTYPE, FTYPE, ONUMBER, CODE2, FDATE, ITMNO, ITMNAME1, QUAN, ITMSHAD, PRICE, AMOUNT, INOUTCASE) VALUES (?, ?, 1, '41', '2024-05-01', 'A1', 'Bolt', ?, '1', ?, ?, ?)"
+        Sql(String.Format(line, "PurInv1"), "011", "011", 10, 6, 60, 0)
+        Sql(String.Format(line, "SalInv1"), "003", "003", 2, 9, 18, 1)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.IARepTSM.PerformClick()
+                     Dim f = Child(Of Form81)(main)
+                     f.RdAll.Checked = True
+                     f.BtnIARep.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim row = Shown().Single(Function(r) r(0) = "A1")
+                 Assert.Equal({"Bolt", "5.00", "10.00", "0.00", "2.00", "0.00", "0.00", "0.00", "13.00", "5.33"}, row.Skip(1).ToArray())
                  Assert.Empty(ErrorWindows())
              End Sub)
     End Sub

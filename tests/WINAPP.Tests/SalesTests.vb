@@ -1,3 +1,5 @@
+Imports System.Drawing
+Imports System.Drawing.Printing
 Imports System.Reflection
 Imports WINAPP
 
@@ -21,8 +23,8 @@ Public Class SalesTests
     End Function
 
     ''' <summary>
-    ''' A new database with what the setup screens store for warehouse 1 of branch 1 (its Wshow row
-    ''' and Whs1 columns, as form68 adds them), item 100 with 10 in stock there (Itms1, Whs1), a
+    ''' A new database with what the setup screens store for warehouse 1 of branch 1 (its Wshow row,
+    ''' Whs1 and Itms1 columns, as form68 adds them), item 100 with 10 in stock there (Itms1, Whs1), a
     ''' customer and a sales account (Cod1), and the screen's grid layout and messages (design
     ''' table rows, task 102 and 900). Then the user chooses the warehouse as Form23 does.
     ''' </summary>
@@ -33,6 +35,7 @@ Public Class SalesTests
             Sql("Alter Table Whs1 Add " & c & "41 REAL DEFAULT 0")
         Next
         Sql("Alter Table Whs1 Add RackNo41 NVARCHAR(255) DEFAULT ''")
+        Sql("Alter Table Itms1 Add Sal0Price41 REAL DEFAULT 0")
         Sql("Insert Into Itms1 (ItmNo, ItmName1, ItmName2, ItmUnit1, ItmUnitF1, ItmSPrice1, ItmType, ChkPVat, ChkRVat, ItmCost) Values ('100', 'Bolt', 'Bolt', 'PC', '1', 5, 0, 0, 0, 2)")
         Sql("Insert Into Whs1 (ItmNo, ItmName1, ItmName2, OpenQnt41, Blnc41) Values ('100', 'Bolt', 'Bolt', 10, 10)")
         Account("1", "", "Assets", "1", "0", "0")
@@ -40,6 +43,7 @@ Public Class SalesTests
         Account("1201", "12", "Customer A", "1", "1", "3")
         Account("3", "", "Revenue", "3", "0", "0")
         Account("31", "3", "Sales", "3", "1", "0")
+        Account("1202", "12", "Cash customer", "1", "1", "2")
         For i = 0 To 39
             Sql("Insert Into " & design & " (TASK, FIELD, DISINDEX, TABINDEX, WIDTH, SDIS, READONLY, BAKCOLOR, MAXLEN) Values ('102', ?, ?, ?, 60, 1, 0, NULL, 0)", CStr(i), i, i)
             Sql("Insert Into " & design & " (TASK, INDXNO, PIC, OBJNOTES) Values ('900', ?, ?, ?)", i, "msg" & i, "msg" & i)
@@ -66,6 +70,28 @@ Public Class SalesTests
         Assert.True(c1.Visible, "cell editor opens on " & col)
         c1.Text = text
         GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c1, {New KeyEventArgs(Keys.Down)})
+    End Sub
+
+    ''' <summary>
+    ''' On a document screen (Form69 to Form73, its controls found by name): New, the customer (and the sales
+    ''' account where there is one), one line of 4 of item 100 at 5, then Save.
+    ''' </summary>
+    Private Shared Sub SaveOneLine(f As Form, cust As String, Optional salesAcc As String = "")
+        Dim c = Function(name As String) CObj(f.Controls.Find(name, True)(0))
+        c("BtnNew").PerformClick()
+        Assert.Equal("1", c("TXTNO").Text)
+        If c("CmbCustName").Items.Count > 0 Then
+            c("CmbCustName").SelectedIndex = c("CmbCustName").FindStringExact(cust)
+        Else
+            c("CmbCustName").Text = cust
+            c("TxtCustNo").Text = CStr(Sql("Select DCODE1 From Cod1 Where DNAME = ?", cust).Rows(0)(0))
+        End If
+        If salesAcc <> "" Then c("CmbSalesAcc").SelectedIndex = c("CmbSalesAcc").FindStringExact(salesAcc)
+        TypeCell(f, 0, 1, "100")
+        TypeCell(f, 0, 6, "4")
+        TypeCell(f, 0, 7, "5")
+        Assert.Equal(20, INV_NUM(c("TxtAmntTot").Text))
+        c("BtnSave").PerformClick()
     End Sub
 
     Private Shared Function Whs(col As String) As Double
@@ -117,6 +143,7 @@ Public Class SalesTests
              End Sub)
         Assert.Equal("Main store", Sql("SELECT NAME FROM Wshow WHERE FTYPE = '4' AND BRAN = '1' AND CODE = '1'").Rows(0)(0))
         Sql("SELECT OpenQnt41, InQnt41, OutQnt41, Blnc41, RackNo41 FROM Whs1")
+        Sql("SELECT Sal0Price41 FROM Itms1")
     End Sub
 
     <Fact>
@@ -172,6 +199,152 @@ Public Class SalesTests
         Assert.Equal(0, Sql("Select * From Vou1").Rows.Count)
         Assert.Equal(0.0, Whs("OutQnt41"))
         Assert.Equal(10.0, Whs("Blnc41"))
+    End Sub
+
+    <Fact>
+    Public Sub CreditSaleReturnBringsTheStockBackAndPostsTheOtherWay()
+        OnUi(Sub()
+                 Dim main = OpenWarehouse("DesSalReCr")
+                 Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
+                     main.SalesReCreditTSM.PerformClick()
+                     SaveOneLine(Child(Of Form71)(), "Customer A", "Sales")
+                     Assert.Empty(modals.Names)
+                     Assert.Empty(ErrorWindows())
+                     Assert.Empty(answers.Texts)
+                 End Using
+             End Sub)
+        Assert.Equal(4.0, CDbl(Sql("Select QUAN From SalInv1 Where OriFTYPE = '006' And ONUMBER = 1").Rows(0)(0)))
+        Assert.Equal(4.0, Whs("InQnt41"))
+        Assert.Equal(14.0, Whs("Blnc41"))
+        Dim vou = Sql("Select FCODE, TCODE, AMOUNT From Vou1 Where OriFTYPE = '006' And ONUMBER = 1")
+        Assert.Equal("31", vou.Rows(0)("FCODE"))
+        Assert.Equal("1201", vou.Rows(0)("TCODE"))
+        Assert.Equal(20.0, CDbl(vou.Rows(0)("AMOUNT")))
+    End Sub
+
+    <Fact>
+    Public Sub QuotationKeepsItsLinesButMovesNoStockAndPostsNothing()
+        OnUi(Sub()
+                 Dim main = OpenWarehouse("DesQut")
+                 Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
+                     main.QutationTSM.PerformClick()
+                     SaveOneLine(Child(Of Form72)(), "Cash customer")
+                     Assert.Empty(modals.Names)
+                     Assert.Empty(ErrorWindows())
+                     Assert.Empty(answers.Texts)
+                 End Using
+             End Sub)
+        Assert.Equal(4.0, CDbl(Sql("Select QUAN From SalInv1 Where OriFTYPE = '051' And ONUMBER = 1").Rows(0)(0)))
+        Assert.Equal(0.0, Whs("OutQnt41"))
+        Assert.Equal(10.0, Whs("Blnc41"))
+        Assert.Equal(0, Sql("Select * From Vou1 Where FCODE <> '' Or TCODE <> ''").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub DeliveryVoucherTakesTheStockOutWithoutPosting()
+        OnUi(Sub()
+                 Dim main = OpenWarehouse("DesDelvVou")
+                 Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
+                     main.DeliveryVouTSM.PerformClick()
+                     SaveOneLine(Child(Of Form73)(), "Customer A")
+                     Assert.Empty(modals.Names)
+                     Assert.Empty(ErrorWindows())
+                     Assert.Empty(answers.Texts)
+                 End Using
+             End Sub)
+        Assert.Equal("1201", Sql("Select FCODE From SalInv1 Where OriFTYPE = '032' And ONUMBER = 1").Rows(0)(0))
+        Assert.Equal(4.0, Whs("OutQnt41"))
+        Assert.Equal(6.0, Whs("Blnc41"))
+        Assert.Equal(0, Sql("Select * From Vou1 Where FCODE <> '' Or TCODE <> ''").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ItemCardSavesTheItemWithUnitPriceAndVatAndShowsItBack()
+        Dim f As Form93 = Nothing
+        OnUi(Sub()
+                 Dim main = OpenBranch()
+                 Sql("Insert Into VatPrep1 (VatArName, VatEnName, VatAccNo, VatAccName, VatPer, VatType, VatClass, VatClassName) Values ('VAT out', 'VAT out', '2301', 'Output VAT', 15, 0, 101, 'Tax bill')")
+                 Sql("Insert Into VatPrep1 (VatArName, VatEnName, VatAccNo, VatAccName, VatPer, VatType, VatClass, VatClassName) Values ('VAT in', 'VAT in', '1301', 'Input VAT', 15, 1, 201, 'Tax purchases')")
+                 For i = 0 To 39
+                     Sql("Insert Into DesItmCard (TASK, INDXNO, PIC, OBJNOTES) Values ('900', ?, ?, ?)", i, "msg" & i, "msg" & i)
+                 Next
+                 LANG = 1
+                 Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
+                     main.ItmCardTSM.PerformClick()
+                     f = Child(Of Form93)()
+                     f.BtnNew.PerformClick()
+                     f.TxtCode.Text = "200"
+                     f.TxtDesc1.Text = "Nut"
+                     f.TxtDesc2.Text = "Nut"
+                     f.CmbType.SelectedIndex = 0
+                     f.CmbCostWay.SelectedIndex = 0
+                     f.CmbU1Name.Text = "PC"
+                     f.TxtU1Price.Text = "7.5"
+                     f.TxtU1LPrice.Text = "6"
+                     f.ChkRVat.Checked = True
+                     f.ChkPVat.Checked = True
+                     f.CmbRVatName.SelectedIndex = f.CmbRVatName.FindStringExact("Tax bill")
+                     f.CmbPVatName.SelectedIndex = f.CmbPVatName.FindStringExact("Tax purchases")
+                     Assert.Equal("101", f.LblVatRNo.Text)
+                     f.BtnSave.PerformClick()
+                     Assert.Empty(modals.Names)
+                     Assert.Empty(ErrorWindows())
+                     Assert.Empty(answers.Texts)
+                 End Using
+             End Sub)
+        Dim itm = Sql("Select ItmName1, ItmUNIT1, ItmSPRICE1, ItmType, VatRNo, VatPAccNo From Itms1 Where ItmNo = '200'")
+        Assert.Equal(1, itm.Rows.Count)
+        Assert.Equal("PC", itm.Rows(0)("ItmUNIT1"))
+        Assert.Equal(7.5, CDbl(itm.Rows(0)("ItmSPRICE1")))
+        Assert.Equal("101", itm.Rows(0)("VatRNo").ToString)
+        Assert.Equal("1301", itm.Rows(0)("VatPAccNo"))
+        Assert.Equal(1, Sql("Select * From Whs1 Where ItmNo = '200'").Rows.Count)
+        OnUi(Sub()
+                 f.BtnReview.PerformClick()
+                 f.CombNo.SelectedIndex = f.CombNo.FindStringExact("200")
+                 Assert.Equal("Nut", f.TxtDesc1.Text)
+                 Assert.Equal(7.5, INV_NUM(f.TxtU1Price.Text))
+                 Assert.Empty(ErrorWindows())
+                 f.Close()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ItemLabelDrawsTheItemCodeAsACode128Barcode()
+        Dim label As New Bitmap(400, 100)
+        OnUi(Sub()
+                 Dim main = OpenBranch()
+                 Sql("Insert Into Itms1 (ItmNo, ItmName1, ItmName2, ItmUnit1, ItmSPrice1) Values ('200', 'Nut', 'Nut', 'PC', 7.5)")
+                 Sql("Insert Into DsnLst (DesType, DesNum, DesName) Values ('BRC', 1, 'Shelf label')")
+                 Sql("Create Table PDesBRC1 (ID INTEGER PRIMARY KEY AUTOINCREMENT, ObjName NVARCHAR(255), SDis BIT, Pleft INTEGER, PTop INTEGER, PWidth INTEGER, PHeight INTEGER, TitleA NVARCHAR(255), TFontName NVARCHAR(255), TFontSize REAL, TFontStyle INTEGER)")
+                 Sql("Insert Into PDesBRC1 (ObjName, SDis, Pleft, PTop, PWidth, PHeight, TFontName, TFontSize, TFontStyle) Values ('OItmNo', 0, 10, 70, 150, 20, 'DejaVu Sans', 10, 0)")
+                 Sql("Insert Into PDesBRC1 (ObjName, SDis, Pleft, PTop, PWidth, PHeight) Values ('OItmBarcode', 1, 20, 10, 300, 60)")
+                 Using answers As New MessageAnswerer(DialogResult.OK), modals As New ModalCloser
+                     main.ItmCardTSM.PerformClick()
+                     Dim f = Child(Of Form93)()
+                     f.BtnReview.PerformClick()
+                     f.CombNo.SelectedIndex = f.CombNo.FindStringExact("200")
+                     f.CmbBrcList.Text = "Shelf label"
+                     ' The label page as the print button prints it for unit 1 (BrcPrntCase 1: the
+                     ' item number); this machine has no printer, which the print dialog needs.
+                     GetType(Form93).GetField("BrcPrntCase", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, CByte(1))
+                     Dim doc = CType(GetType(Form93).GetProperty("DocToPrint02", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), PrintDocument)
+                     Using g = Graphics.FromImage(label)
+                         g.Clear(Color.White)
+                         Dim page As New Rectangle(0, 0, label.Width, label.Height)
+                         GetType(PrintDocument).GetMethod("OnPrintPage", BindingFlags.NonPublic Or BindingFlags.Instance).
+                             Invoke(doc, New Object() {New PrintPageEventArgs(g, page, page, doc.DefaultPageSettings)})
+                     End Using
+                     Assert.Empty(answers.Texts)
+                     Assert.Empty(ErrorWindows())
+                     f.Close()
+                 End Using
+             End Sub)
+        Dim reader As New ZXing.BarcodeReader()
+        reader.Options.PossibleFormats = New List(Of ZXing.BarcodeFormat) From {ZXing.BarcodeFormat.CODE_128}
+        Dim found = reader.Decode(label)
+        Assert.NotNull(found)
+        Assert.Equal("200", found.Text)
     End Sub
 
 End Class

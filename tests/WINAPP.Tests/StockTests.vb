@@ -59,13 +59,6 @@ Public Class StockTests
         Sql("Insert Into Cod1 (DCODE1, DCODE2, DNAME, DNAME2, DACC_TYPE0, DACC_TYPE, DACC_TYPE2, DSECONDRY) Values (?, ?, ?, ?, ?, ?, ?, 0)", no, parent, name, name, type0, type, type2)
     End Sub
 
-    ''' <summary>Raises a control's key events (down, up) as a key press does.</summary>
-    Private Sub Press(c As Control, k As Keys)
-        Dim a As New KeyEventArgs(k)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {a})
-        GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-    End Sub
-
     ''' <summary>
     ''' Types a value into a cell of an invoice grid: double-click opens the cell editor (C1), the
     ''' text is typed and the Down key writes it back (and looks up the item on column 1).
@@ -80,6 +73,7 @@ Public Class StockTests
         GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c1, {New KeyEventArgs(Keys.Down)})
     End Sub
 
+    ''' <summary>The steps a test has reached, named when it stops.</summary>
     Private Shared ReadOnly Steps As New List(Of String)
     Private Shared Sub Stepp(s As String)
         SyncLock Steps
@@ -327,6 +321,158 @@ Public Class StockTests
         Assert.Equal(7.0, Whs("Blnc42"))
         Assert.Equal("", Rows("Vou1", "031").Rows(0)("FCODE"))
         Assert.Equal(0.0, CDbl(Sql("Select DCACC From Cod1 Where DCODE1 = '21'").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub LocalTransferTakesStockOutOfTheStore()
+        NewWarehouse()
+        Opening("2", 10)
+        Ui(Sub()
+               Using answers As New MessageAnswerer(DialogResult.Yes)
+                   Dim main = WINAPP.My.MyProject.Forms.MDIParent1
+                   main.Show()
+                   Dim f = NewDoc(Of Form29)(main.LTPTSM)
+                   f.CmbStorName.Text = "Store 3"
+                   OneLine(f, "3", "1")
+                   Save(f)
+                   Review(f, "1")
+                   Assert.Equal("Store 3", f.CmbStorName.Text)
+                   Assert.Equal(3, INV_NUM(f.DGV1.Rows(0).Cells(6).Value))
+                   f.Close()
+                   Assert.Empty(answers.Texts)
+               End Using
+           End Sub)
+        Dim t = Rows("SecSalInv1", "029")
+        Assert.Equal(3.0, CDbl(t.Rows(0)("QUAN")))
+        Assert.Equal("Store 3", t.Rows(0)("BANK_NAME"))
+        Assert.Equal(3.0, Whs("OutQnt42"))
+        Assert.Equal(7.0, Whs("Blnc42"))
+    End Sub
+
+    <Fact>
+    Public Sub StocktakeKeepsTheCountedLines()
+        NewWarehouse()
+        Ui(Sub()
+               Using answers As New MessageAnswerer(DialogResult.Yes)
+                   Dim main = WINAPP.My.MyProject.Forms.MDIParent1
+                   main.Show()
+                   Dim f = NewDoc(Of Form18)(main.IvtStokTSM)
+                   f.TxtIvtName.Text = "Year end"
+                   OneLine(f, "9", "1")
+                   Save(f)
+                   Review(f, "1")
+                   Assert.Equal("100", f.DGV1.Rows(0).Cells(1).Value)
+                   Assert.Equal(9, INV_NUM(f.DGV1.Rows(0).Cells(6).Value))
+                   f.Close()
+                   Assert.Empty(answers.Texts)
+               End Using
+           End Sub)
+        Dim t = Rows("SecPurInv1", "033")
+        Assert.Equal(1, t.Rows.Count)
+        Assert.Equal(9.0, CDbl(t.Rows(0)("QUAN")))
+        Assert.Equal("033", t.Rows(0)("FTYPE"))
+        Assert.Equal("Year end", t.Rows(0)("GDOCREF"))
+    End Sub
+
+    ''' <summary>The report window's row for item 100, as Form32.ShowRep fills Form8.</summary>
+    Private Function ReportRow() As DataGridViewRow
+        Dim g = WINAPP.My.MyProject.Forms.Form8.DGV1
+        Return g.Rows.Cast(Of DataGridViewRow)().First(Function(r) Not r.IsNewRow AndAlso r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) "100".Equals(c.Value)))
+    End Function
+
+    <Fact>
+    Public Sub StockCountReportShowsTheBalancesOfTheChosenStores()
+        NewWarehouse()
+        Opening("2", 10)
+        Opening("3", 4)
+        Ui(Sub()
+               Using answers As New MessageAnswerer(DialogResult.OK)
+                   Dim main = WINAPP.My.MyProject.Forms.MDIParent1
+                   main.Show()
+                   main.InvRepTSM.PerformClick()
+                   Dim f = Child(Of Form63)()
+                   f.BtnExe.PerformClick()
+                   Assert.Empty(ErrorWindows())
+                   Assert.Equal(14, INV_NUM(ReportRow().Cells(4).Value))
+                   f.ChkAllLocs.Checked = False
+                   CType(f.GRB3.Controls("43"), CheckBox).Checked = False
+                   f.BtnExe.PerformClick()
+                   Assert.Equal(10, INV_NUM(ReportRow().Cells(4).Value))
+                   f.Close()
+                   Assert.Empty(answers.Texts)
+               End Using
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TradeMovementReportNetsPurchasesAndReturns()
+        NewWarehouse()
+        For Each l In {New Object() {"011", 4, 10}, New Object() {"013", 3, 6}}
+            Sql("Insert Into PurInv1 (OriFTYPE, FTYPE, ONUMBER, CODE2, ItmNo, ItmName1, QUAN, ItmShad, AMOUNT, FDATE) Values (?, ?, 1, '42', '100', 'Bolt', ?, 1, ?, ?)", l(0), l(0), l(1), l(2), Now.Date)
+        Next
+        Ui(Sub()
+               Using answers As New MessageAnswerer(DialogResult.OK)
+                   Dim main = WINAPP.My.MyProject.Forms.MDIParent1
+                   main.Show()
+                   main.ComMovVarTSM.PerformClick()
+                   Dim f = Child(Of Form82)()
+                   f.BtnExe.PerformClick()
+                   Assert.Empty(ErrorWindows())
+                   Dim r = ReportRow()
+                   Assert.Equal(4, INV_NUM(r.Cells(2).Value))
+                   Assert.Equal(3, INV_NUM(r.Cells(4).Value))
+                   Assert.Equal(1, INV_NUM(r.Cells(10).Value))
+                   f.Close()
+                   Assert.Empty(answers.Texts)
+               End Using
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StockBalanceRecomputeRebuildsEveryStore()
+        NewWarehouse()
+        Sql("Update Whs1 Set OpenQnt42 = 10, InQnt42 = 5, OutQnt42 = 2, Blnc42 = 99, OpenQnt43 = 1, Blnc43 = 0 Where ItmNo = '100'")
+        Ui(Sub()
+               Using answers As New MessageAnswerer(DialogResult.OK)
+                   Dim main = WINAPP.My.MyProject.Forms.MDIParent1
+                   main.Show()
+                   main.RecRevSTM.PerformClick()
+                   Dim f = Child(Of Form44)()
+                   f.BtnExe.PerformClick()
+                   Assert.Empty(ErrorWindows())
+                   f.Close()
+                   Assert.Empty(answers.Texts)
+               End Using
+           End Sub)
+        Assert.Equal(13.0, Whs("Blnc42"))
+        Assert.Equal(1.0, Whs("Blnc43"))
+    End Sub
+
+    <Fact>
+    Public Sub ItemMovementListsPurchasesAndTransfersAfterTheOpeningStock()
+        NewWarehouse()
+        Opening("2", 10)
+        Sql("Insert Into PurInv1 (OriFTYPE, FTYPE, ONUMBER, CODE2, ItmNo, QUAN, ItmShad, InOutCase, FDATE) Values ('011', '011', 1, '42', '100', 4, 1, 0, ?)", Now.Date)
+        Sql("Insert Into SecSalInv1 (OriFTYPE, FTYPE, ONUMBER, CODE2, ItmNo, QUAN, ItmShad, InOutCase, FDATE) Values ('029', '029', 1, '42', '100', 3, 1, 1, ?)", Now.Date)
+        Ui(Sub()
+               Using answers As New MessageAnswerer(DialogResult.OK)
+                   Dim main = WINAPP.My.MyProject.Forms.MDIParent1
+                   main.Show()
+                   main.ItmMovTSM.PerformClick()
+                   Dim f = Child(Of Form65)()
+                   f.CombItmname.SelectedIndex = f.CombItmname.FindStringExact("Bolt")
+                   Assert.Equal("100", f.TxtItmNo.Text)
+                   f.BtnShow.PerformClick()
+                   Assert.Empty(ErrorWindows())
+                   Dim g = WINAPP.My.MyProject.Forms.Form8.DGV1
+                   Dim total = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) "***".Equals(r.Cells(0).Value))
+                   Assert.Equal(4, INV_NUM(total.Cells(5).Value))
+                   Assert.Equal(3, INV_NUM(total.Cells(6).Value))
+                   Assert.Equal(11, INV_NUM(total.Cells(7).Value))
+                   f.Close()
+                   Assert.Empty(answers.Texts)
+               End Using
+           End Sub)
     End Sub
 
 End Class

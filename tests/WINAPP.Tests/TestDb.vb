@@ -54,6 +54,7 @@ Public Module TestDb
     ''' in DATA) and sets the connection and path globals as CALL_PATH does.
     ''' </summary>
     Public Sub NewDatabase()
+        OnUi(AddressOf CloseLeftWindows)
         Folder = Path.Combine(Path.GetTempPath(), "winapp-" & Guid.NewGuid().ToString("N"))
         For Each d In {"", "DATA", "DES", "PHOTO", "Temp", "Bak", "Update"}
             Directory.CreateDirectory(Path.Combine(Folder, d))
@@ -84,6 +85,21 @@ Public Module TestDb
         Temp_Path = Path.Combine(Folder, "Temp")
         BAk_PATH = Path.Combine(Folder, "Bak")
         Update_PATH = Path.Combine(Folder, "Update")
+    End Sub
+
+    ''' <summary>
+    ''' Closes what an earlier test left open (screens, search and report windows, error windows)
+    ''' and drops the main window and its workspace, so each test starts at a new main window whose
+    ''' menus are as the designer made them.
+    ''' </summary>
+    Private Sub CloseLeftWindows()
+        Using New MessageAnswerer(DialogResult.OK)
+            For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot UiForm AndAlso Not x.IsMdiChild AndAlso Not TypeOf x Is WINAPP.MDIParent1).ToList()
+                f.Close()
+            Next
+        End Using
+        WINAPP.My.MyProject.Forms.MDIParent1 = Nothing
+        If FORMZ.IsDisposed Then FORMZ = New WINAPP.Form30
     End Sub
 
     ''' <summary>Runs SQL on the main database with ? parameters.</summary>
