@@ -56,7 +56,7 @@ Public Class Form15
     Private Sub Form15_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
         Try
             If form15list = 601 Then
-                Dim F41 As Form41 = Application.OpenForms.Item("form41")
+                Dim F41 As Form41 = Application.OpenForms.Item("Form41")
                 If F41 IsNot Nothing Then F41.Visible = True
             End If
         Catch ex As Exception
@@ -74,7 +74,7 @@ Public Class Form15
             If TrV1.SelectedNode Is Nothing Then Exit Sub
             Select Case form15list
                 Case 601
-                    Dim F41 As Form41 = Application.OpenForms.Item("form41")
+                    Dim F41 As Form41 = Application.OpenForms.Item("Form41")
                     If F41 IsNot Nothing Then F41.TXTSEARCH.Text = TrV1.SelectedNode.Text
             End Select
             Me.Close()

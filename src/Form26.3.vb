@@ -118,8 +118,11 @@ Partial Public Class Form26
         Dim cn As New Connection
         cn.Open(SqlProviderStr)
         Dim rs As New Recordset
+        Dim cmd As New ADODB.Command
+        cmd.CommandText = "SELECT * FROM costCOD WHERE DCODE1 = ? "
+        cmd.Parameters.Append(cmd.CreateParameter("DCODE1", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, Trim(Txtaccno.Text)))
         With rs
-            .Open("SELECT * FROM costCOD WHERE DCODE1 = '" + Replace(Trim(Txtaccno.Text), "'", "''") + "' ", cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockPessimistic)
+            .Open(cmd, cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockPessimistic)
             If .BOF And .EOF Then
             Else
                 MsgBox(MSGS_FTRE(1), MsgBoxStyle.Critical, MSGS_FTRE(13))

@@ -25,7 +25,7 @@ Partial Public Class Form27
                 Case 4
                     ' OpenForms returns Nothing when no open form has this name. The first member
                     ' access on ffrm then throws and lands in the Catch block.
-                    Dim ffrm = CType(Application.OpenForms("form4"), Form4)
+                    Dim ffrm = CType(Application.OpenForms("Form4"), Form4)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ' The blank write comes before the real one, so the cell passes
@@ -48,7 +48,7 @@ Partial Public Class Form27
                     ffrm.DGV1.Select()
                 ' Form38 and Form39 receive the value in column 8 rather than column 10.
                 Case 3804
-                    Dim ffrm = CType(Application.OpenForms("form38"), Form38)
+                    Dim ffrm = CType(Application.OpenForms("Form38"), Form38)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(8).Value = ""
@@ -61,7 +61,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(8).Selected = True
                     ffrm.DGV1.Select()
                 Case 3904
-                    Dim ffrm = CType(Application.OpenForms("form39"), Form39)
+                    Dim ffrm = CType(Application.OpenForms("Form39"), Form39)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(8).Value = ""
@@ -76,7 +76,7 @@ Partial Public Class Form27
                 ' Cases 6003 through 7903 repeat the Case 4 copy into column 10, each against its
                 ' own form.
                 Case 6003
-                    Dim ffrm = CType(Application.OpenForms("form60"), Form60)
+                    Dim ffrm = CType(Application.OpenForms("Form60"), Form60)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Value = ""
@@ -89,7 +89,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 6903
-                    Dim ffrm = CType(Application.OpenForms("form69"), Form69)
+                    Dim ffrm = CType(Application.OpenForms("Form69"), Form69)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Value = ""
@@ -102,7 +102,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 7003
-                    Dim ffrm = CType(Application.OpenForms("form70"), Form70)
+                    Dim ffrm = CType(Application.OpenForms("Form70"), Form70)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Value = ""
@@ -115,7 +115,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 7403
-                    Dim ffrm = CType(Application.OpenForms("form74"), Form74)
+                    Dim ffrm = CType(Application.OpenForms("Form74"), Form74)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Value = ""
@@ -128,7 +128,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 7503
-                    Dim ffrm = CType(Application.OpenForms("form75"), Form75)
+                    Dim ffrm = CType(Application.OpenForms("Form75"), Form75)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Value = ""
@@ -141,7 +141,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 7603
-                    Dim ffrm = CType(Application.OpenForms("form76"), Form76)
+                    Dim ffrm = CType(Application.OpenForms("Form76"), Form76)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Value = ""
@@ -154,7 +154,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 7703
-                    Dim ffrm = CType(Application.OpenForms("form77"), Form77)
+                    Dim ffrm = CType(Application.OpenForms("Form77"), Form77)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Value = ""
@@ -167,7 +167,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 7803
-                    Dim ffrm = CType(Application.OpenForms("form78"), Form78)
+                    Dim ffrm = CType(Application.OpenForms("Form78"), Form78)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Value = ""
@@ -180,7 +180,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 7103
-                    Dim ffrm = CType(Application.OpenForms("form71"), Form71)
+                    Dim ffrm = CType(Application.OpenForms("Form71"), Form71)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Value = ""
@@ -193,7 +193,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 7203
-                    Dim ffrm = CType(Application.OpenForms("form72"), Form72)
+                    Dim ffrm = CType(Application.OpenForms("Form72"), Form72)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Value = ""
@@ -206,7 +206,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 7303
-                    Dim ffrm = CType(Application.OpenForms("form73"), Form73)
+                    Dim ffrm = CType(Application.OpenForms("Form73"), Form73)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Value = ""
@@ -219,7 +219,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 7903
-                    Dim ffrm = CType(Application.OpenForms("form79"), Form79)
+                    Dim ffrm = CType(Application.OpenForms("Form79"), Form79)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Value = ""
@@ -235,7 +235,7 @@ Partial Public Class Form27
                 ' LblCostCenterNo. Both are blanked first, so a read that fails partway never
                 ' leaves an old number beside a new name.
                 Case 6004 'Call Car cost center
-                    Dim ffrm = CType(Application.OpenForms("form60"), Form60)
+                    Dim ffrm = CType(Application.OpenForms("Form60"), Form60)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CmbCostCenter.Text = ""
@@ -260,7 +260,7 @@ Partial Public Class Form27
                 ' LANG value leaves Combaccname blank after the clear, while Txtaccno is still
                 ' filled from column 1.
                 Case 3204 'select bankACC name
-                    Dim ffrm = CType(Application.OpenForms("form32"), Form32)
+                    Dim ffrm = CType(Application.OpenForms("Form32"), Form32)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.Combaccname.Text = ""
@@ -287,7 +287,7 @@ Partial Public Class Form27
                 ' This is the same cost center copy as 6004. Cases 7004 through 7904 repeat it for
                 ' their own forms.
                 Case 6904 'Call Car cost center
-                    Dim ffrm = CType(Application.OpenForms("form69"), Form69)
+                    Dim ffrm = CType(Application.OpenForms("Form69"), Form69)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CmbCostCenter.Text = ""
@@ -305,7 +305,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 7004 'Call Car cost center
-                    Dim ffrm = CType(Application.OpenForms("form70"), Form70)
+                    Dim ffrm = CType(Application.OpenForms("Form70"), Form70)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CmbCostCenter.Text = ""
@@ -323,7 +323,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 7404 'Call Car cost center
-                    Dim ffrm = CType(Application.OpenForms("form74"), Form74)
+                    Dim ffrm = CType(Application.OpenForms("Form74"), Form74)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CmbCostCenter.Text = ""
@@ -341,7 +341,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 7504 'Call Car cost center
-                    Dim ffrm = CType(Application.OpenForms("form75"), Form75)
+                    Dim ffrm = CType(Application.OpenForms("Form75"), Form75)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CmbCostCenter.Text = ""
@@ -359,7 +359,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 7604 'Call Car cost center
-                    Dim ffrm = CType(Application.OpenForms("form76"), Form76)
+                    Dim ffrm = CType(Application.OpenForms("Form76"), Form76)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CmbCostCenter.Text = ""
@@ -377,7 +377,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 7704 'Call Car cost center
-                    Dim ffrm = CType(Application.OpenForms("form77"), Form77)
+                    Dim ffrm = CType(Application.OpenForms("Form77"), Form77)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CmbCostCenter.Text = ""
@@ -395,7 +395,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 7804 'Call Car cost center
-                    Dim ffrm = CType(Application.OpenForms("form78"), Form78)
+                    Dim ffrm = CType(Application.OpenForms("Form78"), Form78)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CmbCostCenter.Text = ""
@@ -413,7 +413,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 7104 'Call Car cost center
-                    Dim ffrm = CType(Application.OpenForms("form71"), Form71)
+                    Dim ffrm = CType(Application.OpenForms("Form71"), Form71)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CmbCostCenter.Text = ""
@@ -431,7 +431,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 7204 'Call Car cost center
-                    Dim ffrm = CType(Application.OpenForms("form72"), Form72)
+                    Dim ffrm = CType(Application.OpenForms("Form72"), Form72)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CmbCostCenter.Text = ""
@@ -449,7 +449,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 7304 'Call Car cost center
-                    Dim ffrm = CType(Application.OpenForms("form73"), Form73)
+                    Dim ffrm = CType(Application.OpenForms("Form73"), Form73)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CmbCostCenter.Text = ""
@@ -467,7 +467,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(10).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(10).Selected = True
                     ffrm.DGV1.Select()
                 Case 7904 'Call Car cost center
-                    Dim ffrm = CType(Application.OpenForms("form79"), Form79)
+                    Dim ffrm = CType(Application.OpenForms("Form79"), Form79)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CmbCostCenter.Text = ""
@@ -489,7 +489,7 @@ Partial Public Class Form27
                 ' pairs 3801/3802, 3901/3902, 1201/1202 and 1301/1302 split their fields the same
                 ' way.
                 Case 401  '''''''''''''' CAR SRL'
-                    Dim ffrm = CType(Application.OpenForms("form4"), Form4)
+                    Dim ffrm = CType(Application.OpenForms("Form4"), Form4)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -499,7 +499,7 @@ Partial Public Class Form27
                     End If
                     ffrm.DGV1.Select()
                 Case 402  '''''''''''''' CAR SRL'
-                    Dim ffrm = CType(Application.OpenForms("form4"), Form4)
+                    Dim ffrm = CType(Application.OpenForms("Form4"), Form4)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNoCopy01.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -510,7 +510,7 @@ Partial Public Class Form27
                     ffrm.DGV1.Select()
 
                 Case 3801  '''''''''''''' CAR SRL'
-                    Dim ffrm = CType(Application.OpenForms("form38"), Form38)
+                    Dim ffrm = CType(Application.OpenForms("Form38"), Form38)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -521,7 +521,7 @@ Partial Public Class Form27
                     ffrm.DGV1.Select()
 
                 Case 3802  '''''''''''''' CAR SRL'
-                    Dim ffrm = CType(Application.OpenForms("form38"), Form38)
+                    Dim ffrm = CType(Application.OpenForms("Form38"), Form38)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNoCopy01.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -532,7 +532,7 @@ Partial Public Class Form27
                     ffrm.DGV1.Select()
 
                 Case 3901  '''''''''''''' CAR SRL'
-                    Dim ffrm = CType(Application.OpenForms("form39"), Form39)
+                    Dim ffrm = CType(Application.OpenForms("Form39"), Form39)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -542,7 +542,7 @@ Partial Public Class Form27
                     End If
                     ffrm.DGV1.Select()
                 Case 3902  '''''''''''''' CAR SRL'
-                    Dim ffrm = CType(Application.OpenForms("form39"), Form39)
+                    Dim ffrm = CType(Application.OpenForms("Form39"), Form39)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNoCopy01.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -554,7 +554,7 @@ Partial Public Class Form27
                 ' Contract and rent-type picks send focus to MskFDATE instead of the caller's
                 ' grid.
                 Case 1201  ' CALL CONTRACT'
-                    Dim ffrm = CType(Application.OpenForms("form12"), Form12)
+                    Dim ffrm = CType(Application.OpenForms("Form12"), Form12)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -564,7 +564,7 @@ Partial Public Class Form27
                     End If
                     ffrm.MskFDATE.Select()
                 Case 1202  ' CALL CONTRACT'
-                    Dim ffrm = CType(Application.OpenForms("form12"), Form12)
+                    Dim ffrm = CType(Application.OpenForms("Form12"), Form12)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNoCopy01.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -576,7 +576,7 @@ Partial Public Class Form27
                 ' Only selected-row mode copies anything here: column 1 to Combinvno and column 5
                 ' to TxtInvLoc. With Search27Type 0, both fields keep their earlier text.
                 Case 1204  ' CALL INVOICE NO
-                    Dim ffrm = CType(Application.OpenForms("form12"), Form12)
+                    Dim ffrm = CType(Application.OpenForms("Form12"), Form12)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.Combinvno.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -586,7 +586,7 @@ Partial Public Class Form27
                     End If
                     ffrm.MskFDATE.Select()
                 Case 1301 'SELECT RENT TYPE
-                    Dim ffrm = CType(Application.OpenForms("form13"), Form13)
+                    Dim ffrm = CType(Application.OpenForms("Form13"), Form13)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -596,7 +596,7 @@ Partial Public Class Form27
                     End If
                     ffrm.MskFDATE.Select()
                 Case 1302 'SELECT RENT TYPE
-                    Dim ffrm = CType(Application.OpenForms("form13"), Form13)
+                    Dim ffrm = CType(Application.OpenForms("Form13"), Form13)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNoCopy01.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -610,7 +610,7 @@ Partial Public Class Form27
                 ' blanked first; cell 26 is overwritten directly. Case 7902 and the "from rent no"
                 ' cases below repeat this for their own forms.
                 Case 6002
-                    Dim ffrm = CType(Application.OpenForms("form60"), Form60)
+                    Dim ffrm = CType(Application.OpenForms("Form60"), Form60)
                     With DGV1.Rows
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = ""
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -621,7 +621,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(5).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Selected = True
                     ffrm.DGV1.Select()
                 Case 7902
-                    Dim ffrm = CType(Application.OpenForms("form79"), Form79)
+                    Dim ffrm = CType(Application.OpenForms("Form79"), Form79)
                     With DGV1.Rows
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = ""
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -631,7 +631,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(5).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Selected = True
                     ffrm.DGV1.Select()
                 Case 1802  'from rent no
-                    Dim ffrm = CType(Application.OpenForms("form18"), Form18)
+                    Dim ffrm = CType(Application.OpenForms("Form18"), Form18)
                     With DGV1.Rows
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = ""
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -641,7 +641,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(5).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Selected = True
                     ffrm.DGV1.Select()
                 Case 6902 'from rent no
-                    Dim ffrm = CType(Application.OpenForms("form69"), Form69)
+                    Dim ffrm = CType(Application.OpenForms("Form69"), Form69)
                     With DGV1.Rows
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = ""
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -651,7 +651,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(5).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Selected = True
                     ffrm.DGV1.Select()
                 Case 7002 'from rent no
-                    Dim ffrm = CType(Application.OpenForms("form70"), Form70)
+                    Dim ffrm = CType(Application.OpenForms("Form70"), Form70)
                     With DGV1.Rows
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = ""
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -661,7 +661,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(5).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Selected = True
                     ffrm.DGV1.Select()
                 Case 7402 'from rent no
-                    Dim ffrm = CType(Application.OpenForms("form74"), Form74)
+                    Dim ffrm = CType(Application.OpenForms("Form74"), Form74)
                     With DGV1.Rows
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = ""
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -671,7 +671,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(5).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Selected = True
                     ffrm.DGV1.Select()
                 Case 7502 'from rent no
-                    Dim ffrm = CType(Application.OpenForms("form75"), Form75)
+                    Dim ffrm = CType(Application.OpenForms("Form75"), Form75)
                     With DGV1.Rows
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = ""
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -681,7 +681,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(5).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Selected = True
                     ffrm.DGV1.Select()
                 Case 7602 'from rent no
-                    Dim ffrm = CType(Application.OpenForms("form76"), Form76)
+                    Dim ffrm = CType(Application.OpenForms("Form76"), Form76)
                     With DGV1.Rows
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = ""
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -691,7 +691,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(5).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Selected = True
                     ffrm.DGV1.Select()
                 Case 7702 'from rent no
-                    Dim ffrm = CType(Application.OpenForms("form77"), Form77)
+                    Dim ffrm = CType(Application.OpenForms("Form77"), Form77)
                     With DGV1.Rows
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = ""
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -701,7 +701,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(5).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Selected = True
                     ffrm.DGV1.Select()
                 Case 7802 'from rent no
-                    Dim ffrm = CType(Application.OpenForms("form78"), Form78)
+                    Dim ffrm = CType(Application.OpenForms("Form78"), Form78)
                     With DGV1.Rows
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = ""
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -711,7 +711,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(5).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Selected = True
                     ffrm.DGV1.Select()
                 Case 7102 'from rent no
-                    Dim ffrm = CType(Application.OpenForms("form71"), Form71)
+                    Dim ffrm = CType(Application.OpenForms("Form71"), Form71)
                     With DGV1.Rows
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = ""
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -721,7 +721,7 @@ Partial Public Class Form27
                     If ffrm.DGV1.Rows(QS_ROWNO).Cells(5).Visible = True Then ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Selected = True
                     ffrm.DGV1.Select()
                 Case 7202 'from rent no
-                    Dim ffrm = CType(Application.OpenForms("form72"), Form72)
+                    Dim ffrm = CType(Application.OpenForms("Form72"), Form72)
                     With DGV1.Rows
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = ""
                         ffrm.DGV1.Rows.Item(QS_ROWNO).Cells(5).Value = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -733,7 +733,7 @@ Partial Public Class Form27
                 ' The CombNo picks 6010 and 6910 through 7210 follow the column split described at
                 ' 401: column 1 in selected-row mode, column 2 in LASTROW mode.
                 Case 6010
-                    Dim ffrm = CType(Application.OpenForms("form60"), Form60)
+                    Dim ffrm = CType(Application.OpenForms("Form60"), Form60)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -745,7 +745,7 @@ Partial Public Class Form27
                 ' Form48, Form52 and Form54 picks read column 0 and act only in selected-row mode.
                 ' With Search27Type 0 nothing is copied, but focus moves and the dialog closes.
                 Case 4802
-                    Dim ffrm = CType(Application.OpenForms("form48"), Form48)
+                    Dim ffrm = CType(Application.OpenForms("Form48"), Form48)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(0).Value
@@ -755,7 +755,7 @@ Partial Public Class Form27
                 ' Both codes share one branch. form27list then decides whether CombNo (5410) or
                 ' CombNoCopy01 (5411) is filled.
                 Case 5410, 5411
-                    Dim ffrm = CType(Application.OpenForms("form54"), Form54)
+                    Dim ffrm = CType(Application.OpenForms("Form54"), Form54)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             If form27list = 5410 Then ffrm.CombNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(0).Value
@@ -767,7 +767,7 @@ Partial Public Class Form27
                 ' and the name from column 2. Code 4910 fills the first Form49 pair and focuses
                 ' DGV1; 4911 fills the second pair and focuses DGV4.
                 Case 4910  'CUST NO
-                    Dim ffrm = CType(Application.OpenForms("form49"), Form49)
+                    Dim ffrm = CType(Application.OpenForms("Form49"), Form49)
                     With DGV1.Rows
                         ffrm.TxtCardNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(0).Value
                         ffrm.Txt03CustName.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(2).Value
@@ -775,21 +775,21 @@ Partial Public Class Form27
                     ffrm.DGV1.Select()
                 ' This is the same customer copy for Form92, with focus going to Chk05EvtName.
                 Case 9210  'CUST NO
-                    Dim ffrm = CType(Application.OpenForms("form92"), Form92)
+                    Dim ffrm = CType(Application.OpenForms("Form92"), Form92)
                     With DGV1.Rows
                         ffrm.TxtCardNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(0).Value
                         ffrm.Txt03CustName.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(2).Value
                     End With
                     ffrm.Chk05EvtName.Select()
                 Case 4911  'CUST NO
-                    Dim ffrm = CType(Application.OpenForms("form49"), Form49)
+                    Dim ffrm = CType(Application.OpenForms("Form49"), Form49)
                     With DGV1.Rows
                         ffrm.Txt04CardNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(0).Value
                         ffrm.Txt04CustName.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(2).Value
                     End With
                     ffrm.DGV4.Select()
                 Case 5202 'IN/out CUST No
-                    Dim ffrm = CType(Application.OpenForms("form52"), Form52)
+                    Dim ffrm = CType(Application.OpenForms("Form52"), Form52)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(0).Value
@@ -797,7 +797,7 @@ Partial Public Class Form27
                     End If
                     ffrm.MskFDATE.Select()
                 Case 4803 'OUT No
-                    Dim ffrm = CType(Application.OpenForms("form48"), Form48)
+                    Dim ffrm = CType(Application.OpenForms("Form48"), Form48)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNoCopy01.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(0).Value
@@ -805,7 +805,7 @@ Partial Public Class Form27
                     End If
                     ffrm.DGV1.Select()
                 Case 6910
-                    Dim ffrm = CType(Application.OpenForms("form69"), Form69)
+                    Dim ffrm = CType(Application.OpenForms("Form69"), Form69)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -815,7 +815,7 @@ Partial Public Class Form27
                     End If
                     ffrm.DGV1.Select()
                 Case 7010
-                    Dim ffrm = CType(Application.OpenForms("form70"), Form70)
+                    Dim ffrm = CType(Application.OpenForms("Form70"), Form70)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -825,7 +825,7 @@ Partial Public Class Form27
                     End If
                     ffrm.DGV1.Select()
                 Case 7410
-                    Dim ffrm = CType(Application.OpenForms("form74"), Form74)
+                    Dim ffrm = CType(Application.OpenForms("Form74"), Form74)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -835,7 +835,7 @@ Partial Public Class Form27
                     End If
                     ffrm.DGV1.Select()
                 Case 7510
-                    Dim ffrm = CType(Application.OpenForms("form75"), Form75)
+                    Dim ffrm = CType(Application.OpenForms("Form75"), Form75)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -845,7 +845,7 @@ Partial Public Class Form27
                     End If
                     ffrm.DGV1.Select()
                 Case 7610
-                    Dim ffrm = CType(Application.OpenForms("form76"), Form76)
+                    Dim ffrm = CType(Application.OpenForms("Form76"), Form76)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -855,7 +855,7 @@ Partial Public Class Form27
                     End If
                     ffrm.DGV1.Select()
                 Case 7710
-                    Dim ffrm = CType(Application.OpenForms("form77"), Form77)
+                    Dim ffrm = CType(Application.OpenForms("Form77"), Form77)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -865,7 +865,7 @@ Partial Public Class Form27
                     End If
                     ffrm.DGV1.Select()
                 Case 7810
-                    Dim ffrm = CType(Application.OpenForms("form78"), Form78)
+                    Dim ffrm = CType(Application.OpenForms("Form78"), Form78)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -875,7 +875,7 @@ Partial Public Class Form27
                     End If
                     ffrm.DGV1.Select()
                 Case 7110
-                    Dim ffrm = CType(Application.OpenForms("form71"), Form71)
+                    Dim ffrm = CType(Application.OpenForms("Form71"), Form71)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -885,7 +885,7 @@ Partial Public Class Form27
                     End If
                     ffrm.DGV1.Select()
                 Case 7210
-                    Dim ffrm = CType(Application.OpenForms("form72"), Form72)
+                    Dim ffrm = CType(Application.OpenForms("Form72"), Form72)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -897,7 +897,7 @@ Partial Public Class Form27
                 ' "OUT No" picks fill CombNoCopy01 from column 1 in selected-row mode only. With
                 ' Search27Type 0 the field keeps what it held.
                 Case 6011 'OUT No
-                    Dim ffrm = CType(Application.OpenForms("form60"), Form60)
+                    Dim ffrm = CType(Application.OpenForms("Form60"), Form60)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNoCopy01.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -906,7 +906,7 @@ Partial Public Class Form27
                     End If
                     ffrm.MskFDATE.Select()
                 Case 6911 'OUT No
-                    Dim ffrm = CType(Application.OpenForms("form69"), Form69)
+                    Dim ffrm = CType(Application.OpenForms("Form69"), Form69)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNoCopy01.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -915,7 +915,7 @@ Partial Public Class Form27
                     End If
                     ffrm.MskFDATE.Select()
                 Case 7011 'OUT No
-                    Dim ffrm = CType(Application.OpenForms("form70"), Form70)
+                    Dim ffrm = CType(Application.OpenForms("Form70"), Form70)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNoCopy01.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -924,7 +924,7 @@ Partial Public Class Form27
                     End If
                     ffrm.MskFDATE.Select()
                 Case 7411 'OUT No
-                    Dim ffrm = CType(Application.OpenForms("form74"), Form74)
+                    Dim ffrm = CType(Application.OpenForms("Form74"), Form74)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNoCopy01.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -933,7 +933,7 @@ Partial Public Class Form27
                     End If
                     ffrm.MskFDATE.Select()
                 Case 7511 'OUT No
-                    Dim ffrm = CType(Application.OpenForms("form75"), Form75)
+                    Dim ffrm = CType(Application.OpenForms("Form75"), Form75)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNoCopy01.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -942,7 +942,7 @@ Partial Public Class Form27
                     End If
                     ffrm.MskFDATE.Select()
                 Case 7611 'OUT No
-                    Dim ffrm = CType(Application.OpenForms("form76"), Form76)
+                    Dim ffrm = CType(Application.OpenForms("Form76"), Form76)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNoCopy01.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -951,7 +951,7 @@ Partial Public Class Form27
                     End If
                     ffrm.MskFDATE.Select()
                 Case 7711 'OUT No
-                    Dim ffrm = CType(Application.OpenForms("form77"), Form77)
+                    Dim ffrm = CType(Application.OpenForms("Form77"), Form77)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNoCopy01.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -960,7 +960,7 @@ Partial Public Class Form27
                     End If
                     ffrm.MskFDATE.Select()
                 Case 7811 'OUT No
-                    Dim ffrm = CType(Application.OpenForms("form78"), Form78)
+                    Dim ffrm = CType(Application.OpenForms("Form78"), Form78)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ' The number is added to the combo's items before Text is set. On a
@@ -974,7 +974,7 @@ Partial Public Class Form27
                     End If
                     ffrm.MskFDATE.Select()
                 Case 7111 'OUT No
-                    Dim ffrm = CType(Application.OpenForms("form71"), Form71)
+                    Dim ffrm = CType(Application.OpenForms("Form71"), Form71)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNoCopy01.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -983,7 +983,7 @@ Partial Public Class Form27
                     End If
                     ffrm.MskFDATE.Select()
                 Case 7211 'OUT No
-                    Dim ffrm = CType(Application.OpenForms("form72"), Form72)
+                    Dim ffrm = CType(Application.OpenForms("Form72"), Form72)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNoCopy01.Items.Add(DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value)
@@ -993,7 +993,7 @@ Partial Public Class Form27
                     End If
                     ffrm.MskFDATE.Select()
                 Case 7311 'OUT No
-                    Dim ffrm = CType(Application.OpenForms("form73"), Form73)
+                    Dim ffrm = CType(Application.OpenForms("Form73"), Form73)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNoCopy01.Items.Add(DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value)
@@ -1003,7 +1003,7 @@ Partial Public Class Form27
                     End If
                     ffrm.MskFDATE.Select()
                 Case 7911 'OUT No
-                    Dim ffrm = CType(Application.OpenForms("form79"), Form79)
+                    Dim ffrm = CType(Application.OpenForms("Form79"), Form79)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CombNoCopy01.Items.Add(DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value)
@@ -1015,7 +1015,7 @@ Partial Public Class Form27
                 ' CmbDocNo takes column 1 in selected-row mode only. With Search27Type 0 it is
                 ' left as it was.
                 Case 8901 ' CUST ORDER no
-                    Dim ffrm = CType(Application.OpenForms("form89"), Form89)
+                    Dim ffrm = CType(Application.OpenForms("Form89"), Form89)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CmbDocNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
@@ -1027,7 +1027,7 @@ Partial Public Class Form27
                 ' 4 to TxtShasiNo, 7 to TxtCarYear. Case 5204 uses the same map without the year,
                 ' and 5404 copies only columns 1 and 3.
                 Case 4804 ' car bon
-                    Dim ffrm = CType(Application.OpenForms("form48"), Form48)
+                    Dim ffrm = CType(Application.OpenForms("Form48"), Form48)
                     With DGV1.Rows
                         ffrm.TxtserNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
                         ffrm.CmbOwnerType.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(8).Value
@@ -1037,7 +1037,7 @@ Partial Public Class Form27
                     End With
                     ffrm.MskFDATE.Select()
                 Case 5204 ' in bon
-                    Dim ffrm = CType(Application.OpenForms("form52"), Form52)
+                    Dim ffrm = CType(Application.OpenForms("Form52"), Form52)
                     With DGV1.Rows
                         ffrm.TxtserNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
                         ffrm.CmbOwnerType.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(8).Value
@@ -1046,7 +1046,7 @@ Partial Public Class Form27
                     End With
                     ffrm.MskFDATE.Select()
                 Case 5404 ' IN BON KASB
-                    Dim ffrm = CType(Application.OpenForms("form54"), Form54)
+                    Dim ffrm = CType(Application.OpenForms("Form54"), Form54)
                     With DGV1.Rows
                         ffrm.TxtserNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
                         ffrm.TxtLwhaNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(3).Value
@@ -1055,14 +1055,14 @@ Partial Public Class Form27
                 ' Codes 4904 and 4905 fill two separate car field pairs on Form49, each from
                 ' columns 1 and 3. Focus goes to the search button that matches the pair.
                 Case 4904 ' TXTCARNO
-                    Dim ffrm = CType(Application.OpenForms("form49"), Form49)
+                    Dim ffrm = CType(Application.OpenForms("Form49"), Form49)
                     With DGV1.Rows
                         ffrm.TxtCarNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
                         ffrm.txtCarLawha.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(3).Value
                     End With
                     ffrm.BtnCarSearch.Select()
                 Case 4905 ' TXTCARNO
-                    Dim ffrm = CType(Application.OpenForms("form49"), Form49)
+                    Dim ffrm = CType(Application.OpenForms("Form49"), Form49)
                     With DGV1.Rows
                         ffrm.TxtcarNoEv.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value
                         ffrm.CarlwhaNoEv.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(3).Value
@@ -1071,7 +1071,7 @@ Partial Public Class Form27
                 ' Selected-row mode only: column 3 goes to TxtLwhano and column 5 to TxtOwnerName.
                 ' With Search27Type 0 nothing is copied.
                 Case 2002 ' CAR NO 
-                    Dim ffrm = CType(Application.OpenForms("form20"), Form20)
+                    Dim ffrm = CType(Application.OpenForms("Form20"), Form20)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.TxtLwhano.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(3).Value
@@ -1084,7 +1084,7 @@ Partial Public Class Form27
                 ' string. Picking a car also blanks TxtCustNo and TxtCustName, so customer text
                 ' from an earlier pick does not stay beside the new car.
                 Case 2502 ' CAR no 
-                    Dim ffrm = CType(Application.OpenForms("form25"), Form25)
+                    Dim ffrm = CType(Application.OpenForms("Form25"), Form25)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.TxtLwhano.Text = Trim(DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(3).Value.ToString)
@@ -1098,7 +1098,7 @@ Partial Public Class Form27
                     ffrm.MskFDATE.Select()
                 ' CmbDocNo takes column 1 in selected-row mode and column 2 in LASTROW mode.
                 Case 2001 ' CUST 
-                    Dim ffrm = CType(Application.OpenForms("form20"), Form20)
+                    Dim ffrm = CType(Application.OpenForms("Form20"), Form20)
                     If Search27Type = 1 Then
                         With DGV1.Rows
                             ffrm.CmbDocNo.Text = DGV1.Rows.Item(DGV1.SelectedRows(0).Index).Cells(1).Value

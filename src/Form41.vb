@@ -542,7 +542,7 @@ Public Class Form41
             ' not, Item returns Nothing, the assignment throws, and the Catch below handles it.
             Select Case form6list
                 Case 6
-                    f4 = Application.OpenForms.Item("form4")
+                    f4 = Application.OpenForms.Item("Form4")
                     f4.DGV1.Rows(QS_ROWNO).Cells(3).Value = DGV1.Rows(LASTROW).Cells(1).Value
                     f4.DGV1.Rows(QS_ROWNO).Cells(4).Value = DGV1.Rows(LASTROW).Cells(2).Value
                     f4.C1.Visible = False
@@ -552,7 +552,7 @@ Public Class Form41
 
                     f4.DGV1.Select()
                 Case 3801
-                    F38 = Application.OpenForms.Item("form38")
+                    F38 = Application.OpenForms.Item("Form38")
                     F38.DGV1.Rows(QS_ROWNO).Cells(2).Value = DGV1.Rows(LASTROW).Cells(1).Value
                     F38.DGV1.Rows(QS_ROWNO).Cells(3).Value = DGV1.Rows(LASTROW).Cells(2).Value
                     F38.C1.Visible = False
@@ -561,7 +561,7 @@ Public Class Form41
                     End If
                     F38.DGV1.Select()
                 Case 3901
-                    F39 = Application.OpenForms.Item("form39")
+                    F39 = Application.OpenForms.Item("Form39")
                     F39.DGV1.Rows(QS_ROWNO).Cells(2).Value = DGV1.Rows(LASTROW).Cells(1).Value
                     F39.DGV1.Rows(QS_ROWNO).Cells(3).Value = DGV1.Rows(LASTROW).Cells(2).Value
                     F39.C1.Visible = False

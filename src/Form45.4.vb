@@ -32,7 +32,7 @@ Partial Public Class Form45
                         ' lookup yields Nothing, the first member access throws, and the Catch
                         ' keeps this window open. QS_ROWNO must be a valid row index in the
                         ' caller's DGV1.
-                        Dim FRM As Form4 = Application.OpenForms("form4")
+                        Dim FRM As Form4 = Application.OpenForms("Form4")
                         With DGrid01.Rows
                             ' Value.ToString throws when the cell holds Nothing, so every column
                             ' read here must hold a value. Blank or space-only values leave the
@@ -64,7 +64,7 @@ Partial Public Class Form45
 
                     ' Same copy as codes 401 and 402, targeting form47 and without cell 23.
                     Case 4701, 4702
-                        Dim FRM As Form47 = Application.OpenForms("form47")
+                        Dim FRM As Form47 = Application.OpenForms("Form47")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString) <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(3).Value = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -81,7 +81,7 @@ Partial Public Class Form45
                     ' Item pick for form60's line grid. The number goes to cell 1, and
                     ' FillDgvWithItemNo receives the trimmed number and the target grid.
                     Case 6001, 6004
-                        Dim FRM As Form60 = Application.OpenForms("form60")
+                        Dim FRM As Form60 = Application.OpenForms("Form60")
                         With DGrid01.Rows
                             ' Trim on the raw Value is used here instead of Value.ToString.
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value) <> "" Then
@@ -111,7 +111,7 @@ Partial Public Class Form45
                     ' Customer-style pick for form54's grid. Columns 0, 1 and 2 fill cells 1, 2
                     ' and 3, and there is no FillDgvWithItemNo call.
                     Case 5401, 5404
-                        Dim FRM As Form54 = Application.OpenForms("form54")
+                        Dim FRM As Form54 = Application.OpenForms("Form54")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value) <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(1).Value = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -130,7 +130,7 @@ Partial Public Class Form45
                     ' Item pick for form69. The flow matches codes 6001 and 6004 but passes "004"
                     ' as the second code.
                     Case 6901, 6904
-                        Dim FRM As Form69 = Application.OpenForms("form69")
+                        Dim FRM As Form69 = Application.OpenForms("Form69")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value) <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(1).Value = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -153,7 +153,7 @@ Partial Public Class Form45
                     ' Tax pick for form60: this fills the rate, tax amount and line total of the
                     ' row being edited.
                     Case 6009
-                        Dim FRM As Form60 = Application.OpenForms("form60")
+                        Dim FRM As Form60 = Application.OpenForms("Form60")
                         With DGrid01.Rows
                             ' Tax fields are filled only when the target row already has a value
                             ' in cell 1. If cell 1 holds Nothing, ToString throws before anything
@@ -193,7 +193,7 @@ Partial Public Class Form45
                     ' Tax-related pick for form4. Only cells 16 and 17 are filled, from columns 6
                     ' and 0, and nothing is derived.
                     Case 4030, 4031, 4040, 4041
-                        Dim FRM As Form4 = Application.OpenForms("form4")
+                        Dim FRM As Form4 = Application.OpenForms("Form4")
                         With DGrid01.Rows
                             ' Runs only when the target row already has a value in cell 1.
                             ' ToString throws if that cell holds Nothing.
@@ -210,7 +210,7 @@ Partial Public Class Form45
                     ' Tax pick for form69, computed the same way as code 6009: cell 32 = cell 31 ×
                     ' cell 9 / 100, and cell 33 = cell 9 + cell 32.
                     Case 6909
-                        Dim FRM As Form69 = Application.OpenForms("form69")
+                        Dim FRM As Form69 = Application.OpenForms("Form69")
                         With DGrid01.Rows
                             If FRM.DGV1.Rows(QS_ROWNO).Cells(1).Value.ToString <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(31).Value = FormatNumber(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(4).Value, DECIMAL_NO)
@@ -230,7 +230,7 @@ Partial Public Class Form45
                     ' uses column 1, 1 uses column 2, and any other value leaves the name
                     ' unchanged.
                     Case 6501
-                        Dim FRM As Form65 = Application.OpenForms("form65")
+                        Dim FRM As Form65 = Application.OpenForms("Form65")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value) <> "" Then
                                 If LANG = 0 Then
@@ -250,7 +250,7 @@ Partial Public Class Form45
                     ' Item pick for form44. Column 0 feeds the name box and column 1 the number
                     ' box, the reverse of most other cases here.
                     Case 4405
-                        Dim FRM As Form44 = Application.OpenForms("form44")
+                        Dim FRM As Form44 = Application.OpenForms("Form44")
                         With DGrid01.Rows
                             ' Nothing is written when column 0 is blank, so both boxes keep their
                             ' earlier text.
@@ -266,7 +266,7 @@ Partial Public Class Form45
                     ' Tax pick for form76, computed as in code 6009: rate in 31, tax in 32, and
                     ' line total in 33.
                     Case 7609
-                        Dim FRM As Form76 = Application.OpenForms("form76")
+                        Dim FRM As Form76 = Application.OpenForms("Form76")
                         With DGrid01.Rows
                             If FRM.DGV1.Rows(QS_ROWNO).Cells(1).Value.ToString <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(31).Value = FormatNumber(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(4).Value, DECIMAL_NO)
@@ -286,7 +286,7 @@ Partial Public Class Form45
                     ' Tax pick for form77, computed as in code 6009: rate in 31, tax in 32, and
                     ' line total in 33.
                     Case 7709
-                        Dim FRM As Form77 = Application.OpenForms("form77")
+                        Dim FRM As Form77 = Application.OpenForms("Form77")
                         With DGrid01.Rows
                             If FRM.DGV1.Rows(QS_ROWNO).Cells(1).Value.ToString <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(31).Value = FormatNumber(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(4).Value, DECIMAL_NO)
@@ -307,7 +307,7 @@ Partial Public Class Form45
                     ' Tax pick for form70, computed as in code 6009: rate in 31, tax in 32, and
                     ' line total in 33.
                     Case 7009
-                        Dim FRM As Form70 = Application.OpenForms("form70")
+                        Dim FRM As Form70 = Application.OpenForms("Form70")
                         With DGrid01.Rows
                             If FRM.DGV1.Rows(QS_ROWNO).Cells(1).Value.ToString <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(31).Value = FormatNumber(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(4).Value, DECIMAL_NO)
@@ -327,7 +327,7 @@ Partial Public Class Form45
                     ' Tax pick for form71, computed as in code 6009: rate in 31, tax in 32, and
                     ' line total in 33.
                     Case 7109
-                        Dim FRM As Form71 = Application.OpenForms("form71")
+                        Dim FRM As Form71 = Application.OpenForms("Form71")
                         With DGrid01.Rows
                             If FRM.DGV1.Rows(QS_ROWNO).Cells(1).Value.ToString <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(31).Value = FormatNumber(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(4).Value, DECIMAL_NO)
@@ -347,7 +347,7 @@ Partial Public Class Form45
                     ' Tax pick for form74, computed as in code 6009: rate in 31, tax in 32, and
                     ' line total in 33.
                     Case 7409
-                        Dim FRM As Form74 = Application.OpenForms("form74")
+                        Dim FRM As Form74 = Application.OpenForms("Form74")
                         With DGrid01.Rows
                             If FRM.DGV1.Rows(QS_ROWNO).Cells(1).Value.ToString <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(31).Value = FormatNumber(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(4).Value, DECIMAL_NO)
@@ -367,7 +367,7 @@ Partial Public Class Form45
                     ' Tax pick for form75, computed as in code 6009: rate in 31, tax in 32, and
                     ' line total in 33.
                     Case 7509
-                        Dim FRM As Form75 = Application.OpenForms("form75")
+                        Dim FRM As Form75 = Application.OpenForms("Form75")
                         With DGrid01.Rows
                             If FRM.DGV1.Rows(QS_ROWNO).Cells(1).Value.ToString <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(31).Value = FormatNumber(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(4).Value, DECIMAL_NO)
@@ -386,7 +386,7 @@ Partial Public Class Form45
                         FRM.DGV1.Select()
                     ' Item pick for form70, passing "005" as the second code.
                     Case 7001, 7004
-                        Dim FRM As Form70 = Application.OpenForms("form70")
+                        Dim FRM As Form70 = Application.OpenForms("Form70")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value) <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(1).Value = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -410,7 +410,7 @@ Partial Public Class Form45
                         FRM.DGV1.Select()
                     ' Item pick for form71, passing "006" as the second code.
                     Case 7101, 7104
-                        Dim FRM As Form71 = Application.OpenForms("form71")
+                        Dim FRM As Form71 = Application.OpenForms("Form71")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value) <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(1).Value = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -433,7 +433,7 @@ Partial Public Class Form45
                         FRM.DGV1.Select()
                     ' Item pick for form74, passing "011" as the second code.
                     Case 7401, 7404
-                        Dim FRM As Form74 = Application.OpenForms("form74")
+                        Dim FRM As Form74 = Application.OpenForms("Form74")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value) <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(1).Value = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -460,7 +460,7 @@ Partial Public Class Form45
                         FRM.DGV1.Select()
                     ' Item pick for form75, passing "012" as the second code.
                     Case 7501, 7504
-                        Dim FRM As Form75 = Application.OpenForms("form75")
+                        Dim FRM As Form75 = Application.OpenForms("Form75")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value) <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(1).Value = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -485,7 +485,7 @@ Partial Public Class Form45
                         FRM.DGV1.Select()
                     ' Item pick for form76, passing "013" as the second code.
                     Case 7601, 7604
-                        Dim FRM As Form76 = Application.OpenForms("form76")
+                        Dim FRM As Form76 = Application.OpenForms("Form76")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value) <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(1).Value = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -510,7 +510,7 @@ Partial Public Class Form45
 
                     ' Item pick for form77, passing "014" as the second code.
                     Case 7701, 7704
-                        Dim FRM As Form77 = Application.OpenForms("form77")
+                        Dim FRM As Form77 = Application.OpenForms("Form77")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value) <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(1).Value = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -534,7 +534,7 @@ Partial Public Class Form45
                         FRM.DGV1.Select()
                     ' Item pick for form78, passing "052" as the second code.
                     Case 7801, 7804
-                        Dim FRM As Form78 = Application.OpenForms("form78")
+                        Dim FRM As Form78 = Application.OpenForms("Form78")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value) <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(1).Value = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -556,7 +556,7 @@ Partial Public Class Form45
                         FRM.DGV1.Select()
                     ' Item pick for form72, passing "051" as the second code.
                     Case 7201, 7204
-                        Dim FRM As Form72 = Application.OpenForms("form72")
+                        Dim FRM As Form72 = Application.OpenForms("Form72")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value) <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(1).Value = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -578,7 +578,7 @@ Partial Public Class Form45
                         FRM.DGV1.Select()
                     ' Item pick for form73, passing "032" as the second code.
                     Case 7301, 7304
-                        Dim FRM As Form73 = Application.OpenForms("form73")
+                        Dim FRM As Form73 = Application.OpenForms("Form73")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value) <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(1).Value = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -602,7 +602,7 @@ Partial Public Class Form45
 
                     ' Item pick for form79, passing "031" as the second code.
                     Case 7901, 7904
-                        Dim FRM As Form79 = Application.OpenForms("form79")
+                        Dim FRM As Form79 = Application.OpenForms("Form79")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value) <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(1).Value = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -627,7 +627,7 @@ Partial Public Class Form45
 
                     ' Item pick for form18, passing "033" as the second code.
                     Case 1801, 1804
-                        Dim FRM As Form18 = Application.OpenForms("form18")
+                        Dim FRM As Form18 = Application.OpenForms("Form18")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value) <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(1).Value = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -653,7 +653,7 @@ Partial Public Class Form45
                     ' Number pick for form93. Code 9301 fills CombNoCopy01 and code 9302 fills
                     ' CombNo, and both then move focus to TxtDesc1.
                     Case 9301
-                        Dim FRM As Form93 = Application.OpenForms("form93")
+                        Dim FRM As Form93 = Application.OpenForms("Form93")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString) <> "" Then
                                 FRM.CombNoCopy01.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -661,7 +661,7 @@ Partial Public Class Form45
                         End With
                         FRM.TxtDesc1.Select()
                     Case 9302
-                        Dim FRM As Form93 = Application.OpenForms("form93")
+                        Dim FRM As Form93 = Application.OpenForms("Form93")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString) <> "" Then
                                 FRM.CombNo.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -671,7 +671,7 @@ Partial Public Class Form45
                     ' Item pick for form84: only the number is copied, and focus stays on that
                     ' box.
                     Case 8407
-                        Dim FRM As Form84 = Application.OpenForms("form84")
+                        Dim FRM As Form84 = Application.OpenForms("Form84")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString) <> "" Then
                                 FRM.TxtItmNo.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -681,7 +681,7 @@ Partial Public Class Form45
                     ' Item pick for form48. Number, name and price come from columns 0, 1 and 6,
                     ' and each is copied only when column 0 is non-blank.
                     Case 4807
-                        Dim FRM As Form48 = Application.OpenForms("form48")
+                        Dim FRM As Form48 = Application.OpenForms("Form48")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString) <> "" Then
                                 FRM.TxtItmNo.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -697,7 +697,7 @@ Partial Public Class Form45
                     ' Item pick for form81. Both boxes are cleared first, so a blank column or an
                     ' unexpected LANG leaves them empty instead of stale.
                     Case 8102
-                        Dim FRM As Form81 = Application.OpenForms("form81")
+                        Dim FRM As Form81 = Application.OpenForms("Form81")
                         With DGrid01.Rows
                             FRM.TxtItmNo.Text = ""
                             FRM.CmbItmName.Text = ""
@@ -721,7 +721,7 @@ Partial Public Class Form45
                     ' Account pick for form17. The address is cleared, so no address from a
                     ' previously chosen account is kept.
                     Case 171
-                        Dim FRM As Form17 = Application.OpenForms("form17")
+                        Dim FRM As Form17 = Application.OpenForms("Form17")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString) <> "" Then
                                 FRM.MAccNo.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -737,7 +737,7 @@ Partial Public Class Form45
                     ' Pick for form38's grid. Columns 0 and 1 fill cells 2 and 3, and column 2
                     ' fills cell 19 when column 1 is non-blank.
                     Case 3801, 3803
-                        Dim FRM As Form38 = Application.OpenForms("form38")
+                        Dim FRM As Form38 = Application.OpenForms("Form38")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString) <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(2).Value = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -759,7 +759,7 @@ Partial Public Class Form45
 
                     ' Same grid copy as codes 3801 and 3803, targeting form39.
                     Case 3901, 3903
-                        Dim FRM As Form39 = Application.OpenForms("form39")
+                        Dim FRM As Form39 = Application.OpenForms("Form39")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString) <> "" Then
                                 FRM.DGV1.Rows(QS_ROWNO).Cells(2).Value = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -779,7 +779,7 @@ Partial Public Class Form45
                     ' Debit account pick for form38. Column 1 is the name and column 0 the number,
                     ' and each is written only when non-blank.
                     Case 3802
-                        Dim FRM As Form38 = Application.OpenForms("form38")
+                        Dim FRM As Form38 = Application.OpenForms("Form38")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString) <> "" Then
                                 FRM.Combdbacc.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString
@@ -793,7 +793,7 @@ Partial Public Class Form45
                     ' Credit account pick for form39, following the same name and number rule as
                     ' code 3802.
                     Case 3902
-                        Dim FRM As Form39 = Application.OpenForms("form39")
+                        Dim FRM As Form39 = Application.OpenForms("Form39")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString) <> "" Then
                                 FRM.CombCrAcc.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString
@@ -808,7 +808,7 @@ Partial Public Class Form45
                     ' place.
                     Case 1201
 
-                        Dim FRM As Form12 = Application.OpenForms("form12")
+                        Dim FRM As Form12 = Application.OpenForms("Form12")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString) <> "" Then
                                 FRM.Combcracc.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString
@@ -822,7 +822,7 @@ Partial Public Class Form45
                     ' Owner pick for form89. Name, number and mobile come from columns 1, 0 and 3,
                     ' then focus moves to the car type.
                     Case 8903
-                        Dim FRM As Form89 = Application.OpenForms("form89")
+                        Dim FRM As Form89 = Application.OpenForms("Form89")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString) <> "" Then
                                 FRM.TxtOwnerName.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString
@@ -839,7 +839,7 @@ Partial Public Class Form45
                     ' Customer pick for form89. Only the name and number are copied, and focus
                     ' again moves to the car type.
                     Case 8904
-                        Dim FRM As Form89 = Application.OpenForms("form89")
+                        Dim FRM As Form89 = Application.OpenForms("Form89")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString) <> "" Then
                                 FRM.TxtCustName.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString
@@ -853,7 +853,7 @@ Partial Public Class Form45
                     ' Customer pick for form52. The number is copied only when column 1 is
                     ' non-blank, and the name and mobile only when column 0 is non-blank.
                     Case 5206
-                        Dim FRM As Form52 = Application.OpenForms("form52")
+                        Dim FRM As Form52 = Application.OpenForms("Form52")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString) <> "" Then
                                 FRM.TxtCustAccNo.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -870,7 +870,7 @@ Partial Public Class Form45
                     ' Customer pick for form20. Focus moves on to the amount field.
                     Case 2003
 
-                        Dim FRM As Form20 = Application.OpenForms("form20")
+                        Dim FRM As Form20 = Application.OpenForms("Form20")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString) <> "" Then
                                 FRM.TxtCustName.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString
@@ -885,7 +885,7 @@ Partial Public Class Form45
                     ' name.
                     Case 4201
 
-                        Dim FRM As Form42 = Application.OpenForms("form42")
+                        Dim FRM As Form42 = Application.OpenForms("Form42")
                         With DGrid01.Rows
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString) <> "" Then
                                 FRM.TxtCrAcc.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -899,7 +899,7 @@ Partial Public Class Form45
                     ' The combo's list is emptied first, so after a non-blank pick it holds only
                     ' the chosen number.
                     Case 2801
-                        Dim FRM As Form28 = Application.OpenForms("form28")
+                        Dim FRM As Form28 = Application.OpenForms("Form28")
                         With DGrid01.Rows
                             FRM.CombNo.Items.Clear()
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString) <> "" Then
@@ -912,7 +912,7 @@ Partial Public Class Form45
                     ' overwrite the fields.
                     Case 1202
 
-                        Dim FRM As Form12 = Application.OpenForms("form12")
+                        Dim FRM As Form12 = Application.OpenForms("Form12")
                         With DGrid01.Rows
                             FRM.Combdbacc.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString
                             FRM.Txtdbaccno.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -923,7 +923,7 @@ Partial Public Class Form45
                     ' unexpected LANG leaves the name blank rather than stale. Mobile and address
                     ' come from columns 3 and 4.
                     Case 6006
-                        Dim FRM As Form60 = Application.OpenForms("form60")
+                        Dim FRM As Form60 = Application.OpenForms("Form60")
                         With DGrid01.Rows
                             FRM.CmbCustName.Text = ""
                             FRM.TxtCustNo.Text = ""
@@ -941,7 +941,7 @@ Partial Public Class Form45
                     ' Customer pick for form54. All three fields are cleared before filling, and
                     ' the mobile comes from column 3.
                     Case 5406
-                        Dim FRM As Form54 = Application.OpenForms("form54")
+                        Dim FRM As Form54 = Application.OpenForms("Form54")
                         With DGrid01.Rows
                             FRM.TxtCustAccName.Text = ""
                             FRM.TxtCustAccNo.Text = ""
@@ -958,7 +958,7 @@ Partial Public Class Form45
                     ' Customer pick for form80, following the same clear-then-fill rule, with the
                     ' name chosen by LANG.
                     Case 8006
-                        Dim FRM As Form80 = Application.OpenForms("form80")
+                        Dim FRM As Form80 = Application.OpenForms("Form80")
                         With DGrid01.Rows
                             FRM.CmbCustName.Text = ""
                             FRM.TxtCustNo.Text = ""
@@ -973,7 +973,7 @@ Partial Public Class Form45
                     ' Customer pick for form81, following the same clear-then-fill rule, with the
                     ' name chosen by LANG.
                     Case 8106
-                        Dim FRM As Form81 = Application.OpenForms("form81")
+                        Dim FRM As Form81 = Application.OpenForms("Form81")
                         With DGrid01.Rows
                             FRM.CmbCustName.Text = ""
                             FRM.TxtCustNo.Text = ""
@@ -989,7 +989,7 @@ Partial Public Class Form45
                     ' depends on LANG.
                     Case 706
 
-                        Dim FRM As Form7 = Application.OpenForms("form7")
+                        Dim FRM As Form7 = Application.OpenForms("Form7")
                         With DGrid01.Rows
                             FRM.Combaccname.Text = ""
                             FRM.Txtaccno.Text = ""
@@ -1003,7 +1003,7 @@ Partial Public Class Form45
                         FRM.Txtaccno.Select()
                     ' First account pick for form22; code 2207 fills the second account pair.
                     Case 2206
-                        Dim FRM As Form22 = Application.OpenForms("form22")
+                        Dim FRM As Form22 = Application.OpenForms("Form22")
                         With DGrid01.Rows
                             FRM.CmbAcc01Name.Text = ""
                             FRM.TxtAcc01No.Text = ""
@@ -1017,7 +1017,7 @@ Partial Public Class Form45
                         FRM.TxtAcc01No.Select()
 
                     Case 2207
-                        Dim FRM As Form22 = Application.OpenForms("form22")
+                        Dim FRM As Form22 = Application.OpenForms("Form22")
                         With DGrid01.Rows
                             FRM.CmbAcc02Name.Text = ""
                             FRM.TxtAcc02No.Text = ""
@@ -1032,7 +1032,7 @@ Partial Public Class Form45
                     ' Second customer pick for form60. It also copies the mobile, address and VAT
                     ' number from columns 3, 4 and 5.
                     Case 6012
-                        Dim FRM As Form60 = Application.OpenForms("form60")
+                        Dim FRM As Form60 = Application.OpenForms("Form60")
                         With DGrid01.Rows
                             FRM.CmbCust2Name.Text = ""
                             FRM.TxtCust2Accno.Text = ""
@@ -1051,7 +1051,7 @@ Partial Public Class Form45
                     ' Customer pick for form69. The VAT number comes from column 5 of the picked
                     ' row.
                     Case 6906
-                        Dim FRM As Form69 = Application.OpenForms("form69")
+                        Dim FRM As Form69 = Application.OpenForms("Form69")
                         With DGrid01.Rows
                             FRM.CmbCustName.Text = ""
                             FRM.TxtCustNo.Text = ""
@@ -1067,7 +1067,7 @@ Partial Public Class Form45
 
                     ' Customer pick for form70. The VAT number comes from column 5.
                     Case 7006
-                        Dim FRM As Form70 = Application.OpenForms("form70")
+                        Dim FRM As Form70 = Application.OpenForms("Form70")
                         With DGrid01.Rows
                             FRM.CmbCustName.Text = ""
                             FRM.TxtCustNo.Text = ""
@@ -1082,7 +1082,7 @@ Partial Public Class Form45
                         FRM.TxtCustNo.Select()
                     ' Second customer pick for form70. Only the name and number are copied.
                     Case 7008
-                        Dim FRM As Form70 = Application.OpenForms("form70")
+                        Dim FRM As Form70 = Application.OpenForms("Form70")
                         With DGrid01.Rows
                             FRM.CmbCust2Name.Text = ""
                             FRM.TxtCust2Accno.Text = ""
@@ -1096,7 +1096,7 @@ Partial Public Class Form45
                         FRM.TxtCust2Accno.Select()
                     ' Vendor pick for form74. Only the name and number are copied.
                     Case 7406
-                        Dim FRM As Form74 = Application.OpenForms("form74")
+                        Dim FRM As Form74 = Application.OpenForms("Form74")
                         With DGrid01.Rows
                             FRM.CmbVendorName.Text = ""
                             FRM.TxtVendorNo.Text = ""
@@ -1112,7 +1112,7 @@ Partial Public Class Form45
 
                     ' Second vendor pick for form74. The VAT number also comes from column 5.
                     Case 7412
-                        Dim FRM As Form74 = Application.OpenForms("form74")
+                        Dim FRM As Form74 = Application.OpenForms("Form74")
                         With DGrid01.Rows
                             FRM.CmbVndr2Name.Text = ""
                             FRM.TxtVndr2Accno.Text = ""
@@ -1127,7 +1127,7 @@ Partial Public Class Form45
                         FRM.TxtVndr2Accno.Select()
                     ' Vendor pick for form75, with the VAT number from column 5.
                     Case 7506
-                        Dim FRM As Form75 = Application.OpenForms("form75")
+                        Dim FRM As Form75 = Application.OpenForms("Form75")
                         With DGrid01.Rows
                             FRM.CmbVendorName.Text = ""
                             FRM.TxtVendorNo.Text = ""
@@ -1142,7 +1142,7 @@ Partial Public Class Form45
                         FRM.TxtVendorNo.Select()
                     ' Vendor pick for form76, with the VAT number from column 5.
                     Case 7606
-                        Dim FRM As Form76 = Application.OpenForms("form76")
+                        Dim FRM As Form76 = Application.OpenForms("Form76")
                         With DGrid01.Rows
                             FRM.CmbVendorName.Text = ""
                             FRM.TxtVendorNo.Text = ""
@@ -1157,7 +1157,7 @@ Partial Public Class Form45
                         FRM.TxtVendorNo.Select()
                     ' Second vendor pick for form76. Only the name and number are copied.
                     Case 7608
-                        Dim FRM As Form76 = Application.OpenForms("form76")
+                        Dim FRM As Form76 = Application.OpenForms("Form76")
                         With DGrid01.Rows
                             FRM.CmbVndr2Name.Text = ""
                             FRM.TxtVndr2Accno.Text = ""
@@ -1172,7 +1172,7 @@ Partial Public Class Form45
 
                     ' Vendor pick for form77, with the VAT number from column 5.
                     Case 7706
-                        Dim FRM As Form77 = Application.OpenForms("form77")
+                        Dim FRM As Form77 = Application.OpenForms("Form77")
                         With DGrid01.Rows
                             FRM.CmbVendorName.Text = ""
                             FRM.TxtVendorNo.Text = ""
@@ -1187,7 +1187,7 @@ Partial Public Class Form45
                         FRM.TxtVendorNo.Select()
                     ' Vendor pick for form78. Only the name and number are copied.
                     Case 7806
-                        Dim FRM As Form78 = Application.OpenForms("form78")
+                        Dim FRM As Form78 = Application.OpenForms("Form78")
                         With DGrid01.Rows
                             FRM.CmbVendorName.Text = ""
                             FRM.TxtVendorNo.Text = ""
@@ -1201,7 +1201,7 @@ Partial Public Class Form45
                         FRM.TxtVendorNo.Select()
                     ' Customer pick for form71, with the VAT number from column 5.
                     Case 7106
-                        Dim FRM As Form71 = Application.OpenForms("form71")
+                        Dim FRM As Form71 = Application.OpenForms("Form71")
                         With DGrid01.Rows
                             FRM.CmbCustName.Text = ""
                             FRM.TxtCustNo.Text = ""
@@ -1216,7 +1216,7 @@ Partial Public Class Form45
                         FRM.TxtCustNo.Select()
                     ' Customer pick for form72. Only the name and number are copied.
                     Case 7206
-                        Dim FRM As Form72 = Application.OpenForms("form72")
+                        Dim FRM As Form72 = Application.OpenForms("Form72")
                         With DGrid01.Rows
                             FRM.CmbCustName.Text = ""
                             FRM.TxtCustNo.Text = ""
@@ -1232,7 +1232,7 @@ Partial Public Class Form45
                     ' Sales account pick for form60. The number is shown in a label, which then
                     ' takes focus.
                     Case 6007
-                        Dim FRM As Form60 = Application.OpenForms("form60")
+                        Dim FRM As Form60 = Application.OpenForms("Form60")
                         With DGrid01.Rows
                             FRM.CmbSalesAcc.Text = ""
                             FRM.LblSalesAccNo.Text = ""
@@ -1248,7 +1248,7 @@ Partial Public Class Form45
                     ' Sales account pick for form69, following the same label rule as code 6007.
                     Case 6907
 
-                        Dim FRM As Form69 = Application.OpenForms("form69")
+                        Dim FRM As Form69 = Application.OpenForms("Form69")
                         With DGrid01.Rows
                             FRM.CmbSalesAcc.Text = ""
                             FRM.LblSalesAccNo.Text = ""
@@ -1263,7 +1263,7 @@ Partial Public Class Form45
 
                     ' Sales account pick for form70, following the same label rule as code 6007.
                     Case 7007
-                        Dim FRM As Form70 = Application.OpenForms("form70")
+                        Dim FRM As Form70 = Application.OpenForms("Form70")
                         With DGrid01.Rows
                             FRM.CmbSalesAcc.Text = ""
                             FRM.LblSalesAccNo.Text = ""
@@ -1277,7 +1277,7 @@ Partial Public Class Form45
                         FRM.LblSalesAccNo.Select()
                     ' Purchase account pick for form74. The number goes to the label LblPurAccNo.
                     Case 7407
-                        Dim FRM As Form74 = Application.OpenForms("form74")
+                        Dim FRM As Form74 = Application.OpenForms("Form74")
                         With DGrid01.Rows
                             FRM.CmbPurAcc.Text = ""
                             FRM.LblPurAccNo.Text = ""
@@ -1293,7 +1293,7 @@ Partial Public Class Form45
                     ' Purchase account pick for form75, following the same label rule as code
                     ' 7407.
                     Case 7507
-                        Dim FRM As Form75 = Application.OpenForms("form75")
+                        Dim FRM As Form75 = Application.OpenForms("Form75")
                         With DGrid01.Rows
                             FRM.CmbPurAcc.Text = ""
                             FRM.LblPurAccNo.Text = ""
@@ -1308,7 +1308,7 @@ Partial Public Class Form45
                     ' Purchase account pick for form76, following the same label rule as code
                     ' 7407.
                     Case 7607
-                        Dim FRM As Form76 = Application.OpenForms("form76")
+                        Dim FRM As Form76 = Application.OpenForms("Form76")
                         With DGrid01.Rows
                             FRM.CmbPurAcc.Text = ""
                             FRM.LblPurAccNo.Text = ""
@@ -1323,7 +1323,7 @@ Partial Public Class Form45
                     ' Purchase account pick for form77, following the same label rule as code
                     ' 7407.
                     Case 7707
-                        Dim FRM As Form77 = Application.OpenForms("form77")
+                        Dim FRM As Form77 = Application.OpenForms("Form77")
                         With DGrid01.Rows
                             FRM.CmbPurAcc.Text = ""
                             FRM.LblPurAccNo.Text = ""
@@ -1338,7 +1338,7 @@ Partial Public Class Form45
                     ' Purchase account pick for form78, following the same label rule as code
                     ' 7407.
                     Case 7807
-                        Dim FRM As Form78 = Application.OpenForms("form78")
+                        Dim FRM As Form78 = Application.OpenForms("Form78")
                         With DGrid01.Rows
                             FRM.CmbPurAcc.Text = ""
                             FRM.LblPurAccNo.Text = ""
@@ -1353,7 +1353,7 @@ Partial Public Class Form45
                     ' Sales account pick for form71, following the same label rule as code 6007.
                     Case 7107
 
-                        Dim FRM As Form71 = Application.OpenForms("form71")
+                        Dim FRM As Form71 = Application.OpenForms("Form71")
                         With DGrid01.Rows
                             FRM.CmbSalesAcc.Text = ""
                             FRM.LblSalesAccNo.Text = ""
@@ -1367,7 +1367,7 @@ Partial Public Class Form45
                         FRM.LblSalesAccNo.Select()
                     ' Sales account pick for form72, following the same label rule as code 6007.
                     Case 7207
-                        Dim FRM As Form72 = Application.OpenForms("form72")
+                        Dim FRM As Form72 = Application.OpenForms("Form72")
                         With DGrid01.Rows
                             FRM.CmbSalesAcc.Text = ""
                             FRM.LblSalesAccNo.Text = ""
@@ -1380,14 +1380,14 @@ Partial Public Class Form45
                         End With
                         FRM.LblSalesAccNo.Select()
                     Case 6008
-                        Dim FRM As Form60 = Application.OpenForms("form60")
+                        Dim FRM As Form60 = Application.OpenForms("Form60")
                         With DGrid01.Rows
                         End With
 
                     ' Credit account pick for form13. There is no blank test, so blank columns
                     ' overwrite the fields.
                     Case 1301
-                        Dim FRM As Form13 = Application.OpenForms("form13")
+                        Dim FRM As Form13 = Application.OpenForms("Form13")
                         With DGrid01.Rows
                             FRM.Combcracc.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString
                             FRM.Txtcraccno.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -1397,7 +1397,7 @@ Partial Public Class Form45
                     ' Account pick for form36. Codes 3602 to 3604 fill the first debit, second
                     ' debit and profit-and-loss account pairs.
                     Case 3601
-                        Dim FRM As Form36 = Application.OpenForms("form36")
+                        Dim FRM As Form36 = Application.OpenForms("Form36")
                         With DGrid01.Rows
                             FRM.Combaccname.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString
                             FRM.Txtaccno.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -1406,7 +1406,7 @@ Partial Public Class Form45
                         FRM.Combaccname.Select()
 
                     Case 3602
-                        Dim FRM As Form36 = Application.OpenForms("form36")
+                        Dim FRM As Form36 = Application.OpenForms("Form36")
                         With DGrid01.Rows
                             FRM.CmbDbAccName1.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString
                             FRM.CmbDbAccNo1.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -1414,7 +1414,7 @@ Partial Public Class Form45
                         End With
                         FRM.CmbDbAccName1.Select()
                     Case 3603
-                        Dim FRM As Form36 = Application.OpenForms("form36")
+                        Dim FRM As Form36 = Application.OpenForms("Form36")
                         With DGrid01.Rows
                             FRM.CmbDbAccName2.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString
                             FRM.CmbDbAccNo2.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -1423,7 +1423,7 @@ Partial Public Class Form45
                         FRM.CmbDbAccName2.Select()
 
                     Case 3604
-                        Dim FRM As Form36 = Application.OpenForms("form36")
+                        Dim FRM As Form36 = Application.OpenForms("Form36")
                         With DGrid01.Rows
                             FRM.CmbPLAccName.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString
                             FRM.TxtPLAccNo.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -1434,7 +1434,7 @@ Partial Public Class Form45
                     ' Debit account pick for form13. There is no blank test, so blank columns
                     ' overwrite the fields.
                     Case 1302
-                        Dim FRM As Form13 = Application.OpenForms("form13")
+                        Dim FRM As Form13 = Application.OpenForms("Form13")
                         With DGrid01.Rows
                             FRM.Combdbacc.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString
                             FRM.Txtdbaccno.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -1444,7 +1444,7 @@ Partial Public Class Form45
                     ' the old name.
                     Case 701
 
-                        Dim FRM As Form7 = Application.OpenForms("form7")
+                        Dim FRM As Form7 = Application.OpenForms("Form7")
                         With DGrid01.Rows
                             If LANG = 0 Then
                                 FRM.Combaccname.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString
@@ -1459,7 +1459,7 @@ Partial Public Class Form45
                     ' Account pick for form37. Focus moves on to TxtNewNo rather than the account
                     ' fields.
                     Case 3701
-                        Dim FRM As Form37 = Application.OpenForms("form37")
+                        Dim FRM As Form37 = Application.OpenForms("Form37")
                         With DGrid01.Rows
                             FRM.Combaccname.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString
                             FRM.Txtaccno.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -1469,7 +1469,7 @@ Partial Public Class Form45
 
                     ' Account pick for form32. Column 1 is the name and column 0 the number.
                     Case 3201
-                        Dim FRM As Form32 = Application.OpenForms("form32")
+                        Dim FRM As Form32 = Application.OpenForms("Form32")
                         With DGrid01.Rows
                             FRM.Combaccname.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(1).Value.ToString
                             FRM.Txtaccno.Text = DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString
@@ -1480,7 +1480,7 @@ Partial Public Class Form45
                     ' Customer pick for form84. The name always comes from column 1, whatever LANG
                     ' is, and focus moves to TxtVatArName.
                     Case 8401
-                        Dim FRM As Form84 = Application.OpenForms("form84")
+                        Dim FRM As Form84 = Application.OpenForms("Form84")
                         With DGrid01.Rows
                             FRM.CmbCustName.Text = ""
                             FRM.TxtCustNo.Text = ""
@@ -1492,7 +1492,7 @@ Partial Public Class Form45
                     ' Debit account pair on form84. Codes 8403 to 8405 fill the matching credit
                     ' and other debit and credit pairs the same way.
                     Case 8402
-                        Dim FRM As Form84 = Application.OpenForms("form84")
+                        Dim FRM As Form84 = Application.OpenForms("Form84")
                         With DGrid01.Rows
                             FRM.TxtDeselDbAccNO.Text = ""
                             FRM.CmbDeselDbAccName.Text = ""
@@ -1502,7 +1502,7 @@ Partial Public Class Form45
                         FRM.CmbDeselDbAccName.Select()
 
                     Case 8403
-                        Dim FRM As Form84 = Application.OpenForms("form84")
+                        Dim FRM As Form84 = Application.OpenForms("Form84")
                         With DGrid01.Rows
                             FRM.TxtDeselCrAccNO.Text = ""
                             FRM.CmbDeselCrAccName.Text = ""
@@ -1511,7 +1511,7 @@ Partial Public Class Form45
                         End With
                         FRM.CmbDeselCrAccName.Select()
                     Case 8404
-                        Dim FRM As Form84 = Application.OpenForms("form84")
+                        Dim FRM As Form84 = Application.OpenForms("Form84")
                         With DGrid01.Rows
                             FRM.TxtRadDbAccNo.Text = ""
                             FRM.CmbRadDbAccName.Text = ""
@@ -1520,7 +1520,7 @@ Partial Public Class Form45
                         End With
                         FRM.CmbRadDbAccName.Select()
                     Case 8405
-                        Dim FRM As Form84 = Application.OpenForms("form84")
+                        Dim FRM As Form84 = Application.OpenForms("Form84")
                         With DGrid01.Rows
                             FRM.TxtRadCrAccNo.Text = ""
                             FRM.CmbRadCrAccName.Text = ""
@@ -1530,7 +1530,7 @@ Partial Public Class Form45
                         FRM.CmbRadCrAccName.Select()
                     ' Customer pick for form84's second section. Focus moves on to Txt08PayArName.
                     Case 8408
-                        Dim FRM As Form84 = Application.OpenForms("form84")
+                        Dim FRM As Form84 = Application.OpenForms("Form84")
                         With DGrid01.Rows
                             FRM.Cmb08CustName.Text = ""
                             FRM.Txt08CustNo.Text = ""
@@ -1540,7 +1540,7 @@ Partial Public Class Form45
                         FRM.Txt08PayArName.Select()
                     ' Second pick for form84's second section. Focus moves on to Txt08CommMax.
                     Case 8409
-                        Dim FRM As Form84 = Application.OpenForms("form84")
+                        Dim FRM As Form84 = Application.OpenForms("Form84")
                         With DGrid01.Rows
                             FRM.Cmb08CommName.Text = ""
                             FRM.Txt08CommNo.Text = ""

@@ -9,6 +9,10 @@ Partial Public Class Form51
         Dim cn As New Connection
         cn.Open(SqlProviderStr)
         Dim rs As New Recordset
+        Dim cmd As New ADODB.Command
+        cmd.CommandText = "SELECT * FROM Itmtree where dcode1 = ? "
+        Dim prmCod As ADODB.Parameter = cmd.CreateParameter("DCODE1", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255)
+        cmd.Parameters.Append(prmCod)
         MDIParent1.TPrg1.Minimum = 0
         MDIParent1.TPrg1.Maximum = TrV1.Nodes.Count
         MDIParent1.TPrg1.Value = 0
@@ -17,7 +21,8 @@ Partial Public Class Form51
             ' acc_arrang. A root with no row ends the loop early.
             For I As Integer = 1 To TrV1.Nodes.Count
                 NDCOD = TrV1.Nodes(I - 1).Name
-                .Open("SELECT * FROM Itmtree where dcode1 = '" & Replace(NDCOD, "'", "''") & "' ", cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockPessimistic)
+                prmCod.Value = NDCOD
+                .Open(cmd, cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockPessimistic)
                 If .BOF And .EOF Then
                     Exit Sub
                 Else
@@ -55,8 +60,11 @@ Partial Public Class Form51
         Dim cn As New Connection
         cn.Open(SqlProviderStr)
         Dim rs As New Recordset
+        Dim cmd As New ADODB.Command
+        cmd.CommandText = "SELECT * FROM Itmtree WHERE DCODE1 = ? "
+        cmd.Parameters.Append(cmd.CreateParameter("DCODE1", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, Trim(Txtaccno.Text)))
         With rs
-            .Open("SELECT * FROM Itmtree WHERE DCODE1 = '" + Replace(Trim(Txtaccno.Text), "'", "''") + "' ", cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockPessimistic)
+            .Open(cmd, cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockPessimistic)
             If .BOF And .EOF Then
             Else
                 MsgBox(MSGS_FTRE(1), MsgBoxStyle.Critical, MSGS_FTRE(13))

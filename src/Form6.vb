@@ -116,15 +116,15 @@ Public Class Form6
             If TRow Is Nothing Then Exit Sub
             Select Case Val(form6list)
                 Case 4201
-                    Dim FRM As Form42 = Application.OpenForms("form42")
+                    Dim FRM As Form42 = Application.OpenForms("Form42")
                     FRM.TxtCrAcc.Text = TRow.Item("DCODE1").ToString
                     FRM.TxtCrAccName.Text = TRow.Item("DNAME").ToString
                 Case 4202
-                    Dim FRM As Form42 = Application.OpenForms("form42")
+                    Dim FRM As Form42 = Application.OpenForms("Form42")
                     FRM.TxtVatAcc.Text = TRow.Item("DCODE1").ToString
                     FRM.TxtVatAccName.Text = TRow.Item("DNAME").ToString
                 Case 5001
-                    Dim FRM As Form50 = Application.OpenForms("form50")
+                    Dim FRM As Form50 = Application.OpenForms("Form50")
                     FRM.Cmbland.Text = TRow.Item("DNAME").ToString
             End Select
             Me.Close()

@@ -574,7 +574,7 @@ L1:
     Private Sub DGV1_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV1.CellDoubleClick, DGV2.CellDoubleClick
         If Trim(TxtTFormName.Text) = "Form60" Then
             Dim CC As Form60
-            CC = Application.OpenForms("form60")
+            CC = Application.OpenForms("Form60")
             Select Case Trim(sender.name)
                 Case "DGV1"
                     rr = CC.Controls.Find(Trim(DGV1.Rows(DGV1.CurrentRow.Index).Cells(1).Value.ToString), True)(0)

@@ -288,7 +288,7 @@ Partial Module Module1
             If Trim(f.Name).ToLower() = "Form3".ToLower Then
                 Dim frm3 As Form3
 
-                frm3 = CType(Application.OpenForms.Item("form3"), Form3)
+                frm3 = CType(Application.OpenForms.Item("Form3"), Form3)
 
                 frm3.ReLoadTree()
 

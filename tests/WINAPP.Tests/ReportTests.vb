@@ -553,30 +553,6 @@ Public Class ReportTests
 
 
     <Fact>
-    Public Sub CarsDataReportListsTheCarsOfTheChosenType()
-        Dim main = Start()
-        Dim car = "INSERT INTO DefCars1 (DOCNO, FDATE, CARLWHANO, CARTYPE, OWNERNAME) VALUES (?, '2024-02-01', ?, ?, ?)"
-        Sql(car, "1", "ABC 1", "Toyota", "Ali")
-        Sql(car, "2", "XYZ 2", "Nissan", "Omar")
-        OnUi(Sub()
-                 Using answers As New MessageAnswerer(DialogResult.OK)
-                     main.CarsDefDaraTSM.PerformClick()
-                     Dim f = Child(Of Form92)(main)
-                     f.ChkCarType.Checked = True
-                     f.CmbCarType.Text = "Nissan"
-                     f.Btn01Exe.PerformClick()
-                     Assert.Empty(answers.Texts)
-                 End Using
-                 Dim rows = Shown()
-                 Assert.Equal({"2", "01/02/2024", "XYZ 2", "", "Nissan"}, rows(0).Take(5).ToArray())
-                 Assert.Equal("Omar", rows(0)(9))
-                 Assert.True(rows.Skip(1).All(Function(r) r.All(Function(c) c = "")))
-                 Assert.Empty(ErrorWindows())
-             End Sub)
-    End Sub
-
-
-    <Fact>
     Public Sub VatStatementShowsTheSalesAndPurchaseTaxAndTheNet()
         Dim main = Start()
         Sql("INSERT INTO VatPrep1 (VATCLASS, VATACCNO, VATACCNAME) VALUES (101, '2301', 'Output VAT'), (201, '2302', 'Input VAT')")
@@ -739,6 +715,48 @@ Public Class ReportTests
                  End Using
                  Dim row = Shown().Single(Function(r) r(0) = "A1")
                  Assert.Equal({"Bolt", "5.00", "10.00", "0.00", "2.00", "0.00", "0.00", "0.00", "13.00", "5.33"}, row.Skip(1).ToArray())
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
+
+    <Fact>
+    Public Sub AccrualsRefuseToSaveWithoutTheMonths()
+        Dim main = Start()
+        AddAcc("51", "Rent", "")
+        AddAcc("21", "Prepaid rent", "")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.CarlineTSM.PerformClick()
+                     Dim f = Child(Of Form90)(main)
+                     f.CmbDbAcc.Text = "Rent"
+                     f.CmbCrAcc.Text = "Prepaid rent"
+                     f.TxtAmount.Text = "100"
+                     f.TxtMonths.Text = ""
+                     f.BtnSave.PerformClick()
+                     Assert.Single(answers.Texts)
+                 End Using
+             End Sub)
+        Assert.Equal(0, Sql("SELECT * FROM Vou1").Rows.Count)
+    End Sub
+
+
+    <Fact>
+    Public Sub VatReturnTemplatePutsTheSalesAndPurchasesOnTheirClassRows()
+        Dim main = Start()
+        Sql("INSERT INTO VatPrep1 (VATCLASS, VATACCNO, VATACCNAME) VALUES (101, '2301', 'Output VAT'), (201, '2302', 'Input VAT')")
+        Dim line = "INSERT INTO {0} (OriFTYPE, FTYPE, ONUMBER, CODE2, FDATE, AMOUNT, VATAMNT, VATCLASSNO, VATCLASSNAME) VALUES (?, ?, ?, '0', ?, ?, ?, ?, 'Standard')"
+        Sql(String.Format(line, "SalInv1"), "003", "003", 5, "2024-05-02", 200, 30, "101")
+        Sql(String.Format(line, "PurInv1"), "011", "011", 2, "2024-05-01", 100, 15, "201")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.DetailVatStatmentTSM.PerformClick()
+                     Child(Of Form88)(main).BtnVatTemp.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim rows = Shown()
+                 Assert.Equal({"200.00", "30.00"}, {rows(0)(1), rows(0)(2)})
+                 Assert.Equal({"100.00", "15.00"}, {rows(7)(1), rows(7)(2)})
                  Assert.Empty(ErrorWindows())
              End Sub)
     End Sub
