@@ -94,7 +94,7 @@ Public Module TestDb
     ''' </summary>
     Private Sub CloseLeftWindows()
         Using New MessageAnswerer(DialogResult.OK)
-            For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot UiForm AndAlso Not TypeOf x Is WINAPP.MDIParent1).OrderBy(Function(x) If(x.IsMdiChild, 0, 1)).ToList()
+            For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot UiForm AndAlso Not TypeOf x Is WINAPP.MDIParent1 AndAlso Not TypeOf x Is WINAPP.Form30).OrderBy(Function(x) If(x.IsMdiChild, 0, 1)).ToList()
                 f.Close()
             Next
         End Using
