@@ -235,6 +235,10 @@ Public Class AdminTests
                      moved = f.TXTNO.Location : width = f.TXTNO.Width
                      ' The save button is on the tools tab.
                      des.TabControl1.SelectedTab = des.TabPage3
+                     ' Form85 saves the last open window of that name: only this journal window is open.
+                     For Each other In Application.OpenForms.OfType(Of Form4)().Where(Function(x) x IsNot f).ToList()
+                         other.Close()
+                     Next
                      des.BtnDsnSave.PerformClick()
                      des.Close()
                      f.Close()
@@ -246,7 +250,7 @@ Public Class AdminTests
                  End Using
              End Sub)
         Assert.Empty(ErrorWindows())
-        Dim row = Sql("SELECT LEFTA, XTOP, WIDTH FROM DsJvc WHERE FIELD = 'TXTNO' AND TASK = '101'").Rows(0)
+        Dim row = Sql("SELECT LEFTA, XTOP, WIDTH FROM DsJvc WHERE FIELD = 'TXTNO' AND TASK = '101' ORDER BY DNUM").Rows(0)
         Assert.Equal(CLng(moved.X), Convert.ToInt64(row("LEFTA")))
         Assert.Equal(CLng(moved.Y), Convert.ToInt64(row("XTOP")))
         Assert.Equal(CLng(width), Convert.ToInt64(row("WIDTH")))
