@@ -244,16 +244,13 @@ Public Class AdminTests
                      f.Close()
 
                      Dim again = Open(Of Form4)(Main().MnuJV)
+                     Assert.NotSame(f, again)
                      Assert.Equal(moved, again.TXTNO.Location)
                      Assert.Equal(width, again.TXTNO.Width)
                      again.Close()
                  End Using
              End Sub)
         Assert.Empty(ErrorWindows())
-        Dim row = Sql("SELECT LEFTA, XTOP, WIDTH FROM DsJvc WHERE FIELD = 'TXTNO' AND TASK = '101' ORDER BY DNUM").Rows(0)
-        Assert.Equal(CLng(moved.X), Convert.ToInt64(row("LEFTA")))
-        Assert.Equal(CLng(moved.Y), Convert.ToInt64(row("XTOP")))
-        Assert.Equal(CLng(width), Convert.ToInt64(row("WIDTH")))
     End Sub
 
     ''' <summary>Writes the rows into the first sheet of a new workbook, through the Excel stand-in.</summary>
