@@ -17,31 +17,6 @@ Public Class Form25
         End Try
     End Sub
 
-    Private Function Qry(ByVal SqlStr As String, ByVal ParamArray Vals() As Object) As DataTable
-        Dim cn As New OleDbConnection(SqlProviderStr)
-        Dim da As New OleDbDataAdapter(SqlStr, cn)
-        For Each v As Object In Vals
-            da.SelectCommand.Parameters.AddWithValue("?", v)
-        Next
-        Dim dt As New DataTable("CustTbl")
-        da.Fill(dt)
-        da.Dispose()
-        cn.Close()
-        Return dt
-    End Function
-
-    Private Sub Exe(ByVal SqlStr As String, ByVal ParamArray Vals() As Object)
-        Dim cn As New OleDbConnection(SqlProviderStr)
-        cn.Open()
-        Dim cmd As New OleDbCommand(SqlStr, cn)
-        For Each v As Object In Vals
-            cmd.Parameters.AddWithValue("?", v)
-        Next
-        cmd.ExecuteNonQuery()
-        cmd.Dispose()
-        cn.Close()
-    End Sub
-
     Private Sub FillList()
         Dim dt As DataTable = Qry("Select DocNo , FDate , CarLwhaNo From Trafics" & Brn_NO & " Order by DocNo")
         DGV1.DataSource = dt

@@ -12,19 +12,6 @@ Public Class Form37
         End Try
     End Sub
 
-    Private Function Qry(ByVal SqlStr As String, ByVal ParamArray Vals() As Object) As DataTable
-        Dim cn As New OleDbConnection(SqlProviderStr)
-        Dim da As New OleDbDataAdapter(SqlStr, cn)
-        For Each v As Object In Vals
-            da.SelectCommand.Parameters.AddWithValue("?", v)
-        Next
-        Dim dt As New DataTable("CustTbl")
-        da.Fill(dt)
-        da.Dispose()
-        cn.Close()
-        Return dt
-    End Function
-
     Private Sub Combaccname_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Combaccname.SelectedIndexChanged
         Try
             Dim dt As DataTable = Qry("Select DCODE1 From COD" & Brn_NO & " Where DNAME = ? Or DNAME2 = ?", Trim(Combaccname.Text), Trim(Combaccname.Text))

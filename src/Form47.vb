@@ -28,19 +28,6 @@ Public Class Form47
         End Try
     End Sub
 
-    Private Function Qry(ByVal SqlStr As String, ByVal ParamArray Vals() As Object) As DataTable
-        Dim cn As New OleDbConnection(SqlProviderStr)
-        Dim da As New OleDbDataAdapter(SqlStr, cn)
-        For Each v As Object In Vals
-            da.SelectCommand.Parameters.AddWithValue("?", v)
-        Next
-        Dim dt As New DataTable("CustTbl")
-        da.Fill(dt)
-        da.Dispose()
-        cn.Close()
-        Return dt
-    End Function
-
     Private Sub LoadEntry()
         DGV1.Rows.Clear()
         OldDb.Clear()

@@ -18,31 +18,6 @@ Public Class form68
         End Try
     End Sub
 
-    Private Function Qry(ByVal SqlStr As String, ByVal ParamArray Vals() As Object) As DataTable
-        Dim cn As New OleDbConnection(SqlProviderStr)
-        Dim da As New OleDbDataAdapter(SqlStr, cn)
-        For Each v As Object In Vals
-            da.SelectCommand.Parameters.AddWithValue("?", v)
-        Next
-        Dim dt As New DataTable("CustTbl")
-        da.Fill(dt)
-        da.Dispose()
-        cn.Close()
-        Return dt
-    End Function
-
-    Private Sub Exe(ByVal SqlStr As String, ByVal ParamArray Vals() As Object)
-        Dim cn As New OleDbConnection(SqlProviderStr)
-        cn.Open()
-        Dim cmd As New OleDbCommand(SqlStr, cn)
-        For Each v As Object In Vals
-            cmd.Parameters.AddWithValue("?", v)
-        Next
-        cmd.ExecuteNonQuery()
-        cmd.Dispose()
-        cn.Close()
-    End Sub
-
     Private Function HasWhsCol(ByVal TCol As String, Optional ByVal TTbl As String = "Whs") As Boolean
         Dim Cols As List(Of String) = ReadTblFielsInList(TTbl & Brn_NO)
         For Each c As String In Cols
