@@ -39,6 +39,11 @@ Partial Public NotInheritable Class SplashScreen1
                 Temp_Path = Trim(.Fields("temppath").Value.ToString)
                 BAk_PATH = Trim(.Fields("BakPath").Value.ToString)
                 Update_PATH = Trim(.Fields("UpdatePath").Value.ToString)
+                ' What Reg_Gvariable_Path (MDIParent1) saved when the program last closed.
+                FlpPageNo = Val(.Fields("InterFacePage").Value.ToString)
+                AccSearchType = Val(.Fields("AccSearchType").Value.ToString)
+                StockSearchType = Val(.Fields("StokSearchType").Value.ToString)
+                RoomNo = Val(.Fields("RoomInfo").Value.ToString)
                 .Close()
             End With
             mSQLCON.Close()

@@ -41,25 +41,16 @@ Public Class AccountsTests
     ''' </summary>
     Private Shared Function OpenBranch() As MDIParent1
         NewDatabase()
-        Sql("INSERT INTO Path (DataPath, DesPath, PhotoPath, TempPath, BakPath, UpdatePath) VALUES (?, ?, ?, ?, ?, ?)", DATA_PATH, DES_PATH, PHOTO_PATH, Temp_Path, BAk_PATH, Update_PATH)
-        Dim rights = Sql("PRAGMA table_info(UserValdty)").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("name"))).Where(Function(n) n.StartsWith("CHK"))
-        Sql("INSERT INTO UserValdty (UserNo, UserName, ftype, code, bran) VALUES (1, 'admin', '0', '1', '1')")
-        Sql("UPDATE UserValdty SET " & String.Join(", ", rights.Select(Function(n) n & " = 1")))
-        USERNO = 1
-        USERNAME = "admin"
         Dim main As MDIParent1 = Nothing
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      main = WINAPP.My.MyProject.Forms.MDIParent1
-                     CloseChildren(main)
-                     main.Show()
-                     Application.DoEvents()
+                     LogIn()
                      If MenuStates.Count = 0 Then
                          For Each i In MenuItems(main.MainMenuStrip.Items)
                              MenuStates(i) = {i.Enabled, i.Available}
                          Next
                      End If
-                     SYS_ENTER_OK = 1
                      AddBrnsMenus()
                      main.BrnchsTSM.DropDownItems(0).PerformClick()
                      Application.OpenForms.OfType(Of Form23)().Single().Button2.PerformClick()

@@ -13,13 +13,12 @@ Public Class AdminTests
     ''' <summary>A new database, logged in, at the accounts of branch 1 (Wshow DNUM 2).</summary>
     Private Shared Sub AtBranch()
         NewDatabase()
-        SYS_ENTER_OK = 1
-        USERNO = 1 : USERNAME = "admin"
         RoomNo = 2
         LOC_TYPE = 0
         Brn_NO = "1" : Brn_name = "Branch 1"
         WrHouse_NO = "" : WrHouse_name = ""
         ShRoom_NO = "" : ShRoom_name = ""
+        LogIn()
     End Sub
 
     Private Shared Function Main() As MDIParent1
@@ -126,12 +125,12 @@ Public Class AdminTests
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      Dim f = Open(Of Form61)(Main().RegUsersTSM)
-                     Assert.Equal("1", f.TxtUserNo.Text)
+                     Assert.Equal("2", f.TxtUserNo.Text)
                      f.TxtUserName.Text = "ali"
                      f.BtnSave.PerformClick()
                      Assert.Empty(answers.Texts)
-                     Assert.Equal(1, f.DGV1.Rows.Count)
-                     Assert.Equal("2", f.TxtUserNo.Text)
+                     Assert.Equal(2, f.DGV1.Rows.Count)
+                     Assert.Equal("3", f.TxtUserNo.Text)
                      f.TxtUserName.Text = "ali"
                      f.BtnSave.PerformClick()
                      Assert.Single(answers.Texts)
@@ -139,7 +138,7 @@ Public Class AdminTests
                  End Using
              End Sub)
         Assert.Empty(ErrorWindows())
-        Dim rows = Sql("SELECT USERNO, USERNAME, FTYPE, CODE, BRAN FROM UserValdty")
+        Dim rows = Sql("SELECT USERNO, USERNAME, FTYPE, CODE, BRAN FROM UserValdty WHERE USERNO = 2")
         Assert.Equal(1, rows.Rows.Count)
         Assert.Equal("ali", rows.Rows(0)("USERNAME"))
     End Sub
@@ -153,7 +152,7 @@ Public Class AdminTests
                  KeepingMenus(Sub()
                                   Using answers As New MessageAnswerer(DialogResult.OK)
                                       Dim f = Open(Of Form22)(Main().MnuUser)
-                                      f.CmbName.SelectedIndex = 0
+                                      f.CmbName.SelectedIndex = 1
                                       f.Button1.PerformClick()
                                       Assert.True(f.GRB4.Visible)
                                       Dim chk = f.TabCtrl00.TabPages(0).Controls.OfType(Of CheckBox)().First()
@@ -164,7 +163,7 @@ Public Class AdminTests
                                       Assert.False(f.GRB4.Visible)
 
                                       Dim again = Open(Of Form22)(Main().MnuUser)
-                                      again.CmbName.SelectedIndex = 0
+                                      again.CmbName.SelectedIndex = 1
                                       again.Button1.PerformClick()
                                       Dim boxes = again.TabCtrl00.TabPages(0).Controls.OfType(Of CheckBox)()
                                       Assert.True(boxes.First().Checked)

@@ -14,26 +14,14 @@ Public Class CardsTests
     ''' </summary>
     Private Shared Function OpenBranch() As MDIParent1
         NewDatabase()
-        Sql("INSERT INTO Path (DataPath, DesPath, PhotoPath, TempPath, BakPath, UpdatePath) VALUES (?, ?, ?, ?, ?, ?)", DATA_PATH, DES_PATH, PHOTO_PATH, Temp_Path, BAk_PATH, Update_PATH)
-        For Each c In Sql("SELECT DISTINCT AccVldtyNo FROM DesDeskTop WHERE AccVldtyNo <> ''").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0)).ToUpper()).Except(Sql("PRAGMA table_info(UserValdty)").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("name")).ToUpper())).ToList()
-            Sql("ALTER TABLE UserValdty ADD COLUMN " & c & " BIT DEFAULT 0")
-        Next
-        Dim rights = Sql("PRAGMA table_info(UserValdty)").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("name"))).Where(Function(n) n.StartsWith("CHK"))
-        Sql("INSERT INTO UserValdty (UserNo, UserName, ftype, code, bran) VALUES (1, 'admin', '0', '1', '1')")
-        Sql("UPDATE UserValdty SET " & String.Join(", ", rights.Select(Function(n) n & " = 1")))
         For i = 0 To 50
             Sql("INSERT INTO EFIXTREE (TASK, INDEXNO, PIC, OBJNOTES) VALUES ('900', ?, ?, ?)", i, "msg" & i, "msg" & i)
         Next
-        USERNO = 1
-        USERNAME = "admin"
         Dim main As MDIParent1 = Nothing
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      main = WINAPP.My.MyProject.Forms.MDIParent1
-                     main.Show()
-                     Application.DoEvents()
-                     CloseChildren(main)
-                     SYS_ENTER_OK = 1
+                     LogIn()
                      AddBrnsMenus()
                      main.BrnchsTSM.DropDownItems(0).PerformClick()
                      Application.OpenForms.OfType(Of Form23)().Single().Button2.PerformClick()

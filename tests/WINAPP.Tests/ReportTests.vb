@@ -9,7 +9,6 @@ Public Class ReportTests
     ''' <summary>A new database, a user logged in and branch 1 chosen (as Form23 sets it), the main window shown.</summary>
     Private Shared Function Start() As MDIParent1
         NewDatabase()
-        SYS_ENTER_OK = 1
         RoomNo = 2
         LOC_TYPE = 0
         Brn_NO = "1"
@@ -24,8 +23,7 @@ Public Class ReportTests
                      Next
                      If WINAPP.My.MyProject.Forms.Form8.Visible Then WINAPP.My.MyProject.Forms.Form8.Close()
                      main.Enabled = True
-                     main.Show()
-                     Application.DoEvents()
+                     LogIn()
                  End Using
              End Sub)
         Return main

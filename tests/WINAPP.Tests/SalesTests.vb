@@ -12,14 +12,8 @@ Public Class SalesTests
     ''' <summary>A new database, a logged-in user and branch 1 chosen as Form23 chooses a branch node.</summary>
     Private Shared Function OpenBranch() As MDIParent1
         NewDatabase()
-        SYS_ENTER_OK = 1
         RoomNo = 2 : LOC_TYPE = "0" : Brn_NO = "1" : Brn_name = "Branch 1"
-        Dim main = WINAPP.My.MyProject.Forms.MDIParent1
-        Using New MessageAnswerer(DialogResult.OK)
-            main.Show()
-            Application.DoEvents()
-        End Using
-        Return main
+        Return LogIn()
     End Function
 
     ''' <summary>
@@ -50,7 +44,7 @@ Public Class SalesTests
         Next
         Dim store = Sql("Select DNUM From Wshow Where FTYPE = '4' And BRAN = '1' And CODE = '1'")
         RoomNo = CInt(store.Rows(0)(0)) : LOC_TYPE = "4" : WrHouse_NO = "1" : WrHouse_name = "Main store" : ShRoom_NO = ""
-        USERNO = 1 : USERNAME = "admin" : LANG = 1
+        LANG = 1
         Return main
     End Function
 

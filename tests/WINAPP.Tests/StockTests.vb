@@ -44,15 +44,13 @@ Public Class StockTests
                 Sql("Insert Into " & t & " (TASK, INDXNO, PIC, OBJNOTES) Values ('900', ?, ?, ?)", i, "msg" & i, "msg" & i)
             Next
         Next
-        SYS_ENTER_OK = 1
-        USERNO = 1
-        USERNAME = "admin"
         LANG = 1
         Brn_NO = "1"
         LOC_TYPE = "4"
         WrHouse_NO = "2"
         WrHouse_name = "Store 2"
         ShRoom_NO = ""
+        LogIn()
     End Sub
 
     Private Sub Account(no As String, parent As String, name As String, type0 As String, type As String, type2 As String)

@@ -69,22 +69,24 @@ Public Module TestDb
                 End Using
             End Using
         Next
-        SqlServer_Name = Folder
-        SqlDb_Name = "WINAPP"
-        SqlUserName = "sa"
-        SqlPwd = ""
-        SqlProviderStr = "Provider=sqloledb;Data Source=" & Folder & ";Initial Catalog=WINAPP;User Id=sa;Password=;"
-        SqlConnStatus = True
+        ' The path window's first-run row (as start.sh writes it), the connection settings, and the
+        ' start-up's own CALL_PATH, which reads them into the globals; nobody is logged in yet.
+        Sql("INSERT INTO Path (DataPath, DesPath, PhotoPath, ShearPath, TempPath, BakPath, UpdatePath) VALUES (?, ?, ?, ?, ?, ?, ?)",
+            Path.Combine(Folder, "DATA"), Path.Combine(Folder, "DES"), Path.Combine(Folder, "PHOTO"), Path.Combine(Folder, "PHOTO"), Path.Combine(Folder, "Temp"), Path.Combine(Folder, "Bak"), Path.Combine(Folder, "Update"))
+        WINAPP.My.MySettings.Default.SqlServerName = Folder
+        WINAPP.My.MySettings.Default.SqlDbName = "WINAPP"
+        SYS_ENTER_OK = 0 : USERNO = 0 : USERNAME = ""
+        OnUi(Sub()
+                 Using splash As New WINAPP.SplashScreen1
+                     Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                     GetType(WINAPP.SplashScreen1).GetMethod("CALL_PATH", flags).Invoke(splash, Nothing)
+                     Assert.True(GetType(WINAPP.SplashScreen1).GetField("CallPathResult", flags).GetValue(splash), "CALL_PATH read the settings and the Path table")
+                 End Using
+             End Sub)
+        ' The test host is not the program's exe: the program's folder is this test's output folder.
+        Img_PATH = Img_PATH.Replace(ProgFolder_PATH, BaseDir)
         ProgFolder_PATH = BaseDir
         Sfiles_PATH = BaseDir
-        DATA_PATH = Path.Combine(Folder, "DATA")
-        OriDATA_PATH = DATA_PATH
-        DES_PATH = Path.Combine(Folder, "DES")
-        PHOTO_PATH = Path.Combine(Folder, "PHOTO")
-        Img_PATH = Path.Combine(BaseDir, "Images")
-        Temp_Path = Path.Combine(Folder, "Temp")
-        BAk_PATH = Path.Combine(Folder, "Bak")
-        Update_PATH = Path.Combine(Folder, "Update")
     End Sub
 
     ''' <summary>
@@ -101,6 +103,26 @@ Public Module TestDb
         WINAPP.My.MyProject.Forms.MDIParent1 = Nothing
         If FORMZ.IsDisposed Then FORMZ = New WINAPP.Form30
     End Sub
+
+    ''' <summary>
+    ''' Opens the main window as the start-up does and logs in at its log-in window (Form31) as a
+    ''' user does: the user's name typed, then Enter. Returns the main window.
+    ''' </summary>
+    Public Function LogIn(Optional user As String = "admin") As WINAPP.MDIParent1
+        Dim main As WINAPP.MDIParent1 = Nothing
+        OnUi(Sub()
+                 main = WINAPP.My.MyProject.Forms.MDIParent1
+                 Using New MessageAnswerer(DialogResult.OK)
+                     main.Show()
+                     Application.DoEvents()
+                 End Using
+                 Dim window = Application.OpenForms.OfType(Of WINAPP.Form31)().Last()
+                 window.CmbUser.Text = user
+                 window.BtnEnter.PerformClick()
+                 Application.DoEvents()
+             End Sub)
+        Return main
+    End Function
 
     ''' <summary>Runs SQL on the main database with ? parameters.</summary>
     Public Function Sql(text As String, ParamArray values() As Object) As DataTable

@@ -10,13 +10,12 @@ Public Class WorkshopTests
     ''' <summary>A new database, logged in, with the workshop chosen as Form23 chooses it (image 5).</summary>
     Private Shared Sub AtWorkshop()
         NewDatabase()
-        SYS_ENTER_OK = 1
-        USERNO = 1 : USERNAME = "admin"
         RoomNo = 2
         LOC_TYPE = 5
         Brn_NO = "1" : Brn_name = "Branch 1"
         WrHouse_NO = "" : WrHouse_name = ""
         ShRoom_NO = "1" : ShRoom_name = "Branch 1"
+        LogIn()
         ' No screen or error window of an earlier test stays open (an error window keeps the main window disabled).
         OnUi(Sub()
                  Using New MessageAnswerer(DialogResult.OK)
