@@ -6,7 +6,8 @@ Partial Public Class Form18
     ''' <summary>
     ''' Saves the stocktake document (033) shown: its lines go to SecPurInv through SAVE_Itm01
     ''' (OriFTYPE '033', FTYPE the form's Tag, ONUMBER, CODE2 the location), in the columns
-    ''' Fill_Grid reads back, with the stock effect of the lines; the document notes and reference
+    ''' Fill_Grid reads back, moving no stock (location 0: a count changes the stock only when it is
+    ''' applied, Form84); the document notes and reference
     ''' ride on every row (GDocNotes from TxtEntryData, GDocRef from TxtIvtName) and TxtNotes and
     ''' TxtRef fill the lines' own notes and reference where those are blank. In edit mode the
     ''' stored document is removed first, as BtnDelete does (DELETE_INV).
@@ -33,7 +34,7 @@ Partial Public Class Form18
             Dim EstDate As Date = If(IsDate(MskUDateA.Text), DateValue(MskUDateA.Text), Now.Date)
             Dim EstTime As Date = If(IsDate(MskUTimeA.Text), CDate(MskUTimeA.Text), Now)
             SAVE_Itm01(DGV1, "033", Trim(Me.Tag), "", "SecPurInv" & Brn_NO, DocNo, TLoc, FDate, Val(TxtEstUserNo.Text), Trim(TxtEstUserName.Text),
-                       "", "", 0, "", "", "", "", 0, EstDate, EstTime, Now.Date, Now, 0, USERNO, USERNAME, Val(LOC_TYPE), 1, Trim(Me.Text),
+                       "", "", 0, "", "", "", "", 0, EstDate, EstTime, Now.Date, Now, 0, USERNO, USERNAME, 0, 1, Trim(Me.Text),
                        Trim(TxtEntryData.Text), Trim(TxtIvtName.Text), "", "", "", "", "", "", DTPFTime.Value)
             Dim Conn As New OleDbConnection(SqlProviderStr)
             Conn.Open()

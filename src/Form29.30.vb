@@ -49,6 +49,15 @@ Partial Public Class Form29
             curr_items(Me.CmbCurrency)
             FillCostCenters(CmbCostCenter)
             FILL_SalesMan(CmbSalesMan, Brn_NO)
+            ' The target stores: the branch's warehouses (Wshow FTYPE '4'), read as IMPORTDATA reads.
+            Dim WhsDa As New OleDbDataAdapter("SELECT Name FROM Wshow WHERE FTYPE = '4' And BRAN = ? ORDER BY CODE", New OleDbConnection(SqlProviderStr))
+            WhsDa.SelectCommand.Parameters.AddWithValue("?", Trim(Brn_NO))
+            Dim WhsDt As New DataTable("WhsTbl")
+            WhsDa.Fill(WhsDt)
+            WhsDa.Dispose()
+            For Each R As DataRow In WhsDt.Rows
+                CmbStorName.Items.Add(Trim(R.Item("Name").ToString))
+            Next
             RdDlvryOk.Checked = True
             '=========================================================================================
             Dim LOC_No = ""

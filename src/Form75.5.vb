@@ -31,7 +31,9 @@ Partial Public Class Form75
 
                 ' Blank cells are written back into the grid, so every totals pass also changes
                 ' the row data. Quantity (6) and cells 16, 17 and 18 default to 1; the other cells
-                ' default to 0.
+                ' default to 0. The grid's empty new row is left alone: a value written into it
+                ' brings this back through CellValueChanged without end.
+                If DGV1.Rows(q).IsNewRow Then Continue For
                 If Trim(DGV1.Rows(q).Cells(9).Value) = "" Then
                     DGV1.Rows(q).Cells(9).Value = 0
                 End If

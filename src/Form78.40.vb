@@ -30,6 +30,9 @@ Partial Public Class Form78
                 DELETE_INV("PurInv" & Brn_NO, "052", Trim(Me.Tag), DocNo, TLoc, 0)
             End If
             If Val(TxtGregNo.Text) = 0 Then TxtGregNo.Text = SERIAL_GRegNo()
+            ' The purchases account (TCODE) is the one chosen, looked up as Form74's CmbPurAcc does;
+            ' the label would otherwise still hold its designer caption when none was picked.
+            LblPurAccNo.Text = GET_ACCNO(Trim(CmbPurAcc.Text), 0)
             Dim FDate As Date = DateValue(MskFDATE.Text)
             Dim EstDate As Date = If(IsDate(MskUDateA.Text), DateValue(MskUDateA.Text), Now.Date)
             Dim EstTime As Date = If(IsDate(MskUTimeA.Text), CDate(MskUTimeA.Text), Now)

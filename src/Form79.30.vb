@@ -49,6 +49,8 @@ Partial Public Class Form79
             curr_items(Me.CmbCurrency)
             FillCostCenters(CmbCostCenter)
             FILL_SalesMan(CmbSalesMan, Brn_NO)
+            ' The vendors, as the purchase screens list them (Form78).
+            FILL_cmbbox("\Cod", " Select * from Cod" & Brn_NO & " Where DACC_TYPE0 = '2' And DACC_TYPE = '1' And ( DACC_TYPE2 = '1' or DACC_TYPE2 = '4' ) And DSECONDRY = 0 Order by DNum Asc ", If(LANG = 1, "Dname2", "Dname"), CmbCustName)
             RdDlvryOk.Checked = True
             '=========================================================================================
             Dim LOC_No = ""

@@ -638,6 +638,16 @@ Partial Public Class Form79
         End Try
     End Sub
 
+    ''' <summary>The chosen vendor's account number, as the purchase screens look it up (Form74).</summary>
+    Private Sub CmbCustName_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbCustName.SelectedIndexChanged
+        Try
+            TxtCustNo.Text = ""
+            TxtCustNo.Text = GET_ACCNO(Trim(CmbCustName.Text), 0)
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Strings.Right(New System.Diagnostics.StackTrace(ex, True).ToString, Len(New System.Diagnostics.StackTrace(ex, True).ToString) - New System.Diagnostics.StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
     Private Sub CmbCostCenter_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbCostCenter.SelectedIndexChanged
         Try
             LblCostCenterNo.Text = ""

@@ -78,7 +78,7 @@ Partial Public Class Form84
                     ' This clears the opening quantity of every item in this warehouse, not just
                     ' the counted ones, so uncounted items end with zero. It must run before the
                     ' loop, because the loop only adds.
-                    Str7 = "Update Whs Set OpenQnt4" & WhsNo.Trim & " = 0 "
+                    Str7 = "Update Whs" & Brn_NO & " Set OpenQnt4" & WhsNo.Trim & " = 0 "
                     Com7 = New System.Data.OleDb.OleDbCommand(Str7, myStr7)
                     Com7.ExecuteNonQuery()
                     Com7.Dispose()
@@ -93,7 +93,7 @@ Partial Public Class Form84
                         ' Adds the quantity in base units: QUAN times ItmShad, e.g. 3 packs of 12
                         ' adds 36. An item found in several selected counts is summed. The column
                         ' name is built as OpenQnt4 plus the code, e.g. code 2 gives OpenQnt42.
-                        Str7 = "Update Whs Set OpenQnt4" & WhsNo.Trim & " = OpenQnt4" & WhsNo.Trim & " + " & ds7.Rows(MyIndex).Item("QUAN") * ds7.Rows(MyIndex).Item("ItmShad") & " Where ItmNo ='" & Trim(ds7.Rows(MyIndex).Item("ItmNo")).Replace("'", "''") & "' "
+                        Str7 = "Update Whs" & Brn_NO & " Set OpenQnt4" & WhsNo.Trim & " = OpenQnt4" & WhsNo.Trim & " + " & ds7.Rows(MyIndex).Item("QUAN") * ds7.Rows(MyIndex).Item("ItmShad") & " Where ItmNo ='" & Trim(ds7.Rows(MyIndex).Item("ItmNo")).Replace("'", "''") & "' "
                         Com7 = New System.Data.OleDb.OleDbCommand(Str7, myStr7)
                         ' Each statement commits on its own. If one throws, control goes to the
                         ' catch, leaving the column zeroed and only the earlier rows added.

@@ -6,8 +6,8 @@ Partial Module Module1
     ''' Removes a stored sales or purchase document (the invoice screens Form60, Form69 to Form79):
     ''' the account movements of its Vou rows are taken back (ADD_MOVMENT with the amounts negated)
     ''' and the rows deleted, then its lines in TInvTbl (SalInv/PurInv + branch) are deleted with
-    ''' their stock taken back (DellEffect_Itm). Quotations (051) and purchase orders (052) never
-    ''' moved stock (SAVE_Itm01), so their lines are only deleted.
+    ''' their stock taken back (DellEffect_Itm). Quotations (051), purchase orders (052) and stock
+    ''' counts (033) never moved stock (SAVE_Itm01), so their lines are only deleted.
     ''' </summary>
     Public Sub DELETE_INV(ByVal TInvTbl As String, ByVal OriFTYPE As String, ByVal FTYPE As String, ByVal DOCNO As Integer, ByVal LOCINFO As String, ByVal InOutItmCase As Byte)
         Dim Tb As DataTable = GQueryTable("SELECT FCODE , TCODE , AMOUNT FROM Vou" & Brn_NO & " WHERE OriFTYPE = ? AND FTYPE = ? AND ONUMBER = ? AND CODE2 = ?", Trim(OriFTYPE), Trim(FTYPE), DOCNO, Trim(LOCINFO))
@@ -16,7 +16,7 @@ Partial Module Module1
             If Trim(R.Item("TCODE").ToString) <> "" Then ADD_MOVMENT(Trim(R.Item("TCODE").ToString), 0, -Val(R.Item("AMOUNT").ToString), "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
         Next
         If Tb.Rows.Count > 0 Then DELETE_VOU(" Vou" & Brn_NO & " ", OriFTYPE, FTYPE, DOCNO, LOCINFO)
-        If OriFTYPE = "051" Or OriFTYPE = "052" Then
+        If OriFTYPE = "051" Or OriFTYPE = "052" Or OriFTYPE = "033" Then
             DELETE_VOU(" " & Trim(TInvTbl) & " ", OriFTYPE, FTYPE, DOCNO, LOCINFO)
         Else
             DellEffect_Itm(Nothing, OriFTYPE, FTYPE, DOCNO, LOCINFO, Val(LOC_TYPE), InOutItmCase, "", Trim(TInvTbl))

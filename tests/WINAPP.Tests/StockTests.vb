@@ -473,4 +473,64 @@ Public Class StockTests
            End Sub)
     End Sub
 
+    <Fact>
+    Public Sub StockCountMovesNoStockUntilItIsApplied()
+        NewWarehouse()
+        Opening("2", 10)
+        Ui(Sub()
+               Using answers As New MessageAnswerer(DialogResult.Yes)
+                   Dim main = WINAPP.My.MyProject.Forms.MDIParent1
+                   Dim f = NewDoc(Of Form18)(main.IvtStokTSM)
+                   OneLine(f, "7", "2")
+                   Save(f)
+                   f.Close()
+                   Assert.Equal(0.0, Whs("OutQnt42"))
+                   Assert.Equal(10.0, Whs("Blnc42"))
+                   Stepp("apply")
+                   main.IvtExeTSM.PerformClick()
+                   Dim g = Child(Of Form84)()
+                   g.TabControl01.SelectedIndex = 1
+                   g.TabControl01.SelectedTab = g.TP7  ' the user clicks the apply page's tab
+                   CType(g.GRB71.Controls("1"), CheckBox).Checked = True
+                   Pick(g, "CmbWhsName", "Store 2")
+                   g.Btn07Save.PerformClick()
+                   Assert.Empty(ErrorWindows())
+                   g.Close()
+                   Assert.Empty(answers.Texts)
+               End Using
+           End Sub)
+        Assert.Equal(7.0, Whs("OpenQnt42"))
+    End Sub
+
+    <Fact>
+    Public Sub CreditPurchaseOfTwoLinesIsSavedAndReviewed()
+        NewWarehouse()
+        Ui(Sub()
+               Using answers As New MessageAnswerer(DialogResult.Yes)
+                   Dim main = WINAPP.My.MyProject.Forms.MDIParent1
+                   Dim f = NewDoc(Of Form75)(main.PurCreditTSM)
+                   Pick(f, "CmbVendorName", "Vendor A")
+                   Pick(f, "CmbPurAcc", "Purchases")
+                   OneLine(f, "4", "2.5")
+                   TypeCell(f, 1, 1, "100")
+                   TypeCell(f, 1, 6, "2")
+                   TypeCell(f, 1, 7, "3")
+                   Assert.Equal(16, INV_NUM(f.TxtAmntTot.Text))
+                   Save(f)
+                   Review(f, "1")
+                   Assert.Equal("2101", f.TxtVendorNo.Text)
+                   Assert.Equal(2, INV_NUM(f.DGV1.Rows(1).Cells(6).Value))
+                   Assert.Equal(16, INV_NUM(f.TxtAmntTot.Text))
+                   f.Close()
+                   Assert.Empty(answers.Texts)
+               End Using
+           End Sub)
+        Assert.Equal(2, Rows("PurInv1", "012").Rows.Count)
+        Assert.Equal(6.0, Whs("InQnt42"))
+        Dim vou = Rows("Vou1", "012")
+        Assert.Equal("41", vou.Rows(0)("FCODE"))
+        Assert.Equal("2101", vou.Rows(0)("TCODE"))
+        Assert.Equal(16.0, CDbl(vou.Rows(0)("AMOUNT")))
+    End Sub
+
 End Class
