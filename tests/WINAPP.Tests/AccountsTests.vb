@@ -453,4 +453,38 @@ Public Class AccountsTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub JournalVoucherOnANewDatabaseShowsTheShippedColumnsAndMessage()
+        Dim main = OpenBranch()
+        AddAccounts()
+        LANG = 1
+        OnUi(Sub()
+                 ' The general messages (MSG_GENRAL), as the start-up loads them after CALL_PATH.
+                 Using s As New SplashScreen1
+                     s.Mmsges()
+                 End Using
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.MnuJV.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form4)().Single()
+                     Assert.Equal(22, f.DGV1.ColumnCount)
+                     Assert.Equal({"No.", "Debit", "Credit", "Account No.", "Account name"}, f.DGV1.Columns.Cast(Of DataGridViewColumn)().Take(5).Select(Function(c) c.HeaderText))
+                     f.BtnNew.PerformClick()
+                     Type(f.DGV1, f.C1, 0, 1, "150")
+                     Type(f.DGV1, f.C1, 0, 3, "11")
+                     Type(f.DGV1, f.C1, 1, 2, "150")
+                     Type(f.DGV1, f.C1, 1, 3, "12")
+                     f.BtnSave.PerformClick()
+                     Assert.Empty(answers.Texts)
+                     ' A second voucher under the number the first one took is refused with the shipped text.
+                     f.BtnNew.PerformClick()
+                     f.TXTNO.Text = "1"
+                     f.BtnSave.PerformClick()
+                     Assert.Equal({"The journal entry number is already used, or the entry's number or date is not valid."}, answers.Texts)
+                     Assert.Empty(ErrorWindows())
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+        Assert.Equal(2, Sql("SELECT * FROM Vou1 WHERE OriFTYPE = '018' AND ONUMBER = 1").Rows.Count)
+    End Sub
+
 End Class
