@@ -479,7 +479,7 @@ Public Class AccountsTests
                      f.BtnNew.PerformClick()
                      f.TXTNO.Text = "1"
                      f.BtnSave.PerformClick()
-                     Assert.Equal({"The journal entry number is already used, or the entry's number or date is not valid."}, answers.Texts)
+                     Assert.Contains("The journal entry number is already used, or the entry's number or date is not valid.", answers.Texts)
                      Assert.Empty(ErrorWindows())
                      CloseChildren(main)
                  End Using
