@@ -4601,14 +4601,7 @@ INSERT INTO IAdes01 (DNUM, TASK, FIELD, INDXNO, INDEXNO, HEADA, HEADE, WIDTH, WI
 INSERT INTO IAdes01 (DNUM, TASK, FIELD, INDXNO, INDEXNO, HEADA, HEADE, WIDTH, WIDTHE, SDIS, DISINDEX, DEC, TOT, FTYPE) SELECT 9, '102', 'QNTDELVDURPR', 8, 8, 'تسليم', 'Delivered', 90, 90, 1, 8, 2, -1, 'N' WHERE NOT EXISTS (SELECT 1 FROM IAdes01 WHERE DNUM = 9);
 INSERT INTO IAdes01 (DNUM, TASK, FIELD, INDXNO, INDEXNO, HEADA, HEADE, WIDTH, WIDTHE, SDIS, DISINDEX, DEC, TOT, FTYPE) SELECT 10, '102', 'QNTBLNCLSTPR', 9, 9, 'رصيد اخر المدة', 'Closing qty', 90, 90, 1, 9, 2, -1, 'N' WHERE NOT EXISTS (SELECT 1 FROM IAdes01 WHERE DNUM = 10);
 INSERT INTO IAdes01 (DNUM, TASK, FIELD, INDXNO, INDEXNO, HEADA, HEADE, WIDTH, WIDTHE, SDIS, DISINDEX, DEC, TOT, FTYPE) SELECT 11, '102', 'COSTLSTPR', 10, 10, 'متوسط التكلفة', 'Average cost', 100, 100, 1, 10, 2, 0, 'N' WHERE NOT EXISTS (SELECT 1 FROM IAdes01 WHERE DNUM = 11);
--- Design data (issue 11): the accounts and admin screens. Grid layouts (TASK '102': FIELD the grid column index
--- GDataGV_PREPARE sets, INDXNO the key Save_Grid_Des writes back by, MENUNAMEAR the column's item of the
--- hide/unhide menu) of the journal voucher (Form4: DsJvc) and the multiple receipt and payment vouchers
--- (Form38: DsCplxRe, Form39: DsCplxPe); then the messages (TASK '900', the MSGSnn index in IndxNO/IndexNO
--- order, PIC Arabic, OBJNOTES English) of DsJvc (MSGS_JVC), DsCplxRe (MSGS_RE Form12, MSGS38), DsCplxPe
--- (MSGS13 Form13, MSGS39), EFIXTREE (the trees' MSGS_FTRE: Form3 accounts, Form26 cost centres, Form11
--- customers), DesArch (Form51 archives) and DesEst (MSGS_User, Form22), and the general messages MSG_GENRAL
--- (DesEst TASK '987', read at start-up by SplashScreen1.Mmsges).
+-- Design data (issue 11): the accounts and admin screens: grid layouts (TASK '102', FIELD = INDXNO = column index, MENUNAMEAR its hide/unhide menu item) of DsJvc (Form4), DsCplxRe (Form38), DsCplxPe (Form39); messages (TASK '900' in IndxNO/IndexNO order, PIC Arabic, OBJNOTES English) of DsJvc, DsCplxRe (Form12, Form38), DsCplxPe (Form13, Form39), EFIXTREE (Form3, Form26, Form11), DesArch (Form51), DesEst (Form22); MSG_GENRAL (DesEst TASK '987').
 INSERT INTO DsJvc (TASK, FIELD, INDXNO, INDEXNO, MENUNAMEAR, HEADA, HEADE, WIDTH, WIDTHE, BAKCOLOR, SDIS, READONLY, TABINDEX, MAXLEN, DISINDEX) SELECT '102', '0', 0, 0, 'Sermenu', 'م', 'No.', 35, 35, NULL, 1, 1, 0, 0, 0 WHERE NOT EXISTS (SELECT 1 FROM DsJvc WHERE TASK = '102' AND FIELD = '0');
 INSERT INTO DsJvc (TASK, FIELD, INDXNO, INDEXNO, MENUNAMEAR, HEADA, HEADE, WIDTH, WIDTHE, BAKCOLOR, SDIS, READONLY, TABINDEX, MAXLEN, DISINDEX) SELECT '102', '1', 1, 1, 'DbMenu', 'مدين', 'Debit', 90, 90, NULL, 1, 0, 1, 15, 1 WHERE NOT EXISTS (SELECT 1 FROM DsJvc WHERE TASK = '102' AND FIELD = '1');
 INSERT INTO DsJvc (TASK, FIELD, INDXNO, INDEXNO, MENUNAMEAR, HEADA, HEADE, WIDTH, WIDTHE, BAKCOLOR, SDIS, READONLY, TABINDEX, MAXLEN, DISINDEX) SELECT '102', '2', 2, 2, 'Crmenu', 'دائن', 'Credit', 90, 90, NULL, 1, 0, 2, 15, 2 WHERE NOT EXISTS (SELECT 1 FROM DsJvc WHERE TASK = '102' AND FIELD = '2');
