@@ -191,8 +191,8 @@ Partial Public Class Form12
             da.Fill(Old)
             da.Dispose()
             For Each R As DataRow In Old.Rows
-                ADD_MOVMENT(Trim(R.Item("FCODE").ToString), -Val(R.Item("AMOUNT").ToString), 0, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
-                ADD_MOVMENT(Trim(R.Item("TCODE").ToString), 0, -Val(R.Item("AMOUNT").ToString), "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
+                ADD_ACC_MOVMENT(Trim(R.Item("FCODE").ToString), -Val(R.Item("AMOUNT").ToString), 0, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
+                ADD_ACC_MOVMENT(Trim(R.Item("TCODE").ToString), 0, -Val(R.Item("AMOUNT").ToString), "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
             Next
             If Old.Rows.Count > 0 Then DELETE_VOU(" Vou" & Brn_NO & " ", "055", Trim(Me.Tag), DocNo, TLoc)
             SHOW_LIST(BTN_STAT)

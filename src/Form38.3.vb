@@ -70,12 +70,12 @@ Partial Public Class Form38
                 ' The credit total is negated so the posting against the debit account is undone.
                 ' TXTTOTCR must hold a number, or the conversion throws and nothing after this
                 ' line runs.
-                ADD_MOVMENT(Trim(Txtdbaccno.Text), -1 * TXTTOTCR.Text, 0, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
+                ADD_ACC_MOVMENT(Trim(Txtdbaccno.Text), -1 * TXTTOTCR.Text, 0, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
                 For I = 0 To DGV1.RowCount - 1
                     ' Val gives 0 for empty or non-numeric cells, so blank rows and zero amounts
                     ' post no reversal.
                     If Val(DGV1.Rows(I).Cells(1).Value) > 0 Then
-                        ADD_MOVMENT(Trim(DGV1.Rows(I).Cells(2).Value), 0, -1 * DGV1.Rows(I).Cells(1).Value, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
+                        ADD_ACC_MOVMENT(Trim(DGV1.Rows(I).Cells(2).Value), 0, -1 * DGV1.Rows(I).Cells(1).Value, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
                     End If
                 Next
                 ' The voucher is removed only after every reversal has posted. An exception before

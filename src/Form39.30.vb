@@ -95,10 +95,10 @@ Partial Public Class Form39
             If ASD = 7 Then
                 MsgBox(MSGS39(12), MsgBoxStyle.Information, MSGS39(0))
             Else
-                ADD_MOVMENT(Trim(TxtCrAccno.Text), 0, -1 * TXTTOTDB.Text, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
+                ADD_ACC_MOVMENT(Trim(TxtCrAccno.Text), 0, -1 * TXTTOTDB.Text, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
                 For I = 0 To DGV1.RowCount - 1
                     If Val(DGV1.Rows(I).Cells(1).Value) > 0 Then
-                        ADD_MOVMENT(Trim(DGV1.Rows(I).Cells(2).Value), -1 * DGV1.Rows(I).Cells(1).Value, 0, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
+                        ADD_ACC_MOVMENT(Trim(DGV1.Rows(I).Cells(2).Value), -1 * DGV1.Rows(I).Cells(1).Value, 0, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
                     End If
                 Next
                 DELETE_VOU(" Vou" & Brn_NO & " ", "067", Trim(Me.Tag), Trim(CombNo.Text), Trim(LOC_TYPE & GetLocNo(LOC_TYPE)))

@@ -155,11 +155,11 @@ Partial Public Class Form39
     End Sub
 
     Private Sub PostVouHead(ByVal AccNo As String, ByVal Tot As Double, ByVal TSign As Integer)
-        ADD_MOVMENT(Trim(AccNo), 0, TSign * Tot, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
+        ADD_ACC_MOVMENT(Trim(AccNo), 0, TSign * Tot, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
     End Sub
 
     Private Sub PostVouLine(ByVal AccNo As String, ByVal Amnt As Double, ByVal TSign As Integer)
-        ADD_MOVMENT(Trim(AccNo), TSign * Amnt, 0, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
+        ADD_ACC_MOVMENT(Trim(AccNo), TSign * Amnt, 0, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
     End Sub
 
 End Class

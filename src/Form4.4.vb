@@ -91,7 +91,7 @@ Partial Public Class Form4
             If CombNo.Text.Trim = "" Then Exit Sub
             Dim ASD As Integer = MsgBox(MSG_GENRAL(0), MsgBoxStyle.YesNo, MSG_GENRAL(1))
             If ASD <> 7 Then
-                DELETE_VOU(" Vou" & Brn_NO & " ", "018", Trim(Me.Tag), Trim(CombNo.Text), Trim(LOC_TYPE & GetLocNo(LOC_TYPE)))
+                UNDO_VOU(Val(CombNo.Text), Trim(LOC_TYPE & GetLocNo(LOC_TYPE)))
                 If CombNo.Visible Then CombNo.Text = ""
             End If
             Call BtnREVIEW_Click(BtnReview, EventArgs.Empty)

@@ -66,8 +66,8 @@ Partial Public Class Form75
                  If(CmbDiscType.SelectedIndex < 0, 0, CmbDiscType.SelectedIndex), INV_NUM(TxtDiscVar.Text), INV_NUM(TxtDiscNet.Text), INV_NUM(TxtDiscTot.Text), INV_NUM(TxtItmTotDisc.Text), INV_NUM(TxtItmQnt.Text), INV_NUM(TxtInvCost.Text),
                  INV_NUM(LblAmontBDisc.Text), INV_NUM(TxtAmntTot.Text), INV_NUM(LblVatAmnt.Text), INV_NUM(LblTotAmntAfVat.Text), INV_NUM(LblAmWithoutDisc.Text), "", "",
                  "", "", "", "", "", Trim(TxtvatNo.Text), "", "", "", "", DTPFTime.Value)
-        If Trim(DbAcc) <> "" Then ADD_MOVMENT(Trim(DbAcc), Amnt, 0, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
-        If Trim(CrAcc) <> "" Then ADD_MOVMENT(Trim(CrAcc), 0, Amnt, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
+        If Trim(DbAcc) <> "" Then ADD_ACC_MOVMENT(Trim(DbAcc), Amnt, 0, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
+        If Trim(CrAcc) <> "" Then ADD_ACC_MOVMENT(Trim(CrAcc), 0, Amnt, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
     End Sub
 
 End Class

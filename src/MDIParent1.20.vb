@@ -268,6 +268,7 @@ Partial Public Class MDIParent1
         Dim Form12W As New Form12
         FORMZ.Hide()
         Form12W.Text = GetDocTitleByMrnuName("SRDocMenu")
+        Form12W.Tag = "055"
         Form12W.MdiParent = Me
         If WindoSizeAtOpen = 1 Then
             Form12W.WindowState = FormWindowState.Maximized
@@ -293,6 +294,7 @@ Partial Public Class MDIParent1
         Dim Form13W As New Form13
         FORMZ.Hide()
         Form13W.Text = GetDocTitleByMrnuName("SPDMenu")
+        Form13W.Tag = "066"
         Form13W.MdiParent = Me
         If WindoSizeAtOpen = 1 Then
             Form13W.WindowState = FormWindowState.Maximized

@@ -143,6 +143,18 @@ Partial Module Module1
     End Function
 
     ''' <summary>
+    ''' Posts a voucher line's debit and credit to the account's own movement columns (DDACC,
+    ''' DCACC) in TTbl, as Module1.27 updates the account's own row before ADD_MOVMENT, and then
+    ''' to its parents (ADD_MOVMENT). The voucher saves call it with the amounts, their
+    ''' reversals with the amounts negated.
+    ''' </summary>
+    Public Function ADD_ACC_MOVMENT(ByVal ACC_NO As String, ByVal DB_AMOUNT As Double, ByVal CR_AMOUNT As Double,
+                                    ByVal TFile As String, ByVal TTbl As String, ByVal TPathAsno As Integer, ByVal TCase As Integer)
+        Exe("UPDATE " & Trim(TTbl) & " SET DDACC = DDACC + ? , DCACC = DCACC + ? WHERE DCODE1 = ?", DB_AMOUNT, CR_AMOUNT, Trim(ACC_NO))
+        Return ADD_MOVMENT(ACC_NO, DB_AMOUNT, CR_AMOUNT, TFile, TTbl, TPathAsno, TCase)
+    End Function
+
+    ''' <summary>
     ''' A balance for the reports: the amount with DECIMAL_NO decimals, a debit balance (below
     ''' zero, as balances are opening + credit - debit) in brackets.
     ''' </summary>

@@ -12,8 +12,8 @@ Partial Module Module1
     Public Sub DELETE_INV(ByVal TInvTbl As String, ByVal OriFTYPE As String, ByVal FTYPE As String, ByVal DOCNO As Integer, ByVal LOCINFO As String, ByVal InOutItmCase As Byte)
         Dim Tb As DataTable = GQueryTable("SELECT FCODE , TCODE , AMOUNT FROM Vou" & Brn_NO & " WHERE OriFTYPE = ? AND FTYPE = ? AND ONUMBER = ? AND CODE2 = ?", Trim(OriFTYPE), Trim(FTYPE), DOCNO, Trim(LOCINFO))
         For Each R As DataRow In Tb.Rows
-            If Trim(R.Item("FCODE").ToString) <> "" Then ADD_MOVMENT(Trim(R.Item("FCODE").ToString), -Val(R.Item("AMOUNT").ToString), 0, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
-            If Trim(R.Item("TCODE").ToString) <> "" Then ADD_MOVMENT(Trim(R.Item("TCODE").ToString), 0, -Val(R.Item("AMOUNT").ToString), "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
+            If Trim(R.Item("FCODE").ToString) <> "" Then ADD_ACC_MOVMENT(Trim(R.Item("FCODE").ToString), -Val(R.Item("AMOUNT").ToString), 0, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
+            If Trim(R.Item("TCODE").ToString) <> "" Then ADD_ACC_MOVMENT(Trim(R.Item("TCODE").ToString), 0, -Val(R.Item("AMOUNT").ToString), "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
         Next
         If Tb.Rows.Count > 0 Then DELETE_VOU(" Vou" & Brn_NO & " ", OriFTYPE, FTYPE, DOCNO, LOCINFO)
         If OriFTYPE = "051" Or OriFTYPE = "052" Then

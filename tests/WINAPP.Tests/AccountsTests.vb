@@ -453,4 +453,36 @@ Public Class AccountsTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub JournalVoucherRefusesAnUnbalancedEntryAndPostsTheAccountsOnSaveAndEdit()
+        Dim main = OpenBranch()
+        AddAccounts()
+        GridLayout("DsJvc", "102", 22)
+        Dim totals = Function() Sql("SELECT DCODE1, DDACC, DCACC FROM Cod1 ORDER BY DCODE1").Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray)).ToArray()
+        OnUi(Sub()
+                 main.MnuJV.PerformClick()
+                 Dim f = main.MdiChildren.OfType(Of Form4)().Single()
+                 f.BtnNew.PerformClick()
+                 Type(f.DGV1, f.C1, 0, 1, "80")
+                 Type(f.DGV1, f.C1, 0, 3, "11")
+                 Using answers As New MessageAnswerer(DialogResult.No)
+                     f.BtnSave.PerformClick()
+                     Assert.Single(answers.Texts)
+                 End Using
+                 Assert.Equal(0, Sql("SELECT * FROM Vou1").Rows.Count)
+                 Type(f.DGV1, f.C1, 1, 2, "80")
+                 Type(f.DGV1, f.C1, 1, 3, "12")
+                 f.BtnSave.PerformClick()
+                 Assert.Equal({"1:80:80", "11:80:0", "12:0:80", "2:0:0", "21:0:0"}, totals())
+                 f.BtnEdit.PerformClick()
+                 f.CombNo.SelectedIndex = 0
+                 Type(f.DGV1, f.C1, 0, 1, "50")
+                 Type(f.DGV1, f.C1, 1, 2, "50")
+                 f.BtnSave.PerformClick()
+                 Assert.Empty(ErrorWindows())
+                 CloseChildren(main)
+             End Sub)
+        Assert.Equal({"1:50:50", "11:50:0", "12:0:50", "2:0:0", "21:0:0"}, totals())
+    End Sub
+
 End Class
