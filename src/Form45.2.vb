@@ -15,7 +15,10 @@ Partial Public Class Form45
     Private Sub loadData(ByVal SelectString As String, ByVal tableName As String, ByVal DBPathName As String)
 
         start_time = Now
-        ' Pending edits are dropped and old rows cleared, so each load starts from an empty set.
+        ' Pending edits are dropped and old rows cleared, so each load starts from an empty set;
+        ' the grid lets go of the table first and takes it again after the Fill, since a table
+        ' refilled while bound is not shown again.
+        DGrid01.DataSource = Nothing
         accessDataSet.RejectChanges()
         accessDataSet.Clear()
 
@@ -35,14 +38,17 @@ Partial Public Class Form45
         da.TableMappings.AddRange(New System.Data.Common.DataTableMapping() _
        {New System.Data.Common.DataTableMapping("Table", tableName)})
         da.Fill(accessDataSet)
+        accessDataSet.EndInit()
         DGrid01.AutoGenerateColumns = True
         DGrid01.DataSource = accessDataSet.Tables(0)
 
-        ' The search field list comes from the result's column captions, so it follows whatever
-        ' columns the query returns.
-        For i As Integer = 0 To (accessDataSet.Tables(0).Columns.Count - 1)
-            CmbFields.Items.Add(accessDataSet.Tables(0).Columns(i).Caption)
-        Next
+        ' The search field list comes from the result's column captions of the first load after
+        ' FILL_LIST cleared it; the reloads of each search keep it and its chosen field.
+        If CmbFields.Items.Count = 0 Then
+            For i As Integer = 0 To (accessDataSet.Tables(0).Columns.Count - 1)
+                CmbFields.Items.Add(accessDataSet.Tables(0).Columns(i).Caption)
+            Next
+        End If
         accessConnection.Close()
 
 

@@ -18,7 +18,7 @@ Partial Public Class Form45
         Try
             TxtRowNo.Text = ""
             If DGrid01.RowCount <= 1 Then Exit Sub
-            If DGrid01.CurrentRow.Index < 0 Then Exit Sub
+            If DGrid01.CurrentRow Is Nothing OrElse DGrid01.CurrentRow.Index < 0 Then Exit Sub
             ' The Integer is turned into text by implicit conversion before the total is appended
             ' on the next line.
             TxtRowNo.Text = DGrid01.CurrentRow.Index + 1

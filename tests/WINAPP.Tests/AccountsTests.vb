@@ -485,4 +485,28 @@ Public Class AccountsTests
         Assert.Equal({"1:50:50", "11:50:0", "12:0:50", "2:0:0", "21:0:0"}, totals())
     End Sub
 
+    <Fact>
+    Public Sub AccountQueryFiltersTheAccountsAndHandsTheChosenOneToTheJournal()
+        Dim main = OpenBranch()
+        AddAccounts()
+        GridLayout("DsJvc", "102", 22)
+        OnUi(Sub()
+                 main.AccQueryTSM.PerformClick()
+                 Dim q = WINAPP.My.MyProject.Forms.Form45
+                 Assert.Equal(4, q.DGrid01.RowCount)
+                 q.cBoxParamets.SelectedIndex = 1
+                 q.searchTxt.Text = "Ba"
+                 Assert.Equal({2, "12"}, {q.DGrid01.RowCount, q.DGrid01.Rows(0).Cells(0).Value})
+                 q.B4.PerformClick()
+                 main.MnuJV.PerformClick()
+                 Dim f = main.MdiChildren.OfType(Of Form4)().Single()
+                 f.BtnNew.PerformClick()
+                 Type(f.DGV1, f.C1, 0, 4, "Cust")
+                 WINAPP.My.MyProject.Forms.Form45.B3.PerformClick()
+                 Assert.Equal({"21", "Customer A"}, {f.DGV1.Rows(0).Cells(3).Value, f.DGV1.Rows(0).Cells(4).Value})
+                 Assert.Empty(ErrorWindows())
+                 CloseChildren(main)
+             End Sub)
+    End Sub
+
 End Class
