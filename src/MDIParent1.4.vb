@@ -136,7 +136,7 @@ Partial Public Class MDIParent1
         If SYS_ENTER_OK = 0 Then Exit Sub
         FORMZ.Hide()
 
-        FORM.Text = GetDocTitleByMrnuName("MainCost")
+        Form8.Text = GetDocTitleByMrnuName("MainCost")
 
         ' MainCostRpt runs before REPORT_NO and the level box are assigned below, so during that
         ' call it sees their previous values.

@@ -761,4 +761,45 @@ Public Class ReportTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub PartialAccountsDataShowsTheIndividualAccountsMovementsAndBalances()
+        Dim main = Start()
+        AddAcc("1", "Assets", "", secondary:=True)
+        AddAcc("11", "Cash", "1", oldDb:=50)
+        AddAcc("12", "Bank", "1")
+        Sql("UPDATE Cod1 SET DDACC = 80 WHERE DCODE1 IN ('1', '11')")
+        Sql("UPDATE Cod1 SET DCACC = 80 WHERE DCODE1 IN ('1', '12')")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.IAIMenu.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim rows = Shown()
+                 Assert.Equal(3, rows.Count)
+                 Assert.Equal({"11", "Cash", "(50.00)", "80.00", "0.00", "(130.00)"}, rows(0))
+                 Assert.Equal({"12", "Bank", "0.00", "0.00", "80.00", "80.00"}, rows(1))
+                 Assert.Equal({"***", "80.00", "80.00"}, {rows(2)(0), rows(2)(3), rows(2)(4)})
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MainCostCentresTakeTheirMovementsFromTheVoucherLinesOfTheirSubCentres()
+        Dim main = Start()
+        Sql("INSERT INTO CostCod (DCODE1, DCODE2, DNAME, DNAME2, DLEVEL, DSECONDRY) VALUES ('1', '', 'Services', '', 1, 1), ('11', '1', 'Workshop', '', 2, 0), ('2', '', 'Admin', '', 1, 0)")
+        AddVou("007", 1, "2024-01-05", "101", "201", 100, "Workshop")
+        AddVou("007", 2, "2024-01-06", "102", "202", 30)
+        Sql("INSERT INTO Vou1 (OriFTYPE, FTYPE, ONUMBER, FCODE, AMOUNT, COST_CENTER) VALUES ('007', '007', 3, '103', 40, 'Admin')")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.MainCost.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim rows = Shown()
+                 Assert.Equal({"1", " Services", "0.00", "100", "100", "0.00"}, rows(0).Take(6))
+                 Assert.Equal({"2", " Admin", "0.00", "40", "0", "(40.00)"}, rows(1).Take(6))
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
 End Class
