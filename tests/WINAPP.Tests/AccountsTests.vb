@@ -476,6 +476,59 @@ Public Class AccountsTests
                  End Using
              End Sub)
         Assert.Equal(2, Sql("SELECT * FROM Vou1 WHERE OriFTYPE = '018' AND ONUMBER = 1").Rows.Count)
+    Public Sub JournalVoucherRefusesAnUnbalancedEntryAndPostsTheAccountsOnSaveAndEdit()
+        Dim main = OpenBranch()
+        AddAccounts()
+        GridLayout("DsJvc", "102", 22)
+        Dim totals = Function() Sql("SELECT DCODE1, DDACC, DCACC FROM Cod1 ORDER BY DCODE1").Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray)).ToArray()
+        OnUi(Sub()
+                 main.MnuJV.PerformClick()
+                 Dim f = main.MdiChildren.OfType(Of Form4)().Single()
+                 f.BtnNew.PerformClick()
+                 Type(f.DGV1, f.C1, 0, 1, "80")
+                 Type(f.DGV1, f.C1, 0, 3, "11")
+                 Using answers As New MessageAnswerer(DialogResult.No)
+                     f.BtnSave.PerformClick()
+                     Assert.Single(answers.Texts)
+                 End Using
+                 Assert.Equal(0, Sql("SELECT * FROM Vou1").Rows.Count)
+                 Type(f.DGV1, f.C1, 1, 2, "80")
+                 Type(f.DGV1, f.C1, 1, 3, "12")
+                 f.BtnSave.PerformClick()
+                 Assert.Equal({"1:80:80", "11:80:0", "12:0:80", "2:0:0", "21:0:0"}, totals())
+                 f.BtnEdit.PerformClick()
+                 f.CombNo.SelectedIndex = 0
+                 Type(f.DGV1, f.C1, 0, 1, "50")
+                 Type(f.DGV1, f.C1, 1, 2, "50")
+                 f.BtnSave.PerformClick()
+                 Assert.Empty(ErrorWindows())
+                 CloseChildren(main)
+             End Sub)
+        Assert.Equal({"1:50:50", "11:50:0", "12:0:50", "2:0:0", "21:0:0"}, totals())
+    End Sub
+
+    <Fact>
+    Public Sub AccountQueryFiltersTheAccountsAndHandsTheChosenOneToTheJournal()
+        Dim main = OpenBranch()
+        AddAccounts()
+        GridLayout("DsJvc", "102", 22)
+        OnUi(Sub()
+                 main.AccQueryTSM.PerformClick()
+                 Dim q = WINAPP.My.MyProject.Forms.Form45
+                 Assert.Equal(4, q.DGrid01.RowCount)
+                 q.cBoxParamets.SelectedIndex = 1
+                 q.searchTxt.Text = "Ba"
+                 Assert.Equal({2, "12"}, {q.DGrid01.RowCount, q.DGrid01.Rows(0).Cells(0).Value})
+                 q.B4.PerformClick()
+                 main.MnuJV.PerformClick()
+                 Dim f = main.MdiChildren.OfType(Of Form4)().Single()
+                 f.BtnNew.PerformClick()
+                 Type(f.DGV1, f.C1, 0, 4, "Cust")
+                 WINAPP.My.MyProject.Forms.Form45.B3.PerformClick()
+                 Assert.Equal({"21", "Customer A"}, {f.DGV1.Rows(0).Cells(3).Value, f.DGV1.Rows(0).Cells(4).Value})
+                 Assert.Empty(ErrorWindows())
+                 CloseChildren(main)
+             End Sub)
     End Sub
 
 End Class
