@@ -444,4 +444,91 @@ Public Class AccountsTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub JournalVoucherOnANewDatabaseShowsTheShippedColumnsAndMessage()
+        Dim main = OpenBranch()
+        AddAccounts()
+        LANG = 1
+        OnUi(Sub()
+                 ' The general messages (MSG_GENRAL), as the start-up loads them after CALL_PATH.
+                 Using s As New SplashScreen1
+                     s.Mmsges()
+                 End Using
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.MnuJV.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form4)().Single()
+                     Assert.Equal(22, f.DGV1.ColumnCount)
+                     Assert.Equal({"No.", "Debit", "Credit", "Account No.", "Account name"}, f.DGV1.Columns.Cast(Of DataGridViewColumn)().Take(5).Select(Function(c) c.HeaderText))
+                     f.BtnNew.PerformClick()
+                     Type(f.DGV1, f.C1, 0, 1, "150")
+                     Type(f.DGV1, f.C1, 0, 3, "11")
+                     Type(f.DGV1, f.C1, 1, 2, "150")
+                     Type(f.DGV1, f.C1, 1, 3, "12")
+                     f.BtnSave.PerformClick()
+                     Assert.Empty(answers.Texts)
+                     ' A second voucher under the number the first one took is refused with the shipped text.
+                     f.BtnNew.PerformClick()
+                     f.TXTNO.Text = "1"
+                     f.BtnSave.PerformClick()
+                     Assert.Contains("The journal entry number is already used, or the entry's number or date is not valid.", answers.Texts)
+                     Assert.Empty(ErrorWindows())
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+        Assert.Equal(2, Sql("SELECT * FROM Vou1 WHERE OriFTYPE = '018' AND ONUMBER = 1").Rows.Count)
+    Public Sub JournalVoucherRefusesAnUnbalancedEntryAndPostsTheAccountsOnSaveAndEdit()
+        Dim main = OpenBranch()
+        AddAccounts()
+        GridLayout("DsJvc", "102", 22)
+        Dim totals = Function() Sql("SELECT DCODE1, DDACC, DCACC FROM Cod1 ORDER BY DCODE1").Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray)).ToArray()
+        OnUi(Sub()
+                 main.MnuJV.PerformClick()
+                 Dim f = main.MdiChildren.OfType(Of Form4)().Single()
+                 f.BtnNew.PerformClick()
+                 Type(f.DGV1, f.C1, 0, 1, "80")
+                 Type(f.DGV1, f.C1, 0, 3, "11")
+                 Using answers As New MessageAnswerer(DialogResult.No)
+                     f.BtnSave.PerformClick()
+                     Assert.Single(answers.Texts)
+                 End Using
+                 Assert.Equal(0, Sql("SELECT * FROM Vou1").Rows.Count)
+                 Type(f.DGV1, f.C1, 1, 2, "80")
+                 Type(f.DGV1, f.C1, 1, 3, "12")
+                 f.BtnSave.PerformClick()
+                 Assert.Equal({"1:80:80", "11:80:0", "12:0:80", "2:0:0", "21:0:0"}, totals())
+                 f.BtnEdit.PerformClick()
+                 f.CombNo.SelectedIndex = 0
+                 Type(f.DGV1, f.C1, 0, 1, "50")
+                 Type(f.DGV1, f.C1, 1, 2, "50")
+                 f.BtnSave.PerformClick()
+                 Assert.Empty(ErrorWindows())
+                 CloseChildren(main)
+             End Sub)
+        Assert.Equal({"1:50:50", "11:50:0", "12:0:50", "2:0:0", "21:0:0"}, totals())
+    End Sub
+
+    <Fact>
+    Public Sub AccountQueryFiltersTheAccountsAndHandsTheChosenOneToTheJournal()
+        Dim main = OpenBranch()
+        AddAccounts()
+        GridLayout("DsJvc", "102", 22)
+        OnUi(Sub()
+                 main.AccQueryTSM.PerformClick()
+                 Dim q = WINAPP.My.MyProject.Forms.Form45
+                 Assert.Equal(4, q.DGrid01.RowCount)
+                 q.cBoxParamets.SelectedIndex = 1
+                 q.searchTxt.Text = "Ba"
+                 Assert.Equal({2, "12"}, {q.DGrid01.RowCount, q.DGrid01.Rows(0).Cells(0).Value})
+                 q.B4.PerformClick()
+                 main.MnuJV.PerformClick()
+                 Dim f = main.MdiChildren.OfType(Of Form4)().Single()
+                 f.BtnNew.PerformClick()
+                 Type(f.DGV1, f.C1, 0, 4, "Cust")
+                 WINAPP.My.MyProject.Forms.Form45.B3.PerformClick()
+                 Assert.Equal({"21", "Customer A"}, {f.DGV1.Rows(0).Cells(3).Value, f.DGV1.Rows(0).Cells(4).Value})
+                 Assert.Empty(ErrorWindows())
+                 CloseChildren(main)
+             End Sub)
+    End Sub
+
 End Class
