@@ -100,7 +100,6 @@ Public Class AccountsTests
     Public Sub JournalVoucherSavesBothLinesAndReviewsThemBack()
         Dim main = OpenBranch()
         AddAccounts()
-        GridLayout("DsJvc", "102", 22)
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      main.MnuJV.PerformClick()
@@ -135,7 +134,6 @@ Public Class AccountsTests
     Public Sub ReceiptVoucherSavesItsLineAndPostsBothSides()
         Dim main = OpenBranch()
         AddAccounts()
-        GridLayout("DsCplxRe", "102", 18)
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      main.CmplxRecMenu.PerformClick()
@@ -272,7 +270,6 @@ Public Class AccountsTests
     Public Sub PaymentVoucherSavesItsLineAndPostsBothSides()
         Dim main = OpenBranch()
         AddAccounts()
-        GridLayout("DsCplxPe", "102", 18)
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      main.CmplxPeMenu.PerformClick()
@@ -450,10 +447,6 @@ Public Class AccountsTests
         AddAccounts()
         LANG = 1
         OnUi(Sub()
-                 ' The general messages (MSG_GENRAL), as the start-up loads them after CALL_PATH.
-                 Using s As New SplashScreen1
-                     s.Mmsges()
-                 End Using
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      main.MnuJV.PerformClick()
                      Dim f = main.MdiChildren.OfType(Of Form4)().Single()
@@ -476,10 +469,12 @@ Public Class AccountsTests
                  End Using
              End Sub)
         Assert.Equal(2, Sql("SELECT * FROM Vou1 WHERE OriFTYPE = '018' AND ONUMBER = 1").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub JournalVoucherRefusesAnUnbalancedEntryAndPostsTheAccountsOnSaveAndEdit()
         Dim main = OpenBranch()
         AddAccounts()
-        GridLayout("DsJvc", "102", 22)
         Dim totals = Function() Sql("SELECT DCODE1, DDACC, DCACC FROM Cod1 ORDER BY DCODE1").Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray)).ToArray()
         OnUi(Sub()
                  main.MnuJV.PerformClick()
@@ -511,7 +506,6 @@ Public Class AccountsTests
     Public Sub AccountQueryFiltersTheAccountsAndHandsTheChosenOneToTheJournal()
         Dim main = OpenBranch()
         AddAccounts()
-        GridLayout("DsJvc", "102", 22)
         OnUi(Sub()
                  main.AccQueryTSM.PerformClick()
                  Dim q = WINAPP.My.MyProject.Forms.Form45

@@ -207,10 +207,6 @@ Public Class AdminTests
     <Fact>
     Public Sub ReDesignedVoucherScreenKeepsTheMovedControl()
         AtBranch()
-        ' The journal grid's columns, as a working install's layout table holds them.
-        For i = 0 To 21
-            Sql("INSERT INTO DsJvc (TASK, FIELD, DISINDEX, WIDTH, SDIS, MAXLEN) VALUES ('102', ?, ?, 80, 1, 50)", CStr(i), i)
-        Next
         Dim moved As Point, width As Integer
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)

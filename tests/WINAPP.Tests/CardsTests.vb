@@ -9,14 +9,10 @@ Public Class CardsTests
 
     ''' <summary>
     ''' A new database, a user with every right on branch 1, the main window open with that user
-    ''' logged in, branch 1 chosen through the branches menu, and the tree messages (EFIXTREE,
-    ''' TASK '900') that the card screens show.
+    ''' logged in, branch 1 chosen through the branches menu.
     ''' </summary>
     Private Shared Function OpenBranch() As MDIParent1
         NewDatabase()
-        For i = 0 To 50
-            Sql("INSERT INTO EFIXTREE (TASK, INDEXNO, PIC, OBJNOTES) VALUES ('900', ?, ?, ?)", i, "msg" & i, "msg" & i)
-        Next
         Dim main As MDIParent1 = Nothing
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
@@ -235,7 +231,7 @@ Public Class CardsTests
                      f.CmbParAccName.SelectedItem = "Customers"
                      f.BtnNew.PerformClick()
                      f.BtnSave1.PerformClick()
-                     Assert.Equal({"msg21"}, answers.Texts)
+                     Assert.Equal({If(LANG = 0, "راجع الرقم والبيانات المطلوبة", "Check the number and the required data")}, answers.Texts)
                      Assert.True(f.BtnSave1.Enabled)
                      CloseChildren(main)
                  End Using

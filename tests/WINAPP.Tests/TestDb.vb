@@ -70,7 +70,7 @@ Public Module TestDb
             End Using
         Next
         ' The path window's first-run row (as start.sh writes it), the connection settings, and the
-        ' start-up's own CALL_PATH, which reads them into the globals; nobody is logged in yet.
+        ' start-up's own CALL_PATH, which reads them into the globals, and its general messages; nobody is logged in yet.
         Sql("INSERT INTO Path (DataPath, DesPath, PhotoPath, ShearPath, TempPath, BakPath, UpdatePath) VALUES (?, ?, ?, ?, ?, ?, ?)",
             Path.Combine(Folder, "DATA"), Path.Combine(Folder, "DES"), Path.Combine(Folder, "PHOTO"), Path.Combine(Folder, "PHOTO"), Path.Combine(Folder, "Temp"), Path.Combine(Folder, "Bak"), Path.Combine(Folder, "Update"))
         WINAPP.My.MySettings.Default.SqlServerName = Folder
@@ -81,6 +81,7 @@ Public Module TestDb
                      Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
                      GetType(WINAPP.SplashScreen1).GetMethod("CALL_PATH", flags).Invoke(splash, Nothing)
                      Assert.True(GetType(WINAPP.SplashScreen1).GetField("CallPathResult", flags).GetValue(splash), "CALL_PATH read the settings and the Path table")
+                     splash.Mmsges()
                  End Using
              End Sub)
         ' The test host is not the program's exe: the program's folder is this test's output folder.
