@@ -86,11 +86,11 @@ Partial Public Class Form49
 
     ''' <summary>
     ''' Shows the maintenance orders of the location of one kind that meet the conditions, with
-    ''' their last procedure.
+    ''' their last procedure; an order's lines (one MntOrd row each) show as one order.
     ''' </summary>
     Private Sub ShowOrders(ByVal Grid As DataGridView, ByVal Kind() As Object, ByVal Cond As String, ByVal Vals As List(Of Object))
         Vals.InsertRange(0, New Object() {Loc49(), Kind(0), Kind(1)})
-        Dim dt As DataTable = Qry49("SELECT DocNo , DocDate , CarDocNo , CarLwhano , CustName , KmRead , " & If(LANG = 1, "LastEvntNameEn", "LastEvntNameAr") & " AS LastEvnt , LastEvntIndx FROM MntOrd" & Brn_NO &
+        Dim dt As DataTable = Qry49("SELECT DISTINCT DocNo , DocDate , CarDocNo , CarLwhano , CustName , KmRead , " & If(LANG = 1, "LastEvntNameEn", "LastEvntNameAr") & " AS LastEvnt , LastEvntIndx FROM MntOrd" & Brn_NO &
                                     " WHERE CODE2 = ? AND (MaintName = ? OR MaintName = ?)" & Cond & " ORDER BY DocNo", Vals)
         Grid.DataSource = dt
         Dim Heads() As String = If(LANG = 1, New String() {"No.", "Date", "Car No.", "Plate", "Customer", "Km", "Last process", ""},

@@ -6,14 +6,14 @@ Partial Public Class Form54
 
     ''' <summary>
     ''' Shows a stored maintenance order: the one chosen in CombNo, or in new mode the one chosen in
-    ''' CombNoCopy01 to copy (customer, car and kind, not its date). Its MntOrd row is read back the
-    ''' way SAVEE writes it.
+    ''' CombNoCopy01 to copy (customer, car, kind and lines, not its date). Its MntOrd rows are read
+    ''' back the way SAVEE writes them, the lines into the grid with their total.
     ''' </summary>
     Private Sub IMPORTDATA()
         Try
             Dim DocNo As String = If(BTN_STAT = 1, Trim(CombNoCopy01.Text), Trim(CombNo.Text))
             If DocNo = "" Then Exit Sub
-            Dim da As New OleDbDataAdapter("SELECT * FROM MntOrd" & Brn_NO & " WHERE CODE2 = ? AND DocNo = ?", New OleDbConnection(SqlProviderStr))
+            Dim da As New OleDbDataAdapter("SELECT * FROM MntOrd" & Brn_NO & " WHERE CODE2 = ? AND DocNo = ? ORDER BY LineNo", New OleDbConnection(SqlProviderStr))
             da.SelectCommand.Parameters.AddWithValue("?", Trim(LOC_TYPE & GetLocNo(LOC_TYPE)))
             da.SelectCommand.Parameters.AddWithValue("?", CStr(Val(DocNo)))
             Dim dt As New DataTable("MntOrdTbl")
@@ -43,6 +43,18 @@ Partial Public Class Form54
                     CmbRecImp.Text = Trim(R0.Item("RecDocNo").ToString)
                 End If
             End If
+            Dim N As Integer = 0
+            For Each R As DataRow In dt.Rows
+                If Trim(R.Item("ItmNo").ToString) = "" Then Continue For
+                If N >= DGV1.Rows.Count - If(DGV1.AllowUserToAddRows, 1, 0) Then DGV1.Rows.Add()
+                If DGV1.Rows(N).Cells.Count <= LineFields.Length Then Exit For
+                DGV1.Rows(N).Cells(0).Value = N + 1
+                For C As Integer = 1 To LineFields.Length
+                    DGV1.Rows(N).Cells(C).Value = If(C >= 4 And C <= 6, FormatNumber(Val(R.Item(LineFields(C - 1)).ToString), DECIMAL_NO), Trim(R.Item(LineFields(C - 1)).ToString))
+                Next
+                N += 1
+            Next
+            TOT_DBCR()
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
         End Try

@@ -4,9 +4,16 @@ Partial Public Class Form54
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Saves the maintenance order shown as its MntOrd row (DocNo, CODE2 the location): customer,
-    ''' car, fuel, kind, technician, engineer, kilometres, receiving date and the total of the
-    ''' lines. An order made from a car reception (ChkImpRecCar, CmbRecImp) keeps its number in
+    ''' The MntOrd columns of an order line, the grid's columns 1 to 9 in order (item, its two
+    ''' descriptions, quantity, price, amount, technician, technician's notes, notes).
+    ''' </summary>
+    Private ReadOnly LineFields() As String = {"ItmNo", "ItmName1", "ItmName2", "Quan", "Price", "Amount", "LineTechName", "TechNotes", "Notes"}
+
+    ''' <summary>
+    ''' Saves the maintenance order shown into MntOrd (DocNo, CODE2 the location): one row per grid
+    ''' line with an item (LineNo and LineFields), as Form48 stores its card in PerMaint, each
+    ''' carrying the order's customer, car, fuel, kind, technician, engineer, kilometres, receiving
+    ''' date and the total of the lines; an order without lines is one row. An order made from a car reception (ChkImpRecCar, CmbRecImp) keeps its number in
     ''' RecDocNo, and that RecCar row is marked as taken (MntOrdRelat 1, MntOrdNo), so it leaves the
     ''' list of receptions to import. In edit mode the stored row is removed first, as BtnDelete
     ''' does; its event and sales-invoice links (LastEvnt*, SalDoc*) are carried over.
@@ -54,12 +61,26 @@ Partial Public Class Form54
                                              CInt(Val(TxtKmRead.Text)), EmpRec, RecNo, If(RecNo <> "", "1", "0"), Val(Replace(LblAmWithoutDisc.Text, ",", ""))})
             Names.AddRange(Links)
             Vals.AddRange(LinkVals)
-            Cmd = New OleDbCommand("INSERT INTO MntOrd" & Brn_NO & " (" & String.Join(" , ", Names) & ") VALUES (" & String.Join(" , ", Enumerable.Repeat("?", Names.Count)) & ")", Conn)
-            For Each V As Object In Vals
-                Cmd.Parameters.AddWithValue("?", V)
+            Names.Add("LineNo")
+            Names.AddRange(LineFields)
+            Dim Lines As New List(Of DataGridViewRow)
+            For Each Row As DataGridViewRow In DGV1.Rows
+                If Not Row.IsNewRow AndAlso Row.Cells.Count > LineFields.Length AndAlso Trim(Row.Cells(1).Value & "") <> "" Then Lines.Add(Row)
             Next
-            Cmd.ExecuteNonQuery()
-            Cmd.Dispose()
+            For I As Integer = 0 To Math.Max(Lines.Count, 1) - 1
+                Dim LVals As New List(Of Object)(Vals)
+                LVals.Add(I + 1)
+                For C As Integer = 1 To LineFields.Length
+                    Dim V As String = If(Lines.Count > 0, Trim(Lines(I).Cells(C).Value & ""), "")
+                    LVals.Add(If(C >= 4 And C <= 6, CObj(Val(Replace(V, ",", ""))), V))
+                Next
+                Cmd = New OleDbCommand("INSERT INTO MntOrd" & Brn_NO & " (" & String.Join(" , ", Names) & ") VALUES (" & String.Join(" , ", Enumerable.Repeat("?", Names.Count)) & ")", Conn)
+                For Each V As Object In LVals
+                    Cmd.Parameters.AddWithValue("?", V)
+                Next
+                Cmd.ExecuteNonQuery()
+                Cmd.Dispose()
+            Next
             If RecNo <> "" Then
                 Cmd = New OleDbCommand("UPDATE RecCar" & Brn_NO & " SET MntOrdRelat = '1' , MntOrdNo = ? WHERE CODE2 = ? AND DocNo = ?", Conn)
                 Cmd.Parameters.AddWithValue("?", CStr(DocNo))

@@ -52,7 +52,7 @@ Partial Public Class Form54
         End Try
     End Sub
 
-    Private Sub BtnCustSearch_Click(sender As System.Object, e As System.EventArgs) Handles BtnCustSearch.Click
+    Private Sub BtnCustSearch_Click(sender As System.Object, e As System.EventArgs) Handles BtnCustSearch.Click, GRB3.DoubleClick
         Try
 
             'Code to call SELECTION SCREEN
@@ -316,7 +316,7 @@ Partial Public Class Form54
         End Try
     End Sub
 
-    Private Sub Form60_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+    Private Sub Form60_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown, GRB1.MouseDown
         Try
             Dim ht As System.Windows.Forms.DataGridView.HitTestInfo = Me.DGV1.HitTest(e.X, e.Y)
             If e.Button = Windows.Forms.MouseButtons.Right Then

@@ -68,7 +68,7 @@ Public Class Form55
                         Pic1.Height = 50
                         Pic1.Width = MGrb.Width * 0.4
                         Pic1.BorderStyle = Windows.Forms.BorderStyle.None
-                        Pic1.Image = Image.FromFile("J:\Utilities\Icons&Photos\ToyotaIcon.ICO")
+                        Pic1.Image = Image.FromFile(IO.Path.Combine(Img_PATH, "ToyotaIcon.ICO"))
                         Pic1.SizeMode = PictureBoxSizeMode.StretchImage
                         MGrb.Controls.Add(Pic1)
                         Lnk1 = New LinkLabel

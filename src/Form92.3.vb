@@ -115,8 +115,11 @@ Partial Public Class Form92
         End If
 
 
+        ' An order is one MntOrd row per line (Form54 SAVEE); its first line stands for it here.
         If Trim(Pmt1) <> "" Then
-            Pmt1 = " Where " & Pmt1 & ""
+            Pmt1 = " Where " & Pmt1 & " And LineNo <= 1 "
+        Else
+            Pmt1 = " Where LineNo <= 1 "
         End If
 
         Qury = " Order by ID ASC "

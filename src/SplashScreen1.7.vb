@@ -34,7 +34,8 @@ Partial Public NotInheritable Class SplashScreen1
                 OriDATA_PATH = DATA_PATH
                 DES_PATH = Trim(.Fields("despath").Value.ToString)
                 PHOTO_PATH = Trim(.Fields("PHOTOPATH").Value.ToString)
-                Img_PATH = ProgFolder_PATH & "\Images"
+                ' Joined with the system's separator: GDI+ (Image.FromFile) takes the path as it is.
+                Img_PATH = IO.Path.Combine(ProgFolder_PATH, "Images")
                 SHEAR_PHOTO = Trim(.Fields("shearpath").Value.ToString)
                 Temp_Path = Trim(.Fields("temppath").Value.ToString)
                 BAk_PATH = Trim(.Fields("BakPath").Value.ToString)

@@ -31,6 +31,7 @@ Partial Class form68
         Me.BtnSave = New System.Windows.Forms.Button()
         Me.BtnDelete = New System.Windows.Forms.Button()
         Me.BtnExit = New System.Windows.Forms.Button()
+        Me.CmbFType = New System.Windows.Forms.ComboBox()
         CType(Me.DGV1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -99,6 +100,14 @@ Partial Class form68
         Me.BtnExit.UseVisualStyleBackColor = True
         Me.BtnExit.Text = "خروج"
         '
+        'CmbFType
+        '
+        Me.CmbFType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbFType.Location = New System.Drawing.Point(12, 362)
+        Me.CmbFType.Name = "CmbFType"
+        Me.CmbFType.Size = New System.Drawing.Size(80, 21)
+        Me.CmbFType.TabIndex = 8
+        '
         'form68
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -112,6 +121,7 @@ Partial Class form68
         Me.Controls.Add(Me.BtnSave)
         Me.Controls.Add(Me.BtnDelete)
         Me.Controls.Add(Me.BtnExit)
+        Me.Controls.Add(Me.CmbFType)
         Me.Name = "form68"
         Me.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
@@ -129,4 +139,5 @@ Partial Class form68
     Friend WithEvents BtnSave As System.Windows.Forms.Button
     Friend WithEvents BtnDelete As System.Windows.Forms.Button
     Friend WithEvents BtnExit As System.Windows.Forms.Button
+    Friend WithEvents CmbFType As System.Windows.Forms.ComboBox
 End Class
