@@ -178,7 +178,7 @@ Partial Public Class MDIParent1
         Form43W.Show()
     End Sub
 
-    Private Sub IncomeListTSM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IncomeListTSM.Click
+    Private Sub IncomeListTSM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IncomeListTSM.Click, brnemptyMI.Click
         Try
             IncomeList()
         Catch ex As Exception

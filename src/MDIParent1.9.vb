@@ -206,7 +206,7 @@ Partial Public Class MDIParent1
         End Try
     End Sub
 
-    Private Sub PtReportCheckToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PtReportCheckToolStripMenuItem.Click
+    Private Sub PtReportCheckToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PtReportCheckToolStripMenuItem.Click, GtestToolStripMenuItem.Click
         GVribleData()
     End Sub
     ''' <summary>

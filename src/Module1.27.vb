@@ -19,16 +19,16 @@ Partial Module Module1
         Dim MaxDlevel As Integer = 0
         Form8.TxtDesFile.Text = DesDbName + RDsnFileNo
         Form8.TxtDesTbl.Text = Destbl
-        ' Clears rows with DACC_TYPE0 '3' or '4' before the profit or loss is posted. The name
-        ' passed drops its last four characters, e.g. "ACC01.mdb" becomes "ACC01".
-        GeneralOleDbCommand("DELETE  FROM PtData WHERE DACC_TYPE0 = '3' Or DACC_TYPE0 = '4' ", 3, Left(Trim(DataDbName), Len(DataDbName) - 4), "")
+        ' Clears rows with DACC_TYPE0 '3' or '4' of the data table before the profit or loss is
+        ' posted. The name passed drops its last four characters, e.g. "ACC01.mdb" becomes "ACC01".
+        GeneralOleDbCommand("DELETE  FROM " & Datatbl & " WHERE DACC_TYPE0 = '3' Or DACC_TYPE0 = '4' ", 3, Left(Trim(DataDbName), Len(DataDbName) - 4), "")
         ' Reads the branch's profit-and-loss account code from the PL_Acc field of the Wshow row
         ' with ftype '0'.
         Dim FSTR As String = GetGeneralString(DATA_PATH & "\wshow.mdb", "Wshow", "Select * from Wshow Where ftype= '0' And Bran = '" & Replace(Brn_NO, "'", "''") & "' ", "PL_Acc")
         ' Adds IlValue to that account's DcAcc, so the grid read below already includes the period
         ' result.
-        GeneralOleDbCommand("update PTdata set DcAcc = DcAcc + " & IlValue & "  WHere Dcode1 = '" & Replace(FSTR, "'", "''") & "' ", 3, Left(Trim(DataDbName), Len(DataDbName) - 4), "")
-        ADD_MOVMENT(FSTR, 0, IlValue, Left(Trim(DataDbName), Len(DataDbName) - 4), "Ptdata", 3, 5)
+        GeneralOleDbCommand("update " & Datatbl & " set DcAcc = DcAcc + " & IlValue & "  WHere Dcode1 = '" & Replace(FSTR, "'", "''") & "' ", 3, Left(Trim(DataDbName), Len(DataDbName) - 4), "")
+        ADD_MOVMENT(FSTR, 0, IlValue, Left(Trim(DataDbName), Len(DataDbName) - 4), Datatbl, 3, 5)
 
         Dim sconMain As New OleDbConnection
         Dim sconSubTract As New OleDbConnection

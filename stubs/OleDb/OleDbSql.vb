@@ -303,7 +303,9 @@ Namespace Global.System.Data.OleDb
                             End While
                         End Using
                     End Using
-                    script.Append("INSERT INTO " & Q(newT) & " SELECT * FROM " & oldT & rest)
+                    ' Generated columns (pragma table_info leaves them out) take no values.
+                    Dim colList As String = CStr(Scalar(conn, tr, "SELECT group_concat('""' || name || '""', ',') FROM pragma_table_info(@a0)", Bare(oldT)))
+                    script.Append("INSERT INTO " & Q(newT) & " (" & colList & ") SELECT " & colList & " FROM " & oldT & rest)
                     Return RunSql(conn, tr, Unmask(script.ToString, lits), values)
                 End If
                 Return RunSql(conn, tr, Unmask("CREATE TABLE " & Q(newT) & " AS SELECT " & cols & " FROM " & oldT & rest, lits), values)

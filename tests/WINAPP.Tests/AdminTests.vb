@@ -359,4 +359,35 @@ Public Class AdminTests
         Assert.Equal("A100", found.Text)
     End Sub
 
+    <Fact>
+    Public Sub EstablishmentBranchAndWorkshopAreSavedAndAtOnceInTheMenus()
+        AtBranch()
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     Dim est = Open(Of form68)(Main().MnuEst)
+                     Assert.Equal("0", est.TxtCode.Text)
+                     est.TxtName.Text = "My Company"
+                     est.BtnSave.PerformClick()
+                     est.Close()
+                     Dim brn = Open(Of form68)(Main().MnuBrn)
+                     Assert.Equal("2", brn.TxtCode.Text)
+                     brn.TxtName.Text = "Branch 2"
+                     brn.BtnSave.PerformClick()
+                     brn.Close()
+                     Dim whs = Open(Of form68)(Main().WhsMenu)
+                     whs.CmbFType.SelectedIndex = 1
+                     whs.TxtName.Text = "Workshop A"
+                     whs.BtnSave.PerformClick()
+                     whs.Close()
+                     Assert.Empty(answers.Texts)
+                     Assert.Equal({"Branch 1", "Branch 2"}, Main().BrnchsTSM.DropDownItems.Cast(Of ToolStripItem)().Select(Function(i) i.Text).ToArray())
+                     Assert.Equal("Workshop A", CType(Main().MaintTSM.DropDownItems(0), ToolStripMenuItem).DropDownItems(0).Text)
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+        Assert.Equal("My Company", Sql("SELECT NAME FROM Wshow WHERE FTYPE = '0' AND BRAN = '0' AND CODE = '0'").Rows(0)(0))
+        Assert.Equal(0, Sql("SELECT * FROM Cod2").Rows.Count)
+        Sql("SELECT OpenQnt51, InQnt51, OutQnt51, Blnc51 FROM Whs1")
+    End Sub
+
 End Class

@@ -761,4 +761,39 @@ Public Class ReportTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub BalanceSheetClosesTheProfitIntoTheAccountChosenForIt()
+        Dim main = Start()
+        AddAcc("1", "Assets", "", True, "1")
+        AddAcc("11", "Cash", "1", False, "1", "1")
+        AddAcc("2", "Equity", "", True, "2")
+        AddAcc("21", "Capital", "2", False, "2", "1")
+        AddAcc("22", "Profit and loss", "2", False, "2", "2", type2:="13")
+        AddAcc("4", "Revenues", "", True, "3")
+        AddAcc("41", "Sales", "4", False, "3", "1")
+        AddAcc("5", "Expenses", "", True, "4")
+        AddAcc("51", "Rent", "5", False, "4", "3")
+        AddVou("018", 1, "2024-01-05", "11", "21", 1000)
+        AddVou("018", 2, "2024-01-06", "11", "41", 300)
+        AddVou("018", 3, "2024-01-07", "51", "11", 120)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.FinancialCenterMenu.PerformClick()
+                     Dim f = Child(Of Form58)(main)
+                     f.CmbPlAccs.SelectedIndex = 0
+                     f.Button2.PerformClick()
+                     f.Close()
+                     main.FinancialCenterMenu.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Assert.Empty(ErrorWindows())
+                 Dim rows = Shown().ToDictionary(Function(r) r(0))
+                 Assert.Equal({"1,180.00", "0.00"}, rows("11").Skip(2).Take(2).ToArray())
+                 Assert.Equal({"0.00", "180.00"}, rows("22").Skip(2).Take(2).ToArray())
+                 Assert.Equal({"1,180.00", "1,180.00"}, rows("***").Skip(2).Take(2).ToArray())
+                 Assert.False(rows.ContainsKey("41"))
+             End Sub)
+        Assert.Equal("22", Sql("SELECT PL_ACC FROM Wshow WHERE DNUM = 2").Rows(0)(0))
+    End Sub
+
 End Class

@@ -279,4 +279,36 @@ Public Class WorkshopTests
         Assert.Equal({"Hassan", "Karim"}, rows.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub MaintenanceOrderKeepsItsLinesAndShowsThemOnReview()
+        AtWorkshop()
+        GridLayout("DesMntOrd", "102", 40)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     Dim f = Open(Of Form54)(Main().MaintOrderTSM)
+                     f.BtnNew.PerformClick()
+                     f.TxtLwhaNo.Text = "ABC 123"
+                     For Each l In {New Object() {0, "S1", "Oil change", 2, 15, 30}, New Object() {1, "S2", "Brakes", 1, 45, 45}}
+                         For c = 1 To 5
+                             f.DGV1.Rows(l(0)).Cells({0, 1, 2, 4, 5, 6}(c)).Value = l(c)
+                         Next
+                     Next
+                     f.BtnSave.PerformClick()
+                     f.BtnReview.PerformClick()
+                     f.CombNo.SelectedIndex = 0
+                     Assert.Empty(answers.Texts)
+                     Assert.Equal("ABC 123", f.TxtLwhaNo.Text)
+                     Assert.Equal({"S2", "Brakes", "1.00", "45.00", "45.00"}, {1, 2, 4, 5, 6}.Select(Function(c) CStr(f.DGV1.Rows(1).Cells(c).Value)).ToArray())
+                     Assert.Equal("75", f.LblAmWithoutDisc.Text)
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+        Dim rows = Sql("SELECT LineNo, ItmNo, Quan, Amount, TotalAmount FROM MntOrd1 ORDER BY LineNo")
+        Assert.Equal(2, rows.Rows.Count)
+        Assert.Equal("S1", rows.Rows(0)("ItmNo"))
+        Assert.Equal(45.0, rows.Rows(1)("Amount"))
+        Assert.Equal(75.0, rows.Rows(1)("TotalAmount"))
+    End Sub
+
 End Class
