@@ -69,13 +69,6 @@ Public Class AccountsTests
         Sql("INSERT INTO Cod1 (DCODE1, DNAME, DNAME2, DCODE2, DLEVEL, DSECONDRY) VALUES ('21', 'Customer A', 'Customer A', '2', 2, 0)")
     End Sub
 
-    ''' <summary>The grid layout of a screen's design table: visible columns 0 to Count - 1.</summary>
-    Private Shared Sub GridLayout(table As String, task As String, count As Integer)
-        For i = 0 To count - 1
-            Sql("INSERT INTO " & table & " (TASK, FIELD, DISINDEX, WIDTH, SDIS, MAXLEN) VALUES (?, ?, ?, 80, 1, 50)", task, CStr(i), i)
-        Next
-    End Sub
-
     ''' <summary>Types Text into a grid cell through the screen's cell editor C1 and leaves it with Down.</summary>
     Private Shared Sub Type(grid As DataGridView, editor As TextBox, row As Integer, col As Integer, text As String)
         grid.CurrentCell = grid(col, row)
@@ -304,7 +297,6 @@ Public Class AccountsTests
     <Fact>
     Public Sub StockCountTotalsATypedLineOnce()
         Dim main = OpenBranch()
-        GridLayout("DesIvt", "102", 40)
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      main.IvtStok() ' as the warehouse desktop's icon opens it

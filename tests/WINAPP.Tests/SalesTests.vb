@@ -19,10 +19,9 @@ Public Class SalesTests
     ''' <summary>
     ''' A new database with what the setup screens store for warehouse 1 of branch 1 (its Wshow row,
     ''' Whs1 and Itms1 columns, as form68 adds them), item 100 with 10 in stock there (Itms1, Whs1), a
-    ''' customer and a sales account (Cod1), and the screen's grid layout and messages (design
-    ''' table rows, task 102 and 900). Then the user chooses the warehouse as Form23 does.
+    ''' customer and a sales account (Cod1). Then the user chooses the warehouse as Form23 does.
     ''' </summary>
-    Private Shared Function OpenWarehouse(design As String) As MDIParent1
+    Private Shared Function OpenWarehouse() As MDIParent1
         Dim main = OpenBranch()
         Sql("Insert Into Wshow (FTYPE, BRAN, CODE, NAME) Values ('4', '1', '1', 'Main store')")
         For Each c In {"OpenQnt", "InQnt", "OutQnt", "Blnc"}
@@ -38,10 +37,6 @@ Public Class SalesTests
         Account("3", "", "Revenue", "3", "0", "0")
         Account("31", "3", "Sales", "3", "1", "0")
         Account("1202", "12", "Cash customer", "1", "1", "2")
-        For i = 0 To 39
-            Sql("Insert Into " & design & " (TASK, FIELD, DISINDEX, TABINDEX, WIDTH, SDIS, READONLY, BAKCOLOR, MAXLEN) Values ('102', ?, ?, ?, 60, 1, 0, NULL, 0)", CStr(i), i, i)
-            Sql("Insert Into " & design & " (TASK, INDXNO, PIC, OBJNOTES) Values ('900', ?, ?, ?)", i, "msg" & i, "msg" & i)
-        Next
         Dim store = Sql("Select DNUM From Wshow Where FTYPE = '4' And BRAN = '1' And CODE = '1'")
         RoomNo = CInt(store.Rows(0)(0)) : LOC_TYPE = "4" : WrHouse_NO = "1" : WrHouse_name = "Main store" : ShRoom_NO = ""
         LANG = 1
@@ -143,7 +138,7 @@ Public Class SalesTests
     <Fact>
     Public Sub CreditSaleSavesStockOutAndPostingReviewsAndDeletes()
         OnUi(Sub()
-                 Dim main = OpenWarehouse("DesSalCR")
+                 Dim main = OpenWarehouse()
                  Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
                      main.SalesCreditTSM.PerformClick()
                      Dim f = Child(Of Form69)()
@@ -198,7 +193,7 @@ Public Class SalesTests
     <Fact>
     Public Sub CreditSaleReturnBringsTheStockBackAndPostsTheOtherWay()
         OnUi(Sub()
-                 Dim main = OpenWarehouse("DesSalReCr")
+                 Dim main = OpenWarehouse()
                  Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
                      main.SalesReCreditTSM.PerformClick()
                      SaveOneLine(Child(Of Form71)(), "Customer A", "Sales")
@@ -219,7 +214,7 @@ Public Class SalesTests
     <Fact>
     Public Sub QuotationKeepsItsLinesButMovesNoStockAndPostsNothing()
         OnUi(Sub()
-                 Dim main = OpenWarehouse("DesQut")
+                 Dim main = OpenWarehouse()
                  Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
                      main.QutationTSM.PerformClick()
                      SaveOneLine(Child(Of Form72)(), "Cash customer")
@@ -237,7 +232,7 @@ Public Class SalesTests
     <Fact>
     Public Sub DeliveryVoucherTakesTheStockOutWithoutPosting()
         OnUi(Sub()
-                 Dim main = OpenWarehouse("DesDelvVou")
+                 Dim main = OpenWarehouse()
                  Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
                      main.DeliveryVouTSM.PerformClick()
                      SaveOneLine(Child(Of Form73)(), "Customer A")
@@ -259,9 +254,6 @@ Public Class SalesTests
                  Dim main = OpenBranch()
                  Sql("Insert Into VatPrep1 (VatArName, VatEnName, VatAccNo, VatAccName, VatPer, VatType, VatClass, VatClassName) Values ('VAT out', 'VAT out', '2301', 'Output VAT', 15, 0, 101, 'Tax bill')")
                  Sql("Insert Into VatPrep1 (VatArName, VatEnName, VatAccNo, VatAccName, VatPer, VatType, VatClass, VatClassName) Values ('VAT in', 'VAT in', '1301', 'Input VAT', 15, 1, 201, 'Tax purchases')")
-                 For i = 0 To 39
-                     Sql("Insert Into DesItmCard (TASK, INDXNO, PIC, OBJNOTES) Values ('900', ?, ?, ?)", i, "msg" & i, "msg" & i)
-                 Next
                  LANG = 1
                  Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
                      main.ItmCardTSM.PerformClick()

@@ -11,9 +11,8 @@ Public Class StockTests
     ''' <summary>
     ''' A new database with what the setup screens store for one warehouse (Wshow row 4/1/2 and its
     ''' Whs1 and Itms1 columns, as form68 adds them), one item (Itms1 and its Whs1 row), a cash box, a
-    ''' vendor and a purchases account with their parents (Cod1), and the grid layouts and messages (design
-    ''' tables, task 102 and 900). Then the user is logged in and has chosen warehouse 2 of branch
-    ''' 1, as Form23 sets the globals.
+    ''' vendor and a purchases account with their parents (Cod1). Then the user is logged in and has
+    ''' chosen warehouse 2 of branch 1, as Form23 sets the globals.
     ''' </summary>
     Private Sub NewWarehouse()
         NewDatabase()
@@ -36,14 +35,6 @@ Public Class StockTests
         Account("2101", "21", "Vendor A", "2", "1", "4")
         Account("4", "", "Expenses", "4", "0", "0")
         Account("41", "4", "Purchases", "4", "1", "0")
-        For Each t In {"DesPurCash", "DesPurReCa", "DesPurReCr", "DesPo", "DesDelvVou", "DesIvt"}
-            For i = 0 To 39
-                Sql("Insert Into " & t & " (TASK, FIELD, DISINDEX, TABINDEX, WIDTH, SDIS, READONLY, BAKCOLOR, MAXLEN) Values ('102', ?, ?, ?, 60, 1, 0, NULL, 0)", CStr(i), i, i)
-            Next
-            For i = 0 To 39
-                Sql("Insert Into " & t & " (TASK, INDXNO, PIC, OBJNOTES) Values ('900', ?, ?, ?)", i, "msg" & i, "msg" & i)
-            Next
-        Next
         LANG = 1
         Brn_NO = "1"
         LOC_TYPE = "4"

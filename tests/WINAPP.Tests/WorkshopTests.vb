@@ -121,17 +121,9 @@ Public Class WorkshopTests
         Assert.Equal("0", rows.Rows(0)("MntOrdRelat"))
     End Sub
 
-    ''' <summary>The grid layout a screen reads from its design table: visible columns 0 to Count - 1.</summary>
-    Private Shared Sub GridLayout(table As String, task As String, count As Integer)
-        For i = 0 To count - 1
-            Sql("INSERT INTO " & table & " (TASK, FIELD, DISINDEX, WIDTH, SDIS, MAXLEN) VALUES (?, ?, ?, 80, 1, 50)", task, CStr(i), i)
-        Next
-    End Sub
-
     <Fact>
     Public Sub MaintenanceOrderImportsAReceptionAndTakesIt()
         AtWorkshop()
-        GridLayout("DesMntOrd", "102", 40)
         Sql("INSERT INTO RecCar1 (DocNo, CODE2, DocDate, CarDocNo, CarLwhano, CustId, CustName, CustMobile, FuelName, MaintName, MntOrdRelat) VALUES ('4', '51', '2024-01-02', '7', 'ABC 123', '1101', 'Ali', '0500', 'Diesel', 'Normal', '0')")
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
@@ -167,7 +159,6 @@ Public Class WorkshopTests
     <Fact>
     Public Sub PeriodicMaintenanceCardIsSavedWithItsLinesAndReviewed()
         AtWorkshop()
-        GridLayout("DesperMaint", "102", 30)
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      Dim f = Open(Of Form48)(Main().PerListMainTSM)
@@ -281,7 +272,6 @@ Public Class WorkshopTests
     <Fact>
     Public Sub MaintenanceOrderKeepsItsLinesAndShowsThemOnReview()
         AtWorkshop()
-        GridLayout("DesMntOrd", "102", 40)
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      Dim f = Open(Of Form54)(Main().MaintOrderTSM)
