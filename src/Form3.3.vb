@@ -122,7 +122,11 @@ Partial Public Class Form3
                 da.Fill(DT)
                 If DT.Rows.Count > 0 Then
                     For I As Integer = 0 To DT.Rows.Count - 1
-
+                        If LANG = 0 Then
+                            Combtype1.Items.Add(Trim(DT.Rows(I)("ACC_TYPEAR").ToString))
+                        ElseIf LANG = 1 Then
+                            Combtype1.Items.Add(Trim(DT.Rows(I)("ACC_TYPEER").ToString))
+                        End If
                     Next
                     If (Combtype1.Items.Count > 0) Then
                         Combtype1.SelectedIndex = 0

@@ -6,7 +6,9 @@ Partial Public Class Form3
     ''' <summary>
     ''' The accounts tree of the branch (Cod<Brn_NO>), loaded as the archives tree (Form51) loads
     ''' its own: the tree messages (EFIXTREE, TASK '900'), the account types and currencies, the
-    ''' tree level by level, the first account shown and every box locked.
+    ''' tree level by level, the first account shown and every box locked; the asset register's
+    ''' operations (addition, removal) and the individual accounts of the depreciation lists, as
+    ''' the asset exclusion (Form36) lists them.
     ''' </summary>
     Private Sub Ftree_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -28,6 +30,17 @@ Partial Public Class Form3
                 CmbSelectCase.Items.Add("Name")
             End If
             CmbSelectCase.SelectedIndex = 0
+            If LANG = 0 Then
+                CmbAddRemType.Items.Add("اضافة")
+                CmbAddRemType.Items.Add("استبعاد")
+            Else
+                CmbAddRemType.Items.Add("Addition")
+                CmbAddRemType.Items.Add("Removal")
+            End If
+            CmbAddRemType.SelectedIndex = 0
+            For Each Cmb As ComboBox In New ComboBox() {CmbCplxAcc, CmbDepAcc}
+                GFILL_cmbbox("", "SELECT * FROM Cod" & Brn_NO & " WHERE DSECONDRY = 0 ORDER BY DNUM ASC", If(LANG = 1, "DNAME2", "DNAME"), Cmb)
+            Next
             LOCKED()
             If BtnSave.Enabled Then BtnSave.Enabled = False
         Catch ex As Exception

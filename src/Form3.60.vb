@@ -64,10 +64,14 @@ Partial Public Class Form3
         End Try
     End Sub
 
-    Private Sub Form3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        ' Enter moves focus the way Tab does (KeyPreview is set in Ftree_Load).
+    Private Sub Form3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown, Txtaccno.KeyDown, Txtaccar.KeyDown, Txtaccen.KeyDown, Txtparaccno.KeyDown, Txtparaccname.KeyDown,
+            Combtype0.KeyDown, Combtype1.KeyDown, Combtype2.KeyDown, CmbSubtype1.KeyDown, CombSales.KeyDown, CombScureAcc.KeyDown, CombCurr.KeyDown, CmbCplxAcc.KeyDown, CmbDepAcc.KeyDown,
+            TxtOpBDb.KeyDown, TxtOpBCr.KeyDown, TxtOpBCurrDb.KeyDown, TxtOpBCurrCr.KeyDown, TxtLimtAm.KeyDown, TxtLimtDay.KeyDown, TxtAccNotes.KeyDown, TxtAccStop.KeyDown, ChkAccStop.KeyDown, ChkMobileMssg.KeyDown
+        ' Enter moves focus the way Tab does, to the box after the one it was pressed in. With
+        ' KeyPreview (set in Ftree_Load) the form sees the key first and moves on; the box's own
+        ' event then selects that same next box again, so the focus moves once.
         If e.KeyCode <> Keys.Enter Then Exit Sub
-        Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+        Me.SelectNextControl(If(sender Is Me, Me.ActiveControl, sender), True, True, True, True)
     End Sub
 
     ''' <summary>
@@ -96,8 +100,9 @@ Partial Public Class Form3
         End If
     End Sub
 
-    Private Sub TxtOpB_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtOpBDb.KeyPress, TxtOpBCr.KeyPress
-        ' Only digits, "." and backspace get through.
+    Private Sub TxtOpB_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtOpBDb.KeyPress, TxtOpBCr.KeyPress, TxtOpBCurrDb.KeyPress, TxtOpBCurrCr.KeyPress,
+            TxtLimtAm.KeyPress, TxtLimtDay.KeyPress, TxtAddRemAmount.KeyPress, TxtAddRemPers.KeyPress
+        ' Amounts, days and rates: only digits, "." and backspace get through.
         Dim S As String = eventArgs.KeyChar
         If ((S < "0" Or S > "9")) And S <> Chr(8) And S <> "." Then eventArgs.Handled = True
     End Sub

@@ -7,18 +7,21 @@ Partial Public Class Form3
     ''' Shows the account of the selected tree node from the branch's accounts table Cod: names,
     ''' parent, level, types (Combtype0/1/2 list ACCTYPES in ID order, so index + 1 is the
     ''' stored type), general or individual (DSECONDRY), opening debit and credit (DOLDACC1,
-    ''' DOLDACC2), movements and balance, contact details and the accumulated depreciation
-    ''' account. With no node selected only the fields are cleared.
+    ''' DOLDACC2), movements and balance, contact details, the accumulated depreciation and the
+    ''' depreciation expense accounts, the credit limit, the stop and its reason, the currency and
+    ''' the asset's register (AddRemRows). With no node selected only the fields are cleared.
     ''' </summary>
     Private Sub NODE_DATA()
         Try
-            For Each T As TextBox In New TextBox() {Txtaccno, Txtaccar, Txtaccen, Txtparaccno, Txtparaccname, LEVLE, TxtOpBDb, TxtOpBCr, TxtDDACC, TxtCrACC, TxtBlnc, TxtTel, TxtMobile, TxtAdress1, TxtCplxAcc}
+            For Each T As TextBox In New TextBox() {Txtaccno, Txtaccar, Txtaccen, Txtparaccno, Txtparaccname, LEVLE, TxtOpBDb, TxtOpBCr, TxtDDACC, TxtCrACC, TxtBlnc, TxtTel, TxtMobile, TxtAdress1, TxtCplxAcc, TxtDepAcc, TxtLimtAm, TxtAccStop}
                 T.Text = ""
             Next
+            ChkAccStop.Checked = False
             If TrV1.SelectedNode Is Nothing Then Exit Sub
             Txtaccar.Text = TrV1.SelectedNode.Text
             Txtaccno.Text = TrV1.SelectedNode.Name
             If TrV1.SelectedNode.Parent IsNot Nothing Then Txtparaccname.Text = TrV1.SelectedNode.Parent.Text
+            AddRemRows()
             Dim dt As DataTable = CodRows("SELECT * FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", Trim(Txtaccno.Text))
             If dt.Rows.Count = 0 Then Exit Sub
             Dim R As DataRow = dt.Rows(0)
@@ -27,7 +30,7 @@ Partial Public Class Form3
             LEVLE.Text = Val(R.Item("DLEVEL").ToString)
             If Val(R.Item("DACC_TYPE0").ToString) - 1 < Combtype0.Items.Count Then Combtype0.SelectedIndex = Val(R.Item("DACC_TYPE0").ToString) - 1
             If Val(R.Item("DACC_TYPE").ToString) - 1 < Combtype1.Items.Count Then Combtype1.SelectedIndex = Val(R.Item("DACC_TYPE").ToString) - 1
-            If Val(R.Item("DACC_TYPE2").ToString) - 1 < Combtype2.Items.Count Then Combtype2.SelectedIndex = Val(R.Item("DACC_TYPE2").ToString) - 1
+            If Val(R.Item("DACC_TYPE2").ToString) - 1 < Combtype2.Items.Count Then Combtype2.SelectedIndex = Val(R.Item("DACC_TYPE2").ToString) - 1 : CmbSubtype1.SelectedIndex = Combtype2.SelectedIndex
             If R.Item("DSECONDRY").ToString = "True" Or Val(R.Item("DSECONDRY").ToString) <> 0 Then
                 Chkgeneral.Checked = True
             Else
@@ -42,6 +45,11 @@ Partial Public Class Form3
             TxtMobile.Text = Trim(R.Item("DPAGER").ToString)
             TxtAdress1.Text = Trim(R.Item("DADDRESS").ToString)
             TxtCplxAcc.Text = Trim(R.Item("ACCUMULATECODE").ToString)
+            TxtDepAcc.Text = Trim(R.Item("DDEP_CODE").ToString)
+            TxtLimtAm.Text = FormatNumber(Val(R.Item("DCREDIT_LIMT").ToString), DECIMAL_NO)
+            ChkAccStop.Checked = Val(R.Item("DSTOP").ToString) <> 0
+            TxtAccStop.Text = Trim(R.Item("DSTOP_REM").ToString)
+            CombCurr.Text = Trim(R.Item("DCURR").ToString)
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
         End Try
@@ -77,10 +85,11 @@ Partial Public Class Form3
 
     ''' <summary>
     ''' Saves the account shown: STAT 1 adds a root (no parent, level 1), 2 an account under the
-    ''' parent of the selected new node (one level below it), 3 updates the account. The opening
-    ''' balance is kept as debit DOLDACC1, credit DOLDACC2 and net DOLDACC (credit less debit);
-    ''' its change is carried to every parent account (ADD_DOLDACC). The tree is then reloaded
-    ''' and the saved account (LastNodNam) selected again.
+    ''' parent of the selected new node (one level below it), 3 updates the account. The
+    ''' sub-type is the one shown in the kind list CmbSubtype1. The opening balance is kept as
+    ''' debit DOLDACC1, credit DOLDACC2 and net DOLDACC (credit less debit); its change is carried
+    ''' to every parent account (ADD_DOLDACC). The tree is then reloaded and the saved account
+    ''' (LastNodNam) selected again.
     ''' </summary>
     Private Sub savee(ByVal LastNodNam As String)
         Try
@@ -107,11 +116,11 @@ Partial Public Class Form3
             If STAT = 3 Then
                 Dim Old As DataTable = CodRows("SELECT DOLDACC1 , DOLDACC2 FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", Trim(Txtaccno.Text))
                 If Old.Rows.Count > 0 Then OldDb = Val(Old.Rows(0).Item("DOLDACC1").ToString) : OldCr = Val(Old.Rows(0).Item("DOLDACC2").ToString)
-                comm = New OleDbCommand("UPDATE Cod" & Brn_NO & " SET DNAME = ? , DNAME2 = ? , DACC_TYPE0 = ? , DACC_TYPE = ? , DACC_TYPE2 = ? , DSECONDRY = ? , DOLDACC1 = ? , DOLDACC2 = ? , DOLDACC = ? , DPHONE = ? , DPAGER = ? , DADDRESS = ? , ACCUMULATECODE = ? WHERE DCODE1 = ?", Conn)
+                comm = New OleDbCommand("UPDATE Cod" & Brn_NO & " SET DNAME = ? , DNAME2 = ? , DACC_TYPE0 = ? , DACC_TYPE = ? , DACC_TYPE2 = ? , DSECONDRY = ? , DOLDACC1 = ? , DOLDACC2 = ? , DOLDACC = ? , DPHONE = ? , DPAGER = ? , DADDRESS = ? , ACCUMULATECODE = ? , DDEP_CODE = ? , DCREDIT_LIMT = ? , DSTOP = ? , DSTOP_REM = ? , DCURR = ? WHERE DCODE1 = ?", Conn)
             Else
-                comm = New OleDbCommand("INSERT INTO Cod" & Brn_NO & " (DNAME , DNAME2 , DACC_TYPE0 , DACC_TYPE , DACC_TYPE2 , DSECONDRY , DOLDACC1 , DOLDACC2 , DOLDACC , DPHONE , DPAGER , DADDRESS , ACCUMULATECODE , DCODE1 , DCODE2 , DLEVEL) VALUES (? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ?)", Conn)
+                comm = New OleDbCommand("INSERT INTO Cod" & Brn_NO & " (DNAME , DNAME2 , DACC_TYPE0 , DACC_TYPE , DACC_TYPE2 , DSECONDRY , DOLDACC1 , DOLDACC2 , DOLDACC , DPHONE , DPAGER , DADDRESS , ACCUMULATECODE , DDEP_CODE , DCREDIT_LIMT , DSTOP , DSTOP_REM , DCURR , DCODE1 , DCODE2 , DLEVEL) VALUES (? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ?)", Conn)
             End If
-            For Each V As Object In New Object() {Trim(Txtaccar.Text), Trim(Txtaccen.Text), CStr(Combtype0.SelectedIndex + 1), CStr(Combtype1.SelectedIndex + 1), CStr(Combtype2.SelectedIndex + 1), If(Chkgeneral.Checked, 1, 0), OpDb, OpCr, OpCr - OpDb, Trim(TxtTel.Text), Trim(TxtMobile.Text), Trim(TxtAdress1.Text), Trim(TxtCplxAcc.Text), Trim(Txtaccno.Text)}
+            For Each V As Object In New Object() {Trim(Txtaccar.Text), Trim(Txtaccen.Text), CStr(Combtype0.SelectedIndex + 1), CStr(Combtype1.SelectedIndex + 1), CStr(CmbSubtype1.SelectedIndex + 1), If(Chkgeneral.Checked, 1, 0), OpDb, OpCr, OpCr - OpDb, Trim(TxtTel.Text), Trim(TxtMobile.Text), Trim(TxtAdress1.Text), Trim(TxtCplxAcc.Text), Trim(TxtDepAcc.Text), Val(Replace(TxtLimtAm.Text, ",", "")), If(ChkAccStop.Checked, "1", "0"), Trim(TxtAccStop.Text), Trim(CombCurr.Text), Trim(Txtaccno.Text)}
                 comm.Parameters.AddWithValue("?", V)
             Next
             If STAT <> 3 Then

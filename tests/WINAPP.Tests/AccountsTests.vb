@@ -453,4 +453,59 @@ Public Class AccountsTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ChartOfAccountsAddsAnAssetAdditionToItsRegister()
+        Dim main = OpenBranch()
+        AddAccounts()
+        Sql("INSERT INTO Cod1 (DCODE1, DNAME, DNAME2, DCODE2, DLEVEL, DSECONDRY, DACC_TYPE0, DACC_TYPE) VALUES ('13', 'Cars', 'Cars', '1', 2, 0, '1', '2')")
+        For Each t In {"0|Assets", "1|Current assets", "1|Fixed assets"}
+            Sql("INSERT INTO AccTypes (TASK, ACC_TYPEAR, ACC_TYPEER) VALUES (?, ?, ?)", t.Split("|"c)(0), t.Split("|"c)(1), t.Split("|"c)(1))
+        Next
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.AccountsTreeMnu.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form3)().Single()
+                     f.TrV1.SelectedNode = f.TrV1.Nodes.Find("13", True)(0)
+                     f.TabCtrl2.SelectedTab = f.TabPage5
+                     f.TxtAddRemDate.Text = "01032024"
+                     f.TxtAddRemAmount.Text = "1200"
+                     f.TxtAddRemPers.Text = "10"
+                     f.BtnAdd.PerformClick()
+                     Assert.Empty(answers.Texts)
+                     Assert.Empty(ErrorWindows())
+                     Assert.Equal(1, f.DGV1.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+        Dim r0 = Sql("SELECT FTYPE, FIX_ACCNO, FIX_PARACCNO, FIX_AMOUNT, DEP_PER, FIXDATE FROM ARFix1").Rows.Cast(Of DataRow).Single()
+        Assert.Equal({"003", "13", "1", "1200", "10"}, r0.ItemArray.Take(5).Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)).ToArray())
+        Assert.Equal(New Date(2024, 3, 1), CDate(r0("FIXDATE")).Date)
+    End Sub
+
+    <Fact>
+    Public Sub ChartOfAccountsMovesASubAccountUnderAnotherParent()
+        Dim main = OpenBranch()
+        AddAccounts()
+        Sql("UPDATE Cod1 SET DOLDACC1 = 40, DDACC = 25 WHERE DCODE1 IN ('2', '21')")
+        Sql("INSERT INTO AccTypes (TASK, ACC_TYPEAR, ACC_TYPEER) VALUES ('0', 'Assets', 'Assets')")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.AccountsTreeMnu.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form3)().Single()
+                     f.TrV1.SelectedNode = f.TrV1.Nodes.Find("21", True)(0)
+                     f.BtnMove.PerformClick()
+                     f.TrV1.SelectedNode = f.TrV1.Nodes.Find("1", True)(0)
+                     f.BtnMove.PerformClick()
+                     Assert.Empty(answers.Texts)
+                     Assert.Empty(ErrorWindows())
+                     Assert.Equal("21", f.TrV1.SelectedNode.Name)
+                     Assert.Equal("1", f.TrV1.SelectedNode.Parent.Name)
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+        ' The opening debit and the movements leave the old parent and join the new one.
+        Dim rows = Sql("SELECT DCODE1, DCODE2, DLEVEL, DOLDACC1, DDACC FROM Cod1 WHERE DCODE1 IN ('1', '2', '21') ORDER BY DCODE1")
+        Assert.Equal({"1||1|40|25", "2||1|0|0", "21|1|2|40|25"}, rows.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))).ToArray())
+    End Sub
+
 End Class
