@@ -387,10 +387,12 @@ Partial Public Class Form11
         RowSearch(EndSearchIndex - 1, -1)
     End Sub
 
-    Private Sub Form11_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        ' Enter moves focus the way Tab does.
+    Private Sub Form11_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown, CombSales.KeyDown
+        ' Enter moves focus the way Tab does, to the box after the one it was pressed in. The form
+        ' sees the key first (KeyPreview) and moves on; the sales men list's own event then selects
+        ' that same next box again, so the focus moves once.
         If e.KeyCode <> Keys.Enter Then Exit Sub
-        Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+        Me.SelectNextControl(If(sender Is Me, Me.ActiveControl, sender), True, True, True, True)
     End Sub
 
     Private Sub Form11_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown

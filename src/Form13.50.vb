@@ -381,9 +381,13 @@ Partial Public Class Form13
         End Try
     End Sub
 
-    Private Sub Form13_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        ' Enter moves to the next box.
-        If e.KeyCode = Keys.Enter Then Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+    Private Sub Form13_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown, TXTNO.KeyDown, Txtref.KeyDown,
+            Combdbacc.KeyDown, Txtdbaccno.KeyDown, Txtdbomla2.KeyDown, Combcracc.KeyDown, Txtcraccno.KeyDown, Txtceomla2.KeyDown, txtamount.KeyDown,
+            Combpaytpe.KeyDown, txtpayno.KeyDown, Mskpay.KeyDown, Combcostcntr.KeyDown, Combsalename.KeyDown, Txtsaleno.KeyDown, Combinvno.KeyDown
+        ' Enter moves to the box after the one it was pressed in, as the receipt voucher (Form12)
+        ' moves. The form sees the key first (KeyPreview) and moves on; the box's own event then
+        ' selects that same next box again, so the focus moves once.
+        If e.KeyCode = Keys.Enter Then Me.SelectNextControl(If(sender Is Me, Me.ActiveControl, sender), True, True, True, True)
     End Sub
 
     Private Sub Form13_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown

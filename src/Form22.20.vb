@@ -30,6 +30,12 @@ Partial Public Class Form22
         SendKeys.Send("{TAB}")
     End Sub
 
+    Private Sub CmbName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CmbName.KeyPress
+        ' Enter takes the user shown as choosing it does, as the vouchers reload the number shown
+        ' on Enter (Form12's CombNo_KeyDown).
+        If e.KeyChar = ChrW(Keys.Enter) Then CmbName_SelectedIndexChanged(sender, e)
+    End Sub
+
     ''' <summary>
     ''' A permission panel shown names its user; HideAllGroupbox does the reverse.
     ''' </summary>

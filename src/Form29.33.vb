@@ -20,4 +20,23 @@ Partial Public Class Form29
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The currency cell is chosen from CmbCurrency, as on the vouchers (Form39): Enter writes the
+    ''' choice into the cell, hides the list and works the line and the totals out again.
+    ''' </summary>
+    Private Sub CmbCurrency_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CmbCurrency.KeyPress
+        Try
+            If e.KeyChar <> Convert.ToChar(Keys.Return) Then Exit Sub
+            If DGV1.CurrentCell Is Nothing Then Exit Sub
+            DGV1.CurrentCell.Value = CmbCurrency.Text
+            CmbCurrency.Visible = False
+            CurrCharge(DGV1.CurrentRow.Index)
+            TOT_DBCR()
+            DGV1.Select()
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
 End Class

@@ -14,6 +14,7 @@ Partial Public Class Form38
             MSGS38 = GFilListStrngForMsgs(DES_PATH & "\DsCplxRe.MDB", " DsCplxRe", "SELECT PIC , TASK  , DNum , ObjNotes FROM DsCplxRe WHERE TASK= '900' ORDER BY IndxNO ASC", "PIC", "ObjNotes")
             GForm_DESIGN("DsCplxRe", "DsCplxRe", Me, 1)
             GDataGV_PREPARE("DsCplxRe", "DsCplxRe", Me, DGV1, "تجهيز شبكة سند القبض المتعدد", "102")
+            c1_MaxLen = DGV_Coln_MaxLen01(DES_PATH & "\DsCplxRe.Mdb", "DsCplxRe").ToArray()
             C1.Visible = False
             CmbCurrency.Visible = False
             If BtnDelete.Enabled = True Then BtnDelete.Enabled = False

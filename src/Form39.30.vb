@@ -14,6 +14,7 @@ Partial Public Class Form39
             MSGS39 = GFilListStrngForMsgs(DES_PATH & "\DsCplxPe.MDB", " DsCplxPe", "SELECT PIC , TASK  , DNum , ObjNotes FROM DsCplxPe WHERE TASK= '900' ORDER BY IndxNO ASC", "PIC", "ObjNotes")
             GForm_DESIGN("DsCplxPe", "DsCplxPe", Me, 1)
             GDataGV_PREPARE("DsCplxPe", "DsCplxPe", Me, DGV1, "تجهيز شبكة سند الصرف المتعدد", "102")
+            c1_MaxLen = DGV_Coln_MaxLen01(DES_PATH & "\DsCplxPe.Mdb", "DsCplxPe").ToArray()
             C1.Visible = False
             CmbCurrency.Visible = False
             If BtnDelete.Enabled = True Then BtnDelete.Enabled = False
