@@ -64,7 +64,6 @@ Partial Public Class Form84
         Try
             ' Clearing the data binding first is required, because RowCount cannot be set while
             ' the grid is bound to a data source.
-            DGV801.DataSource = DBNull.Value
             DGV801.DataSource = Nothing
             ' Dropping to one row discards the rows from any earlier fill before the grid is
             ' resized below.

@@ -72,9 +72,10 @@ Partial Public Class Form10
 
         '************************* IMAGES *************************
         Call AddItems()
-        ' GetFiles throws if C:\Photo does not exist, and Load has no Try. Every photo is decoded
-        ' here, once, before any category is clicked.
-        Dim fileEntries As String() = Directory.GetFiles("C:\Photo")
+        ' The item photos are read from the program's photos folder (PHOTO_PATH); GetFiles throws
+        ' if it does not exist, and Load has no Try. Every photo is decoded here, once, before any
+        ' category is clicked.
+        Dim fileEntries As String() = Directory.GetFiles(PHOTO_PATH)
         For Each fileName In fileEntries
             ' EndsWith is case-sensitive, so files ending in "JPG" are not cached.
             If fileName.EndsWith("jpg") Then

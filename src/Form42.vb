@@ -133,7 +133,7 @@ Public Class Form42
             Dim Rs1 As New ADODB.Recordset
             ' This recordset writes the vouchers on its own connection while Cn reads CALL. The
             ' keyset cursor with pessimistic locking is what allows AddNew and Update on it.
-            Rs1.Open("SELECT * FROM Vou", Cn1, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockPessimistic)
+            Rs1.Open("SELECT * FROM Vou" & Brn_NO, Cn1, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockPessimistic)
             With Rs
                 ' The count uses the same range and mcno filter as the row query below, so the
                 ' progress bar's maximum matches the rows processed. When the count is 0 the bar
@@ -395,7 +395,7 @@ Public Class Form42
             Dim Cn1 As New ADODB.Connection
             Cn1.Open(SqlProviderStr)
             Dim Rs1 As New ADODB.Recordset
-            Rs1.Open("SELECT * FROM Vou", Cn1, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockPessimistic)
+            Rs1.Open("SELECT * FROM Vou" & Brn_NO, Cn1, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockPessimistic)
             With Rs
                 .Open("SELECT count(*) as ee FROM CALL WHERE DOCID >= " & Val(TxtFrom.Text) & " and DOCID <= " & Val(TxtTo.Text) & " and mcno >= 3 ", Cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockPessimistic)
                 If Val(.Fields("ee").Value) > 0 Then

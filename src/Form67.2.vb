@@ -111,11 +111,11 @@ Partial Public Class Form67
             If Not Dt.Rows.Count = 0 Then
                 For I = 0 To Dt.Rows.Count - 1
                     ' LblA is not trimmed here, so a label of only spaces still passes. Only kind
-                    ' "01" rows are placed, through Insert_Object with table "des".
+                    ' "01" rows are placed, through Insert_Object from the same design table.
                     If Not Dt.Rows(I).Item("LblA").ToString = "" Then
                         If Not Trim(Dt.Rows(I).Item("SKind").ToString) = "" Then
                             If Trim(Dt.Rows(I).Item("SKind")) = "01" Then
-                                Call Insert_Object(DgvAll, Dt.Rows(I).Item("LblA").ToString, 1, Trim(TxtDsnFile.Text), "des")
+                                Call Insert_Object(DgvAll, Dt.Rows(I).Item("LblA").ToString, 1, Trim(TxtDsnFile.Text), I_TblName)
                             End If
                         End If
                     End If
@@ -123,11 +123,10 @@ Partial Public Class Form67
             End If
             Oadapter.Dispose()
             connection.Close()
-            ' Boxes (kind "02") and lines (kind "03") are always read from "des", whatever
-            ' I_TblName is, and they load even when no kind "01" rows were found. If the query
-            ' above throws, neither of them runs.
-            Insert_Object02("", 1, Trim(TxtDsnFile.Text), "des")
-            Insert_Object03("", 1, Trim(TxtDsnFile.Text), "des")
+            ' Boxes (kind "02") and lines (kind "03") load from the same table even when no kind
+            ' "01" rows were found. If the query above throws, neither of them runs.
+            Insert_Object02("", 1, Trim(TxtDsnFile.Text), I_TblName)
+            Insert_Object03("", 1, Trim(TxtDsnFile.Text), I_TblName)
         Catch ex As Exception
             Dim st As New StackTrace(ex, True)
             Call ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", CStr(Err.Number), Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))

@@ -156,6 +156,12 @@ Partial Public Class Form67
                     OleDbCommand1.Dispose()
                 End If
             Next
+            ' The printer (g_pdocCoreSample_PrintPage) reads the page from RType (01 the data field
+            ' MSG of the document, 03 the text MSG) and PosLeft..PosHeight: the saved data fields and
+            ' texts are written there too, and a data field taken off the page is not printed.
+            OleDbCommand1 = New OleDb.OleDbCommand("Update " & S_DbName & " Set RType = Case When SKind = '02' Then '03' When SDis = 0 Then '' Else '01' End , MSG = Case When SKind = '02' Then TitleA Else MSG End , PosLeft = PLeft , PosTop = PTop , PosWidth = PWidth , PosHeight = PHeight Where SKind In ('01', '02') ", LCONDB)
+            OleDbCommand1.ExecuteNonQuery()
+            OleDbCommand1.Dispose()
             If Chk67NewDes.Checked = True Then
                 Dim ind As Integer = CmbDsnLst.SelectedIndex
                 CmbDsnLst.Items.Clear()

@@ -1272,6 +1272,7 @@ Partial Class Form84
         '
         'DGV801
         '
+        Me.DGV801.AllowUserToAddRows = False
         Me.DGV801.AllowUserToDeleteRows = False
         Me.DGV801.AllowUserToResizeRows = False
         DataGridViewCellStyle10.BackColor = System.Drawing.Color.WhiteSmoke

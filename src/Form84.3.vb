@@ -203,6 +203,9 @@ Partial Public Class Form84
         ChkItm.Checked = False
         TxtItmNo.ReadOnly = True
         BtnSelectItm.Enabled = False
+        ' Mono does not show the page that moves into the place of a removed selected page, so the
+        ' page left selected is shown here.
+        TabControl01.SelectedTab.Show()
         windno(84) = 1
         EngDes()
         IportRepsData()

@@ -164,7 +164,7 @@ Partial Public Class Form84
     ''' exports (3) gives 104, and purchases (1) with zero purchases (3) gives 204. The Arabic and
     ''' English lists must keep the same order.
     ''' </summary>
-    Private Sub CmbVatType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CmbVatType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbVatType.SelectedIndexChanged
         Try
             CmbVatClass.Items.Clear()
             ' Any type index other than 0 or 1, or a LANG other than 0 or 1, leaves the list
@@ -348,7 +348,7 @@ Partial Public Class Form84
         Try
             ' Every field listed here must be non-blank before anything is checked against the
             ' ledger or the grid.
-            If Trim(TxtVatArName.Text) = "" Or Trim(TxtVatEnName.Text) = "" Or Trim(TxtVatPer.Text) = "" Or Trim(CmbVatType.Text) = "" Or Trim(CmbVatClass.Text) = "" Or Trim(CmbCustName.Text) = "" Or Trim(Txt08CustNo.Text) = "" Then
+            If Trim(TxtVatArName.Text) = "" Or Trim(TxtVatEnName.Text) = "" Or Trim(TxtVatPer.Text) = "" Or Trim(CmbVatType.Text) = "" Or Trim(CmbVatClass.Text) = "" Or Trim(CmbCustName.Text) = "" Or Trim(TxtCustNo.Text) = "" Then
                 MsgBox("واحد من البيانات الاساسية مطلوبة " & vbCrLf & "One of the basic data is required", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "رسالة تنبيه00ALert Message")
                 Return
             End If

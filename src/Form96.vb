@@ -69,7 +69,7 @@ Public Class Form96
         Dim TFiles As New List(Of String)
         Try
             If Trim(TDataFolder) = "" Then TDataFolder = Trim(DATA_PATH)
-            Dim TMainDb As String = Trim(SqlServer_Name) & "\" & Trim(SqlDb_Name) & ".db"
+            Dim TMainDb As String = Path.Combine(Trim(SqlServer_Name), Trim(SqlDb_Name) & ".db")
             If Trim(SqlDb_Name) <> "" AndAlso File.Exists(TMainDb) Then TFiles.Add(TMainDb)
             If TDataFolder <> "" AndAlso Directory.Exists(TDataFolder) Then
                 For Each TFile As String In Directory.GetFiles(TDataFolder)

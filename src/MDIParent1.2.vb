@@ -14,7 +14,9 @@ Partial Public Class MDIParent1
     Inherits System.Windows.Forms.Form
     Private Sub ExitToolsStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitTSM.Click
         Try
-            Application.Exit()
+            ' Closing the main window runs its FormClosing and FormClosed (which saves the settings
+            ' and exits); Mono's Application.Exit does not raise FormClosed.
+            Close()
         Catch ex As Exception
             Dim st2 As New StackTrace(ex, True)
             ' The text kept is whatever follows the last letter "e" in the stack trace. With no

@@ -383,8 +383,7 @@ Partial Public Class MDIParent1
 
     Private Sub WebSiteMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WebSiteMenu.Click
         Try
-            ' This command does not open a site; it runs the temporary-table cleanup.
-            DellTempFiles()
+            GotoWbSte()
 
         Catch ex As Exception
             Dim st As New StackTrace(ex, True)

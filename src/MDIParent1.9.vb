@@ -318,6 +318,7 @@ Partial Public Class MDIParent1
     Private Sub ControlTSM_Click(ByVal sender As Object, _
                                   ByVal e As System.EventArgs) _
                                   Handles ControlTSM.Click
+        p_loadtree01Sql(Form23.TrV1)
         Form23.GotoCtrlSession(1)
     End Sub
 

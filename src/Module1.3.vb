@@ -616,9 +616,8 @@ Partial Module Module1
     End Function
     Public Function HomePageShow()
 
-        ' The home page is shown, maximized, only when exactly one form is open. Otherwise nothing
-        ' happens.
-        If My.Application.OpenForms.Count = 1 Then
+        ' The home page is shown, maximized, when no MDI child but the home page is left open.
+        If MDIParent1.MdiChildren.All(Function(f) f Is FORMZ) Then
             FORMZ.WindowState = FormWindowState.Maximized
             FORMZ.Show()
         End If

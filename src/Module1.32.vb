@@ -7,10 +7,12 @@ Partial Module Module1
     '=====================================
     Function g_pdocCoreSample_PrintPage(ByVal PFileName As String, ByVal PTblName As String, ByVal mdbFile As String, ByVal mdbTable As String, ByVal TableCondition As String, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         e.Graphics.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
-        Dim mPrn_MarginLeft As Single = pdocCoreSample.DefaultPageSettings.Margins.Left
-        Dim mPrn_MarginRight As Single = pdocCoreSample.DefaultPageSettings.Margins.Right
-        Dim mPrn_MarginTop As Single = pdocCoreSample.DefaultPageSettings.Margins.Top
-        Dim mPrn_MarginBottom As Single = pdocCoreSample.DefaultPageSettings.Margins.Bottom
+        ' The margins of the page being printed: the module's own document is not the one printed,
+        ' and without an installed printer its settings cannot be read.
+        Dim mPrn_MarginLeft As Single = e.MarginBounds.Left
+        Dim mPrn_MarginRight As Single = e.PageBounds.Right - e.MarginBounds.Right
+        Dim mPrn_MarginTop As Single = e.MarginBounds.Top
+        Dim mPrn_MarginBottom As Single = e.PageBounds.Bottom - e.MarginBounds.Bottom
 
         Dim mPrn_PrintWidth As Single
         Dim mPrn_PrintHeight As Single
@@ -135,7 +137,12 @@ Partial Module Module1
                                 End If
 
                                 If Trim(.Fields("FontColor").Value.ToString) <> "" Then
-                                    mPrn_FontColor = New SolidBrush(Color.FromName(Trim(.Fields("FontColor").Value.ToString)))
+                                    ' A colour name, or the ARGB value that the print designer (Form67) saves.
+                                    If IsNumeric(.Fields("FontColor").Value) Then
+                                        mPrn_FontColor = New SolidBrush(Color.FromArgb(CInt(.Fields("FontColor").Value)))
+                                    Else
+                                        mPrn_FontColor = New SolidBrush(Color.FromName(Trim(.Fields("FontColor").Value.ToString)))
+                                    End If
                                 End If
 
                                 If Trim(.Fields("TextAlign").Value.ToString) <> "" Then

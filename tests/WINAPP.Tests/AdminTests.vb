@@ -185,17 +185,25 @@ Public Class AdminTests
     Public Sub BackupWritesTheDatabaseIntoAZipAndKeepsTheDate()
         AtBranch()
         Sql("INSERT INTO Path (DataPath) VALUES (?)", DATA_PATH)
+        ' The server folder as the default setting names it: relative to the program's folder.
+        Dim cwd = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Path.GetDirectoryName(Folder)
+        SqlServer_Name = Path.GetFileName(Folder)
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      Dim f = Open(Of Form96)(Main().BakupTSM)
+                     Assert.False(FORMZ.Visible)
                      Assert.Equal(BAk_PATH, f.TxtBakPath.Text)
                      f.BtnBakUp.PerformClick()
                      Application.DoEvents()
                      Assert.Single(answers.Texts)
                      Assert.NotEqual("", f.LblLastBkp.Text)
                      f.Close()
+                     ' The last screen closed: the desktop comes back.
+                     Assert.True(FORMZ.Visible)
                  End Using
              End Sub)
+        Environment.CurrentDirectory = cwd
         Assert.Empty(ErrorWindows())
         Dim zips = Directory.GetFiles(BAk_PATH, "Bkp*.ZIP")
         Assert.Single(zips)

@@ -347,4 +347,69 @@ Public Class SalesTests
         Assert.Equal("200", found.Text)
     End Sub
 
+    <Fact>
+    Public Sub VatRateIsAddedAndShownAgain()
+        OnUi(Sub()
+                 Dim main = OpenBranch()
+                 Account("2301", "", "Output VAT", "2", "1", "0")
+                 LANG = 1
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.VatPrepTSM.PerformClick()
+                     Dim f = Child(Of Form84)()
+                     f.TxtVatArName.Text = "ضريبة المبيعات"
+                     f.TxtVatEnName.Text = "Sales VAT"
+                     f.TxtVatPer.Text = "15"
+                     f.CmbVatType.SelectedIndex = 0
+                     f.CmbVatClass.SelectedIndex = f.CmbVatClass.FindStringExact("Tax bill")
+                     ' The account as the account search returns it.
+                     f.TxtCustNo.Text = "2301"
+                     f.CmbCustName.Text = "Output VAT"
+                     f.BtnAdd.PerformClick()
+                     f.Close()
+                     main.VatPrepTSM.PerformClick()
+                     Dim again = Child(Of Form84)()
+                     Assert.NotSame(f, again)
+                     Assert.Equal("Sales VAT", again.DGV1.Rows(0).Cells(1).Value)
+                     Assert.Equal("101", again.DGV1.Rows(0).Cells(8).Value)
+                     Assert.Empty(answers.Texts)
+                     Assert.Empty(ErrorWindows())
+                     again.Close()
+                 End Using
+             End Sub)
+        Dim vat = Sql("Select VatAccNo, VatPer, VatType, VatClass From VatPrep1")
+        Assert.Equal(1, vat.Rows.Count)
+        Assert.Equal("2301", vat.Rows(0)("VatAccNo"))
+        Assert.Equal(15.0, CDbl(vat.Rows(0)("VatPer")))
+        Assert.Equal(101L, CLng(vat.Rows(0)("VatClass")))
+    End Sub
+
+    <Fact>
+    Public Sub SavedCashSalePrintsWithTheShippedLayout()
+        Dim page As New Bitmap(850, 1100)
+        OnUi(Sub()
+                 Dim main = OpenWarehouse("DesSalCA")
+                 Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
+                     main.SalesCashTSM.PerformClick()
+                     Dim f = Child(Of Form60)()
+                     SaveOneLine(f, "Cash customer", "Sales")
+                     Assert.Empty(modals.Names)
+                     Assert.Empty(answers.Texts)
+                     ' The page as the print button's preview draws it (this machine has no printer).
+                     Using g = Graphics.FromImage(page)
+                         g.Clear(Color.White)
+                         Dim area As New Rectangle(0, 0, page.Width, page.Height)
+                         GetType(PrintDocument).GetMethod("OnPrintPage", BindingFlags.NonPublic Or BindingFlags.Instance).
+                             Invoke(f.pdocCoreSample, New Object() {New PrintPageEventArgs(g, area, area, f.pdocCoreSample.DefaultPageSettings)})
+                     End Using
+                     Assert.Empty(ErrorWindows())
+                     f.Close()
+                 End Using
+             End Sub)
+        ' Text where the shipped layout puts the number, the customer, the line and the total.
+        Dim ink = Function(r As Rectangle) Enumerable.Range(r.Left, r.Width).Sum(Function(x) Enumerable.Range(r.Top, r.Height).Count(Function(y) page.GetPixel(x, y).GetBrightness() < 0.5))
+        For Each r In {New Rectangle(175, 90, 150, 24), New Rectangle(175, 125, 450, 24), New Rectangle(40, 205, 700, 24), New Rectangle(575, 260, 165, 24)}
+            Assert.True(ink(r) > 0, r.ToString())
+        Next
+    End Sub
+
 End Class
