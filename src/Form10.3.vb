@@ -28,6 +28,7 @@ Partial Public Class Form10
         ' Index 1 selects the discount amount. LANG must be 0 or 1; with any other value the list
         ' is empty and this assignment throws.
         CmbDiscType.SelectedIndex = 1
+        GDataGV_PREPARE("DesSalPOS", "DesSalPOS", Me, DGV1, "تجهيز شبكة نقاط البيع", "102")
         DGV1.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         DGV1.EnableHeadersVisualStyles = False
         Dim stl = New DataGridViewCellStyle()
@@ -72,9 +73,9 @@ Partial Public Class Form10
 
         '************************* IMAGES *************************
         Call AddItems()
-        ' GetFiles throws if C:\Photo does not exist, and Load has no Try. Every photo is decoded
-        ' here, once, before any category is clicked.
-        Dim fileEntries As String() = Directory.GetFiles("C:\Photo")
+        ' The program's photo folder (PHOTO_PATH). GetFiles throws if it does not exist, and Load
+        ' has no Try. Every photo is decoded here, once, before any category is clicked.
+        Dim fileEntries As String() = Directory.GetFiles(PHOTO_PATH)
         For Each fileName In fileEntries
             ' EndsWith is case-sensitive, so files ending in "JPG" are not cached.
             If fileName.EndsWith("jpg") Then

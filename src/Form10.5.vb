@@ -30,6 +30,9 @@ Partial Public Class Form10
 
             ' Per row, cost is cell 38 × cell 6 × cell 26, e.g. 2.5 × 4 × 1 = 10.
             For I As Integer = 0 To DGV1.RowCount - 1
+                ' The grid's empty new row is left alone: on Mono a value written into it adds
+                ' another row, and its CellValueChanged brings this back for that row without end.
+                If DGV1.Rows(I).IsNewRow Then Continue For
                 ' Blank or Nothing cells are replaced with numbers first, since Trim gives "" for
                 ' both and adding "" to a Double throws. Amount cells default to 0; cells 6, 26,
                 ' 16, 17 and 18 default to 1.

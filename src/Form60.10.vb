@@ -198,7 +198,7 @@ Partial Public Class Form60
 
     End Sub
 
-    Private Sub BtnImpData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnImpData.Click
+    Private Sub BtnImpData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnImpData.Click, Button2.Click
         Try
 
             Form27list = 6011
@@ -907,6 +907,17 @@ Partial Public Class Form60
         End Try
     End Sub
 
+    Private Sub CmbDsnerName_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbDsnerName.SelectedIndexChanged
+        Try
+            LblDsnerNo.Text = ""
+            If Trim(CmbDsnerName.Text) = "" Then Exit Sub
+            ' The designer's number (DefCard Ftype '001'), as the sales man's is found.
+            LblDsnerNo.Text = GetGeneralString("", "defcard", "Select ftype , name , Dnum From DefCard" & Brn_NO & " Where Ftype = '001' And Name = '" & Replace(Trim(CmbDsnerName.Text), "'", "''") & "' ", "DNum")
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
     Private Sub TXTNO_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TXTNO.KeyPress, CombNo.KeyPress
         Try
             Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
@@ -1091,7 +1102,7 @@ Partial Public Class Form60
         End Try
     End Sub
 
-    Private Sub Form93_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+    Private Sub Form93_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown, GRB1.MouseDown
         Try
             If e.Button = Windows.Forms.MouseButtons.Right Then
                 ' MousePosition is in screen coordinates, which is what Show expects, so the menu

@@ -23,11 +23,39 @@ Partial Public Class Form60
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A click on the document date's caption (Lbl2) puts the cursor in the date box.
+    ''' </summary>
+    Private Sub Lbl2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lbl2.Click
+        MskFDATE.Select()
+    End Sub
+
+    ''' <summary>
+    ''' The pop-up menu's captions and column marks are read again from the design table, so they
+    ''' follow a grid design just saved.
+    ''' </summary>
+    Private Sub PopUpMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopUpMenu.Click
+        PrepareDGVPopMenu(0)
+    End Sub
+
     Private Sub SaveDsMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveDsMenu.Click
         Try
             For ZX As Integer = 0 To Me.DGV1.ColumnCount - 1
                 Save_Grid_Des(If(LOC_TYPE = "5", "DesSalCA05", "DesSalCA"), If(LOC_TYPE = "5", "DesSalCA05", "DesSalCA"), ZX, Me.DGV1, 1, -1)
             Next
+        Catch ex As Exception
+            Dim st As New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The window's design: its controls laid out again from the design table as Load lays them
+    ''' out, undoing moves made in the re-design window and not saved.
+    ''' </summary>
+    Private Sub GetOriginalDesMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetOriginalDesMenu.Click
+        Try
+            GForm_DESIGN(If(LOC_TYPE = "5", "DesSalCA05", "DesSalCA"), If(LOC_TYPE = "5", "DesSalCA05", "DesSalCA"), Me, 1)
         Catch ex As Exception
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))

@@ -10,4 +10,22 @@ Partial Public Class Form60
         BtnWrkImp.Enabled = ChkImpWrkCar.Checked
     End Sub
 
+    ''' <summary>
+    ''' Takes in the work order chosen (MntOrd, one not yet tied to a sales document): its
+    ''' customer, and its number as the document's reference. SAVEE ties the order to the
+    ''' document it is saved with.
+    ''' </summary>
+    Private Sub BtnWrkImp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnWrkImp.Click
+        Try
+            If (BTN_STAT <> 1 And BTN_STAT <> 2) Or Trim(CmbWrkImp.Text) = "" Then Exit Sub
+            Dim Ord As DataTable = Qry("SELECT CustId , CustName FROM MntOrd" & Brn_NO & " WHERE CODE2 = ? AND DocNo = ?", Trim(LOC_TYPE & GetLocNo(LOC_TYPE)), Trim(CmbWrkImp.Text))
+            If Ord.Rows.Count = 0 Then Exit Sub
+            CmbCustName.Text = Trim(Ord.Rows(0).Item("CustName").ToString)
+            TxtCustNo.Text = Trim(Ord.Rows(0).Item("CustId").ToString)
+            TxtRef.Text = Trim(CmbWrkImp.Text)
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Sub
+
 End Class

@@ -46,6 +46,7 @@ Partial Public Class Form69
             For I As Integer = 0 To Vat.Rows.Count - 1
                 InvVou(DocNo, TLoc, FDate, EstDate, EstTime, CStr(I + 2), Trim(TxtCustNo.Text), Trim(CmbCustName.Text), Vat.Rows(I).Item("AccNo"), Vat.Rows(I).Item("AccName"), Vat.Rows(I).Item("Amount"))
             Next
+            If ChkImpWrkCar.Checked And Trim(CmbWrkImp.Text) <> "" Then Exe("UPDATE MntOrd" & Brn_NO & " SET SalDocRelate = '1' , SalDocNo = ? , SalOriFtype = '004' WHERE CODE2 = ? AND DocNo = ?", CStr(DocNo), TLoc, Trim(CmbWrkImp.Text))
             SmethngChnged69 = False
             Call BtnREVIEW_Click(BtnReview, EventArgs.Empty)
             BtnReview.Checked = True

@@ -23,6 +23,21 @@ Partial Public Class Form70
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A click on the document date's caption (Lbl2) puts the cursor in the date box.
+    ''' </summary>
+    Private Sub Lbl2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lbl2.Click
+        MskFDATE.Select()
+    End Sub
+
+    ''' <summary>
+    ''' The pop-up menu's captions and column marks are read again from the design table, so they
+    ''' follow a grid design just saved.
+    ''' </summary>
+    Private Sub PopUpMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopUpMenu.Click
+        PrepareDGVPopMenu(0)
+    End Sub
+
     Private Sub SaveDsMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveDsMenu.Click
         Try
             For ZX As Integer = 0 To Me.DGV1.ColumnCount - 1

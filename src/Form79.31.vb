@@ -23,6 +23,13 @@ Partial Public Class Form79
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A click on the document date's caption (Lbl2) puts the cursor in the date box.
+    ''' </summary>
+    Private Sub Lbl2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lbl2.Click
+        MskFDATE.Select()
+    End Sub
+
     Private Sub SaveDsMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveDsMenu.Click
         Try
             For ZX As Integer = 0 To Me.DGV1.ColumnCount - 1

@@ -153,9 +153,10 @@ Partial Public Class Form93
     End Sub
 
     ''' <summary>
-    ''' The price, quantity and balance boxes take only digits, "." and Backspace.
+    ''' The item code and the price, quantity and balance boxes take only digits, "." and
+    ''' Backspace.
     ''' </summary>
-    Private Sub TxtNumber_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtU1Price.KeyPress, TxtU1LPrice.KeyPress, TxtU2Price.KeyPress, TxtU2LPrice.KeyPress, TxtU3Price.KeyPress, TxtU3LPrice.KeyPress, TxtU4Price.KeyPress, TxtU4LPrice.KeyPress, TxtU5Price.KeyPress, TxtU5LPrice.KeyPress, TxtCat2Price.KeyPress, TxtCat2LPrice.KeyPress, TxtCat3Price.KeyPress, TxtCat3LPrice.KeyPress, TxtCat4Price.KeyPress, TxtCat4LPrice.KeyPress, TxtCat5Price.KeyPress, TxtCat5LPrice.KeyPress, TxtLimit.KeyPress, TxtMax.KeyPress, TxtOpenBalance.KeyPress
+    Private Sub TxtNumber_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtCode.KeyPress, TxtU1Price.KeyPress, TxtU1LPrice.KeyPress, TxtU2Price.KeyPress, TxtU2LPrice.KeyPress, TxtU3Price.KeyPress, TxtU3LPrice.KeyPress, TxtU4Price.KeyPress, TxtU4LPrice.KeyPress, TxtU5Price.KeyPress, TxtU5LPrice.KeyPress, TxtCat2Price.KeyPress, TxtCat2LPrice.KeyPress, TxtCat3Price.KeyPress, TxtCat3LPrice.KeyPress, TxtCat4Price.KeyPress, TxtCat4LPrice.KeyPress, TxtCat5Price.KeyPress, TxtCat5LPrice.KeyPress, TxtLimit.KeyPress, TxtMax.KeyPress, TxtOpenBalance.KeyPress
         Dim S As String = e.KeyChar
         If (S < "0" Or S > "9") And S <> Chr(8) And S <> "." Then e.Handled = True
     End Sub

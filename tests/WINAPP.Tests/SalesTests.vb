@@ -28,7 +28,7 @@ Public Class SalesTests
     ''' customer and a sales account (Cod1), and the screen's grid layout and messages (design
     ''' table rows, task 102 and 900). Then the user chooses the warehouse as Form23 does.
     ''' </summary>
-    Private Shared Function OpenWarehouse(design As String) As MDIParent1
+    Private Shared Function OpenWarehouse(Optional design As String = "") As MDIParent1
         Dim main = OpenBranch()
         Sql("Insert Into Wshow (FTYPE, BRAN, CODE, NAME) Values ('4', '1', '1', 'Main store')")
         For Each c In {"OpenQnt", "InQnt", "OutQnt", "Blnc"}
@@ -44,7 +44,7 @@ Public Class SalesTests
         Account("3", "", "Revenue", "3", "0", "0")
         Account("31", "3", "Sales", "3", "1", "0")
         Account("1202", "12", "Cash customer", "1", "1", "2")
-        For i = 0 To 39
+        For i = 0 To If(design = "", -1, 39)
             Sql("Insert Into " & design & " (TASK, FIELD, DISINDEX, TABINDEX, WIDTH, SDIS, READONLY, BAKCOLOR, MAXLEN) Values ('102', ?, ?, ?, 60, 1, 0, NULL, 0)", CStr(i), i, i)
             Sql("Insert Into " & design & " (TASK, INDXNO, PIC, OBJNOTES) Values ('900', ?, ?, ?)", i, "msg" & i, "msg" & i)
         Next
@@ -345,6 +345,55 @@ Public Class SalesTests
         Dim found = reader.Decode(label)
         Assert.NotNull(found)
         Assert.Equal("200", found.Text)
+    End Sub
+
+    <Fact>
+    Public Sub PointOfSaleSaleIsSavedReviewedEditedPrintedAndDeleted()
+        OnUi(Sub()
+                 Dim main = OpenWarehouse()
+                 Sql("Insert Into Itms1 (ItmNo, ItmName1, ItmName2, ItmUnit1, ItmUnitF1, ItmType, ChkPVat, ChkRVat, ItmCost) Values ('101', 'Nut', 'Nut', 'PC', '1', 0, 0, 0, 1)")
+                 Sql("Update Itms1 Set Sal0Price41 = CASE ItmNo WHEN '100' THEN 5 ELSE 3 END")
+                 Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
+                     ' As the menu item POsDemoTSM opens it.
+                     DocTypeNo = "021" : main.POSDemo() : DocTypeNo = ""
+                     Dim f = Child(Of Form10)()
+                     f.BtnNew.PerformClick()
+                     Assert.Equal("1", f.TXTNO.Text)
+                     f.CmbCustName.SelectedIndex = f.CmbCustName.FindStringExact("Cash customer")
+                     For Each code In {"100", "101"}
+                         f.TxtBarcodeNo.Text = code
+                         f.BtnBarcodeItm.PerformClick()
+                     Next
+                     Assert.Equal(8, INV_NUM(f.TxtAmntTot.Text))
+                     ' Print saves the sale and previews its receipt.
+                     f.Btnprint.PerformClick()
+                     Assert.Equal(2, Sql("Select * From SalInv1 Where OriFTYPE = '003' And FTYPE = '021' And ONUMBER = 1").Rows.Count)
+                     Assert.Equal(1.0, Whs("OutQnt41"))
+
+                     f.BtnReview.PerformClick()
+                     f.CombNo.SelectedIndex = f.CombNo.FindStringExact("1")
+                     Assert.Equal("101", f.DGV1.Rows(1).Cells(1).Value)
+                     Assert.Equal(8, INV_NUM(f.TxtAmntTot.Text))
+
+                     ' Edit: the first line's quantity becomes 3 on the key pad, and Print saves it.
+                     f.BtnEdit.PerformClick()
+                     f.CombNo.SelectedIndex = f.CombNo.FindStringExact("1")
+                     f.DGV1.CurrentCell = f.DGV1.Rows(0).Cells(1)
+                     f.BtnThree.PerformClick()
+                     f.Button1.PerformClick()
+                     f.Btnprint.PerformClick()
+                     Assert.Equal(3.0, Whs("OutQnt41"))
+                     Assert.Equal(18.0, CDbl(Sql("Select AMOUNT From Vou1 Where OriFTYPE = '003' And FTYPE = '021' And ONUMBER = 1").Rows(0)(0)))
+                     Assert.Equal({"PrintPreviewDialog", "PrintPreviewDialog"}, modals.Names)
+
+                     f.BtnDelete.PerformClick()
+                     Assert.Empty(ErrorWindows())
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Equal(0, Sql("Select * From SalInv1").Rows.Count)
+        Assert.Equal(0, Sql("Select * From Vou1").Rows.Count)
+        Assert.Equal(0.0, Whs("OutQnt41"))
     End Sub
 
 End Class
