@@ -10,9 +10,9 @@ Partial Public Class Form93
     ''' </summary>
     Private Sub BtnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDelete.Click
         Try
-            If BTN_STAT <> 3 Or Trim(CombNo.Text) = "" Then Exit Sub
+            If BTN_STAT <> 3 Or Trim(TxtCode.Text) = "" Then Exit Sub
             If MsgBox(If(LANG = 1, "Delete this item?", "هل تريد حذف هذا الصنف ؟"), MsgBoxStyle.YesNo, MSGS93(1)) <> MsgBoxResult.Yes Then Exit Sub
-            DELETE_Itm(Val(CombNo.Text))
+            DELETE_Itm(Val(TxtCode.Text))
             Call BtnREVIEW_Click(BtnReview, EventArgs.Empty)
             BtnReview.Checked = True
         Catch ex As Exception
