@@ -28,6 +28,7 @@ Partial Public Class Form10
         ' Index 1 selects the discount amount. LANG must be 0 or 1; with any other value the list
         ' is empty and this assignment throws.
         CmbDiscType.SelectedIndex = 1
+        GDataGV_PREPARE("DesSalPOS", "DesSalPOS", Me, DGV1, "تجهيز شبكة نقاط البيع", "102")
         DGV1.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         DGV1.EnableHeadersVisualStyles = False
         Dim stl = New DataGridViewCellStyle()

@@ -373,7 +373,7 @@ Public Class SalesTests
     Public Sub SavedCashSalePrintsWithTheShippedLayout()
         Dim page As New Bitmap(850, 1100)
         OnUi(Sub()
-                 Dim main = OpenWarehouse("DesSalCA")
+                 Dim main = OpenWarehouse()
                  Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
                      main.SalesCashTSM.PerformClick()
                      Dim f = Child(Of Form60)()
@@ -396,6 +396,55 @@ Public Class SalesTests
         For Each r In {New Rectangle(175, 90, 150, 24), New Rectangle(175, 125, 450, 24), New Rectangle(40, 205, 700, 24), New Rectangle(575, 260, 165, 24)}
             Assert.True(ink(r) > 0, r.ToString())
         Next
+    End Sub
+
+    <Fact>
+    Public Sub PointOfSaleSaleIsSavedReviewedEditedPrintedAndDeleted()
+        OnUi(Sub()
+                 Dim main = OpenWarehouse()
+                 Sql("Insert Into Itms1 (ItmNo, ItmName1, ItmName2, ItmUnit1, ItmUnitF1, ItmType, ChkPVat, ChkRVat, ItmCost) Values ('101', 'Nut', 'Nut', 'PC', '1', 0, 0, 0, 1)")
+                 Sql("Update Itms1 Set Sal0Price41 = CASE ItmNo WHEN '100' THEN 5 ELSE 3 END")
+                 Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
+                     ' As the menu item POsDemoTSM opens it.
+                     DocTypeNo = "021" : main.POSDemo() : DocTypeNo = ""
+                     Dim f = Child(Of Form10)()
+                     f.BtnNew.PerformClick()
+                     Assert.Equal("1", f.TXTNO.Text)
+                     f.CmbCustName.SelectedIndex = f.CmbCustName.FindStringExact("Cash customer")
+                     For Each code In {"100", "101"}
+                         f.TxtBarcodeNo.Text = code
+                         f.BtnBarcodeItm.PerformClick()
+                     Next
+                     Assert.Equal(8, INV_NUM(f.TxtAmntTot.Text))
+                     ' Print saves the sale and previews its receipt.
+                     f.Btnprint.PerformClick()
+                     Assert.Equal(2, Sql("Select * From SalInv1 Where OriFTYPE = '003' And FTYPE = '021' And ONUMBER = 1").Rows.Count)
+                     Assert.Equal(1.0, Whs("OutQnt41"))
+
+                     f.BtnReview.PerformClick()
+                     f.CombNo.SelectedIndex = f.CombNo.FindStringExact("1")
+                     Assert.Equal("101", f.DGV1.Rows(1).Cells(1).Value)
+                     Assert.Equal(8, INV_NUM(f.TxtAmntTot.Text))
+
+                     ' Edit: the first line's quantity becomes 3 on the key pad, and Print saves it.
+                     f.BtnEdit.PerformClick()
+                     f.CombNo.SelectedIndex = f.CombNo.FindStringExact("1")
+                     f.DGV1.CurrentCell = f.DGV1.Rows(0).Cells(1)
+                     f.BtnThree.PerformClick()
+                     f.Button1.PerformClick()
+                     f.Btnprint.PerformClick()
+                     Assert.Equal(3.0, Whs("OutQnt41"))
+                     Assert.Equal(18.0, CDbl(Sql("Select AMOUNT From Vou1 Where OriFTYPE = '003' And FTYPE = '021' And ONUMBER = 1").Rows(0)(0)))
+                     Assert.Equal({"PrintPreviewDialog", "PrintPreviewDialog"}, modals.Names)
+
+                     f.BtnDelete.PerformClick()
+                     Assert.Empty(ErrorWindows())
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Equal(0, Sql("Select * From SalInv1").Rows.Count)
+        Assert.Equal(0, Sql("Select * From Vou1").Rows.Count)
+        Assert.Equal(0.0, Whs("OutQnt41"))
     End Sub
 
 End Class
