@@ -19,10 +19,9 @@ Public Class SalesTests
     ''' <summary>
     ''' A new database with what the setup screens store for warehouse 1 of branch 1 (its Wshow row,
     ''' Whs1 and Itms1 columns, as form68 adds them), item 100 with 10 in stock there (Itms1, Whs1), a
-    ''' customer and a sales account (Cod1), and the screen's grid layout and messages (design
-    ''' table rows, task 102 and 900). Then the user chooses the warehouse as Form23 does.
+    ''' customer and a sales account (Cod1). Then the user chooses the warehouse as Form23 does.
     ''' </summary>
-    Private Shared Function OpenWarehouse(design As String) As MDIParent1
+    Private Shared Function OpenWarehouse() As MDIParent1
         Dim main = OpenBranch()
         Sql("Insert Into Wshow (FTYPE, BRAN, CODE, NAME) Values ('4', '1', '1', 'Main store')")
         For Each c In {"OpenQnt", "InQnt", "OutQnt", "Blnc"}
@@ -38,10 +37,6 @@ Public Class SalesTests
         Account("3", "", "Revenue", "3", "0", "0")
         Account("31", "3", "Sales", "3", "1", "0")
         Account("1202", "12", "Cash customer", "1", "1", "2")
-        For i = 0 To 39
-            Sql("Insert Into " & design & " (TASK, FIELD, DISINDEX, TABINDEX, WIDTH, SDIS, READONLY, BAKCOLOR, MAXLEN) Values ('102', ?, ?, ?, 60, 1, 0, NULL, 0)", CStr(i), i, i)
-            Sql("Insert Into " & design & " (TASK, INDXNO, PIC, OBJNOTES) Values ('900', ?, ?, ?)", i, "msg" & i, "msg" & i)
-        Next
         Dim store = Sql("Select DNUM From Wshow Where FTYPE = '4' And BRAN = '1' And CODE = '1'")
         RoomNo = CInt(store.Rows(0)(0)) : LOC_TYPE = "4" : WrHouse_NO = "1" : WrHouse_name = "Main store" : ShRoom_NO = ""
         LANG = 1
@@ -143,7 +138,7 @@ Public Class SalesTests
     <Fact>
     Public Sub CreditSaleSavesStockOutAndPostingReviewsAndDeletes()
         OnUi(Sub()
-                 Dim main = OpenWarehouse("DesSalCR")
+                 Dim main = OpenWarehouse()
                  Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
                      main.SalesCreditTSM.PerformClick()
                      Dim f = Child(Of Form69)()
@@ -198,7 +193,7 @@ Public Class SalesTests
     <Fact>
     Public Sub CreditSaleReturnBringsTheStockBackAndPostsTheOtherWay()
         OnUi(Sub()
-                 Dim main = OpenWarehouse("DesSalReCr")
+                 Dim main = OpenWarehouse()
                  Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
                      main.SalesReCreditTSM.PerformClick()
                      SaveOneLine(Child(Of Form71)(), "Customer A", "Sales")
@@ -219,7 +214,7 @@ Public Class SalesTests
     <Fact>
     Public Sub QuotationKeepsItsLinesButMovesNoStockAndPostsNothing()
         OnUi(Sub()
-                 Dim main = OpenWarehouse("DesQut")
+                 Dim main = OpenWarehouse()
                  Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
                      main.QutationTSM.PerformClick()
                      SaveOneLine(Child(Of Form72)(), "Cash customer")
@@ -237,7 +232,7 @@ Public Class SalesTests
     <Fact>
     Public Sub DeliveryVoucherTakesTheStockOutWithoutPosting()
         OnUi(Sub()
-                 Dim main = OpenWarehouse("DesDelvVou")
+                 Dim main = OpenWarehouse()
                  Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
                      main.DeliveryVouTSM.PerformClick()
                      SaveOneLine(Child(Of Form73)(), "Customer A")
@@ -259,9 +254,6 @@ Public Class SalesTests
                  Dim main = OpenBranch()
                  Sql("Insert Into VatPrep1 (VatArName, VatEnName, VatAccNo, VatAccName, VatPer, VatType, VatClass, VatClassName) Values ('VAT out', 'VAT out', '2301', 'Output VAT', 15, 0, 101, 'Tax bill')")
                  Sql("Insert Into VatPrep1 (VatArName, VatEnName, VatAccNo, VatAccName, VatPer, VatType, VatClass, VatClassName) Values ('VAT in', 'VAT in', '1301', 'Input VAT', 15, 1, 201, 'Tax purchases')")
-                 For i = 0 To 39
-                     Sql("Insert Into DesItmCard (TASK, INDXNO, PIC, OBJNOTES) Values ('900', ?, ?, ?)", i, "msg" & i, "msg" & i)
-                 Next
                  LANG = 1
                  Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
                      main.ItmCardTSM.PerformClick()
@@ -339,6 +331,120 @@ Public Class SalesTests
         Dim found = reader.Decode(label)
         Assert.NotNull(found)
         Assert.Equal("200", found.Text)
+    End Sub
+
+    <Fact>
+    Public Sub VatRateIsAddedAndShownAgain()
+        OnUi(Sub()
+                 Dim main = OpenBranch()
+                 Account("2301", "", "Output VAT", "2", "1", "0")
+                 LANG = 1
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.VatPrepTSM.PerformClick()
+                     Dim f = Child(Of Form84)()
+                     f.TxtVatArName.Text = "ضريبة المبيعات"
+                     f.TxtVatEnName.Text = "Sales VAT"
+                     f.TxtVatPer.Text = "15"
+                     f.CmbVatType.SelectedIndex = 0
+                     f.CmbVatClass.SelectedIndex = f.CmbVatClass.FindStringExact("Tax bill")
+                     ' The account as the account search returns it.
+                     f.TxtCustNo.Text = "2301"
+                     f.CmbCustName.Text = "Output VAT"
+                     f.BtnAdd.PerformClick()
+                     f.Close()
+                     main.VatPrepTSM.PerformClick()
+                     Dim again = Child(Of Form84)()
+                     Assert.NotSame(f, again)
+                     Assert.Equal("Sales VAT", again.DGV1.Rows(0).Cells(1).Value)
+                     Assert.Equal("101", again.DGV1.Rows(0).Cells(8).Value)
+                     Assert.Empty(answers.Texts)
+                     Assert.Empty(ErrorWindows())
+                     again.Close()
+                 End Using
+             End Sub)
+        Dim vat = Sql("Select VatAccNo, VatPer, VatType, VatClass From VatPrep1")
+        Assert.Equal(1, vat.Rows.Count)
+        Assert.Equal("2301", vat.Rows(0)("VatAccNo"))
+        Assert.Equal(15.0, CDbl(vat.Rows(0)("VatPer")))
+        Assert.Equal(101L, CLng(vat.Rows(0)("VatClass")))
+    End Sub
+
+    <Fact>
+    Public Sub SavedCashSalePrintsWithTheShippedLayout()
+        Dim page As New Bitmap(850, 1100)
+        OnUi(Sub()
+                 Dim main = OpenWarehouse()
+                 Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
+                     main.SalesCashTSM.PerformClick()
+                     Dim f = Child(Of Form60)()
+                     SaveOneLine(f, "Cash customer", "Sales")
+                     Assert.Empty(modals.Names)
+                     Assert.Empty(answers.Texts)
+                     ' The page as the print button's preview draws it (this machine has no printer).
+                     Using g = Graphics.FromImage(page)
+                         g.Clear(Color.White)
+                         Dim area As New Rectangle(0, 0, page.Width, page.Height)
+                         GetType(PrintDocument).GetMethod("OnPrintPage", BindingFlags.NonPublic Or BindingFlags.Instance).
+                             Invoke(f.pdocCoreSample, New Object() {New PrintPageEventArgs(g, area, area, f.pdocCoreSample.DefaultPageSettings)})
+                     End Using
+                     Assert.Empty(ErrorWindows())
+                     f.Close()
+                 End Using
+             End Sub)
+        ' Text where the shipped layout puts the number, the customer, the line and the total.
+        Dim ink = Function(r As Rectangle) Enumerable.Range(r.Left, r.Width).Sum(Function(x) Enumerable.Range(r.Top, r.Height).Count(Function(y) page.GetPixel(x, y).GetBrightness() < 0.5))
+        For Each r In {New Rectangle(175, 90, 150, 24), New Rectangle(175, 125, 450, 24), New Rectangle(40, 205, 700, 24), New Rectangle(575, 260, 165, 24)}
+            Assert.True(ink(r) > 0, r.ToString())
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub PointOfSaleSaleIsSavedReviewedEditedPrintedAndDeleted()
+        OnUi(Sub()
+                 Dim main = OpenWarehouse()
+                 Sql("Insert Into Itms1 (ItmNo, ItmName1, ItmName2, ItmUnit1, ItmUnitF1, ItmType, ChkPVat, ChkRVat, ItmCost) Values ('101', 'Nut', 'Nut', 'PC', '1', 0, 0, 0, 1)")
+                 Sql("Update Itms1 Set Sal0Price41 = CASE ItmNo WHEN '100' THEN 5 ELSE 3 END")
+                 Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
+                     ' As the menu item POsDemoTSM opens it.
+                     DocTypeNo = "021" : main.POSDemo() : DocTypeNo = ""
+                     Dim f = Child(Of Form10)()
+                     f.BtnNew.PerformClick()
+                     Assert.Equal("1", f.TXTNO.Text)
+                     f.CmbCustName.SelectedIndex = f.CmbCustName.FindStringExact("Cash customer")
+                     For Each code In {"100", "101"}
+                         f.TxtBarcodeNo.Text = code
+                         f.BtnBarcodeItm.PerformClick()
+                     Next
+                     Assert.Equal(8, INV_NUM(f.TxtAmntTot.Text))
+                     ' Print saves the sale and previews its receipt.
+                     f.Btnprint.PerformClick()
+                     Assert.Equal(2, Sql("Select * From SalInv1 Where OriFTYPE = '003' And FTYPE = '021' And ONUMBER = 1").Rows.Count)
+                     Assert.Equal(1.0, Whs("OutQnt41"))
+
+                     f.BtnReview.PerformClick()
+                     f.CombNo.SelectedIndex = f.CombNo.FindStringExact("1")
+                     Assert.Equal("101", f.DGV1.Rows(1).Cells(1).Value)
+                     Assert.Equal(8, INV_NUM(f.TxtAmntTot.Text))
+
+                     ' Edit: the first line's quantity becomes 3 on the key pad, and Print saves it.
+                     f.BtnEdit.PerformClick()
+                     f.CombNo.SelectedIndex = f.CombNo.FindStringExact("1")
+                     f.DGV1.CurrentCell = f.DGV1.Rows(0).Cells(1)
+                     f.BtnThree.PerformClick()
+                     f.Button1.PerformClick()
+                     f.Btnprint.PerformClick()
+                     Assert.Equal(3.0, Whs("OutQnt41"))
+                     Assert.Equal(18.0, CDbl(Sql("Select AMOUNT From Vou1 Where OriFTYPE = '003' And FTYPE = '021' And ONUMBER = 1").Rows(0)(0)))
+                     Assert.Equal({"PrintPreviewDialog", "PrintPreviewDialog"}, modals.Names)
+
+                     f.BtnDelete.PerformClick()
+                     Assert.Empty(ErrorWindows())
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Equal(0, Sql("Select * From SalInv1").Rows.Count)
+        Assert.Equal(0, Sql("Select * From Vou1").Rows.Count)
+        Assert.Equal(0.0, Whs("OutQnt41"))
     End Sub
 
 End Class
