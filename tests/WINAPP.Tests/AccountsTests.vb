@@ -442,7 +442,7 @@ Public Class AccountsTests
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      main.MnuJV.PerformClick()
                      Dim f = main.MdiChildren.OfType(Of Form4)().Single()
-                     Assert.Equal(22, f.DGV1.ColumnCount)
+                     Assert.Equal(24, f.DGV1.ColumnCount)
                      Assert.Equal({"No.", "Debit", "Credit", "Account No.", "Account name"}, f.DGV1.Columns.Cast(Of DataGridViewColumn)().Take(5).Select(Function(c) c.HeaderText))
                      f.BtnNew.PerformClick()
                      Type(f.DGV1, f.C1, 0, 1, "150")

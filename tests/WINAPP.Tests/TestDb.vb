@@ -64,8 +64,15 @@ Public Module TestDb
             Dim target = If(name = "WINAPP", Path.Combine(Folder, "WINAPP.db"), Path.Combine(Folder, "DATA", name))
             Using con As New SqliteConnection("Data Source=" & target)
                 con.Open()
-                Using cmd As New SqliteCommand(File.ReadAllText(f), con)
-                    cmd.ExecuteNonQuery()
+                ' Statement by statement in one transaction: the whole script in one command takes
+                ' seconds in Mono.Data.Sqlite.
+                Using tr = con.BeginTransaction()
+                    For Each statement In Text.RegularExpressions.Regex.Split(File.ReadAllText(f), ";\s*\n").Where(Function(x) x.Trim() <> "")
+                        Using cmd As New SqliteCommand(statement, con, tr)
+                            cmd.ExecuteNonQuery()
+                        End Using
+                    Next
+                    tr.Commit()
                 End Using
             End Using
         Next
