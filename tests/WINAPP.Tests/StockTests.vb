@@ -9,22 +9,13 @@ Imports WINAPP
 Public Class StockTests
 
     ''' <summary>
-    ''' A new database with what the setup screens store for one warehouse (Wshow row 4/1/2 and its
-    ''' Whs1 and Itms1 columns, as form68 adds them), one item (Itms1 and its Whs1 row), a cash box, a
-    ''' vendor and a purchases account with their parents (Cod1). Then the user is logged in and has
-    ''' chosen warehouse 2 of branch 1, as Form23 sets the globals.
+    ''' Branch 1 with warehouses 2 and 3 made as a user does (SalesTests.MakeWarehouses), one item
+    ''' (Itms1 and its Whs1 row), a cash box, a vendor and a purchases account with their parents
+    ''' (Cod1); then the user chooses warehouse 2 at its menu item (SalesTests.ChooseWarehouse).
     ''' </summary>
     Private Sub NewWarehouse()
-        NewDatabase()
-        Sql("Insert Into Wshow (FTYPE, BRAN, CODE, NAME) Values ('4', '1', '2', 'Store 2')")
-        Sql("Insert Into Wshow (FTYPE, BRAN, CODE, NAME) Values ('4', '1', '3', 'Store 3')")
-        For Each w In {"2", "3"}
-            For Each c In {"OpenQnt", "InQnt", "OutQnt", "Blnc"}
-                Sql("Alter Table Whs1 Add " & c & "4" & w & " REAL DEFAULT 0")
-            Next
-            Sql("Alter Table Whs1 Add RackNo4" & w & " NVARCHAR(255) DEFAULT ''")
-            Sql("Alter Table Itms1 Add Sal0Price4" & w & " REAL DEFAULT 0")
-        Next
+        Dim main = SalesTests.OpenBranch()
+        OnUi(Sub() SalesTests.MakeWarehouses(main, {"2", "Store 2"}, {"3", "Store 3"}))
         Sql("Insert Into Itms1 (ItmNo, ItmName1, ItmName2, ItmUnit1, ItmUnitF1, ItmSPrice1, ItmType, ChkPVat, ChkRVat, ItmCost) Values ('100', 'Bolt', 'Bolt', 'PC', '1', 5, 0, 0, 0, 0)")
         Sql("Insert Into Whs1 (ItmNo, ItmName1, ItmName2) Values ('100', 'Bolt', 'Bolt')")
         Account("1", "", "Assets", "1", "0", "0")
@@ -36,12 +27,7 @@ Public Class StockTests
         Account("4", "", "Expenses", "4", "0", "0")
         Account("41", "4", "Purchases", "4", "1", "0")
         LANG = 1
-        Brn_NO = "1"
-        LOC_TYPE = "4"
-        WrHouse_NO = "2"
-        WrHouse_name = "Store 2"
-        ShRoom_NO = ""
-        LogIn()
+        OnUi(Sub() SalesTests.ChooseWarehouse(main, "Store 2"))
     End Sub
 
     Private Sub Account(no As String, parent As String, name As String, type0 As String, type As String, type2 As String)
