@@ -9,24 +9,28 @@ Imports WINAPP
 ''' </summary>
 Public Class SalesTests
 
-    ''' <summary>A new database, the shipped user admin logged in, and branch 1 chosen at its branches menu item in the location window (Form23).</summary>
+    ''' <summary>A new database, the shipped user admin logged in, and branch 1 chosen (ChooseBranch).</summary>
     Friend Shared Function OpenBranch() As MDIParent1
         NewDatabase()
         Dim main = LogIn()
-        OnUi(Sub()
-                 Using New MessageAnswerer(DialogResult.OK)
-                     main.BrnchsTSM.DropDownItems(0).PerformClick()
-                     Child(Of Form23)().Button2.PerformClick()
-                 End Using
-             End Sub)
-        Assert.Equal("1", Brn_NO)
+        OnUi(Sub() ChooseBranch(main))
         Return main
     End Function
 
+    ''' <summary>Chooses the accounts of branch 1 at its branches menu item, then Select in the location window (Form23).</summary>
+    Friend Shared Sub ChooseBranch(main As MDIParent1)
+        Using New MessageAnswerer(DialogResult.OK)
+            main.BrnchsTSM.DropDownItems(0).PerformClick()
+            Child(Of Form23)().Button2.PerformClick()
+        End Using
+        Assert.Equal("1", Brn_NO)
+    End Sub
+
     ''' <summary>
     ''' In the control session (File, Control: where the setup menus are) of branch 1, makes its
-    ''' warehouses at the warehouse setup (WhsMenu, form68), each number and name typed, then gives the user every right in each at the rights screen (Form22: the user, the
-    ''' warehouse's node double-clicked, all boxes of all pages, Save), as nothing else gives them.
+    ''' warehouses at the warehouse setup (WhsMenu, form68), each number and name typed, then gives
+    ''' the user every right in each at the rights screen (Form22: the user, the warehouse's node
+    ''' double-clicked, all boxes of all pages, Save), as nothing else gives them.
     ''' </summary>
     Friend Shared Sub MakeWarehouses(main As MDIParent1, ParamArray stores As String()())
         Using New MessageAnswerer(DialogResult.OK)
@@ -294,7 +298,7 @@ Public Class SalesTests
     Public Sub ItemCardSavesTheItemWithUnitPriceAndVatAndShowsItBack()
         Dim f As Form93 = Nothing
         OnUi(Sub()
-                 Dim main = OpenBranch()
+                 Dim main = OpenWarehouse()
                  Sql("Insert Into VatPrep1 (VatArName, VatEnName, VatAccNo, VatAccName, VatPer, VatType, VatClass, VatClassName) Values ('VAT out', 'VAT out', '2301', 'Output VAT', 15, 0, 101, 'Tax bill')")
                  Sql("Insert Into VatPrep1 (VatArName, VatEnName, VatAccNo, VatAccName, VatPer, VatType, VatClass, VatClassName) Values ('VAT in', 'VAT in', '1301', 'Input VAT', 15, 1, 201, 'Tax purchases')")
                  LANG = 1
@@ -342,7 +346,7 @@ Public Class SalesTests
     Public Sub ItemLabelDrawsTheItemCodeAsACode128Barcode()
         Dim label As New Bitmap(400, 100)
         OnUi(Sub()
-                 Dim main = OpenBranch()
+                 Dim main = OpenWarehouse()
                  Sql("Insert Into Itms1 (ItmNo, ItmName1, ItmName2, ItmUnit1, ItmSPrice1) Values ('200', 'Nut', 'Nut', 'PC', 7.5)")
                  Sql("Insert Into DsnLst (DesType, DesNum, DesName) Values ('BRC', 1, 'Shelf label')")
                  Sql("Create Table PDesBRC1 (ID INTEGER PRIMARY KEY AUTOINCREMENT, ObjName NVARCHAR(255), SDis BIT, Pleft INTEGER, PTop INTEGER, PWidth INTEGER, PHeight INTEGER, TitleA NVARCHAR(255), TFontName NVARCHAR(255), TFontSize REAL, TFontStyle INTEGER)")

@@ -411,6 +411,7 @@ Public Class StockTests
                Using answers As New MessageAnswerer(DialogResult.OK)
                    Dim main = WINAPP.My.MyProject.Forms.MDIParent1
                    main.Show()
+                   SalesTests.ChooseBranch(main)  ' the recompute is on the branch's accounts menus
                    main.RecRevSTM.PerformClick()
                    Dim f = Child(Of Form44)()
                    f.BtnExe.PerformClick()
