@@ -10,15 +10,22 @@ Imports WINAPP
 ''' </summary>
 Public Class AdminTests
 
-    ''' <summary>A new database, logged in, at the accounts of branch 1 (Wshow DNUM 2).</summary>
-    Private Shared Sub AtBranch()
+    ''' <summary>
+    ''' A new database, the shipped admin logged in, and the accounts of branch 1 (Wshow DNUM 2)
+    ''' chosen through the branches menu and the location window (Form23), as a user does; for
+    ''' the setup menus (users, rights, backup, locations) then the control session (File, Control).
+    ''' </summary>
+    Private Shared Sub AtBranch(Optional control As Boolean = False)
         NewDatabase()
-        RoomNo = 2
-        LOC_TYPE = 0
-        Brn_NO = "1" : Brn_name = "Branch 1"
-        WrHouse_NO = "" : WrHouse_name = ""
-        ShRoom_NO = "" : ShRoom_name = ""
         LogIn()
+        OnUi(Sub()
+                 Using New MessageAnswerer(DialogResult.OK)
+                     Main().BrnchsTSM.DropDownItems(0).PerformClick()
+                     Application.OpenForms.OfType(Of Form23)().Single().Button2.PerformClick()
+                     If control Then Main().ControlTSM.PerformClick()
+                 End Using
+             End Sub)
+        Assert.Equal("1", Brn_NO)
     End Sub
 
     Private Shared Function Main() As MDIParent1
@@ -87,7 +94,9 @@ Public Class AdminTests
 
     <Fact>
     Public Sub ChoosingTheBranchSetsItAndShowsItsWorkspace()
-        AtBranch()
+        NewDatabase()
+        LogIn()
+        ' No location chosen yet, as at the program's start (the globals outlive earlier tests).
         Brn_NO = "" : Brn_name = "" : RoomNo = 0
         OnUi(Sub()
                  KeepingMenus(Sub()
@@ -121,7 +130,7 @@ Public Class AdminTests
 
     <Fact>
     Public Sub UserIsAddedAndATakenNameIsRefused()
-        AtBranch()
+        AtBranch(True)
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      Dim f = Open(Of Form61)(Main().RegUsersTSM)
@@ -145,7 +154,7 @@ Public Class AdminTests
 
     <Fact>
     Public Sub PermissionIsTickedSavedAndReadBack()
-        AtBranch()
+        AtBranch(True)
         Sql("INSERT INTO UserValdty (USERNO, USERNAME, FTYPE, CODE, BRAN) VALUES (5, 'ali', '0', '0', '0')")
         Dim column As String = ""
         OnUi(Sub()
@@ -182,7 +191,7 @@ Public Class AdminTests
 
     <Fact>
     Public Sub BackupWritesTheDatabaseIntoAZipAndKeepsTheDate()
-        AtBranch()
+        AtBranch(True)
         Sql("INSERT INTO Path (DataPath) VALUES (?)", DATA_PATH)
         ' The server folder as the default setting names it: relative to the program's folder.
         Dim cwd = Environment.CurrentDirectory
@@ -302,7 +311,9 @@ Public Class AdminTests
 
     <Fact>
     Public Sub PlateSheetIsReadAndPlatesOnFileAreMarked()
-        AtBranch()
+        ' Its menu item has no rights row, so it is on only until a location is chosen.
+        NewDatabase()
+        LogIn()
         Sql("INSERT INTO DefCars (CarLwhaNo) VALUES ('ABC 1')")
         Dim book = Path.Combine(Folder, "plates.xlsx")
         WriteSheet(book, {New Object() {"Plate", "Owner"}, New Object() {"Plate", "Owner"},
@@ -364,7 +375,7 @@ Public Class AdminTests
 
     <Fact>
     Public Sub EstablishmentBranchAndWorkshopAreSavedAndAtOnceInTheMenus()
-        AtBranch()
+        AtBranch(True)
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      Dim est = Open(Of form68)(Main().MnuEst)

@@ -6,13 +6,20 @@ Imports WINAPP
 ''' </summary>
 Public Class ReportTests
 
-    ''' <summary>A new database, a user logged in and branch 1 chosen (as Form23 sets it), the main window shown.</summary>
-    Private Shared Function Start() As MDIParent1
+    ''' <summary>
+    ''' A new database, the shipped admin logged in and the main window shown, at the location whose
+    ''' menus hold the report, reached as a user does: branch 1's accounts (0) through the branches
+    ''' menu and Form23, then (-1) its control session (File, Control); a warehouse (4) or workshop
+    ''' (5) of branch 1 as WorkshopTests.AtWorkshop sets it up; none (Nothing) for a menu item with
+    ''' no rights row, which is on only until a location is chosen.
+    ''' </summary>
+    Private Shared Function Start(Optional at As Integer? = 0) As MDIParent1
+        If at >= 4 Then
+            Dim m = WorkshopTests.AtWorkshop(at)
+            LANG = 0
+            Return m
+        End If
         NewDatabase()
-        RoomNo = 2
-        LOC_TYPE = 0
-        Brn_NO = "1"
-        Brn_name = "Branch 1"
         LANG = 0
         Dim main As MDIParent1 = Nothing
         OnUi(Sub()
@@ -24,8 +31,13 @@ Public Class ReportTests
                      If WINAPP.My.MyProject.Forms.Form8.Visible Then WINAPP.My.MyProject.Forms.Form8.Close()
                      main.Enabled = True
                      LogIn()
+                     If at Is Nothing Then Exit Sub
+                     main.BrnchsTSM.DropDownItems(0).PerformClick()
+                     Application.OpenForms.OfType(Of Form23)().Single().Button2.PerformClick()
+                     If at = -1 Then main.ControlTSM.PerformClick()
                  End Using
              End Sub)
+        If at IsNot Nothing Then Assert.Equal("1", Brn_NO)
         Return main
     End Function
 
@@ -152,7 +164,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub SalesmenListSavesANewSalesmanAndRenamesHim()
-        Dim main = Start()
+        Dim main = Start(-1)
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      main.SalManTSM.PerformClick()
@@ -205,7 +217,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub AccrualsSaveOneJournalVoucherPerMonth()
-        Dim main = Start()
+        Dim main = Start(Nothing)
         AddAcc("51", "Rent", "")
         AddAcc("21", "Prepaid rent", "")
         OnUi(Sub()
@@ -235,7 +247,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub YearlyBalancingSetsTheTotalsUpToTheDateThroughTheParents()
-        Dim main = Start()
+        Dim main = Start(-1)
         AddAcc("1", "Assets", "", secondary:=True)
         AddAcc("11", "Cash", "1", oldDb:=5)
         AddAcc("4", "Income", "", secondary:=True)
@@ -313,7 +325,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub PurchaseActivityShowsOnlyThePurchaseDocuments()
-        Dim main = Start()
+        Dim main = Start(4)
         AddInvoiceTotal("003", 1, "2024-05-10", "Ali", 115, 15, 60)
         AddInvoiceTotal("011", 3, "2024-05-11", "Supplier", 80, 0, 0)
         OnUi(Sub()
@@ -478,7 +490,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub ReceptionsReportListsTheReceptionsOfThePeriod()
-        Dim main = Start()
+        Dim main = Start(5)
         Dim rec = "INSERT INTO RecCar1 (DocNo, CODE2, DocDate, CarLwhano, CustName, MaintName, CarProblem) VALUES (?, '0', ?, ?, ?, 'Normal', ?)"
         Sql(rec, "1", "2024-03-01", "ABC 1", "Ali", "Noise")
         Sql(rec, "2", "2024-04-10", "XYZ 2", "Omar", "Brakes")
@@ -503,7 +515,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub MaintenanceOrdersReportListsTheOrdersWithTheirTotal()
-        Dim main = Start()
+        Dim main = Start(5)
         Dim ord = "INSERT INTO MntOrd1 (DocNo, CODE2, DocDate, CarLwhano, CustName, EngName, TotalAmount) VALUES (?, '0', ?, ?, ?, 'Sami', ?)"
         Sql(ord, "1", "2024-03-01", "ABC 1", "Ali", 250)
         Sql(ord, "2", "2024-03-05", "XYZ 2", "Omar", 100)
@@ -526,7 +538,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub EventsReportListsTheChosenOrdersEvents()
-        Dim main = Start()
+        Dim main = Start(5)
         Dim evt = "INSERT INTO MaintEvents1 (DocNo, DocDate, CarLwhano, EventName, TechName, ItmName, DGV4Quntity, DGV4Price, DGV4Amount) VALUES (?, '2024-03-01', 'ABC 1', ?, 'Sami', ?, ?, ?, ?)"
         Sql(evt, "1", "Oil change", "Oil", 4, 10, 40)
         Sql(evt, "2", "Inspection", "Check", 1, 50, 50)
@@ -598,7 +610,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub BranchTransferCarriesTheClosingBalancesIntoTheOtherBranchesOpeningBalances()
-        Dim main = Start()
+        Dim main = Start(-1)
         AddAcc("1", "Assets", "", secondary:=True)
         AddAcc("11", "Cash", "1", oldDb:=5)
         AddAcc("41", "Sales", "")
@@ -695,9 +707,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub ItemAnalysisShowsEachItemsOpeningMovementsAndClosingQuantity()
-        Dim main = Start()
-        Sql("INSERT INTO Wshow (DNUM, FTYPE, BRAN, CODE, NAME) VALUES (3, '4', '1', '1', 'Main store')")
-        Sql("ALTER TABLE Whs1 ADD OPENQNT41 REAL DEFAULT 0")
+        Dim main = Start(4)
         Sql("INSERT INTO Whs1 (ITMNO, OPENQNT41) VALUES ('A1', 5)")
         Sql("INSERT INTO Itms1 (ITMNO, ITMNAME1, ITMTYPE, ITMCPRICE) VALUES ('A1', 'Bolt', 0, 4)")
         Dim line = "INSERT INTO {0} (OriFTYPE, FTYPE, ONUMBER, CODE2, FDATE, ITMNO, ITMNAME1, QUAN, ITMSHAD, PRICE, AMOUNT, INOUTCASE) VALUES (?, ?, 1, '41', '2024-05-01', 'A1', 'Bolt', ?, '1', ?, ?, ?)"
@@ -720,7 +730,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub AccrualsRefuseToSaveWithoutTheMonths()
-        Dim main = Start()
+        Dim main = Start(Nothing)
         AddAcc("51", "Rent", "")
         AddAcc("21", "Prepaid rent", "")
         OnUi(Sub()

@@ -7,24 +7,50 @@ Imports WINAPP
 ''' </summary>
 Public Class WorkshopTests
 
-    ''' <summary>A new database, logged in, with the workshop chosen as Form23 chooses it (image 5).</summary>
-    Private Shared Sub AtWorkshop()
+    ''' <summary>
+    ''' A new database and the shipped admin logged in, as a user sets up and reaches a warehouse
+    ''' (kind 4) or workshop (5) of branch 1: branch 1 chosen (branches menu, Form23), then the
+    ''' control session (File, Control), where location 1 of the kind is made in the location
+    ''' setup (form68) and the admin given every right in it on the rights screen (Form22); then,
+    ''' the program started again, the location chosen from its menu and Form23. Returns the main window.
+    ''' </summary>
+    Friend Shared Function AtWorkshop(Optional kind As Integer = 5) As MDIParent1
         NewDatabase()
-        RoomNo = 2
-        LOC_TYPE = 5
-        Brn_NO = "1" : Brn_name = "Branch 1"
-        WrHouse_NO = "" : WrHouse_name = ""
-        ShRoom_NO = "1" : ShRoom_name = "Branch 1"
         LogIn()
-        ' No screen or error window of an earlier test stays open (an error window keeps the main window disabled).
         OnUi(Sub()
                  Using New MessageAnswerer(DialogResult.OK)
-                     For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) TypeOf x Is FRMERR OrElse (x.IsMdiChild AndAlso Not TypeOf x Is Form30)).ToList()
-                         f.Close()
-                     Next
+                     Main().BrnchsTSM.DropDownItems(0).PerformClick()
+                     Application.OpenForms.OfType(Of Form23)().Single().Button2.PerformClick()
+                     Main().ControlTSM.PerformClick()
+                     Dim setup = Open(Of form68)(Main().WhsMenu)
+                     setup.CmbFType.SelectedIndex = kind - 4
+                     setup.TxtName.Text = "Location 1"
+                     setup.BtnSave.PerformClick()
+                     setup.Close()
+                     Dim rights = Open(Of Form22)(Main().MnuUser)
+                     rights.CmbName.SelectedIndex = 0
+                     ' A double-click on the location under branch 1's warehouses or workshops node opens its rights.
+                     rights.TrV1.SelectedNode = rights.TrV1.Nodes("01").Nodes(kind - 3).Nodes(0)
+                     GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                         Invoke(rights.TrV1, {New TreeNodeMouseClickEventArgs(rights.TrV1.SelectedNode, MouseButtons.Left, 2, 0, 0)})
+                     rights.ChkAll6.Checked = True : rights.ChkAll7.Checked = True
+                     If kind = 4 Then rights.BrnSelAll04.PerformClick() : rights.BtnSave04.PerformClick() Else rights.BrnCarAll07.PerformClick() : rights.BtnSave05.PerformClick()
+                     rights.Close()
+                     ' The rights' re-read turned the location menus off (leaves with no rights row); they are built anew at the start.
+                     WINAPP.My.MyProject.Forms.MDIParent1 = Nothing
                  End Using
              End Sub)
-    End Sub
+        Dim m = LogIn()
+        OnUi(Sub()
+                 Using New MessageAnswerer(DialogResult.OK)
+                     CType(If(kind = 4, Main().StocksTSM, Main().MaintTSM).DropDownItems(0), ToolStripMenuItem).DropDownItems(0).PerformClick()
+                     Application.OpenForms.OfType(Of Form23)().Single().Button2.PerformClick()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+        Assert.Equal({CStr(kind), "1", "1"}, {CStr(LOC_TYPE), Brn_NO, If(kind = 4, WrHouse_NO, ShRoom_NO)})
+        Return m
+    End Function
 
     Private Shared Function Main() As MDIParent1
         Dim m = WINAPP.My.MyProject.Forms.MDIParent1
