@@ -52,11 +52,9 @@ Public Class AccountsTests
                          Next
                      End If
                      AddBrnsMenus()
-                     main.BrnchsTSM.DropDownItems(0).PerformClick()
-                     Application.OpenForms.OfType(Of Form23)().Single().Button2.PerformClick()
+                     ChooseBranch(main)
                  End Using
              End Sub)
-        Assert.Equal("1", Brn_NO)
         Return main
     End Function
 

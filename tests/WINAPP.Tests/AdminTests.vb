@@ -17,15 +17,11 @@ Public Class AdminTests
     ''' </summary>
     Private Shared Sub AtBranch(Optional control As Boolean = False)
         NewDatabase()
-        LogIn()
+        Dim m = LogIn()
         OnUi(Sub()
-                 Using New MessageAnswerer(DialogResult.OK)
-                     Main().BrnchsTSM.DropDownItems(0).PerformClick()
-                     Application.OpenForms.OfType(Of Form23)().Single().Button2.PerformClick()
-                     If control Then Main().ControlTSM.PerformClick()
-                 End Using
+                 ChooseBranch(m)
+                 If control Then m.ControlTSM.PerformClick()
              End Sub)
-        Assert.Equal("1", Brn_NO)
     End Sub
 
     Private Shared Function Main() As MDIParent1

@@ -19,11 +19,9 @@ Public Class CardsTests
                      main = WINAPP.My.MyProject.Forms.MDIParent1
                      LogIn()
                      AddBrnsMenus()
-                     main.BrnchsTSM.DropDownItems(0).PerformClick()
-                     Application.OpenForms.OfType(Of Form23)().Single().Button2.PerformClick()
+                     ChooseBranch(main)
                  End Using
              End Sub)
-        Assert.Equal("1", Brn_NO)
         Return main
     End Function
 

@@ -32,12 +32,10 @@ Public Class ReportTests
                      main.Enabled = True
                      LogIn()
                      If at Is Nothing Then Exit Sub
-                     main.BrnchsTSM.DropDownItems(0).PerformClick()
-                     Application.OpenForms.OfType(Of Form23)().Single().Button2.PerformClick()
+                     ChooseBranch(main)
                      If at = -1 Then main.ControlTSM.PerformClick()
                  End Using
              End Sub)
-        If at IsNot Nothing Then Assert.Equal("1", Brn_NO)
         Return main
     End Function
 

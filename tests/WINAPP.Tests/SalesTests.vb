@@ -17,65 +17,13 @@ Public Class SalesTests
         Return main
     End Function
 
-    ''' <summary>Chooses the accounts of branch 1 at its branches menu item, then Select in the location window (Form23).</summary>
-    Friend Shared Sub ChooseBranch(main As MDIParent1)
-        Using New MessageAnswerer(DialogResult.OK)
-            main.BrnchsTSM.DropDownItems(0).PerformClick()
-            Child(Of Form23)().Button2.PerformClick()
-        End Using
-        Assert.Equal("1", Brn_NO)
-    End Sub
-
     ''' <summary>
-    ''' In the control session (File, Control: where the setup menus are) of branch 1, makes its
-    ''' warehouses at the warehouse setup (WhsMenu, form68), each number and name typed, then gives
-    ''' the user every right in each at the rights screen (Form22: the user, the warehouse's node
-    ''' double-clicked, all boxes of all pages, Save), as nothing else gives them.
-    ''' </summary>
-    Friend Shared Sub MakeWarehouses(main As MDIParent1, ParamArray stores As String()())
-        Using New MessageAnswerer(DialogResult.OK)
-            main.ControlTSM.PerformClick()
-            main.WhsMenu.PerformClick()
-            Dim f = Child(Of form68)()
-            For Each s In stores
-                f.TxtCode.Text = s(0)
-                f.TxtName.Text = s(1)
-                f.BtnSave.PerformClick()
-            Next
-            f.Close()
-            main.MnuUser.PerformClick()
-            Dim r = Child(Of Form22)()
-            r.CmbName.SelectedIndex = r.CmbName.FindStringExact("admin")
-            For Each s In stores
-                Dim node = r.TrV1.Nodes(0).Nodes(1).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = s(1))
-                r.TrV1.SelectedNode = node
-                GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(r.TrV1, {New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 2, 0, 0)})
-                Assert.True(r.GRB6.Visible, "warehouse rights of " & s(1))
-                r.ChkAll6.Checked = True
-                r.BrnSelAll04.PerformClick()
-                r.BtnSave04.PerformClick()
-            Next
-            r.Close()
-        End Using
-        Assert.Empty(ErrorWindows())
-    End Sub
-
-    ''' <summary>Chooses a warehouse of branch 1 at its warehouses menu item, then Select in the location window (Form23).</summary>
-    Friend Shared Sub ChooseWarehouse(main As MDIParent1, name As String)
-        Using New MessageAnswerer(DialogResult.OK)
-            CType(main.StocksTSM.DropDownItems(0), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text = name).PerformClick()
-            Child(Of Form23)().Button2.PerformClick()
-        End Using
-        Assert.Equal("4", Trim(LOC_TYPE))
-    End Sub
-
-    ''' <summary>
-    ''' Branch 1 with warehouse 1 made and chosen as a user does (MakeWarehouses, ChooseWarehouse),
+    ''' Branch 1 with warehouse 1 made and chosen as a user does (MakeLocations, ChooseLocation),
     ''' item 100 with 10 in stock there (Itms1, Whs1), a customer and a sales account (Cod1).
     ''' </summary>
     Private Shared Function OpenWarehouse() As MDIParent1
         Dim main = OpenBranch()
-        MakeWarehouses(main, {"1", "Main store"})
+        MakeLocations(main, 4, {"1", "Main store"})
         Sql("Insert Into Itms1 (ItmNo, ItmName1, ItmName2, ItmUnit1, ItmUnitF1, ItmSPrice1, ItmType, ChkPVat, ChkRVat, ItmCost) Values ('100', 'Bolt', 'Bolt', 'PC', '1', 5, 0, 0, 0, 2)")
         Sql("Insert Into Whs1 (ItmNo, ItmName1, ItmName2, OpenQnt41, Blnc41) Values ('100', 'Bolt', 'Bolt', 10, 10)")
         Account("1", "", "Assets", "1", "0", "0")
@@ -85,7 +33,7 @@ Public Class SalesTests
         Account("31", "3", "Sales", "3", "1", "0")
         Account("1202", "12", "Cash customer", "1", "1", "2")
         LANG = 1
-        ChooseWarehouse(main, "Main store")
+        ChooseLocation(main, 4, "Main store")
         Return main
     End Function
 

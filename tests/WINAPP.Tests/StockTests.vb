@@ -9,13 +9,13 @@ Imports WINAPP
 Public Class StockTests
 
     ''' <summary>
-    ''' Branch 1 with warehouses 2 and 3 made as a user does (SalesTests.MakeWarehouses), one item
+    ''' Branch 1 with warehouses 2 and 3 made as a user does (MakeLocations), one item
     ''' (Itms1 and its Whs1 row), a cash box, a vendor and a purchases account with their parents
-    ''' (Cod1); then the user chooses warehouse 2 at its menu item (SalesTests.ChooseWarehouse).
+    ''' (Cod1); then the user chooses warehouse 2 at its menu item (ChooseLocation).
     ''' </summary>
     Private Sub NewWarehouse()
         Dim main = SalesTests.OpenBranch()
-        OnUi(Sub() SalesTests.MakeWarehouses(main, {"2", "Store 2"}, {"3", "Store 3"}))
+        OnUi(Sub() MakeLocations(main, 4, {"2", "Store 2"}, {"3", "Store 3"}))
         Sql("Insert Into Itms1 (ItmNo, ItmName1, ItmName2, ItmUnit1, ItmUnitF1, ItmSPrice1, ItmType, ChkPVat, ChkRVat, ItmCost) Values ('100', 'Bolt', 'Bolt', 'PC', '1', 5, 0, 0, 0, 0)")
         Sql("Insert Into Whs1 (ItmNo, ItmName1, ItmName2) Values ('100', 'Bolt', 'Bolt')")
         Account("1", "", "Assets", "1", "0", "0")
@@ -27,7 +27,7 @@ Public Class StockTests
         Account("4", "", "Expenses", "4", "0", "0")
         Account("41", "4", "Purchases", "4", "1", "0")
         LANG = 1
-        OnUi(Sub() SalesTests.ChooseWarehouse(main, "Store 2"))
+        OnUi(Sub() ChooseLocation(main, 4, "Store 2"))
     End Sub
 
     Private Sub Account(no As String, parent As String, name As String, type0 As String, type As String, type2 As String)
@@ -411,7 +411,7 @@ Public Class StockTests
                Using answers As New MessageAnswerer(DialogResult.OK)
                    Dim main = WINAPP.My.MyProject.Forms.MDIParent1
                    main.Show()
-                   SalesTests.ChooseBranch(main)  ' the recompute is on the branch's accounts menus
+                   ChooseBranch(main)  ' the recompute is on the branch's accounts menus
                    main.RecRevSTM.PerformClick()
                    Dim f = Child(Of Form44)()
                    f.BtnExe.PerformClick()

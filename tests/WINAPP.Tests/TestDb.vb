@@ -132,6 +132,65 @@ Public Module TestDb
         Return main
     End Function
 
+    ''' <summary>Chooses the accounts of branch 1 at its branches menu item, then Select in the location window (Form23).</summary>
+    Public Sub ChooseBranch(main As WINAPP.MDIParent1)
+        Using New MessageAnswerer(DialogResult.OK)
+            main.BrnchsTSM.DropDownItems(0).PerformClick()
+            Application.OpenForms.OfType(Of WINAPP.Form23)().Single().Button2.PerformClick()
+        End Using
+        Assert.Equal("1", Brn_NO)
+    End Sub
+
+    ''' <summary>
+    ''' In the control session (File, Control: where the setup menus are) of branch 1, makes its
+    ''' warehouses (kind 4) or workshops (5) in the location setup (WhsMenu, form68), each number and
+    ''' name typed, then gives the user every right in each on the rights screen (Form22: the user,
+    ''' the location's node double-clicked, all boxes of all pages, Save), as nothing else gives them.
+    ''' </summary>
+    Public Sub MakeLocations(main As WINAPP.MDIParent1, kind As Integer, ParamArray locations As String()())
+        Using New MessageAnswerer(DialogResult.OK)
+            main.ControlTSM.PerformClick()
+            main.WhsMenu.PerformClick()
+            Dim setup = Application.OpenForms.OfType(Of WINAPP.form68)().Last()
+            setup.CmbFType.SelectedIndex = kind - 4
+            For Each l In locations
+                setup.TxtCode.Text = l(0)
+                setup.TxtName.Text = l(1)
+                setup.BtnSave.PerformClick()
+            Next
+            setup.Close()
+            main.MnuUser.PerformClick()
+            Dim rights = Application.OpenForms.OfType(Of WINAPP.Form22)().Last()
+            rights.CmbName.SelectedIndex = rights.CmbName.FindStringExact("admin")
+            For Each l In locations
+                ' The location under branch 1's warehouses or workshops node.
+                Dim node = rights.TrV1.Nodes("01").Nodes(kind - 3).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = l(1))
+                rights.TrV1.SelectedNode = node
+                GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(rights.TrV1, {New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 2, 0, 0)})
+                rights.ChkAll6.Checked = True : rights.ChkAll7.Checked = True
+                If kind = 4 Then
+                    Assert.True(rights.GRB6.Visible, "warehouse rights of " & l(1))
+                    rights.BrnSelAll04.PerformClick()
+                    rights.BtnSave04.PerformClick()
+                Else
+                    rights.BrnCarAll07.PerformClick()
+                    rights.BtnSave05.PerformClick()
+                End If
+            Next
+            rights.Close()
+        End Using
+        Assert.Empty(ErrorWindows())
+    End Sub
+
+    ''' <summary>Chooses a warehouse (kind 4) or workshop (5) of branch 1 at its menu item, then Select in the location window (Form23).</summary>
+    Public Sub ChooseLocation(main As WINAPP.MDIParent1, kind As Integer, name As String)
+        Using New MessageAnswerer(DialogResult.OK)
+            CType(If(kind = 4, main.StocksTSM, main.MaintTSM).DropDownItems(0), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text = name).PerformClick()
+            Application.OpenForms.OfType(Of WINAPP.Form23)().Single().Button2.PerformClick()
+        End Using
+        Assert.Equal(CStr(kind), Trim(LOC_TYPE))
+    End Sub
+
     ''' <summary>Runs SQL on the main database with ? parameters.</summary>
     Public Function Sql(text As String, ParamArray values() As Object) As DataTable
         Using con As New SqliteConnection("Data Source=" & Path.Combine(Folder, "WINAPP.db"))

@@ -16,37 +16,15 @@ Public Class WorkshopTests
     ''' </summary>
     Friend Shared Function AtWorkshop(Optional kind As Integer = 5) As MDIParent1
         NewDatabase()
-        LogIn()
-        OnUi(Sub()
-                 Using New MessageAnswerer(DialogResult.OK)
-                     Main().BrnchsTSM.DropDownItems(0).PerformClick()
-                     Application.OpenForms.OfType(Of Form23)().Single().Button2.PerformClick()
-                     Main().ControlTSM.PerformClick()
-                     Dim setup = Open(Of form68)(Main().WhsMenu)
-                     setup.CmbFType.SelectedIndex = kind - 4
-                     setup.TxtName.Text = "Location 1"
-                     setup.BtnSave.PerformClick()
-                     setup.Close()
-                     Dim rights = Open(Of Form22)(Main().MnuUser)
-                     rights.CmbName.SelectedIndex = 0
-                     ' A double-click on the location under branch 1's warehouses or workshops node opens its rights.
-                     rights.TrV1.SelectedNode = rights.TrV1.Nodes("01").Nodes(kind - 3).Nodes(0)
-                     GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-                         Invoke(rights.TrV1, {New TreeNodeMouseClickEventArgs(rights.TrV1.SelectedNode, MouseButtons.Left, 2, 0, 0)})
-                     rights.ChkAll6.Checked = True : rights.ChkAll7.Checked = True
-                     If kind = 4 Then rights.BrnSelAll04.PerformClick() : rights.BtnSave04.PerformClick() Else rights.BrnCarAll07.PerformClick() : rights.BtnSave05.PerformClick()
-                     rights.Close()
-                     ' The rights' re-read turned the location menus off (leaves with no rights row); they are built anew at the start.
-                     WINAPP.My.MyProject.Forms.MDIParent1 = Nothing
-                 End Using
-             End Sub)
         Dim m = LogIn()
         OnUi(Sub()
-                 Using New MessageAnswerer(DialogResult.OK)
-                     CType(If(kind = 4, Main().StocksTSM, Main().MaintTSM).DropDownItems(0), ToolStripMenuItem).DropDownItems(0).PerformClick()
-                     Application.OpenForms.OfType(Of Form23)().Single().Button2.PerformClick()
-                 End Using
+                 ChooseBranch(m)
+                 MakeLocations(m, kind, {"1", "Location 1"})
+                 ' The rights' re-read turned the location menus off (leaves with no rights row); they are built anew at the start.
+                 WINAPP.My.MyProject.Forms.MDIParent1 = Nothing
              End Sub)
+        m = LogIn()
+        OnUi(Sub() ChooseLocation(m, kind, "Location 1"))
         Assert.Empty(ErrorWindows())
         Assert.Equal({CStr(kind), "1", "1"}, {CStr(LOC_TYPE), Brn_NO, If(kind = 4, WrHouse_NO, ShRoom_NO)})
         Return m
