@@ -201,31 +201,18 @@ Partial Public Class Form13
     End Sub
 
     ''' <summary>
-    ''' The account chosen by name gets its number beside it.
+    ''' The account chosen by name gets its number beside it; a name not found keeps the number
+    ''' already shown (one picked in the account search).
     ''' </summary>
     Private Sub Combdbacc_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Combdbacc.SelectedIndexChanged, Combdbacc.LostFocus
-        Txtdbaccno.Text = AccNoByName(Combdbacc.Text, Txtdbaccno.Text)
+        Dim TNo As String = AccNoFromName(Combdbacc.Text)
+        If Trim(Combdbacc.Text) <> "" And TNo <> "" Then Txtdbaccno.Text = TNo
     End Sub
 
     Private Sub Combcracc_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Combcracc.SelectedIndexChanged, Combcracc.LostFocus
-        Txtcraccno.Text = AccNoByName(Combcracc.Text, Txtcraccno.Text)
+        Dim TNo As String = AccNoFromName(Combcracc.Text)
+        If Trim(Combcracc.Text) <> "" And TNo <> "" Then Txtcraccno.Text = TNo
     End Sub
-
-    ''' <summary>
-    ''' The number of the individual account with this name (Arabic or English); a name not found
-    ''' keeps the number already shown (one picked in the account search).
-    ''' </summary>
-    Private Function AccNoByName(ByVal TName As String, ByVal TOld As String) As String
-        If Trim(TName) = "" Then Return TOld
-        Dim da As New OleDbDataAdapter("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DSECONDRY = 0 And (DNAME = ? Or DNAME2 = ?)", New OleDbConnection(SqlProviderStr))
-        da.SelectCommand.Parameters.AddWithValue("?", Trim(TName))
-        da.SelectCommand.Parameters.AddWithValue("?", Trim(TName))
-        Dim dt As New DataTable("CodTbl")
-        da.Fill(dt)
-        da.Dispose()
-        If dt.Rows.Count > 0 Then Return Trim(dt.Rows(0).Item("DCODE1").ToString)
-        Return TOld
-    End Function
 
     ''' <summary>
     ''' The sales man's number (DefCard) beside his name.

@@ -17,19 +17,6 @@ Public Class Form36
         End Try
     End Sub
 
-    Private Function AccNoFromName(ByVal TName As String) As String
-        Dim cn As New OleDbConnection(SqlProviderStr)
-        Dim da As New OleDbDataAdapter("Select DCODE1 From COD" & Brn_NO & " Where DSECONDRY = 0 And (DNAME = ? Or DNAME2 = ?)", cn)
-        da.SelectCommand.Parameters.AddWithValue("?", Trim(TName))
-        da.SelectCommand.Parameters.AddWithValue("?", Trim(TName))
-        Dim dt As New DataTable("CustTbl")
-        da.Fill(dt)
-        da.Dispose()
-        cn.Close()
-        If dt.Rows.Count > 0 Then Return dt.Rows(0).Item("DCODE1").ToString
-        Return ""
-    End Function
-
     Private Sub Combaccname_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Combaccname.SelectedIndexChanged, CmbDbAccName1.SelectedIndexChanged, CmbDbAccName2.SelectedIndexChanged, CmbPLAccName.SelectedIndexChanged
         Try
             Dim TNo As String = AccNoFromName(sender.Text)

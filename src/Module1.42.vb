@@ -20,6 +20,16 @@ Partial Module Module1
     End Function
 
     ''' <summary>
+    ''' The number of the branch's individual account with this name (Arabic or English), or ""
+    ''' when there is none.
+    ''' </summary>
+    Public Function AccNoFromName(ByVal TName As String) As String
+        Dim dt As DataTable = Qry("Select DCODE1 From COD" & Brn_NO & " Where DSECONDRY = 0 And (DNAME = ? Or DNAME2 = ?)", Trim(TName), Trim(TName))
+        If dt.Rows.Count > 0 Then Return Trim(dt.Rows(0).Item("DCODE1").ToString)
+        Return ""
+    End Function
+
+    ''' <summary>
     ''' Runs a command on the main database; the values are bound to its "?" marks in order.
     ''' </summary>
     Public Sub Exe(ByVal SqlStr As String, ByVal ParamArray Vals() As Object)
