@@ -17,7 +17,7 @@ Partial Public Class Form11
                 MSGS_FTRE(I) = TList(I)
             Next
             CmbParAccName.Items.Clear()
-            For Each R As DataRow In CodRows("SELECT DCODE1 , DNAME , DNAME2 FROM Cod" & Brn_NO & " WHERE DSECONDRY = 1 And DACC_TYPE0 = '1' And DACC_TYPE = '1' ORDER BY DNUM ASC").Rows
+            For Each R As DataRow In Qry("SELECT DCODE1 , DNAME , DNAME2 FROM Cod" & Brn_NO & " WHERE DSECONDRY = 1 And DACC_TYPE0 = '1' And DACC_TYPE = '1' ORDER BY DNUM ASC").Rows
                 CmbParAccName.Items.Add(Trim(R.Item(If(LANG = 1, "DNAME2", "DNAME")).ToString))
             Next
             FILL_SalesMan(CombSales, Brn_NO)
@@ -50,7 +50,7 @@ Partial Public Class Form11
         Try
             TxtparaccNo.Text = ""
             TxtLevel.Text = ""
-            Dim dt As DataTable = CodRows("SELECT DCODE1 , DLEVEL FROM Cod" & Brn_NO & " WHERE DSECONDRY = 1 And (DNAME = ? Or DNAME2 = ?)", Trim(CmbParAccName.Text), Trim(CmbParAccName.Text))
+            Dim dt As DataTable = Qry("SELECT DCODE1 , DLEVEL FROM Cod" & Brn_NO & " WHERE DSECONDRY = 1 And (DNAME = ? Or DNAME2 = ?)", Trim(CmbParAccName.Text), Trim(CmbParAccName.Text))
             If dt.Rows.Count > 0 Then
                 TxtparaccNo.Text = Trim(dt.Rows(0).Item("DCODE1").ToString)
                 TxtLevel.Text = Val(dt.Rows(0).Item("DLEVEL").ToString) + 1
@@ -69,7 +69,7 @@ Partial Public Class Form11
     Private Sub FILL_GRID(ByVal SelNo As String)
         StopSelect = True
         DGV1.DataSource = Nothing
-        DGV1.DataSource = CodRows("SELECT DCODE1 , DNAME , DNAME2 , DPHONE , DPAGER , DADDRESS , DOLDACC FROM Cod" & Brn_NO & " WHERE DSECONDRY = 0 And DCODE2 = ? ORDER BY DCODE1 ASC", Trim(TxtparaccNo.Text))
+        DGV1.DataSource = Qry("SELECT DCODE1 , DNAME , DNAME2 , DPHONE , DPAGER , DADDRESS , DOLDACC FROM Cod" & Brn_NO & " WHERE DSECONDRY = 0 And DCODE2 = ? ORDER BY DCODE1 ASC", Trim(TxtparaccNo.Text))
         Dim HeadsA() As String = {"رقم العميل", "اسم العميل", "الاسم E", "هاتف", "جوال", "العنوان", "الرصيد الافتتاحي"}
         Dim HeadsE() As String = {"Cust. No.", "Name", "Name E", "Tel.", "Mobile", "Address", "Opening"}
         For c As Integer = 0 To DGV1.Columns.Count - 1
@@ -97,7 +97,7 @@ Partial Public Class Form11
         Try
             CLEAR_ALL()
             If DGV1.CurrentRow Is Nothing Then Exit Sub
-            Dim dt As DataTable = CodRows("SELECT * FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", Trim(DGV1.CurrentRow.Cells(0).Value.ToString))
+            Dim dt As DataTable = Qry("SELECT * FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", Trim(DGV1.CurrentRow.Cells(0).Value.ToString))
             If dt.Rows.Count = 0 Then Exit Sub
             Dim R As DataRow = dt.Rows(0)
             Txtaccno.Text = Trim(R.Item("DCODE1").ToString)
@@ -147,7 +147,7 @@ Partial Public Class Form11
             STAT = 1
             CLEAR_ALL()
             UNLOCKED()
-            Dim dt As DataTable = CodRows("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DCODE2 = ? ORDER BY DCODE1 ASC", Trim(TxtparaccNo.Text))
+            Dim dt As DataTable = Qry("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DCODE2 = ? ORDER BY DCODE1 ASC", Trim(TxtparaccNo.Text))
             If dt.Rows.Count = 0 Then
                 Txtaccno.Text = Trim(TxtparaccNo.Text) + "01"
             Else
@@ -243,7 +243,7 @@ Partial Public Class Form11
     Private Sub BtnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDelete.Click
         Try
             If STAT <> 0 Or Trim(Txtaccno.Text) = "" Then BtnDelete.Checked = False : Exit Sub
-            Dim dt As DataTable = CodRows("SELECT * FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", Trim(Txtaccno.Text))
+            Dim dt As DataTable = Qry("SELECT * FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", Trim(Txtaccno.Text))
             If dt.Rows.Count = 0 Then BtnDelete.Checked = False : Exit Sub
             If Val(dt.Rows(0).Item("DDACC").ToString) <> 0 Or Val(dt.Rows(0).Item("DCACC").ToString) <> 0 Then
                 MsgBox(" < " + MSGS_FTRE(19) + Trim(Txtaccar.Text), MsgBoxStyle.Critical, MSGS_FTRE(21))
@@ -338,7 +338,7 @@ Partial Public Class Form11
     Private Sub Txtaccar_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txtaccar.LostFocus
         Try
             If STAT <> 1 And STAT <> 2 Then Exit Sub
-            If CodRows("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DNAME = ? And DCODE1 <> ?", Trim(Txtaccar.Text), Trim(Txtaccno.Text)).Rows.Count > 0 Then
+            If Qry("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DNAME = ? And DCODE1 <> ?", Trim(Txtaccar.Text), Trim(Txtaccno.Text)).Rows.Count > 0 Then
                 MsgBox("اسم الحساب موجود مسبقا .. برجاء احتيار رقم اخر", MsgBoxStyle.Critical, "رسالة تنبيه")
                 Txtaccar.SelectionStart = 0
                 Txtaccar.SelectionLength = Len(Txtaccar.Text)
@@ -403,16 +403,5 @@ Partial Public Class Form11
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
         End Try
     End Sub
-
-    Private Function CodRows(ByVal SqlStr As String, ByVal ParamArray Vals() As Object) As DataTable
-        Dim dt As New DataTable("CodTbl")
-        Dim da As New OleDbDataAdapter(SqlStr, New OleDbConnection(SqlProviderStr))
-        For Each V As Object In Vals
-            da.SelectCommand.Parameters.AddWithValue("?", V)
-        Next
-        da.Fill(dt)
-        da.Dispose()
-        Return dt
-    End Function
 
 End Class

@@ -83,7 +83,7 @@ Partial Public Class Form26
                 Txtparaccno.Text = TrV1.SelectedNode.Parent.Name
                 Txtparaccname.Text = TrV1.SelectedNode.Parent.Text
             End If
-            Dim dt As DataTable = CostRows("SELECT * FROM costCOD WHERE DCODE1 = ?", Trim(Txtaccno.Text))
+            Dim dt As DataTable = Qry("SELECT * FROM costCOD WHERE DCODE1 = ?", Trim(Txtaccno.Text))
             If dt.Rows.Count = 0 Then Exit Sub
             Dim R As DataRow = dt.Rows(0)
             Txtaccen.Text = Trim(R.Item("DNAME2").ToString)
@@ -130,7 +130,7 @@ Partial Public Class Form26
             TrV1.SelectedNode = Nodes(0)
             Txtaccar.Text = ""
             STAT = 1
-            Dim ds As DataTable = CostRows("SELECT DCODE1 FROM costCOD WHERE DLEVEL = ? ORDER BY DCODE1 ASC", 1)
+            Dim ds As DataTable = Qry("SELECT DCODE1 FROM costCOD WHERE DLEVEL = ? ORDER BY DCODE1 ASC", 1)
             If ds.Rows.Count > 0 Then
                 Txtaccno.Text = Val(ds.Rows(ds.Rows.Count - 1).Item("DCODE1")) + 1
             Else
@@ -162,7 +162,7 @@ Partial Public Class Form26
                 MsgBox(MSGS_FTRE(17), MsgBoxStyle.Critical)
                 Exit Sub
             End If
-            Dim ds As DataTable = CostRows("SELECT DCODE1 , DSECONDRY FROM costCOD WHERE DCODE1 = ?", TrV1.SelectedNode.Name)
+            Dim ds As DataTable = Qry("SELECT DCODE1 , DSECONDRY FROM costCOD WHERE DCODE1 = ?", TrV1.SelectedNode.Name)
             If ds.Rows.Count = 0 Then Exit Sub
             ' Only a general centre can take children.
             If Not (ds.Rows(0).Item("DSECONDRY").ToString = "True" Or Val(ds.Rows(0).Item("DSECONDRY").ToString) <> 0) Then
@@ -182,7 +182,7 @@ Partial Public Class Form26
             Txtaccar.Text = ""
             TrV1.Enabled = False
             STAT = 2
-            ds = CostRows("SELECT DCODE1 FROM costCOD WHERE DCODE2 = ? ORDER BY DCODE1 ASC", TrV1.SelectedNode.Parent.Name)
+            ds = Qry("SELECT DCODE1 FROM costCOD WHERE DCODE2 = ? ORDER BY DCODE1 ASC", TrV1.SelectedNode.Parent.Name)
             If ds.Rows.Count = 0 Then
                 Txtaccno.Text = Trim(TrV1.SelectedNode.Parent.Name) + "01"
             Else
@@ -237,7 +237,7 @@ Partial Public Class Form26
             If STAT = 2 Then
                 If TrV1.SelectedNode Is Nothing OrElse TrV1.SelectedNode.Parent Is Nothing Then Exit Sub
                 ParNo = TrV1.SelectedNode.Parent.Name
-                Dim Par As DataTable = CostRows("SELECT DLEVEL FROM costCOD WHERE DCODE1 = ?", ParNo)
+                Dim Par As DataTable = Qry("SELECT DLEVEL FROM costCOD WHERE DCODE1 = ?", ParNo)
                 If Par.Rows.Count = 0 Then Exit Sub
                 NewLevel = Val(Par.Rows(0).Item("DLEVEL").ToString) + 1
             End If
@@ -302,11 +302,11 @@ Partial Public Class Form26
         Try
             If TrV1.SelectedNode Is Nothing Then Exit Sub
             Dim NxtParn As TreeNode = TrV1.SelectedNode.Parent
-            If CostRows("SELECT DCODE2 FROM costCOD WHERE DCODE2 = ?", Trim(Txtaccno.Text)).Rows.Count > 0 Then
+            If Qry("SELECT DCODE2 FROM costCOD WHERE DCODE2 = ?", Trim(Txtaccno.Text)).Rows.Count > 0 Then
                 MsgBox(" < " + MSGS_FTRE(19) + TrV1.SelectedNode.FullPath, MsgBoxStyle.Critical, MSGS_FTRE(21))
                 Exit Sub
             End If
-            If CostRows("SELECT DCODE1 FROM costCOD WHERE DCODE1 = ?", Trim(Txtaccno.Text)).Rows.Count > 0 Then
+            If Qry("SELECT DCODE1 FROM costCOD WHERE DCODE1 = ?", Trim(Txtaccno.Text)).Rows.Count > 0 Then
                 Dim MSGBOXTYP As Integer = MsgBox(" < " + MSGS_FTRE(25) + TrV1.SelectedNode.FullPath, MsgBoxStyle.YesNo, MSGS_FTRE(13))
                 If MSGBOXTYP <> MsgBoxResult.Yes Then
                     TrV1.Select()
@@ -337,7 +337,7 @@ Partial Public Class Form26
     ''' </summary>
     Private Sub PROCES_CAMCEL()
         If (STAT = 1 Or STAT = 2) And TrV1.SelectedNode IsNot Nothing Then
-            If CostRows("SELECT DCODE1 FROM costCOD WHERE DCODE1 = ?", TrV1.SelectedNode.Name).Rows.Count = 0 Then
+            If Qry("SELECT DCODE1 FROM costCOD WHERE DCODE1 = ?", TrV1.SelectedNode.Name).Rows.Count = 0 Then
                 Dim NxtParn As TreeNode = TrV1.SelectedNode.Parent
                 TrV1.SelectedNode.Remove()
                 TrV1.SelectedNode = NxtParn
@@ -468,14 +468,5 @@ Partial Public Class Form26
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
         End Try
     End Sub
-
-    Private Function CostRows(ByVal SqlStr As String, ByVal TCode As Object) As DataTable
-        Dim dt As New DataTable("CostTbl")
-        Dim da As New OleDbDataAdapter(SqlStr, New OleDbConnection(SqlProviderStr))
-        da.SelectCommand.Parameters.AddWithValue("?", TCode)
-        da.Fill(dt)
-        da.Dispose()
-        Return dt
-    End Function
 
 End Class

@@ -20,16 +20,16 @@ Partial Public Class Form27
             Dim Rows As New List(Of Object())
             Select Case TCode
                 Case 4, 6003, 6004, 3204, 6903, 6904, 7003, 7004, 7103, 7104, 7203, 7204, 7303, 7304, 7403, 7404, 7503, 7504, 7603, 7604, 7703, 7704, 7803, 7804, 7903, 7904, 3804, 3904
-                    For Each R As DataRow In Query27("SELECT DCODE1 , DNAME , DNAME2 FROM costCOD WHERE DSECONDRY = 0 ORDER BY DCODE1").Rows
+                    For Each R As DataRow In Qry("SELECT DCODE1 , DNAME , DNAME2 FROM costCOD WHERE DSECONDRY = 0 ORDER BY DCODE1").Rows
                         Rows.Add({Rows.Count + 1, R(0).ToString, R(1).ToString, R(2).ToString})
                     Next
                 Case 401, 402, 1201, 1202, 1301, 1302, 3801, 3802, 3901, 3902
                     Dim TOri As String = If(TCode < 500, "018", If(TCode < 1300, "055", If(TCode < 3000, "066", If(TCode < 3900, "056", "067"))))
-                    For Each R As DataRow In Query27("SELECT ONUMBER , FDATE , SUM(CASE WHEN FCODE <> '' THEN AMOUNT ELSE 0 END) AS TotAmnt FROM Vou" & Brn_NO & " WHERE OriFTYPE = ? AND CODE2 = ? GROUP BY ONUMBER , FDATE ORDER BY ONUMBER", TOri, TLoc).Rows
+                    For Each R As DataRow In Qry("SELECT ONUMBER , FDATE , SUM(CASE WHEN FCODE <> '' THEN AMOUNT ELSE 0 END) AS TotAmnt FROM Vou" & Brn_NO & " WHERE OriFTYPE = ? AND CODE2 = ? GROUP BY ONUMBER , FDATE ORDER BY ONUMBER", TOri, TLoc).Rows
                         Rows.Add({Rows.Count + 1, R(0).ToString, Date27(R(1)), FormatNumber(Val(R(2).ToString), DECIMAL_NO)})
                     Next
                 Case 8901, 2002, 2502, 4804, 4904, 4905, 5204, 5404
-                    For Each R As DataRow In Query27("SELECT * FROM DefCars" & Trim(Brn_NO) & " ORDER BY DNUM").Rows
+                    For Each R As DataRow In Qry("SELECT * FROM DefCars" & Trim(Brn_NO) & " ORDER BY DNUM").Rows
                         Rows.Add({Rows.Count + 1, Col27(R, "DocNo", "DNUM"), Col27(R, "CarType"), Col27(R, "CarLwhaNo"), Col27(R, "CarVehicleNo"), Col27(R, "OwnerName"),
                                   Col27(R, "OwnerMobile"), Col27(R, "CarYear"), Col27(R, "OwnerType")})
                     Next
@@ -37,7 +37,7 @@ Partial Public Class Form27
                     Dim Caller As Object = Application.OpenForms("form" & (TCode \ 100))
                     If Caller Is Nothing Then Exit Select
                     Dim ItmNo As String = Trim(Caller.DGV1.Rows(QS_ROWNO).Cells(1).Value & "")
-                    Dim Itm As DataTable = Query27("SELECT * FROM Itms" & Brn_NO & " WHERE ItmNo = ?", ItmNo)
+                    Dim Itm As DataTable = Qry("SELECT * FROM Itms" & Brn_NO & " WHERE ItmNo = ?", ItmNo)
                     If Itm.Rows.Count > 0 Then
                         For U As Integer = 1 To 5
                             If Trim(Col27(Itm.Rows(0), "ItmUnit" & U)) <> "" Then Rows.Add({U, Trim(Col27(Itm.Rows(0), "ItmUnit" & U)), Col27(Itm.Rows(0), "ItmUnitF" & U)})
@@ -47,26 +47,26 @@ Partial Public Class Form27
                     Dim TOri As String = Get27Docno(If(TCode = 7711, 7710, TCode))
                     Dim TTbl As String = If(TOri = "033", "SecPurInv", If(Val(TOri) >= 11 And Val(TOri) <= 14 Or TOri = "052" Or TOri = "031", "PurInv", "SalInv")) & Brn_NO
                     Dim Cust As New Dictionary(Of String, String)
-                    For Each R As DataRow In Query27("SELECT ONUMBER , FNAME FROM Vou" & Brn_NO & " WHERE OriFTYPE = ? AND CODE2 = ? AND VouArrangeNo = '1'", TOri, TLoc).Rows
+                    For Each R As DataRow In Qry("SELECT ONUMBER , FNAME FROM Vou" & Brn_NO & " WHERE OriFTYPE = ? AND CODE2 = ? AND VouArrangeNo = '1'", TOri, TLoc).Rows
                         Cust(R(0).ToString) = Trim(R(1).ToString)
                     Next
-                    For Each R As DataRow In Query27("SELECT ONUMBER , FDATE , SUM(AMOUNT) AS TotAmnt FROM " & TTbl & " WHERE OriFTYPE = ? AND CODE2 = ? GROUP BY ONUMBER , FDATE ORDER BY ONUMBER", TOri, TLoc).Rows
+                    For Each R As DataRow In Qry("SELECT ONUMBER , FDATE , SUM(AMOUNT) AS TotAmnt FROM " & TTbl & " WHERE OriFTYPE = ? AND CODE2 = ? GROUP BY ONUMBER , FDATE ORDER BY ONUMBER", TOri, TLoc).Rows
                         Rows.Add({Rows.Count + 1, R(0).ToString, If(Cust.ContainsKey(R(0).ToString), Cust(R(0).ToString), ""), FormatNumber(Val(R(2).ToString), DECIMAL_NO), Date27(R(1))})
                     Next
                 Case 5410, 5411, 4910, 4911, 9210
-                    For Each R As DataRow In Query27("SELECT DISTINCT DocNo , CarLwhano , CustName , CarVehicleNo FROM MntOrd" & Brn_NO & " WHERE CODE2 = ? ORDER BY DocNo", TLoc).Rows
+                    For Each R As DataRow In Qry("SELECT DISTINCT DocNo , CarLwhano , CustName , CarVehicleNo FROM MntOrd" & Brn_NO & " WHERE CODE2 = ? ORDER BY DocNo", TLoc).Rows
                         Rows.Add({R(0).ToString, R(1).ToString, R(2).ToString, R(3).ToString})
                     Next
                 Case 4802, 4803
-                    For Each R As DataRow In Query27("SELECT DISTINCT DocNo , CarLwhano , CarVehicleNo FROM PerMaint" & Brn_NO & " WHERE CODE2 = ? ORDER BY DocNo", TLoc).Rows
+                    For Each R As DataRow In Qry("SELECT DISTINCT DocNo , CarLwhano , CarVehicleNo FROM PerMaint" & Brn_NO & " WHERE CODE2 = ? ORDER BY DocNo", TLoc).Rows
                         Rows.Add({R(0).ToString, R(1).ToString, "", R(2).ToString})
                     Next
                 Case 5202
-                    For Each R As DataRow In Query27("SELECT DISTINCT DocNo , CarLwhano , CarVehicleNo FROM RecCar" & Brn_NO & " WHERE CODE2 = ? ORDER BY DocNo", TLoc).Rows
+                    For Each R As DataRow In Qry("SELECT DISTINCT DocNo , CarLwhano , CarVehicleNo FROM RecCar" & Brn_NO & " WHERE CODE2 = ? ORDER BY DocNo", TLoc).Rows
                         Rows.Add({R(0).ToString, R(1).ToString, R(2).ToString, ""})
                     Next
                 Case 1204
-                    For Each R As DataRow In Query27("SELECT * FROM Vou" & Brn_NO & " WHERE OriFTYPE = '004' AND VouArrangeNo = '1' ORDER BY ONUMBER").Rows
+                    For Each R As DataRow In Qry("SELECT * FROM Vou" & Brn_NO & " WHERE OriFTYPE = '004' AND VouArrangeNo = '1' ORDER BY ONUMBER").Rows
                         Dim Amnt As Double = Val(R("AMOUNT").ToString), Paid As Double = Val(Col27(R, "Paid"))
                         Rows.Add({Trim(R("DocTypeName").ToString), R("ONUMBER").ToString, FormatNumber(Amnt, DECIMAL_NO), FormatNumber(Paid, DECIMAL_NO), FormatNumber(Amnt - Paid, DECIMAL_NO), Trim(R("CODE2").ToString), ""})
                     Next
@@ -82,17 +82,6 @@ Partial Public Class Form27
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
         End Try
     End Sub
-
-    Private Function Query27(ByVal TSql As String, ByVal ParamArray Vals() As Object) As DataTable
-        Dim da As New OleDbDataAdapter(TSql, New OleDbConnection(SqlProviderStr))
-        For Each V As Object In Vals
-            da.SelectCommand.Parameters.AddWithValue("?", V)
-        Next
-        Dim dt As New DataTable("CustTbl")
-        da.Fill(dt)
-        da.Dispose()
-        Return dt
-    End Function
 
     ''' <summary>
     ''' The first of the named columns the row has, as text ("" when it has none of them).

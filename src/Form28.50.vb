@@ -12,11 +12,11 @@ Partial Public Class Form28
     Private Sub Form28_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             CmbParAcc.Items.Clear()
-            For Each R As DataRow In CodRows("SELECT DNAME , DNAME2 FROM Cod" & Brn_NO & " WHERE DSECONDRY = 1 ORDER BY DNUM ASC").Rows
+            For Each R As DataRow In Qry("SELECT DNAME , DNAME2 FROM Cod" & Brn_NO & " WHERE DSECONDRY = 1 ORDER BY DNUM ASC").Rows
                 CmbParAcc.Items.Add(Trim(R.Item(If(LANG = 1, "DNAME2", "DNAME")).ToString))
             Next
             Combtype2.Items.Clear()
-            For Each R As DataRow In CodRows("SELECT * FROM ACCTYPES WHERE TASK = '2' ORDER BY ID ASC").Rows
+            For Each R As DataRow In Qry("SELECT * FROM ACCTYPES WHERE TASK = '2' ORDER BY ID ASC").Rows
                 Combtype2.Items.Add(Trim(R.Item(If(LANG = 1, "ACC_TYPEER", "ACC_TYPEAR")).ToString))
             Next
             If Combtype2.Items.Count > 0 Then Combtype2.SelectedIndex = 0
@@ -67,13 +67,13 @@ Partial Public Class Form28
             Txtparaccno.Text = ""
             Txtparaccname.Text = Trim(CmbParAcc.Text)
             LEVLE.Text = ""
-            Dim dt As DataTable = CodRows("SELECT DCODE1 , DLEVEL FROM Cod" & Brn_NO & " WHERE DSECONDRY = 1 And (DNAME = ? Or DNAME2 = ?)", Trim(CmbParAcc.Text), Trim(CmbParAcc.Text))
+            Dim dt As DataTable = Qry("SELECT DCODE1 , DLEVEL FROM Cod" & Brn_NO & " WHERE DSECONDRY = 1 And (DNAME = ? Or DNAME2 = ?)", Trim(CmbParAcc.Text), Trim(CmbParAcc.Text))
             If dt.Rows.Count = 0 Then Exit Sub
             Txtparaccno.Text = Trim(dt.Rows(0).Item("DCODE1").ToString)
             LEVLE.Text = Val(dt.Rows(0).Item("DLEVEL").ToString) + 1
-            DGV1.DataSource = CodRows("SELECT DCODE1 , DNAME , DNAME2 , DOLDACC FROM Cod" & Brn_NO & " WHERE DSECONDRY = 0 And DCODE2 = ? ORDER BY DCODE1 ASC", Trim(Txtparaccno.Text))
+            DGV1.DataSource = Qry("SELECT DCODE1 , DNAME , DNAME2 , DOLDACC FROM Cod" & Brn_NO & " WHERE DSECONDRY = 0 And DCODE2 = ? ORDER BY DCODE1 ASC", Trim(Txtparaccno.Text))
             If STAT = 1 Then
-                Dim Sons As DataTable = CodRows("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DCODE2 = ? ORDER BY DCODE1 ASC", Trim(Txtparaccno.Text))
+                Dim Sons As DataTable = Qry("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DCODE2 = ? ORDER BY DCODE1 ASC", Trim(Txtparaccno.Text))
                 If Sons.Rows.Count = 0 Then
                     Txtaccno.Text = Trim(Txtparaccno.Text) + "01"
                 Else
@@ -128,7 +128,7 @@ Partial Public Class Form28
             End If
             CombNo.Visible = True
             CombNo.Items.Clear()
-            For Each R As DataRow In CodRows("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DSECONDRY = 0 ORDER BY DCODE1 ASC").Rows
+            For Each R As DataRow In Qry("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DSECONDRY = 0 ORDER BY DCODE1 ASC").Rows
                 CombNo.Items.Add(Trim(R.Item("DCODE1").ToString))
             Next
             If CombNo.Items.Count > 0 Then CombNo.SelectedIndex = 0
@@ -145,10 +145,10 @@ Partial Public Class Form28
     Private Sub CombNo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CombNo.SelectedIndexChanged
         Try
             If STAT <> 2 And STAT <> 3 Then Exit Sub
-            Dim dt As DataTable = CodRows("SELECT * FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", Trim(CombNo.Text))
+            Dim dt As DataTable = Qry("SELECT * FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", Trim(CombNo.Text))
             If dt.Rows.Count = 0 Then Exit Sub
             Dim R As DataRow = dt.Rows(0)
-            Dim Par As DataTable = CodRows("SELECT DNAME , DNAME2 FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", Trim(R.Item("DCODE2").ToString))
+            Dim Par As DataTable = Qry("SELECT DNAME , DNAME2 FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", Trim(R.Item("DCODE2").ToString))
             If Par.Rows.Count > 0 Then CmbParAcc.Text = Trim(Par.Rows(0).Item(If(LANG = 1, "DNAME2", "DNAME")).ToString)
             Txtparaccno.Text = Trim(R.Item("DCODE2").ToString)
             Txtparaccname.Text = Trim(CmbParAcc.Text)
@@ -227,7 +227,7 @@ Partial Public Class Form28
     ''' </summary>
     Private Sub CombCurr_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CombCurr.SelectedIndexChanged
         Try
-            Dim dt As DataTable = CodRows("SELECT PRICE FROM CURR" & Brn_NO & " WHERE CURR = ?", Trim(CombCurr.Text))
+            Dim dt As DataTable = Qry("SELECT PRICE FROM CURR" & Brn_NO & " WHERE CURR = ?", Trim(CombCurr.Text))
             TXTSARFPRICE.Text = If(dt.Rows.Count > 0, FormatNumber(Val(dt.Rows(0).Item("PRICE").ToString), DECIMAL_NO), "")
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
@@ -276,16 +276,5 @@ Partial Public Class Form28
         If e.KeyCode <> Keys.Enter Then Exit Sub
         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
     End Sub
-
-    Private Function CodRows(ByVal SqlStr As String, ByVal ParamArray Vals() As Object) As DataTable
-        Dim dt As New DataTable("CodTbl")
-        Dim da As New OleDbDataAdapter(SqlStr, New OleDbConnection(SqlProviderStr))
-        For Each V As Object In Vals
-            da.SelectCommand.Parameters.AddWithValue("?", V)
-        Next
-        da.Fill(dt)
-        da.Dispose()
-        Return dt
-    End Function
 
 End Class

@@ -73,7 +73,7 @@ Partial Public Class Form3
             Txtaccar.Text = ""
             Chkgeneral.Checked = True
             STAT = 1
-            Dim ds As DataTable = CodRows("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DLEVEL = ? ORDER BY DCODE1 ASC", "1")
+            Dim ds As DataTable = Qry("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DLEVEL = ? ORDER BY DCODE1 ASC", "1")
             If ds.Rows.Count > 0 Then
                 Txtaccno.Text = Val(ds.Rows(ds.Rows.Count - 1).Item("DCODE1")) + 1
             Else
@@ -106,7 +106,7 @@ Partial Public Class Form3
                 MsgBox(MSGS_FTRE(17), MsgBoxStyle.Critical)
                 Exit Sub
             End If
-            Dim ds As DataTable = CodRows("SELECT DCODE1 , DSECONDRY FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", TrV1.SelectedNode.Name)
+            Dim ds As DataTable = Qry("SELECT DCODE1 , DSECONDRY FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", TrV1.SelectedNode.Name)
             If ds.Rows.Count = 0 Then Exit Sub
             If Not (ds.Rows(0).Item("DSECONDRY").ToString = "True" Or Val(ds.Rows(0).Item("DSECONDRY").ToString) <> 0) Then
                 MsgBox(MSGS_FTRE(27), MsgBoxStyle.Critical, "رساله تنبيــه")
@@ -123,7 +123,7 @@ Partial Public Class Form3
             Txtaccar.Text = ""
             TrV1.Enabled = False
             STAT = 2
-            ds = CodRows("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DCODE2 = ? ORDER BY DCODE1 ASC", TrV1.SelectedNode.Parent.Name)
+            ds = Qry("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DCODE2 = ? ORDER BY DCODE1 ASC", TrV1.SelectedNode.Parent.Name)
             If ds.Rows.Count = 0 Then
                 Txtaccno.Text = Trim(TrV1.SelectedNode.Parent.Name) + "01"
             Else

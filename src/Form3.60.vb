@@ -28,11 +28,11 @@ Partial Public Class Form3
         Try
             If TrV1.SelectedNode Is Nothing Then Exit Sub
             Dim NxtParn As TreeNode = TrV1.SelectedNode.Parent
-            If CodRows("SELECT DCODE2 FROM Cod" & Brn_NO & " WHERE DCODE2 = ?", Trim(Txtaccno.Text)).Rows.Count > 0 Then
+            If Qry("SELECT DCODE2 FROM Cod" & Brn_NO & " WHERE DCODE2 = ?", Trim(Txtaccno.Text)).Rows.Count > 0 Then
                 MsgBox(" < " + MSGS_FTRE(19) + TrV1.SelectedNode.FullPath, MsgBoxStyle.Critical, MSGS_FTRE(21))
                 Exit Sub
             End If
-            Dim dt As DataTable = CodRows("SELECT * FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", Trim(Txtaccno.Text))
+            Dim dt As DataTable = Qry("SELECT * FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", Trim(Txtaccno.Text))
             If dt.Rows.Count > 0 Then
                 If Val(dt.Rows(0).Item("DDACC").ToString) <> 0 Or Val(dt.Rows(0).Item("DCACC").ToString) <> 0 Then
                     MsgBox(" < " + MSGS_FTRE(19) + TrV1.SelectedNode.FullPath, MsgBoxStyle.Critical, MSGS_FTRE(21))

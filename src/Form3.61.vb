@@ -62,8 +62,8 @@ Partial Public Class Form3
                 If N Is Nod(0) Then Exit Sub
                 N = N.Parent
             Loop
-            Dim Par As DataTable = CodRows("SELECT DLEVEL , DSECONDRY FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", NewPar.Name)
-            Dim Acc As DataTable = CodRows("SELECT * FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", TAccNo)
+            Dim Par As DataTable = Qry("SELECT DLEVEL , DSECONDRY FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", NewPar.Name)
+            Dim Acc As DataTable = Qry("SELECT * FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", TAccNo)
             If Par.Rows.Count = 0 Or Acc.Rows.Count = 0 Then Exit Sub
             If Not (Par.Rows(0).Item("DSECONDRY").ToString = "True" Or Val(Par.Rows(0).Item("DSECONDRY").ToString) <> 0) Then
                 MsgBox(MSGS_FTRE(27), MsgBoxStyle.Critical, "رساله تنبيــه")
@@ -154,7 +154,7 @@ Partial Public Class Form3
     ''' </summary>
     Private Sub CombCurr_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CombCurr.SelectedIndexChanged
         Try
-            Dim dt As DataTable = CodRows("SELECT PRICE FROM CURR" & Brn_NO & " WHERE CURR = ?", Trim(CombCurr.Text))
+            Dim dt As DataTable = Qry("SELECT PRICE FROM CURR" & Brn_NO & " WHERE CURR = ?", Trim(CombCurr.Text))
             TXTSARFPRICE.Text = If(dt.Rows.Count > 0, FormatNumber(Val(dt.Rows(0).Item("PRICE").ToString), DECIMAL_NO), "")
         Catch ex As Exception
             Dim st = New StackTrace(ex, True)
@@ -198,7 +198,7 @@ Partial Public Class Form3
     ''' </summary>
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
         Try
-            Dim dt As DataTable = CodRows("SELECT DCODE1 , DNAME , DCODE2 FROM Cod" & Brn_NO & " WHERE DSECONDRY = 0 And DCODE1 = ?", Trim(Txtaccno.Text))
+            Dim dt As DataTable = Qry("SELECT DCODE1 , DNAME , DCODE2 FROM Cod" & Brn_NO & " WHERE DSECONDRY = 0 And DCODE1 = ?", Trim(Txtaccno.Text))
             If dt.Rows.Count = 0 Or Val(Replace(TxtAddRemAmount.Text, ",", "")) = 0 Then Exit Sub
             If Not IsDate(Replace(TxtAddRemDate.Text, " ", "")) Then
                 MsgBox("خطا بصيغة التاريخ" & vbCrLf & " Error in date format ", MsgBoxStyle.Critical, "رساله تنبيه .. Alarm Message")
@@ -244,7 +244,7 @@ Partial Public Class Form3
     ''' DNUM stays hidden in the first column.
     ''' </summary>
     Private Sub AddRemRows()
-        DGV1.DataSource = CodRows("SELECT DNUM , FIXDATE , FIX_AMOUNT , DEP_PER FROM ARFix" & Brn_NO & " WHERE FIX_ACCNO = ? ORDER BY FIXDATE , DNUM", Trim(Txtaccno.Text))
+        DGV1.DataSource = Qry("SELECT DNUM , FIXDATE , FIX_AMOUNT , DEP_PER FROM ARFix" & Brn_NO & " WHERE FIX_ACCNO = ? ORDER BY FIXDATE , DNUM", Trim(Txtaccno.Text))
         If DGV1.Columns.Count > 0 Then DGV1.Columns(0).Visible = False
     End Sub
 
@@ -283,7 +283,7 @@ Partial Public Class Form3
     ''' </summary>
     Private Sub CmbCplxAcc_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbCplxAcc.SelectedIndexChanged, CmbDepAcc.SelectedIndexChanged
         Try
-            Dim dt As DataTable = CodRows("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DSECONDRY = 0 And " & If(LANG = 1, "DNAME2", "DNAME") & " = ?", Trim(sender.Text))
+            Dim dt As DataTable = Qry("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DSECONDRY = 0 And " & If(LANG = 1, "DNAME2", "DNAME") & " = ?", Trim(sender.Text))
             If dt.Rows.Count = 0 Then Exit Sub
             If sender Is CmbCplxAcc Then TxtCplxAcc.Text = Trim(dt.Rows(0).Item("DCODE1").ToString) Else TxtDepAcc.Text = Trim(dt.Rows(0).Item("DCODE1").ToString)
         Catch ex As Exception
@@ -325,7 +325,7 @@ Partial Public Class Form3
     Private Sub Txtaccar_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txtaccar.LostFocus
         Try
             If Not (STAT = 2 Or STAT = 3) Or Trim(Txtaccar.Text) = "" Then Exit Sub
-            Dim dt As DataTable = CodRows("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DNAME = ?", Trim(Txtaccar.Text))
+            Dim dt As DataTable = Qry("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DNAME = ?", Trim(Txtaccar.Text))
             For Each R As DataRow In dt.Rows
                 If STAT = 2 Or Trim(R.Item("DCODE1").ToString) <> Trim(Txtaccno.Text) Then
                     MsgBox(If(LANG = 1, "This account name already exists", "اسم الحساب موجود مسبقا"), MsgBoxStyle.Critical, If(LANG = 1, "Alert", "رسالة تنبيه"))

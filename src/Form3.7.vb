@@ -22,7 +22,7 @@ Partial Public Class Form3
             Txtaccno.Text = TrV1.SelectedNode.Name
             If TrV1.SelectedNode.Parent IsNot Nothing Then Txtparaccname.Text = TrV1.SelectedNode.Parent.Text
             AddRemRows()
-            Dim dt As DataTable = CodRows("SELECT * FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", Trim(Txtaccno.Text))
+            Dim dt As DataTable = Qry("SELECT * FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", Trim(Txtaccno.Text))
             If dt.Rows.Count = 0 Then Exit Sub
             Dim R As DataRow = dt.Rows(0)
             Txtaccen.Text = Trim(R.Item("DNAME2").ToString)
@@ -62,7 +62,7 @@ Partial Public Class Form3
     Private Sub PROCES_CAMCEL()
         Try
             If (STAT = 1 Or STAT = 2) And TrV1.SelectedNode IsNot Nothing Then
-                If CodRows("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", TrV1.SelectedNode.Name).Rows.Count = 0 Then
+                If Qry("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", TrV1.SelectedNode.Name).Rows.Count = 0 Then
                     Dim NxtParn As TreeNode = TrV1.SelectedNode.Parent
                     TrV1.SelectedNode.Remove()
                     TrV1.SelectedNode = NxtParn
@@ -103,7 +103,7 @@ Partial Public Class Form3
             If STAT = 2 Then
                 If TrV1.SelectedNode Is Nothing OrElse TrV1.SelectedNode.Parent Is Nothing Then Exit Sub
                 ParNo = TrV1.SelectedNode.Parent.Name
-                Dim Par As DataTable = CodRows("SELECT DLEVEL FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", ParNo)
+                Dim Par As DataTable = Qry("SELECT DLEVEL FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", ParNo)
                 If Par.Rows.Count = 0 Then Exit Sub
                 NewLevel = Val(Par.Rows(0).Item("DLEVEL").ToString) + 1
             End If
@@ -114,7 +114,7 @@ Partial Public Class Form3
             Conn.Open()
             Dim comm As OleDbCommand
             If STAT = 3 Then
-                Dim Old As DataTable = CodRows("SELECT DOLDACC1 , DOLDACC2 FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", Trim(Txtaccno.Text))
+                Dim Old As DataTable = Qry("SELECT DOLDACC1 , DOLDACC2 FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", Trim(Txtaccno.Text))
                 If Old.Rows.Count > 0 Then OldDb = Val(Old.Rows(0).Item("DOLDACC1").ToString) : OldCr = Val(Old.Rows(0).Item("DOLDACC2").ToString)
                 comm = New OleDbCommand("UPDATE Cod" & Brn_NO & " SET DNAME = ? , DNAME2 = ? , DACC_TYPE0 = ? , DACC_TYPE = ? , DACC_TYPE2 = ? , DSECONDRY = ? , DOLDACC1 = ? , DOLDACC2 = ? , DOLDACC = ? , DPHONE = ? , DPAGER = ? , DADDRESS = ? , ACCUMULATECODE = ? , DDEP_CODE = ? , DCREDIT_LIMT = ? , DSTOP = ? , DSTOP_REM = ? , DCURR = ? WHERE DCODE1 = ?", Conn)
             Else
@@ -149,14 +149,5 @@ Partial Public Class Form3
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
         End Try
     End Sub
-
-    Private Function CodRows(ByVal SqlStr As String, ByVal TCode As String) As DataTable
-        Dim dt As New DataTable("CodTbl")
-        Dim da As New OleDbDataAdapter(SqlStr, New OleDbConnection(SqlProviderStr))
-        da.SelectCommand.Parameters.AddWithValue("?", TCode)
-        da.Fill(dt)
-        da.Dispose()
-        Return dt
-    End Function
 
 End Class

@@ -17,27 +17,8 @@ Partial Public Class Form49
     Private ReadOnly KindNormal() As Object = {"عادية", "Normal"}
 
     Private Function Qry49(ByVal SqlStr As String, ByVal Vals As List(Of Object)) As DataTable
-        Dim cn As New OleDbConnection(SqlProviderStr)
-        Dim da As New OleDbDataAdapter(SqlStr, cn)
-        For Each v As Object In Vals
-            da.SelectCommand.Parameters.AddWithValue("?", v)
-        Next
-        Dim dt As New DataTable("CustTbl")
-        da.Fill(dt)
-        da.Dispose() : cn.Close()
-        Return dt
+        Return Qry(SqlStr, Vals.ToArray())
     End Function
-
-    Private Sub Exe49(ByVal SqlStr As String, ByVal ParamArray Vals() As Object)
-        Dim cn As New OleDbConnection(SqlProviderStr)
-        cn.Open()
-        Dim cmd As New OleDbCommand(SqlStr, cn)
-        For Each v As Object In Vals
-            cmd.Parameters.AddWithValue("?", v)
-        Next
-        cmd.ExecuteNonQuery()
-        cmd.Dispose() : cn.Close()
-    End Sub
 
     Private Sub Err49(ByVal ex As Exception, ByVal TProc As String)
         Dim st As New StackTrace(ex, True)
@@ -218,10 +199,10 @@ Partial Public Class Form49
             Dim R0 As DataRow = Ord.Rows(0)
             Dim EvDate As Date = DateValue(Msk.Text)
             Dim EvTime As Date = If(P3, DTP03EventTime, DTPEventTime).Value
-            Exe49("INSERT INTO MaintEvents" & Brn_NO & " (EventName , EventNameEn , DocNo , MaintDocNo , CarDocNo , CarLwhano , CarVehicleNo , DocDate , Ftime , TechName , EngName , EventKmRead , DocTypeName , ServiceType) VALUES (? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ?)",
+            Exe("INSERT INTO MaintEvents" & Brn_NO & " (EventName , EventNameEn , DocNo , MaintDocNo , CarDocNo , CarLwhano , CarVehicleNo , DocDate , Ftime , TechName , EngName , EventKmRead , DocTypeName , ServiceType) VALUES (? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ?)",
                   EvNamesAr(Ev), EvNamesEn(Ev), DocNo, DocNo, R0.Item("CarDocNo").ToString, R0.Item("CarLwhano").ToString, R0.Item("CarVehicleNo").ToString, EvDate, EvTime,
                   Trim(If(P3, Cmb03TechName, CmbTechName).Text), Trim(If(P3, Cmb03EngName, CmbEngName).Text), Val(If(P3, Txt03Currkm, Txtcurrkm).Text), Trim(Me.Text), R0.Item("MaintName").ToString)
-            Exe49("UPDATE MntOrd" & Brn_NO & " SET LastEvntIndx = ? , LastEvntNameAr = ? , LastEvntNameEn = ? , LastEvntDate = ? , LastEvntTime = ? WHERE CODE2 = ? AND DocNo = ?",
+            Exe("UPDATE MntOrd" & Brn_NO & " SET LastEvntIndx = ? , LastEvntNameAr = ? , LastEvntNameEn = ? , LastEvntDate = ? , LastEvntTime = ? WHERE CODE2 = ? AND DocNo = ?",
                   Ev, EvNamesAr(Ev), EvNamesEn(Ev), EvDate, EvTime, Loc49(), DocNo)
             Grb.Visible = False : Grb.Tag = ""
             If P3 Then Btn03Excute_Click(Btn03Excute, EventArgs.Empty) Else BtnExcute_Click(BtnExcute, EventArgs.Empty)
@@ -286,13 +267,13 @@ Partial Public Class Form49
             Dim DNum As Integer = Val(Grid.CurrentRow.Cells(0).Value.ToString)
             Dim DocNo As String = Trim(Grid.CurrentRow.Cells(1).Value.ToString)
             If MsgBox("هل تريد الغاء الاجراء ؟" & vbCrLf & "Cancel this process?", MsgBoxStyle.YesNo, "رسالة تنبيه .. Alert Message") <> MsgBoxResult.Yes Then Exit Sub
-            Exe49("DELETE FROM MaintEvents" & Brn_NO & " WHERE DNum = ?", DNum)
+            Exe("DELETE FROM MaintEvents" & Brn_NO & " WHERE DNum = ?", DNum)
             Dim Rest As DataTable = Qry49("SELECT EventName , EventNameEn , DocDate , Ftime FROM MaintEvents" & Brn_NO & " WHERE DocNo = ? ORDER BY DNum", New List(Of Object)({DocNo}))
             If Rest.Rows.Count = 0 Then
-                Exe49("UPDATE MntOrd" & Brn_NO & " SET LastEvntIndx = 0 , LastEvntNameAr = '' , LastEvntNameEn = '' , LastEvntDate = NULL , LastEvntTime = NULL WHERE CODE2 = ? AND DocNo = ?", Loc49(), DocNo)
+                Exe("UPDATE MntOrd" & Brn_NO & " SET LastEvntIndx = 0 , LastEvntNameAr = '' , LastEvntNameEn = '' , LastEvntDate = NULL , LastEvntTime = NULL WHERE CODE2 = ? AND DocNo = ?", Loc49(), DocNo)
             Else
                 Dim RL As DataRow = Rest.Rows(Rest.Rows.Count - 1)
-                Exe49("UPDATE MntOrd" & Brn_NO & " SET LastEvntIndx = ? , LastEvntNameAr = ? , LastEvntNameEn = ? , LastEvntDate = ? , LastEvntTime = ? WHERE CODE2 = ? AND DocNo = ?",
+                Exe("UPDATE MntOrd" & Brn_NO & " SET LastEvntIndx = ? , LastEvntNameAr = ? , LastEvntNameEn = ? , LastEvntDate = ? , LastEvntTime = ? WHERE CODE2 = ? AND DocNo = ?",
                       Math.Max(Array.IndexOf(EvNamesAr, RL.Item("EventName").ToString), 0), RL.Item("EventName").ToString, RL.Item("EventNameEn").ToString, RL.Item("DocDate"), RL.Item("Ftime"), Loc49(), DocNo)
             End If
             BtnEvHstry_Click(If(P4, Btn04EvHstry, BtnEvHstry), EventArgs.Empty)

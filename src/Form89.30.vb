@@ -25,18 +25,6 @@ Partial Public Class Form89
     ' True while FIL_DOCNO_LIST binds the number list, whose first item would otherwise be loaded.
     Private Filling89 As Boolean = False
 
-    Private Function Qry89(ByVal SqlStr As String, ByVal ParamArray Vals() As Object) As DataTable
-        Dim cn As New OleDbConnection(SqlProviderStr)
-        Dim da As New OleDbDataAdapter(SqlStr, cn)
-        For Each v As Object In Vals
-            da.SelectCommand.Parameters.AddWithValue("?", v)
-        Next
-        Dim dt As New DataTable("CustTbl")
-        da.Fill(dt)
-        da.Dispose() : cn.Close()
-        Return dt
-    End Function
-
     Private Sub Err89(ByVal ex As Exception, ByVal TProc As String)
         Dim st As New StackTrace(ex, True)
         ERROR_CODE("'" & ex.Message & "'", Trim(Me.Text) & ":" & TProc, "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
@@ -244,7 +232,7 @@ Partial Public Class Form89
     End Sub
 
     Private Function SERIAL_CAR() As String
-        Dim dt As DataTable = Qry89("SELECT MAX(DocNo) AS MaxNo FROM DefCars" & Trim(Brn_NO))
+        Dim dt As DataTable = Qry("SELECT MAX(DocNo) AS MaxNo FROM DefCars" & Trim(Brn_NO))
         Return CStr(Val(dt.Rows(0).Item("MaxNo").ToString) + 1)
     End Function
 
@@ -252,7 +240,7 @@ Partial Public Class Form89
         Try
             Filling89 = True
             CmbDocNo.DataSource = Nothing
-            Dim DT As DataTable = Qry89("SELECT DocNo FROM DefCars" & Trim(Brn_NO) & " ORDER BY DocNo")
+            Dim DT As DataTable = Qry("SELECT DocNo FROM DefCars" & Trim(Brn_NO) & " ORDER BY DocNo")
             CmbDocNo.ValueMember = "DocNo"
             CmbDocNo.DisplayMember = "DocNo"
             CmbDocNo.DataSource = DT
@@ -269,7 +257,7 @@ Partial Public Class Form89
     ''' </summary>
     Private Sub IMPORTDATA(ByVal TDocNo As String)
         Try
-            Dim dt As DataTable = Qry89("SELECT * FROM DefCars" & Trim(Brn_NO) & " WHERE DocNo = ?", Val(TDocNo))
+            Dim dt As DataTable = Qry("SELECT * FROM DefCars" & Trim(Brn_NO) & " WHERE DocNo = ?", Val(TDocNo))
             If dt.Rows.Count = 0 Then Exit Sub
             Dim R0 As DataRow = dt.Rows(0)
             Dim Boxes() As Control = CarTextBoxes()
@@ -317,8 +305,8 @@ Partial Public Class Form89
                     If CheckCarData(False, "", True, Trim(TxtLwhano.Text), False, "") Then Msg = Msg & vbCrLf & "رقم اللوحة مكرر .. Plate used"
                     If CheckCarData(False, "", False, "", True, Trim(TxtShasiNo.Text)) Then Msg = Msg & vbCrLf & "رقم الهيكل مكرر .. Chassis used"
                 Else
-                    If Qry89("SELECT DocNo FROM DefCars" & Trim(Brn_NO) & " WHERE CarLwhano = ? AND DocNo <> ?", Trim(TxtLwhano.Text), DocNo).Rows.Count > 0 Then Msg = Msg & vbCrLf & "رقم اللوحة مكرر .. Plate used"
-                    If Qry89("SELECT DocNo FROM DefCars" & Trim(Brn_NO) & " WHERE CarVehicleNo = ? AND DocNo <> ?", Trim(TxtShasiNo.Text), DocNo).Rows.Count > 0 Then Msg = Msg & vbCrLf & "رقم الهيكل مكرر .. Chassis used"
+                    If Qry("SELECT DocNo FROM DefCars" & Trim(Brn_NO) & " WHERE CarLwhano = ? AND DocNo <> ?", Trim(TxtLwhano.Text), DocNo).Rows.Count > 0 Then Msg = Msg & vbCrLf & "رقم اللوحة مكرر .. Plate used"
+                    If Qry("SELECT DocNo FROM DefCars" & Trim(Brn_NO) & " WHERE CarVehicleNo = ? AND DocNo <> ?", Trim(TxtShasiNo.Text), DocNo).Rows.Count > 0 Then Msg = Msg & vbCrLf & "رقم الهيكل مكرر .. Chassis used"
                 End If
             End If
             If Msg <> "" Then
