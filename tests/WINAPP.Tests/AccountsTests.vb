@@ -497,21 +497,24 @@ Public Class AccountsTests
         Dim main = OpenBranch()
         AddAccounts()
         OnUi(Sub()
-                 main.AccQueryTSM.PerformClick()
-                 Dim q = WINAPP.My.MyProject.Forms.Form45
-                 Assert.Equal(4, q.DGrid01.RowCount)
-                 q.cBoxParamets.SelectedIndex = 1
-                 q.searchTxt.Text = "Ba"
-                 Assert.Equal({2, "12"}, {q.DGrid01.RowCount, q.DGrid01.Rows(0).Cells(0).Value})
-                 q.B4.PerformClick()
-                 main.MnuJV.PerformClick()
-                 Dim f = main.MdiChildren.OfType(Of Form4)().Single()
-                 f.BtnNew.PerformClick()
-                 Type(f.DGV1, f.C1, 0, 4, "Cust")
-                 WINAPP.My.MyProject.Forms.Form45.B3.PerformClick()
-                 Assert.Equal({"21", "Customer A"}, {f.DGV1.Rows(0).Cells(3).Value, f.DGV1.Rows(0).Cells(4).Value})
-                 Assert.Empty(ErrorWindows())
-                 CloseChildren(main)
+                 ' A message box that opens is answered, not left waiting under Xvfb (this test hung once without it).
+                 Using New MessageAnswerer(DialogResult.OK)
+                     main.AccQueryTSM.PerformClick()
+                     Dim q = WINAPP.My.MyProject.Forms.Form45
+                     Assert.Equal(4, q.DGrid01.RowCount)
+                     q.cBoxParamets.SelectedIndex = 1
+                     q.searchTxt.Text = "Ba"
+                     Assert.Equal({2, "12"}, {q.DGrid01.RowCount, q.DGrid01.Rows(0).Cells(0).Value})
+                     q.B4.PerformClick()
+                     main.MnuJV.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form4)().Single()
+                     f.BtnNew.PerformClick()
+                     Type(f.DGV1, f.C1, 0, 4, "Cust")
+                     WINAPP.My.MyProject.Forms.Form45.B3.PerformClick()
+                     Assert.Equal({"21", "Customer A"}, {f.DGV1.Rows(0).Cells(3).Value, f.DGV1.Rows(0).Cells(4).Value})
+                     Assert.Empty(ErrorWindows())
+                     CloseChildren(main)
+                 End Using
              End Sub)
     End Sub
 
