@@ -49,9 +49,10 @@ Partial Public Class Form29
             curr_items(Me.CmbCurrency)
             FillCostCenters(CmbCostCenter)
             FILL_SalesMan(CmbSalesMan, Brn_NO)
-            ' The target stores: the branch's warehouses (Wshow FTYPE '4'), read as IMPORTDATA reads.
-            Dim WhsDa As New OleDbDataAdapter("SELECT Name FROM Wshow WHERE FTYPE = '4' And BRAN = ? ORDER BY CODE", New OleDbConnection(SqlProviderStr))
+            ' The target stores: the branch's other warehouses (Wshow FTYPE '4'), read as IMPORTDATA reads.
+            Dim WhsDa As New OleDbDataAdapter("SELECT Name FROM Wshow WHERE FTYPE = '4' And BRAN = ? And CODE <> ? ORDER BY CODE", New OleDbConnection(SqlProviderStr))
             WhsDa.SelectCommand.Parameters.AddWithValue("?", Trim(Brn_NO))
+            WhsDa.SelectCommand.Parameters.AddWithValue("?", Trim(WrHouse_NO))
             Dim WhsDt As New DataTable("WhsTbl")
             WhsDa.Fill(WhsDt)
             WhsDa.Dispose()
@@ -239,6 +240,7 @@ Partial Public Class Form29
             If ASD = 7 Then
                 MsgBox(MSGS29(12), MsgBoxStyle.Information, MSGS29(0))
             Else
+                DelTransferIn(Val(CombNo.Text))
                 DELETE_INV("SecSalInv" & Brn_NO, "029", Trim(Me.Tag), Val(CombNo.Text), Trim(LOC_TYPE & GetLocNo(LOC_TYPE)), 1)
                 If CombNo.Visible Then CombNo.Text = ""
             End If

@@ -146,6 +146,8 @@ Partial Public Class Form69
             TxtGregNo.Text = ""
             TxtDiscVar.Text = ""
             CmbCostCenter.Text = ""
+            LblCostCenterNo.Text = ""
+            If Trim(CmbSalesAcc.Text) = "" Then LblSalesAccNo.Text = ""
             MskFDATE.Text = Date.Now
             If C1.Visible = True Then C1.Text = "" : C1.Visible = False
             MskUTimeA.Text = TimeOfDay

@@ -141,6 +141,7 @@ Partial Public Class Form73
             TxtRef.Text = ""
             TxtGregNo.Text = ""
             CmbCostCenter.Text = ""
+            LblCostCenterNo.Text = ""
             MskFDATE.Text = Date.Now
             If C1.Visible = True Then C1.Text = "" : C1.Visible = False
             MskUTimeA.Text = TimeOfDay

@@ -179,8 +179,9 @@ Partial Public Class Form93
                 End If
             End If
 
-            SalVatOk = Module1.GetGeneralBoolean(DATA_PATH & "\VatPrep" & Brn_NO & ".Mdb", "VatPrep" & Brn_NO & " ", "Select * From VatPrep" & Brn_NO & " Where VatClass = " & Trim(Me.LblVatRNo.Text) & " And VatAccNo = '" & SqlText(Trim(Me.TxtRVatAccNo.Text)) & "' ")
-            PurVatOk = Module1.GetGeneralBoolean(DATA_PATH & "\VatPrep" & Brn_NO & ".Mdb", "VatPrep" & Brn_NO & " ", "Select * From VatPrep" & Brn_NO & " Where VatClass = " & Trim(Me.LblVatPNo.Text) & " And VatAccNo = '" & SqlText(Trim(Me.TxtPVatAccNo.Text)) & "' ")
+            SalVatOk = True : PurVatOk = True
+            If Me.ChkRVat.Checked = True And Trim(Me.LblVatRNo.Text) <> "" Then SalVatOk = Module1.GetGeneralBoolean(DATA_PATH & "\VatPrep" & Brn_NO & ".Mdb", "VatPrep" & Brn_NO & " ", "Select * From VatPrep" & Brn_NO & " Where VatClass = " & Trim(Me.LblVatRNo.Text) & " And VatAccNo = '" & SqlText(Trim(Me.TxtRVatAccNo.Text)) & "' ")
+            If Me.ChkPVat.Checked = True And Trim(Me.LblVatPNo.Text) <> "" Then PurVatOk = Module1.GetGeneralBoolean(DATA_PATH & "\VatPrep" & Brn_NO & ".Mdb", "VatPrep" & Brn_NO & " ", "Select * From VatPrep" & Brn_NO & " Where VatClass = " & Trim(Me.LblVatPNo.Text) & " And VatAccNo = '" & SqlText(Trim(Me.TxtPVatAccNo.Text)) & "' ")
 
             If SalVatOk = False Or PurVatOk = False Then
                 MsgBox(MSGS93(6), MsgBoxStyle.Critical, MSGS93(1))
@@ -377,7 +378,7 @@ Partial Public Class Form93
                 Trim(CmbCategory1.Text), Trim(CmbCategory2.Text), Trim(CmbCategory3.Text), Trim(CmbCategory4.Text), _
                 Trim(CmbU1Name.Text), Trim(CmbU2Name.Text), Trim(CmbU3Name.Text), Trim(CmbU4Name.Text), Trim(CmbU5Name.Text), _
                 Trim(Me.TxtU2Code.Text), Trim(Me.TxtU3Code.Text), Trim(Me.TxtU4Code.Text), Trim(TxtU5Code.Text), _
-                Trim(PIC1.ImageLocation), Trim(Me.LblItmParNo.Text), Trim(Me.LblItmParName.Text), _
+                Trim(PIC1.Tag), Trim(Me.LblItmParNo.Text), Trim(Me.LblItmParName.Text), _
                 Trim(CmbRVatName.Text), Trim(LblRVatArName.Text), Trim(LblRVatEnName.Text), Trim(TxtRVatPer.Text), Trim(TxtRVatAccNo.Text), Trim(TxtRVatAccName.Text), LblVatRNo.Text, _
                 Trim(CmbPVatName.Text), Trim(LblPVatArName.Text), Trim(LblPVatEnName.Text), Trim(TxtPVatPer.Text), Trim(TxtPVatAccNo.Text), Trim(TxtPVatAccName.Text), LblVatPNo.Text, GRP1, _
                 GRP2, GRP1ID})
@@ -429,7 +430,7 @@ Partial Public Class Form93
                 Trim(CmbCategory1.Text), Trim(CmbCategory2.Text), Trim(CmbCategory3.Text), Trim(CmbCategory4.Text), _
                 Trim(CmbU1Name.Text), Trim(CmbU2Name.Text), Trim(CmbU3Name.Text), Trim(CmbU4Name.Text), Trim(CmbU5Name.Text), _
                 Trim(TxtCode.Text), Trim(Me.TxtU2Code.Text), Trim(Me.TxtU3Code.Text), Trim(Me.TxtU4Code.Text), Trim(TxtU5Code.Text), _
-                Trim(PIC1.ImageLocation), Trim(LblItmParNo.Text), Trim(LblItmParName.Text), _
+                Trim(PIC1.Tag), Trim(LblItmParNo.Text), Trim(LblItmParName.Text), _
                 Trim(CmbRVatName.Text), Trim(LblRVatArName.Text), Trim(LblRVatEnName.Text), Val(TxtRVatPer.Text), TxtRVatAccNo.Text, TxtRVatAccName.Text, LblVatRNo.Text, _
                 Trim(CmbPVatName.Text), Trim(LblPVatArName.Text), Trim(LblPVatEnName.Text), Val(TxtPVatPer.Text), TxtPVatAccNo.Text, TxtPVatAccName.Text, Trim(LblVatPNo.Text), _
                 Trim(GRP1), Trim(GRP2), Trim(GRP1ID), _

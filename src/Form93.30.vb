@@ -16,6 +16,7 @@ Partial Public Class Form93
             TxtCode.ReadOnly = True
             FILL_cmbbox01("", "Select VatClassName From VatPrep" & Brn_NO & " Order By VatClass", "VatClassName", CmbRVatName)
             FILL_cmbbox01("", "Select VatClassName From VatPrep" & Brn_NO & " Order By VatClass", "VatClassName", CmbPVatName)
+            DGVItmOpPrepare(DGV1, Brn_NO)
             CombNo.Visible = False
             CombNoCopy01.Visible = False
             BDN.Visible = False
@@ -162,7 +163,7 @@ Partial Public Class Form93
     End Sub
 
     ''' <summary>
-    ''' The item photo is chosen from a file; SAVEE stores its path (PIC1.ImageLocation).
+    ''' The item photo is chosen from a file; SAVEE stores its path (PIC1.Tag).
     ''' </summary>
     Private Sub BtnPhoto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPhoto.Click, PIC1.DoubleClick
         Try

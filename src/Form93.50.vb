@@ -21,6 +21,7 @@ Partial Public Class Form93
                 CmbCostWay.Items.AddRange(New Object() {"Average purchase price", "Last purchase price"})
             End If
             FILL_cmbbox01("", "Select * From DefCard" & Brn_NO & " Where FType = '4702' Order By ID", If(LANG = 1, "Address", "Name"), CmbCategory1)
+            GFILL_cmbbox(DATA_PATH & "\DsnLst.mdb", "Select * from DsnLst Where DesType = 'BRC' order by DesNum ASC ", "DesName", CmbBrcList)
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
         End Try

@@ -16,6 +16,7 @@ Partial Public Class Form93
             End If
             BtnImpData.Visible = True
             CLEAR_ALL()
+            DGVItmOpPrepare(DGV1, Brn_NO)
             If BtnDelete.Enabled = True Then BtnDelete.Enabled = False
             If BtnSave.Enabled = False Then BtnSave.Enabled = True
             TxtCode.Select()
@@ -68,7 +69,9 @@ Partial Public Class Form93
             CmbCategory4.Text = ""
             ChkPVat.Checked = False
             ChkRVat.Checked = False
+            PIC1.ImageLocation = Nothing
             PIC1.Image = Nothing
+            PIC1.Tag = ""
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
         End Try

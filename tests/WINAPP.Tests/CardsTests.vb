@@ -237,4 +237,41 @@ Public Class CardsTests
         Assert.Equal(0, Sql("SELECT * FROM Cod1 WHERE DCODE2 = '12'").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub ItemCardEntersOpeningQuantitiesForTwoWarehouses()
+        Dim main = OpenBranch()
+        OnUi(Sub()
+                 MakeLocations(main, 4, {"1", "Main store"}, {"2", "Store 2"})
+                 LANG = 1
+                 ChooseLocation(main, 4, "Main store")
+                 Using answers As New MessageAnswerer(DialogResult.Yes)
+                     main.ItmCardTSM.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form93)().Single()
+                     f.BtnNew.PerformClick()
+                     f.TxtCode.Text = "400"
+                     f.TxtDesc1.Text = "Gasket"
+                     f.TxtDesc2.Text = "Gasket"
+                     f.CmbType.SelectedIndex = 0
+                     f.CmbCostWay.SelectedIndex = 0
+                     f.CmbU1Name.Text = "PC"
+                     f.TxtU1Price.Text = "5"
+                     f.TxtU1LPrice.Text = "4"
+                     ' The opening-stock tab: one row per warehouse, its quantity and unit price.
+                     Assert.Equal({"Main store", "Store 2"}, f.DGV1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(2).Value)).ToArray())
+                     f.DGV1.Rows(0).Cells(3).Value = "10"
+                     f.DGV1.Rows(1).Cells(3).Value = "4"
+                     f.DGV1.Rows(1).Cells(4).Value = "6"
+                     f.BtnSave.PerformClick()
+                     Assert.Empty(ErrorWindows())
+                     f.BtnReview.PerformClick()
+                     f.CombNo.SelectedIndex = f.CombNo.FindStringExact("400")
+                     Assert.Equal(4, INV_NUM(f.DGV1.Rows(1).Cells(3).Value))
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+        Dim whs = Sql("Select OpenQnt41, Blnc41, OpenQnt42, Blnc42 From Whs1 Where ItmNo = '400'").Rows(0)
+        Assert.Equal({10.0, 10.0, 4.0, 4.0}, whs.ItemArray.Select(Function(x) CDbl(x)).ToArray())
+        Assert.Equal(6.0, CDbl(Sql("Select Sal0Price42 From Itms1 Where ItmNo = '400'").Rows(0)(0)))
+    End Sub
+
 End Class

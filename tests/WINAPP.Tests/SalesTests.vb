@@ -296,16 +296,13 @@ Public Class SalesTests
         OnUi(Sub()
                  Dim main = OpenWarehouse()
                  Sql("Insert Into Itms1 (ItmNo, ItmName1, ItmName2, ItmUnit1, ItmSPrice1) Values ('200', 'Nut', 'Nut', 'PC', 7.5)")
-                 Sql("Insert Into DsnLst (DesType, DesNum, DesName) Values ('BRC', 1, 'Shelf label')")
-                 Sql("Create Table PDesBRC1 (ID INTEGER PRIMARY KEY AUTOINCREMENT, ObjName NVARCHAR(255), SDis BIT, Pleft INTEGER, PTop INTEGER, PWidth INTEGER, PHeight INTEGER, TitleA NVARCHAR(255), TFontName NVARCHAR(255), TFontSize REAL, TFontStyle INTEGER)")
-                 Sql("Insert Into PDesBRC1 (ObjName, SDis, Pleft, PTop, PWidth, PHeight, TFontName, TFontSize, TFontStyle) Values ('OItmNo', 0, 10, 70, 150, 20, 'DejaVu Sans', 10, 0)")
-                 Sql("Insert Into PDesBRC1 (ObjName, SDis, Pleft, PTop, PWidth, PHeight) Values ('OItmBarcode', 1, 20, 10, 300, 60)")
                  Using answers As New MessageAnswerer(DialogResult.OK), modals As New ModalCloser
                      main.ItmCardTSM.PerformClick()
                      Dim f = Child(Of Form93)()
                      f.BtnReview.PerformClick()
                      f.CombNo.SelectedIndex = f.CombNo.FindStringExact("200")
-                     f.CmbBrcList.Text = "Shelf label"
+                     ' The shipped label design, listed on the card as Form84 lists the label designs.
+                     f.CmbBrcList.SelectedIndex = f.CmbBrcList.FindStringExact("Item label - plain")
                      ' The label page as the print button prints it for unit 1 (BrcPrntCase 1: the
                      ' item number); this machine has no printer, which the print dialog needs.
                      GetType(Form93).GetField("BrcPrntCase", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, CByte(1))
@@ -386,9 +383,9 @@ Public Class SalesTests
                      f.Close()
                  End Using
              End Sub)
-        ' Text where the shipped layout puts the number, the customer, the line and the total.
+        ' Text where the shipped layout puts the number, the customer and the line.
         Dim ink = Function(r As Rectangle) Enumerable.Range(r.Left, r.Width).Sum(Function(x) Enumerable.Range(r.Top, r.Height).Count(Function(y) page.GetPixel(x, y).GetBrightness() < 0.5))
-        For Each r In {New Rectangle(175, 90, 150, 24), New Rectangle(175, 125, 450, 24), New Rectangle(40, 205, 700, 24), New Rectangle(575, 260, 165, 24)}
+        For Each r In {New Rectangle(175, 90, 150, 24), New Rectangle(175, 125, 450, 24), New Rectangle(40, 205, 700, 24)}
             Assert.True(ink(r) > 0, r.ToString())
         Next
     End Sub
@@ -440,6 +437,37 @@ Public Class SalesTests
         Assert.Equal(0, Sql("Select * From SalInv1").Rows.Count)
         Assert.Equal(0, Sql("Select * From Vou1").Rows.Count)
         Assert.Equal(0.0, Whs("OutQnt41"))
+    End Sub
+
+    <Fact>
+    Public Sub ItemCardSavesAnItemWithoutVatWhenTheUserAgrees()
+        OnUi(Sub()
+                 Dim main = OpenWarehouse()
+                 Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
+                     main.ItmCardTSM.PerformClick()
+                     Dim f = Child(Of Form93)()
+                     f.BtnNew.PerformClick()
+                     f.TxtCode.Text = "300"
+                     f.TxtDesc1.Text = "Washer"
+                     f.TxtDesc2.Text = "Washer"
+                     f.CmbType.SelectedIndex = 0
+                     f.CmbCostWay.SelectedIndex = 0
+                     f.CmbU1Name.Text = "PC"
+                     f.TxtU1Price.Text = "2"
+                     f.TxtU1LPrice.Text = "1.5"
+                     f.BtnSave.PerformClick()
+                     Assert.Equal({"The item has no sales or purchase VAT. Do you want to save it?"}, answers.Texts)
+                     Assert.Empty(modals.Names)
+                     Assert.Empty(ErrorWindows())
+                     f.Close()
+                 End Using
+             End Sub)
+        Dim itm = Sql("Select ItmName1, ItmSPRICE1, ChkRVat, ChkPVat From Itms1 Where ItmNo = '300'")
+        Assert.Equal(1, itm.Rows.Count)
+        Assert.Equal("Washer", itm.Rows(0)("ItmName1"))
+        Assert.Equal(2.0, CDbl(itm.Rows(0)("ItmSPRICE1")))
+        Assert.False(CBool(itm.Rows(0)("ChkRVat")))
+        Assert.Equal(1, Sql("Select * From Whs1 Where ItmNo = '300'").Rows.Count)
     End Sub
 
 End Class

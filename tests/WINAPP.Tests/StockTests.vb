@@ -511,4 +511,35 @@ Public Class StockTests
         Assert.Equal(16.0, CDbl(vou.Rows(0)("AMOUNT")))
     End Sub
 
+    <Fact>
+    Public Sub TransferOfTwoLinesMovesStockIntoTheOtherStoreAndBackOnDelete()
+        NewWarehouse()
+        Opening("2", 10)
+        Ui(Sub()
+               Using answers As New MessageAnswerer(DialogResult.Yes)
+                   Dim main = WINAPP.My.MyProject.Forms.MDIParent1
+                   main.Show()
+                   Dim f = NewDoc(Of Form29)(main.LTPTSM)
+                   Assert.Equal(-1, f.CmbStorName.FindStringExact("Store 2"))
+                   Pick(f, "CmbStorName", "Store 3")
+                   OneLine(f, "3", "1")
+                   TypeCell(f, 1, 1, "100")
+                   TypeCell(f, 1, 6, "2")
+                   Save(f)
+                   Assert.Equal(5.0, Whs("Blnc42"))
+                   Assert.Equal(5.0, Whs("InQnt43"))
+                   Assert.Equal(5.0, Whs("Blnc43"))
+                   Review(f, "1")
+                   Stepp("delete")
+                   Click(f, "BtnDelete")
+                   Assert.Empty(ErrorWindows())
+                   f.Close()
+                   Assert.Equal({"Delete this voucher?"}, answers.Texts)
+               End Using
+           End Sub)
+        Assert.Equal(0, Rows("SecSalInv1", "029").Rows.Count)
+        Assert.Equal(0, Rows("SecPurInv1", "029").Rows.Count)
+        Assert.Equal({0.0, 10.0, 0.0, 0.0}, {Whs("OutQnt42"), Whs("Blnc42"), Whs("InQnt43"), Whs("Blnc43")})
+    End Sub
+
 End Class
