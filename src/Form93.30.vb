@@ -5,8 +5,9 @@ Partial Public Class Form93
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Prepares the item card: layout from DesItmCard, the number list hidden and the boxes
-    ''' read-only until New or Edit is pressed, as the other card screens do.
+    ''' Prepares the item card: layout from DesItmCard, the opening-stock grid (one row per location
+    ''' of the branch, DGVItmOpPrepare), the number list hidden and the boxes read-only until New or
+    ''' Edit is pressed, as the other card screens do.
     ''' </summary>
     Private Sub Ftree_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try

@@ -6,7 +6,8 @@ Partial Public Class Form93
     ''' order, as the other screens load theirs) and the lists SAVEE requires: the item types
     ''' (ItmType 0 a stock item, 1 a service, as the stock and cost routines read it) and the cost
     ''' ways (ItmCostWay is the chosen index), and the point-of-sale groups for the first category
-    ''' (DefCard FType '4702', as Form10 lists them).
+    ''' (DefCard FType '4702', as Form10 lists them), and the label designs that Print uses
+    ''' (DsnLst type 'BRC', as Form84 lists them).
     ''' </summary>
     Private Sub Form93_Lists_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
