@@ -5,13 +5,14 @@ Partial Public Class Form12
 
     ''' <summary>
     ''' Prepares the simple receipt voucher (055) as the multi-line receipt voucher (Form38)
-    ''' prepares its own: the messages of the receipt vouchers' design table (DsCplxRe, TASK '900'),
+    ''' prepares its own: the messages and captions of the receipt vouchers' design table (DsCplxRe, TASK '900' and '101'),
     ''' the individual accounts, cost centres and sales men in their lists, every box locked until
     ''' a mode button is pressed. BTN_STAT is 0 idle, 1 new, 2 edit, 3 review.
     ''' </summary>
     Private Sub Form12_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             MSGS_RE = GFilListStrngForMsgs(DES_PATH & "\DsCplxRe.MDB", " DsCplxRe", "SELECT PIC , TASK  , DNum , ObjNotes FROM DsCplxRe WHERE TASK= '900' ORDER BY IndxNO ASC", "PIC", "ObjNotes")
+            GForm_DESIGN("DsCplxRe", "DsCplxRe", Me, 1)
             For Each Cmb As ComboBox In New ComboBox() {Combdbacc, Combcracc}
                 Cmb.Items.Clear()
                 GFILL_cmbbox("", "SELECT * FROM Cod" & Brn_NO & " WHERE DSECONDRY = 0 ORDER BY DNUM ASC", If(LANG = 1, "DNAME2", "DNAME"), Cmb)

@@ -5,13 +5,14 @@ Partial Public Class Form13
 
     ''' <summary>
     ''' Prepares the simple payment voucher (066) as the multi-line payment voucher (Form39)
-    ''' prepares its own: the messages of the payment vouchers' design table (DsCplxPe, TASK '900'),
+    ''' prepares its own: the messages and captions of the payment vouchers' design table (DsCplxPe, TASK '900' and '101'),
     ''' the individual accounts, cost centres and sales men in their lists, every box locked until
     ''' a mode button is pressed. BTN_STAT is 0 idle, 1 new, 2 edit, 3 review.
     ''' </summary>
     Private Sub Form13_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             MSGS13 = GFilListStrngForMsgs(DES_PATH & "\DsCplxPe.MDB", " DsCplxPe", "SELECT PIC , TASK  , DNum , ObjNotes FROM DsCplxPe WHERE TASK= '900' ORDER BY IndxNO ASC", "PIC", "ObjNotes")
+            GForm_DESIGN("DsCplxPe", "DsCplxPe", Me, 1)
             For Each Cmb As ComboBox In New ComboBox() {Combdbacc, Combcracc}
                 Cmb.Items.Clear()
                 GFILL_cmbbox("", "SELECT * FROM Cod" & Brn_NO & " WHERE DSECONDRY = 0 ORDER BY DNUM ASC", If(LANG = 1, "DNAME2", "DNAME"), Cmb)

@@ -261,7 +261,8 @@ Partial Public Class Form3
                     If Trim(DT.Rows(0)("ENABLE").ToString) <> Nothing Then Ctrl.Enabled = Val(DT.Rows(0)("ENABLE"))
 
                     ' Caption, left position, right-to-left, alignment and maximum length come
-                    ' from the settings only when LANG is 0; otherwise the designer values stay.
+                    ' from the settings when LANG is 0; with LANG 1 only the English caption (HEADE).
+                    If LANG = 1 And Trim(DT.Rows(0)("HEADE").ToString) <> Nothing Then Ctrl.Text = DT.Rows(0)("HEADE").ToString
                     If LANG = 0 Then
                         If Trim(DT.Rows(0)("HEADA").ToString) <> Nothing Then Ctrl.Text = DT.Rows(0)("HEADA").ToString
                         If Trim(DT.Rows(0)("LEFTA").ToString) <> Nothing Then Ctrl.Left = DT.Rows(0)("LEFTA")

@@ -13,6 +13,12 @@ Partial Public Class Form3
     Private Sub Ftree_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             msges()
+            ' The screen's own design (EFIXTREE rows by control name), as the item tree (Form46)
+            ' gathers its controls and reads its design on load.
+            For Each Ctrl As Control In FindAllChildren(Me)
+                If Ctrl.Name <> "" Then CTR_COLL.Add(Ctrl)
+            Next
+            DESIGN_PROPERTIES()
             INT_DESIGN()
             curr_items()
             ReLoadTree()

@@ -275,6 +275,9 @@ Partial Public Class Form3
     ''' </summary>
     Private Sub Combtype1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Combtype1.SelectedIndexChanged, Combtype0.SelectedIndexChanged
         TabCtrl2.Enabled = (Combtype0.SelectedIndex = 0 And Combtype1.SelectedIndex = 1)
+        ' An asset's register takes the place of the details tabs, in front of them.
+        TabCtrl2.Bounds = TabCtrl1.Bounds
+        If TabCtrl2.Enabled Then TabCtrl2.BringToFront() Else TabCtrl2.SendToBack()
     End Sub
 
     ''' <summary>
