@@ -523,9 +523,6 @@ Public Class AccountsTests
         Dim main = OpenBranch()
         AddAccounts()
         Sql("INSERT INTO Cod1 (DCODE1, DNAME, DNAME2, DCODE2, DLEVEL, DSECONDRY, DACC_TYPE0, DACC_TYPE) VALUES ('13', 'Cars', 'Cars', '1', 2, 0, '1', '2')")
-        For Each t In {"0|Assets", "1|Current assets", "1|Fixed assets"}
-            Sql("INSERT INTO AccTypes (TASK, ACC_TYPEAR, ACC_TYPEER) VALUES (?, ?, ?)", t.Split("|"c)(0), t.Split("|"c)(1), t.Split("|"c)(1))
-        Next
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      main.AccountsTreeMnu.PerformClick()
@@ -552,7 +549,6 @@ Public Class AccountsTests
         Dim main = OpenBranch()
         AddAccounts()
         Sql("UPDATE Cod1 SET DOLDACC1 = 40, DDACC = 25 WHERE DCODE1 IN ('2', '21')")
-        Sql("INSERT INTO AccTypes (TASK, ACC_TYPEAR, ACC_TYPEER) VALUES ('0', 'Assets', 'Assets')")
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      main.AccountsTreeMnu.PerformClick()
@@ -571,6 +567,51 @@ Public Class AccountsTests
         ' The opening debit and the movements leave the old parent and join the new one.
         Dim rows = Sql("SELECT DCODE1, DCODE2, DLEVEL, DOLDACC1, DDACC FROM Cod1 WHERE DCODE1 IN ('1', '2', '21') ORDER BY DCODE1")
         Assert.Equal({"1||1|40|25", "2||1|0|0", "21|1|2|40|25"}, rows.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub NewDatabaseJournalShowsItsButtonCaptions()
+        Dim main = OpenBranch()
+        LANG = 0
+        OnUi(Sub()
+                 Using New MessageAnswerer(DialogResult.OK)
+                     main.MnuJV.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form4)().Single()
+                     Assert.Equal({"جديد", "تعديل", "حذف", "عرض", "حفظ", "طباعة", "خروج"}, {f.BtnNew.Text, f.BtnEdit.Text, f.BtnDelete.Text, f.BtnReview.Text, f.BtnSave.Text, f.Btnprint.Text, f.BtnExit.Text})
+                     Assert.Equal({"رقم القيد", "تاريخ القيد"}, {f.L1.Text, f.Lbl2.Text})
+                     CloseChildren(main)
+                     LANG = 1
+                     main.MnuJV.PerformClick()
+                     f = main.MdiChildren.OfType(Of Form4)().Single()
+                     Assert.Equal({"New", "Save", "Entry No."}, {f.BtnNew.Text, f.BtnSave.Text, f.L1.Text})
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MainAccountGivenATypeInTheChartShowsInTheCustomerCard()
+        Dim main = OpenBranch()
+        LANG = 0
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.AccountsTreeMnu.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form3)().Single()
+                     f.BtnRoot.PerformClick()
+                     f.Txtaccar.Text = "العملاء"
+                     f.Txtaccen.Text = "Customers"
+                     f.Combtype0.SelectedIndex = f.Combtype0.FindStringExact("الاصول")
+                     f.Combtype1.SelectedIndex = f.Combtype1.FindStringExact("متداول / تشغيلي")
+                     f.BtnSave.PerformClick()
+                     Assert.Empty(answers.Texts)
+                     Assert.Empty(ErrorWindows())
+                     CloseChildren(main)
+                     main.CustCardTSM.PerformClick()
+                     Dim card = main.MdiChildren.OfType(Of Form11)().Single()
+                     Assert.Contains("العملاء", card.CmbParAccName.Items.Cast(Of Object)().Select(Function(i) CStr(i)))
+                     CloseChildren(main)
+                 End Using
+             End Sub)
     End Sub
 
 End Class
