@@ -816,6 +816,7 @@ Partial Class Form29
         Me.DGV1.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
         Me.DGV1.EnableHeadersVisualStyles = False
         Me.DGV1.GridColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.DGV1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DGV1.Location = New System.Drawing.Point(187, 31)
         Me.DGV1.MultiSelect = False
         Me.DGV1.Name = "DGV1"
@@ -1130,9 +1131,9 @@ Partial Class Form29
         Me.GRB8.Controls.Add(Me.CmbCurrency)
         Me.GRB8.Controls.Add(Me.C1)
         Me.GRB8.Controls.Add(Me.DGV1)
-        Me.GRB8.Location = New System.Drawing.Point(3, 216)
+        Me.GRB8.Location = New System.Drawing.Point(3, 280)
         Me.GRB8.Name = "GRB8"
-        Me.GRB8.Size = New System.Drawing.Size(976, 274)
+        Me.GRB8.Size = New System.Drawing.Size(976, 210)
         Me.GRB8.TabIndex = 218
         Me.GRB8.TabStop = False
         Me.GRB8.Text = " "

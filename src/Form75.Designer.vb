@@ -786,6 +786,7 @@ Partial Class Form75
         Me.DGV1.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
         Me.DGV1.EnableHeadersVisualStyles = False
         Me.DGV1.GridColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.DGV1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DGV1.Location = New System.Drawing.Point(187, 31)
         Me.DGV1.MultiSelect = False
         Me.DGV1.Name = "DGV1"

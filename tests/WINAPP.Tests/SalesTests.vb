@@ -442,4 +442,21 @@ Public Class SalesTests
         Assert.Equal(0.0, Whs("OutQnt41"))
     End Sub
 
+    <Fact>
+    Public Sub CreditSaleOpensWithItsButtonCaptions()
+        OnUi(Sub()
+                 Dim main = OpenWarehouse()
+                 Using New MessageAnswerer(DialogResult.Yes)
+                     For Each lng In {0, 1}
+                         LANG = lng
+                         main.SalesCreditTSM.PerformClick()
+                         Dim f = Child(Of Form69)()
+                         Assert.Equal(If(lng = 0, {"جديد", "تعديل", "حذف", "عرض", "حفظ", "طباعة", "خروج"}, {"New", "Edit", "Delete", "Review", "Save", "Print", "Exit"}),
+                                      {f.BtnNew.Text, f.BtnEdit.Text, f.BtnDelete.Text, f.BtnReview.Text, f.BtnSave.Text, f.Btnprint.Text, f.BtnExit.Text})
+                         f.Close()
+                     Next
+                 End Using
+             End Sub)
+    End Sub
+
 End Class
