@@ -101,6 +101,8 @@ Public Class Form36
                 Next
                 cmd.ExecuteNonQuery()
                 cmd.Dispose()
+                ' Each line moves its account and the account's parents, as the journal's save does.
+                If Trim(L(0)) <> "" Then ADD_ACC_MOVMENT(Trim(L(0)), L(4), 0, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0) Else ADD_ACC_MOVMENT(Trim(L(2)), 0, L(4), "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
             Next
             cn.Close()
             Save_AddRem_asset("036", CStr(TDocNo), Trim(Txtaccno.Text), Trim(Combaccname.Text), P_PARENT_ACCNO(Trim(Txtaccno.Text)), "", -TCost, TDate, 0, TDep, Trim(TxtRemark.Text), TLoc, USERNO, If(USERNAME, ""), Now, Now, Now, Now)

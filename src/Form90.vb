@@ -62,6 +62,8 @@ Public Class Form90
                     Next
                     cmd.ExecuteNonQuery()
                     cmd.Dispose()
+                    ' Each line moves its account and the account's parents, as the journal's save does.
+                    If Trim(L(0)) <> "" Then ADD_ACC_MOVMENT(Trim(L(0)), Amnt, 0, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0) Else ADD_ACC_MOVMENT(Trim(L(2)), 0, Amnt, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
                 Next
             Next
             cn.Close()

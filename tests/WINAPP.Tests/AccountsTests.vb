@@ -573,4 +573,59 @@ Public Class AccountsTests
         Assert.Equal({"1||1|40|25", "2||1|0|0", "21|1|2|40|25"}, rows.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub AccrualsAndAssetExclusionMoveTheirAccounts()
+        Dim main = OpenBranch()
+        AddAccounts()
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.mturtyVouTSM.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form90)().Single()
+                     f.CmbDbAcc.Text = "Customer A"
+                     f.CmbCrAcc.Text = "Cash"
+                     f.TxtAmount.Text = "300"
+                     f.TxtMonths.Text = "3"
+                     f.MskFDATE.Text = "31/01/2024"
+                     f.BtnSave.PerformClick()
+                     f.Close()
+                     ' The exclusion reads the asset's cost from the balance the accruals left.
+                     main.ExcFix.PerformClick()
+                     Dim x = main.MdiChildren.OfType(Of Form36)().Single()
+                     x.Combaccname.Text = "Customer A"
+                     x.CmbDbAccName2.Text = "Bank"
+                     Assert.Equal("300.00", x.TxtAssetCost.Text)
+                     x.TxtDbAmount2.Text = "300"
+                     x.MskFDATE.Text = "30/06/2024"
+                     x.BtnSave.PerformClick()
+                     Assert.Empty(ErrorWindows())
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+        Assert.Equal({"1:300:300", "11:0:300", "12:300:0", "2:300:300", "21:300:300"}, Sql("SELECT DCODE1, DDACC, DCACC FROM Cod1 ORDER BY DCODE1").Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub TrialBalanceGoesALevelDownAndBackWithItsTotals()
+        Dim main = OpenBranch()
+        AddAccounts()
+        AddVou("018", 1, "2024-01-05", "21", "12", 100)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.PTBRMenu.PerformClick()
+                     main.MdiChildren.OfType(Of Form43)().Single().BTNTrailRep.PerformClick()
+                     Dim r = WINAPP.My.MyProject.Forms.Form8
+                     r.BtnLevelUp.PerformClick()
+                     Assert.Equal({"1", "11", "12", "2", "21", "***"}, Shown().Select(Function(x) x(0)))
+                     Assert.Equal({"100.00", "100.00"}, {Shown()(5)(4), Shown()(5)(5)})
+                     Assert.False(r.BtnLevelUp.Enabled)
+                     r.BtnLevelDn.PerformClick()
+                     Assert.Equal({"1", "2", "***"}, Shown().Select(Function(x) x(0)))
+                     Assert.Equal({"100.00", "100.00"}, {Shown()(2)(4), Shown()(2)(5)})
+                     Assert.Empty(answers.Texts)
+                     Assert.Empty(ErrorWindows())
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+    End Sub
+
 End Class
