@@ -42,16 +42,35 @@ Public Class Form8
     End Sub
 
     ''' <summary>
-    ''' Rebuilds the grid from the report's temporary table down to the new level. RepGridBuilt
-    ''' puts the new level into both TXTCURRLEVEL and TXTMinLEVEL, so the lowest level is kept
-    ''' and put back.
+    ''' Rebuilds the grid from the report's temporary table at the new level with RepGridBuilt01
+    ''' and the report's own layout, as the report built it: the lowest level as the report showed
+    ''' it (Root 0, with its totals row), a deeper one with every account down to that level in
+    ''' account order. The totals do not change with the level shown, so the totals row is kept
+    ''' and put back; so are the title and the lowest level.
     ''' </summary>
     Private Sub ShowLevel(ByVal NewLevel As Integer)
         Dim TMinLevel As String = TXTMinLEVEL.Text
-        Dim TTitle As String = Lbl1.Text
-        RepGridBuilt(Trim(TxtDesFile.Text), Trim(TxtDesTbl.Text), "", Trim(TxtTemp.Text), Trim(TxtTemp.Text), NewLevel)
+        Dim TTitle As String = Lbl1.Text, TText As String = Text
+        Dim Totals As New List(Of Object)
+        If DGV1.RowCount > 0 Then
+            For Each C As DataGridViewCell In DGV1.Rows(DGV1.RowCount - 1).Cells
+                Totals.Add(C.Value)
+            Next
+        End If
+        If NewLevel <= Math.Max(1, Val(TMinLevel)) Then
+            RepGridBuilt01(Trim(TxtDesFile.Text), Trim(TxtDesTbl.Text), "", Trim(TxtTemp.Text), Trim(TxtTemp.Text), 0, "", "")
+        Else
+            RepGridBuilt01(Trim(TxtDesFile.Text), Trim(TxtDesTbl.Text), "", Trim(TxtTemp.Text), Trim(TxtTemp.Text), 2, "", " WHERE DLEVEL <= " & NewLevel & " ORDER BY DCODE1 ASC")
+            If DGV1.RowCount > 0 And DGV1.ColumnCount = Totals.Count Then
+                For I As Integer = 0 To Totals.Count - 1
+                    DGV1.Rows(DGV1.RowCount - 1).Cells(I).Value = Totals(I)
+                Next
+            End If
+        End If
         TXTMinLEVEL.Text = TMinLevel
+        TXTCURRLEVEL.Text = NewLevel
         Lbl1.Text = TTitle
+        Text = TText
         LEVEL.Text = NewLevel
         SetLevelButtons()
     End Sub
