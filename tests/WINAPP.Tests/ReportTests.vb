@@ -843,4 +843,26 @@ Public Class ReportTests
         Assert.Equal("22", Sql("SELECT PL_ACC FROM Wshow WHERE DNUM = 2").Rows(0)(0))
     End Sub
 
+    <Fact>
+    Public Sub VatStatementRowsCarryTheirOwnDocumentsAccounts()
+        Dim main = Start()
+        Sql("INSERT INTO VatPrep1 (VATCLASS, VATACCNO, VATACCNAME) VALUES (101, '2301', 'Output VAT'), (201, '2302', 'Input VAT')")
+        Dim line = "INSERT INTO {0} (OriFTYPE, FTYPE, ONUMBER, CODE2, FDATE, AMOUNT, VATAMNT, VATCLASSNO, VATCLASSNAME) VALUES (?, ?, ?, '0', ?, ?, ?, ?, 'Standard')"
+        ' Sale 1 and purchase 2 are each the first row of their table (both DNum 1).
+        Sql(String.Format(line, "SalInv1"), "003", "003", 1, "2024-05-02", 200, 30, "101")
+        Sql(String.Format(line, "PurInv1"), "011", "011", 2, "2024-05-01", 100, 15, "201")
+        Sql("INSERT INTO Vou1 (OriFTYPE, FTYPE, ONUMBER, CODE2, FDATE, FCODE, FNAME, TCODE, TNAME, AMOUNT, VOUARRANGENO) VALUES ('003', '003', 1, '0', '2024-05-02', '11', 'Ali', '', '', 230, '1'), ('011', '011', 2, '0', '2024-05-01', '', '', '22', 'Omar', 115, '1')")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.DetailVatStatmentTSM.PerformClick()
+                     Child(Of Form88)(main).BtnExe.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim rows = Shown()
+                 Assert.Equal({"2", "", "Omar"}, {rows(0)(2), rows(0)(3), rows(0)(4)})
+                 Assert.Equal({"1", "Ali", ""}, {rows(1)(2), rows(1)(3), rows(1)(4)})
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
 End Class
