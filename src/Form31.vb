@@ -12,7 +12,7 @@ Public Class Form31
             CmbUser.ValueMember = "USERNO"
             CmbUser.DataSource = Qry("Select Distinct USERNO , USERNAME From UserValdty Where FTYPE = '0' And CODE = '0' And BRAN = '0' Order by USERNO")
             Dim LastUser As DataTable = Qry("Select USERNO From Path")
-            If LastUser.Rows.Count > 0 AndAlso Val(LastUser.Rows(0)("USERNO").ToString) <> 0 Then CmbUser.SelectedValue = Val(LastUser.Rows(0)("USERNO").ToString)
+            If LastUser.Rows.Count > 0 AndAlso Val(LastUser.Rows(0)("USERNO").ToString) <> 0 Then CmbUser.SelectedValue = CInt(Val(LastUser.Rows(0)("USERNO").ToString))
         Catch ex As Exception
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))

@@ -49,4 +49,26 @@ Public Class MainWindowTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ARestartOffersTheLastUserAndEnterLetsHimIn()
+        NewDatabase()
+        LogIn()
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.Yes)
+                     ' File, Exit: FormClosed saves the user in Path.
+                     WINAPP.My.MyProject.Forms.MDIParent1.ExitTSM.PerformClick()
+                     Application.DoEvents()
+                     Dim main = WINAPP.My.MyProject.Forms.MDIParent1
+                     main.Show()
+                     Application.DoEvents()
+                     Dim login = Application.OpenForms.OfType(Of Form31)().Single()
+                     Assert.Equal({"admin", "1"}, {login.CmbUser.Text, CStr(login.CmbUser.SelectedValue)})
+                     login.BtnEnter.PerformClick()
+                     Assert.True(login.IsDisposed)
+                     Assert.Empty(answers.Texts.Where(Function(t) t.Contains("Unknown user name")))
+                 End Using
+             End Sub)
+        Assert.Equal(1L, CLng(Sql("SELECT USERNO FROM Path").Rows(0)(0)))
+    End Sub
+
 End Class
