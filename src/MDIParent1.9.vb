@@ -55,7 +55,7 @@ Partial Public Class MDIParent1
             FORMZ.Hide()
             objchild.MdiParent = Me
             objchild.WindowState = FormWindowState.Normal
-            objchild.Text = "تمديد تفويض السيارة"
+            objchild.Text = Trim(mturtyVouTSM.Text)
             objchild.Show()
         Catch ex As Exception
             Dim st = New StackTrace(ex, True)
