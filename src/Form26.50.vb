@@ -228,7 +228,7 @@ Partial Public Class Form26
     Private Sub savee(ByVal LastNodNam As String)
         Try
             If Not (STAT = 1 Or STAT = 2 Or STAT = 3) Then Exit Sub
-            If Trim(Txtaccno.Text) = "" Then
+            If Trim(Txtaccno.Text) = "" Or Trim(Txtaccar.Text) = "" Then
                 MsgBox(MSGS_FTRE(21), MsgBoxStyle.Critical, MSGS_FTRE(11))
                 Txtaccno.Select()
                 Exit Sub

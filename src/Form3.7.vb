@@ -13,10 +13,11 @@ Partial Public Class Form3
     ''' </summary>
     Private Sub NODE_DATA()
         Try
-            For Each T As TextBox In New TextBox() {Txtaccno, Txtaccar, Txtaccen, Txtparaccno, Txtparaccname, LEVLE, TxtOpBDb, TxtOpBCr, TxtDDACC, TxtCrACC, TxtBlnc, TxtTel, TxtMobile, TxtAdress1, TxtCplxAcc, TxtDepAcc, TxtLimtAm, TxtAccStop}
+            For Each T As TextBox In New TextBox() {Txtaccno, Txtaccar, Txtaccen, Txtparaccno, Txtparaccname, LEVLE, TxtOpBDb, TxtOpBCr, TxtDDACC, TxtCrACC, TxtBlnc, TxtTel, TxtMobile, TxtAdress1, TxtCplxAcc, TxtDepAcc, TxtLimtAm, TxtLimtDay, TxtAccStop}
                 T.Text = ""
             Next
             ChkAccStop.Checked = False
+            CombCurr.SelectedIndex = -1
             If TrV1.SelectedNode Is Nothing Then Exit Sub
             Txtaccar.Text = TrV1.SelectedNode.Text
             Txtaccno.Text = TrV1.SelectedNode.Name
@@ -47,9 +48,10 @@ Partial Public Class Form3
             TxtCplxAcc.Text = Trim(R.Item("ACCUMULATECODE").ToString)
             TxtDepAcc.Text = Trim(R.Item("DDEP_CODE").ToString)
             TxtLimtAm.Text = FormatNumber(Val(R.Item("DCREDIT_LIMT").ToString), DECIMAL_NO)
+            TxtLimtDay.Text = Val(R.Item("DCREDIT_DAYS").ToString)
             ChkAccStop.Checked = Val(R.Item("DSTOP").ToString) <> 0
             TxtAccStop.Text = Trim(R.Item("DSTOP_REM").ToString)
-            CombCurr.Text = Trim(R.Item("DCURR").ToString)
+            CombCurr.SelectedIndex = CombCurr.FindStringExact(Trim(R.Item("DCURR").ToString))
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
         End Try
@@ -94,7 +96,7 @@ Partial Public Class Form3
     Private Sub savee(ByVal LastNodNam As String)
         Try
             If Not (STAT = 1 Or STAT = 2 Or STAT = 3) Then Exit Sub
-            If Trim(Txtaccno.Text) = "" Then
+            If Trim(Txtaccno.Text) = "" Or Trim(Txtaccar.Text) = "" Then
                 MsgBox(MSGS_FTRE(21), MsgBoxStyle.Critical, MSGS_FTRE(11))
                 Txtaccno.Select()
                 Exit Sub
@@ -116,11 +118,11 @@ Partial Public Class Form3
             If STAT = 3 Then
                 Dim Old As DataTable = Qry("SELECT DOLDACC1 , DOLDACC2 FROM Cod" & Brn_NO & " WHERE DCODE1 = ?", Trim(Txtaccno.Text))
                 If Old.Rows.Count > 0 Then OldDb = Val(Old.Rows(0).Item("DOLDACC1").ToString) : OldCr = Val(Old.Rows(0).Item("DOLDACC2").ToString)
-                comm = New OleDbCommand("UPDATE Cod" & Brn_NO & " SET DNAME = ? , DNAME2 = ? , DACC_TYPE0 = ? , DACC_TYPE = ? , DACC_TYPE2 = ? , DSECONDRY = ? , DOLDACC1 = ? , DOLDACC2 = ? , DOLDACC = ? , DPHONE = ? , DPAGER = ? , DADDRESS = ? , ACCUMULATECODE = ? , DDEP_CODE = ? , DCREDIT_LIMT = ? , DSTOP = ? , DSTOP_REM = ? , DCURR = ? WHERE DCODE1 = ?", Conn)
+                comm = New OleDbCommand("UPDATE Cod" & Brn_NO & " SET DNAME = ? , DNAME2 = ? , DACC_TYPE0 = ? , DACC_TYPE = ? , DACC_TYPE2 = ? , DSECONDRY = ? , DOLDACC1 = ? , DOLDACC2 = ? , DOLDACC = ? , DPHONE = ? , DPAGER = ? , DADDRESS = ? , ACCUMULATECODE = ? , DDEP_CODE = ? , DCREDIT_LIMT = ? , DCREDIT_DAYS = ? , DSTOP = ? , DSTOP_REM = ? , DCURR = ? WHERE DCODE1 = ?", Conn)
             Else
-                comm = New OleDbCommand("INSERT INTO Cod" & Brn_NO & " (DNAME , DNAME2 , DACC_TYPE0 , DACC_TYPE , DACC_TYPE2 , DSECONDRY , DOLDACC1 , DOLDACC2 , DOLDACC , DPHONE , DPAGER , DADDRESS , ACCUMULATECODE , DDEP_CODE , DCREDIT_LIMT , DSTOP , DSTOP_REM , DCURR , DCODE1 , DCODE2 , DLEVEL) VALUES (? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ?)", Conn)
+                comm = New OleDbCommand("INSERT INTO Cod" & Brn_NO & " (DNAME , DNAME2 , DACC_TYPE0 , DACC_TYPE , DACC_TYPE2 , DSECONDRY , DOLDACC1 , DOLDACC2 , DOLDACC , DPHONE , DPAGER , DADDRESS , ACCUMULATECODE , DDEP_CODE , DCREDIT_LIMT , DCREDIT_DAYS , DSTOP , DSTOP_REM , DCURR , DCODE1 , DCODE2 , DLEVEL) VALUES (? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ?)", Conn)
             End If
-            For Each V As Object In New Object() {Trim(Txtaccar.Text), Trim(Txtaccen.Text), CStr(Combtype0.SelectedIndex + 1), CStr(Combtype1.SelectedIndex + 1), CStr(CmbSubtype1.SelectedIndex + 1), If(Chkgeneral.Checked, 1, 0), OpDb, OpCr, OpCr - OpDb, Trim(TxtTel.Text), Trim(TxtMobile.Text), Trim(TxtAdress1.Text), Trim(TxtCplxAcc.Text), Trim(TxtDepAcc.Text), Val(Replace(TxtLimtAm.Text, ",", "")), If(ChkAccStop.Checked, "1", "0"), Trim(TxtAccStop.Text), Trim(CombCurr.Text), Trim(Txtaccno.Text)}
+            For Each V As Object In New Object() {Trim(Txtaccar.Text), Trim(Txtaccen.Text), CStr(Combtype0.SelectedIndex + 1), CStr(Combtype1.SelectedIndex + 1), CStr(CmbSubtype1.SelectedIndex + 1), If(Chkgeneral.Checked, 1, 0), OpDb, OpCr, OpCr - OpDb, Trim(TxtTel.Text), Trim(TxtMobile.Text), Trim(TxtAdress1.Text), Trim(TxtCplxAcc.Text), Trim(TxtDepAcc.Text), Val(Replace(TxtLimtAm.Text, ",", "")), Val(TxtLimtDay.Text), If(ChkAccStop.Checked, "1", "0"), Trim(TxtAccStop.Text), Trim(CombCurr.Text), Trim(Txtaccno.Text)}
                 comm.Parameters.AddWithValue("?", V)
             Next
             If STAT <> 3 Then
