@@ -231,7 +231,9 @@ Partial Public Class Form43
         Form8.TxtDesFile.Text = "IlDes01"
         Form8.TxtDesTbl.Text = "IlDes"
         Form8.TXTCURRLEVEL.Text = 1
-        Form8.TXTHLEVEL.Text = 3
+        ' The statement is built here, not by RepGridBuilt01 over account levels: Form8 offers no
+        ' other level of it.
+        Form8.TXTHLEVEL.Text = 0
         Form8.TXTMinLEVEL.Text = 1
         Form8.TxtTemp.Text = Trim(ITablesNamef)
         Form8.TxtTempIlData.Text = Trim(IImpTable)
@@ -532,6 +534,7 @@ Partial Public Class Form43
                 Form8.Lbl1.Text = " Report: Income statement for the period from " & MskFrom.Text & " To Date " & MskTo.Text
             End If
         End If
+        Form8.Text = Trim(MDIParent1.IncomeListTSM.Text)
         ''''''''''''''''''
         Form8.WindowState = FormWindowState.Normal
         Form8.Refresh()

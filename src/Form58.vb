@@ -7,6 +7,7 @@ Public Class Form58
     Private Sub Form58_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             windno(58) = 1
+            Me.Text = Trim(MDIParent1.FinancialCenterMenu.Text)
 
             CmbPlAccs.Text = ""
             ' Reads this branch's own COD table, keeping only rows with these three type codes, in

@@ -233,6 +233,8 @@ Partial Public Class MDIParent1
         cmd.Dispose()
         con.Close()
         RepGridBuilt01("IAIDes", "IAIDes", "01", i.Trim(), i.Trim(), 2, "", " ORDER BY DNum Asc")
+        Form8.Lbl1.Text = Trim(IAIMenu.Text)
+        Form8.Text = Form8.Lbl1.Text
     End Function
 
     Public Sub DbMaintenance()
