@@ -5,12 +5,13 @@ Partial Public Class Form26
 
     ''' <summary>
     ''' The cost centres tree over costCOD, as the accounts tree (Form3) and the archives tree
-    ''' (Form51) load theirs: the tree messages (EFIXTREE, TASK '900'), the tree level by level
+    ''' (Form51) load theirs: the tree messages and captions (EFIXTREE, TASK '900' and '101'), the tree level by level
     ''' (DCODE2 is the parent's DCODE1), the first centre shown and every box locked.
     ''' </summary>
     Private Sub Ftree_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             msges()
+            GForm_DESIGN("EFIXTREE", "EFIXTREE", Me, 1)
             ReLoadTree()
             If TrV1.Nodes.Count > 0 Then
                 TrV1.SelectedNode = TrV1.Nodes(0)

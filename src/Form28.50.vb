@@ -11,6 +11,7 @@ Partial Public Class Form28
     ''' </summary>
     Private Sub Form28_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
+            GForm_DESIGN("EFIXTREE", "EFIXTREE", Me, 1)
             CmbParAcc.Items.Clear()
             For Each R As DataRow In Qry("SELECT DNAME , DNAME2 FROM Cod" & Brn_NO & " WHERE DSECONDRY = 1 ORDER BY DNUM ASC").Rows
                 CmbParAcc.Items.Add(Trim(R.Item(If(LANG = 1, "DNAME2", "DNAME")).ToString))
