@@ -20,10 +20,11 @@ Partial Public Class Form51
             If STAT < 1 Or STAT > 3 Then Exit Sub
             Dim TCode As String = Trim(Txtaccno.Text)
             If TCode = "" Then
-                MsgBox(MSGS_FTRE(21), MsgBoxStyle.Critical, MSGS_FTRE(11))
+                MsgBox(MSGS_FTRE(20), MsgBoxStyle.Critical, MSGS_FTRE(13))
                 Txtaccno.Select()
                 Exit Sub
             End If
+            If STAT <> 3 AndAlso DUPLICATE_BrnNo() Then Exit Sub
             Dim Names() As String = {"DNAME", "DNAME2", "DSECONDRY", "DADDRESS", "DADDRESS2", "DPHONE", "DPHONE2", "DTELX", "DTELOTHER", "DEMPLOYEE", "DSLAES", "EMAIL",
                                      "DVALUEDATE", "DSTOP", "ACCSHOW_REM", "ACC_REM", "DSTOP_REM", "PHOTOPATH", "PHOTONAME"}
             Dim Vals As New List(Of Object)({Trim(Txtaccar.Text), Trim(Txtaccen.Text), If(Chkgeneral.Checked, 1, 0), Trim(TxtAdress1.Text), Trim(TxtAdress2.Text), Trim(TxtTel.Text),

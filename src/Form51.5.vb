@@ -55,32 +55,42 @@ Partial Public Class Form51
         NODE_DATA()
     End Sub
 
-    Private Sub DUPLICATE_BrnNo()
+    ''' <summary>
+    ''' Warns when the number typed is already an archive of the branch and reselects it; returns
+    ''' True then, so the save refuses the number too.
+    ''' </summary>
+    Private Function DUPLICATE_BrnNo() As Boolean
+        ' The warning takes the focus from the number box, whose LostFocus asks again: that call
+        ' says nothing.
+        Static Warning As Boolean
+        If Warning Then Return False
         Dim Baran As String = ""
         Dim cn As New Connection
         cn.Open(SqlProviderStr)
         Dim rs As New Recordset
         Dim cmd As New ADODB.Command
-        cmd.CommandText = "SELECT * FROM Itmtree WHERE DCODE1 = ? "
+        cmd.CommandText = "SELECT * FROM Archives" & Brn_NO & " WHERE DCODE1 = ? "
         cmd.Parameters.Append(cmd.CreateParameter("DCODE1", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, Trim(Txtaccno.Text)))
         With rs
             .Open(cmd, cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockPessimistic)
             If .BOF And .EOF Then
             Else
+                Warning = True
                 MsgBox(MSGS_FTRE(1), MsgBoxStyle.Critical, MSGS_FTRE(13))
+                Warning = False
                 Txtaccno.SelectionStart = 0
                 Txtaccno.SelectionLength = Len(Txtaccno.Text)
                 Txtaccno.Select()
+                DUPLICATE_BrnNo = True
             End If
             .Close()
         End With
         rs = Nothing
         cn.Close()
-    End Sub
+    End Function
 
     Private Sub Txtaccno_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles Txtaccno.LostFocus
-        ' Runs only for new entries. It warns and reselects the text, and savee does not repeat
-        ' the check.
+        ' Runs only for new entries. It warns and reselects the text; SAVEE checks again.
         If STAT = 2 Or STAT = 1 Then
             DUPLICATE_BrnNo()
         End If

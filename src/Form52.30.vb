@@ -21,6 +21,13 @@ Partial Public Class Form52
                 CmbMaintKind.Items.Add("Normal")
                 CmbMaintKind.Items.Add("Preventive")
             End If
+            ' The ownership list as the car card (Form89) fills its own; OwnerType keeps its index.
+            CmbOwnerType.Items.Clear()
+            If LANG = 1 Then
+                CmbOwnerType.Items.AddRange(New Object() {"Establishment", "Customer"})
+            Else
+                CmbOwnerType.Items.AddRange(New Object() {"ملك المنشأة", "ملك عميل"})
+            End If
             If BtnDelete.Enabled = True Then BtnDelete.Enabled = False
             If BtnSave.Enabled = True Then BtnSave.Enabled = False
             CombNo.Visible = False

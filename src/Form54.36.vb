@@ -6,8 +6,8 @@ Partial Public Class Form54
 
     ''' <summary>
     ''' Shows a stored maintenance order: the one chosen in CombNo, or in new mode the one chosen in
-    ''' CombNoCopy01 to copy (customer, car, kind and lines, not its date). Its MntOrd rows are read
-    ''' back the way SAVEE writes them, the lines into the grid with their total.
+    ''' CombNoCopy01 to copy (customer, car, kind and lines, not its date or photos). Its MntOrd rows
+    ''' are read back the way SAVEE writes them, the lines into the grid with their total.
     ''' </summary>
     Private Sub IMPORTDATA()
         Try
@@ -42,6 +42,9 @@ Partial Public Class Form54
                     ChkImpRecCar.Checked = True
                     CmbRecImp.Text = Trim(R0.Item("RecDocNo").ToString)
                 End If
+                For Each P As String In Split(R0.Item("PHOTO").ToString, "|")
+                    If Trim(P) <> "" Then DGV2.Rows.Add(DGV2.Rows.Count + If(DGV2.AllowUserToAddRows, 0, 1), IO.Path.GetFileName(Trim(P)), Trim(P))
+                Next
             End If
             Dim N As Integer = 0
             For Each R As DataRow In dt.Rows

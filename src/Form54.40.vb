@@ -13,7 +13,7 @@ Partial Public Class Form54
     ''' Saves the maintenance order shown into MntOrd (DocNo, CODE2 the location): one row per grid
     ''' line with an item (LineNo and LineFields), as Form48 stores its card in PerMaint, each
     ''' carrying the order's customer, car, fuel, kind, technician, engineer, kilometres, receiving
-    ''' date and the total of the lines; an order without lines is one row. An order made from a car reception (ChkImpRecCar, CmbRecImp) keeps its number in
+    ''' date, the total of the lines and the photos' paths (PHOTO); an order without lines is one row. An order made from a car reception (ChkImpRecCar, CmbRecImp) keeps its number in
     ''' RecDocNo, and that RecCar row is marked as taken (MntOrdRelat 1, MntOrdNo), so it leaves the
     ''' list of receptions to import. In edit mode the stored row is removed first, as BtnDelete
     ''' does; its event and sales-invoice links (LastEvnt*, SalDoc*) are carried over.
@@ -61,6 +61,13 @@ Partial Public Class Form54
                                              CInt(Val(TxtKmRead.Text)), EmpRec, RecNo, If(RecNo <> "", "1", "0"), Val(Replace(LblAmWithoutDisc.Text, ",", ""))})
             Names.AddRange(Links)
             Vals.AddRange(LinkVals)
+            ' The photos' paths (DGV2), as the item card keeps its photo's path, one after another.
+            Dim Photos As New List(Of String)
+            For Each Row As DataGridViewRow In DGV2.Rows
+                If Not Row.IsNewRow AndAlso Trim(Row.Cells(2).Value & "") <> "" Then Photos.Add(Trim(Row.Cells(2).Value & ""))
+            Next
+            Names.Add("PHOTO")
+            Vals.Add(String.Join("|", Photos))
             Names.Add("LineNo")
             Names.AddRange(LineFields)
             Dim Lines As New List(Of DataGridViewRow)

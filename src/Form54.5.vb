@@ -36,7 +36,7 @@ Partial Public Class Form54
 
                     C1.Visible = False
 
-                    form6list = 6001
+                    form6list = 5401
 
                     Form45.searchTxt.Text = accno
                     Form45.searchTxt.Focus()
@@ -66,20 +66,6 @@ Partial Public Class Form54
                         C1.Text = ""
                     End If
 
-                    If Trim(BRDt.Rows(0)("ItmName3").ToString) <> "" Then
-                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(4).Value = Trim(BRDt.Rows(0)("ItmName3").ToString)
-                    Else
-                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(4).Value = ""
-                        C1.Text = ""
-                    End If
-
-                    If Trim(BRDt.Rows(0)("ItmUnit1").ToString) <> "" Then
-                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(BRDt.Rows(0)("ItmUnit1").ToString)
-                    Else
-                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = ""
-                        C1.Text = ""
-                    End If
-
                     If Trim(BRDt.Rows(0)("ItmUnitF1").ToString) <> "" Then
                         ' A NULL column converts to an empty string, so this test also keeps
                         ' DBNull away from FormatNumber.
@@ -96,12 +82,14 @@ Partial Public Class Form54
                         C1.Text = ""
                     End If
 
-                    ' Cell 6 is set to 1 on every lookup, overwriting any earlier value.
-                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(6).Value = FormatNumber(1, DECIMAL_NO)
+                    ' This grid's cells 4 to 8 are quantity, price, amount, technician and notes,
+                    ' as ItmName_info writes them: the quantity is set to 1 on every lookup and the
+                    ' price is the item's sale price; the technician and notes are left as typed.
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(4).Value = FormatNumber(1, DECIMAL_NO)
                     If Trim(BRDt.Rows(0)("ItmSPrice1").ToString) <> "" Then
-                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(7).Value = Trim(BRDt.Rows(0)("ItmSPrice1").ToString)
+                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(BRDt.Rows(0)("ItmSPrice1").ToString)
                     Else
-                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(7).Value = ""
+                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = ""
                         C1.Text = ""
                     End If
 
@@ -110,23 +98,16 @@ Partial Public Class Form54
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(18).Value = FormatNumber(1, DECIMAL_NO)
 
 
-                    ' Cell 7 is overwritten with a per-warehouse column. For example, LOC_TYPE "4"
-                    ' and WrHouse_NO "2" read Sal0Price42. If that column does not exist, control
-                    ' goes to the handler.
+                    ' The price is overwritten with a per-warehouse column. For example, LOC_TYPE
+                    ' "4" and WrHouse_NO "2" read Sal0Price42. If that column does not exist,
+                    ' control goes to the handler.
                     If LOC_TYPE = "4" Then '_Retail Price
                         If Trim(BRDt.Rows(0)("Sal0Price" + LOC_TYPE + WrHouse_NO).ToString) <> "" Then
-                            DGV1.Rows(DGV1.CurrentRow.Index).Cells(7).Value = FormatNumber(BRDt.Rows(0)("Sal0Price" + LOC_TYPE + WrHouse_NO), DECIMAL_NO)
+                            DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = FormatNumber(BRDt.Rows(0)("Sal0Price" + LOC_TYPE + WrHouse_NO), DECIMAL_NO)
                         Else
-                            DGV1.Rows(DGV1.CurrentRow.Index).Cells(7).Value = FormatNumber(0, DECIMAL_NO)
+                            DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = FormatNumber(0, DECIMAL_NO)
                             C1.Text = ""
                         End If
-                    End If
-
-                    If Trim(BRDt.Rows(0)("PDisc").ToString) <> "" Then
-                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(8).Value = FormatNumber(BRDt.Rows(0)("PDisc"), DECIMAL_NO)
-                    Else
-                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(8).Value = FormatNumber(0, DECIMAL_NO)
-                        C1.Text = ""
                     End If
 
                     ' CBool throws on an empty or NULL flag. The row is then left part-filled, and
@@ -182,8 +163,8 @@ Partial Public Class Form54
     End Function
 
     ''' <summary>
-    ''' Same lookup as Itm_No01, but by ItmName1, and it writes to a different set of cells (1, 3,
-    ''' 4, 5). A blank name leaves the row unchanged.
+    ''' Same lookup as Itm_No01, but by ItmName1, writing the item number in cell 1 and cells 3 to 5.
+    ''' A blank name leaves the row unchanged.
     ''' </summary>
     Public Function ItmName_info(ByVal ItmName As String)
         Try
@@ -236,7 +217,6 @@ Partial Public Class Form54
                     End If
 
 
-                    ' Here cell 4 receives 1, whereas Itm_No01 puts ItmName3 in cell 4.
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(4).Value = FormatNumber(1, DECIMAL_NO)
 
                     If Trim(BRDt.Rows(0)("ItmSPrice1").ToString) <> "" Then

@@ -136,6 +136,7 @@ Partial Public Class Form54
         Try
             DGV1.Columns.Clear()
             Call GDataGV_PREPARE("DesMntOrd", "DesMntOrd", Me, DGV1, "تجهيز شبكة طلب صيانة", "102")
+            DGV2.Rows.Clear()
             MskFDATE.Text = Date.Now
             If C1.Visible = True Then C1.Text = "" : C1.Visible = False
             MskUTimeA.Text = TimeOfDay

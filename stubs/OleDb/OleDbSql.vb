@@ -41,6 +41,9 @@ Namespace Global.System.Data.OleDb
             If v Is Nothing OrElse TypeOf v Is DBNull Then Return DBNull.Value
             If TypeOf v Is DateTime Then Return DateText(DirectCast(v, DateTime))
             If TypeOf v Is Boolean Then Return If(CBool(v), 1L, 0L)
+            ' A whole number binds as an integer: SQLite compares a text column with it as the text
+            ' '1' (not '1.0'), so a text column equals the number as on SQL Server.
+            If (TypeOf v Is Decimal OrElse TypeOf v Is Single OrElse TypeOf v Is Double) AndAlso Convert.ToDouble(v) = Math.Floor(Convert.ToDouble(v)) AndAlso Math.Abs(Convert.ToDouble(v)) < 1.0E+15 Then Return Convert.ToInt64(v)
             If TypeOf v Is Decimal OrElse TypeOf v Is Single Then Return Convert.ToDouble(v)
             If TypeOf v Is Char Then Return v.ToString
             If TypeOf v Is [Enum] Then Return Convert.ToInt64(v)

@@ -304,4 +304,119 @@ Public Class WorkshopTests
         Assert.Equal(75.0, rows.Rows(1)("TotalAmount"))
     End Sub
 
+    ''' <summary>Types a value into a cell of the order's grid through its cell editor (C1): double-click, the text, then Down.</summary>
+    Private Shared Sub TypeCell(f As Form54, row As Integer, col As Integer, text As String)
+        f.DGV1.CurrentCell = f.DGV1.Rows(row).Cells(col)
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.DGV1, {New DataGridViewCellEventArgs(col, row)})
+        f.C1.Text = text
+        GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.C1, {New KeyEventArgs(Keys.Down)})
+    End Sub
+
+    <Fact>
+    Public Sub MaintenanceOrderLineTypedByItemNumberTakesTheItemsNameAndPrice()
+        AtWorkshop()
+        Sql("INSERT INTO Itms1 (ItmNo, ItmName1, ItmName2, ItmName3, ItmUnit1, ItmSPrice1, PDisc) VALUES ('P1', 'Oil filter', 'Filter', 'Spare', 'Piece', 15, 3)")
+        Sql("INSERT INTO Itms1 (ItmNo, ItmName1, ItmName2, ItmName3, ItmUnit1, ItmSPrice1, PDisc) VALUES ('P2', 'Brake pad', 'Pad', 'Spare', 'Piece', 40, 0)")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     Dim f = Open(Of Form54)(Main().MaintOrderTSM)
+                     f.BtnNew.PerformClick()
+                     f.TxtLwhaNo.Text = "ABC 123"
+                     TypeCell(f, 0, 1, "P1")
+                     TypeCell(f, 0, 4, "2")
+                     TypeCell(f, 0, 7, "Hassan")
+                     TypeCell(f, 1, 1, "P2")
+                     TypeCell(f, 1, 7, "Karim")
+                     Assert.Equal({"Oil filter", "Filter", "2.00", "15.00", "30.00", "Hassan"}, {2, 3, 4, 5, 6, 7}.Select(Function(c) CStr(f.DGV1.Rows(0).Cells(c).Value)).ToArray())
+                     f.BtnSave.PerformClick()
+                     Assert.Empty(answers.Texts)
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+        Dim rows = Sql("SELECT ItmNo, ItmName1, Quan, Price, Amount, LineTechName, TechNotes, TotalAmount FROM MntOrd1 ORDER BY LineNo")
+        Assert.Equal(2, rows.Rows.Count)
+        Assert.Equal({"P1", "Oil filter", "2", "15", "30", "Hassan", ""}, Enumerable.Range(0, 7).Select(Function(c) CStr(rows.Rows(0)(c))).ToArray())
+        Assert.Equal({"P2", "Brake pad", "1", "40", "40", "Karim", ""}, Enumerable.Range(0, 7).Select(Function(c) CStr(rows.Rows(1)(c))).ToArray())
+        Assert.Equal(70.0, rows.Rows(1)("TotalAmount"))
+    End Sub
+
+    ''' <summary>Answers the file window that opens while in use: the file's path typed in its name box, then Open.</summary>
+    Private Class FilePicker
+        Implements IDisposable
+        Private WithEvents Ticker As New System.Windows.Forms.Timer With {.Interval = 200}
+        Private ReadOnly File As String
+        Public Sub New(file As String)
+            Me.File = file
+            Ticker.Start()
+        End Sub
+        Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                If f.Modal AndAlso f.Visible AndAlso f.GetType().Name = "DialogForm" Then
+                    f.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = File
+                    f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                End If
+            Next
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Ticker.Stop()
+            Ticker.Dispose()
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub MaintenanceOrderKeepsItsPhotosThroughReview()
+        AtWorkshop()
+        Dim photo = IO.Path.Combine(Folder, "PHOTO", "front.jpg")
+        Using bmp As New Drawing.Bitmap(8, 8)
+            bmp.Save(photo, Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     Dim f = Open(Of Form54)(Main().MaintOrderTSM)
+                     f.BtnNew.PerformClick()
+                     f.TxtLwhaNo.Text = "ABC 123"
+                     f.TabControl1.SelectedTab = f.TP2
+                     Application.DoEvents()
+                     Using New FilePicker(photo)
+                         f.BtnAddPhoto.PerformClick()
+                     End Using
+                     f.BtnSave.PerformClick()
+                     f.BtnNew.PerformClick()
+                     Assert.Equal(0, f.DGV2.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                     f.BtnReview.PerformClick()
+                     f.CombNo.SelectedIndex = 0
+                     Assert.Empty(answers.Texts)
+                     Assert.Equal({"front.jpg", photo}, {1, 2}.Select(Function(c) CStr(f.DGV2.Rows(0).Cells(c).Value)).ToArray())
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+        Assert.Equal(photo, Sql("SELECT Photo FROM MntOrd1").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub BoardCardMovedToAnotherStageKeepsItAfterARefresh()
+        AtWorkshop()
+        Sql("INSERT INTO MntOrd1 (DocNo, CODE2, DocDate, CarLwhano, CustName, LastEvntIndx) VALUES ('1', '51', '2024-02-01', 'ABC 123', 'Ali', 0)")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.Yes)
+                     Dim f = Open(Of Form55)(Main().MangWindowTSM)
+                     f.BtnRefresh.PerformClick()
+                     Dim card = Assert.Single(f.FLPNew.Controls.Cast(Of Control))
+                     Dim levels = card.Controls.OfType(Of LinkLabel)().Last()
+                     GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(levels, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+                     f.PopRec.PerformClick()
+                     f.popUpMenu.Close()
+                     Assert.Single(answers.Texts)
+                     f.BtnRefresh.PerformClick()
+                     Assert.Empty(f.FLPNew.Controls)
+                     Assert.Single(f.FLPREc.Controls)
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+        Assert.Equal(1L, Sql("SELECT LastEvntIndx FROM MntOrd1").Rows(0)(0))
+    End Sub
+
 End Class
