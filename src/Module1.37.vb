@@ -215,4 +215,54 @@ Partial Module Module1
         GForm_DESIGN04(DsnDbName, DsnTblName, TrgtForm, Xtop)
     End Sub
 
+    ''' <summary>
+    ''' Fills a sales or purchase document's lines grid from its stored rows (SalInv, PurInv and their
+    ''' kin), one row each, cells 0 to 38 as SAVE_Itm01 stores them; the screens' IMPORTDATA use it.
+    ''' </summary>
+    Public Sub FillDocLines(ByVal DGV1 As DataGridView, ByVal dt As DataTable)
+        For I As Integer = 0 To dt.Rows.Count - 1
+            If I >= DGV1.Rows.Count - If(DGV1.AllowUserToAddRows, 1, 0) Then DGV1.Rows.Add()
+            Dim R As DataRow = dt.Rows(I)
+            Dim Row As DataGridViewRow = DGV1.Rows(I)
+            If Row.Cells.Count < 39 Then Exit For
+            Row.Cells(0).Value = I + 1
+            Row.Cells(1).Value = Trim(R.Item("ItmNo").ToString)
+            Row.Cells(2).Value = Trim(R.Item("ItmName1").ToString)
+            Row.Cells(3).Value = Trim(R.Item("ItmName2").ToString)
+            Row.Cells(4).Value = Trim(R.Item("ItmName3").ToString)
+            Row.Cells(5).Value = Trim(R.Item("UNITName").ToString)
+            Row.Cells(6).Value = FormatNumber(Val(R.Item("QUAN").ToString), DECIMAL_NO)
+            Row.Cells(7).Value = FormatNumber(Val(R.Item("Price").ToString), DECIMAL_NO)
+            Row.Cells(8).Value = FormatNumber(Val(R.Item("ItmDISC").ToString), DECIMAL_NO)
+            Row.Cells(9).Value = FormatNumber(Val(R.Item("AMOUNT").ToString), DECIMAL_NO)
+            Row.Cells(10).Value = Trim(R.Item("CostCenter").ToString)
+            Row.Cells(11).Value = Trim(R.Item("CurrName").ToString)
+            Row.Cells(12).Value = FormatNumber(Val(R.Item("SarfPrice").ToString), DECIMAL_NO)
+            Row.Cells(13).Value = FormatNumber(Val(R.Item("AMOUNT2").ToString), DECIMAL_NO)
+            Row.Cells(14).Value = Trim(R.Item("DocNotes").ToString)
+            Row.Cells(15).Value = Trim(R.Item("DocRef").ToString)
+            Row.Cells(16).Value = FormatNumber(Val(R.Item("Itmlength").ToString), DECIMAL_NO)
+            Row.Cells(17).Value = FormatNumber(Val(R.Item("Itmwidth").ToString), DECIMAL_NO)
+            Row.Cells(18).Value = FormatNumber(Val(R.Item("ItmHight").ToString), DECIMAL_NO)
+            Row.Cells(19).Value = FormatNumber(Val(R.Item("Itmweight").ToString), DECIMAL_NO)
+            Row.Cells(20).Value = FormatNumber(Val(R.Item("AddQuan").ToString), DECIMAL_NO)
+            Row.Cells(21).Value = Trim(R.Item("ItmTxt1").ToString)
+            Row.Cells(22).Value = Trim(R.Item("ItmTxt2").ToString)
+            Row.Cells(23).Value = Trim(R.Item("ItmTxt3").ToString)
+            Row.Cells(24).Value = Trim(R.Item("ItmTxt4").ToString)
+            Row.Cells(25).Value = Trim(R.Item("OrderNo").ToString)
+            Row.Cells(26).Value = FormatNumber(Val(R.Item("ItmShad").ToString), DECIMAL_NO)
+            Row.Cells(29).Value = FormatNumber(Val(R.Item("totAmntBfDisc").ToString), DECIMAL_NO)
+            Row.Cells(30).Value = FormatNumber(Val(R.Item("ItmDiscAmount").ToString), DECIMAL_NO)
+            Row.Cells(31).Value = FormatNumber(Val(R.Item("VatPer").ToString), DECIMAL_NO)
+            Row.Cells(32).Value = FormatNumber(Val(R.Item("VatAmnt").ToString), DECIMAL_NO)
+            Row.Cells(33).Value = FormatNumber(Val(R.Item("TotAmntAfVat").ToString), DECIMAL_NO)
+            Row.Cells(34).Value = Trim(R.Item("VatAccNo").ToString)
+            Row.Cells(35).Value = Trim(R.Item("VatAccNAme").ToString)
+            Row.Cells(36).Value = Trim(R.Item("VatClassNo").ToString)
+            Row.Cells(37).Value = Trim(R.Item("VatClassName").ToString)
+            Row.Cells(38).Value = FormatNumber(Val(R.Item("ItmCost").ToString), DECIMAL_NO)
+        Next
+    End Sub
+
 End Module
