@@ -111,7 +111,7 @@ Partial Public Class Form52
             CmbOwnerType.SelectedIndex = -1
             TxtCarNotes.Text = "" : TxtCarProblem.Text = ""
             TxtCustAccNo.Text = "" : TxtCustAccName.Text = "" : TxtCustMobile.Text = ""
-            CmbFuelType.Text = "" : CmbMaintKind.Text = ""
+            CmbFuelType.SelectedIndex = -1 : CmbMaintKind.SelectedIndex = -1
             MskFDATE.Text = Date.Now
             MskUTimeA.Text = TimeOfDay
             MskUDateA.Text = Date.Now

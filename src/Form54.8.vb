@@ -137,6 +137,10 @@ Partial Public Class Form54
             DGV1.Columns.Clear()
             Call GDataGV_PREPARE("DesMntOrd", "DesMntOrd", Me, DGV1, "تجهيز شبكة طلب صيانة", "102")
             DGV2.Rows.Clear()
+            TxtCustAccNo.Text = "" : TxtCustAccName.Text = "" : TxtCustMobile.Text = ""
+            TxtserNo.Text = "" : TxtLwhaNo.Text = "" : TxtKmRead.Text = "" : TxtCarProblem.Text = ""
+            CmbFuelType.SelectedIndex = -1 : CmbMaintKind.SelectedIndex = -1 : CmbTechName.SelectedIndex = -1 : CmbEngName.SelectedIndex = -1
+            ChkImpRecCar.Checked = False : CmbRecImp.Text = "" : ChkCarOkRec.Checked = False : MskEmpRecDate.Text = ""
             MskFDATE.Text = Date.Now
             If C1.Visible = True Then C1.Text = "" : C1.Visible = False
             MskUTimeA.Text = TimeOfDay

@@ -101,6 +101,7 @@ Public Class WorkshopTests
     <Fact>
     Public Sub CarReceptionIsSavedForTheWorkshop()
         AtWorkshop()
+        Sql("INSERT INTO DefCard1 (FTYPE, PIC, NAME) VALUES ('921', '51', 'Diesel')")
         OnUi(Sub()
                  Using answers As New MessageAnswerer(DialogResult.OK)
                      Dim f = Open(Of Form52)(Main().CarReceptTSM)
@@ -111,8 +112,12 @@ Public Class WorkshopTests
                      f.TxtShasiNo.Text = "CH-1"
                      f.TxtCustAccName.Text = "Ali"
                      f.TxtCarProblem.Text = "Brakes"
+                     f.CmbFuelType.SelectedIndex = 0
+                     f.CmbMaintKind.SelectedIndex = 0
                      f.BtnSave.PerformClick()
                      Assert.Empty(answers.Texts)
+                     f.BtnNew.PerformClick()
+                     Assert.Equal({-1, -1}, {f.CmbFuelType.SelectedIndex, f.CmbMaintKind.SelectedIndex})
                      f.Close()
                  End Using
              End Sub)
@@ -417,6 +422,40 @@ Public Class WorkshopTests
              End Sub)
         Assert.Empty(ErrorWindows())
         Assert.Equal(1L, Sql("SELECT LastEvntIndx FROM MntOrd1").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub MaintenanceOrderNewAfterASavedOneStartsWithAnEmptyHeader()
+        AtWorkshop()
+        Sql("INSERT INTO RecCar1 (DocNo, CODE2, DocDate, CarDocNo, CarLwhano, CustId, CustName, CustMobile, FuelName, MaintName, MntOrdRelat) VALUES ('1', '51', '2024-01-02', '7', 'ABC 123', '1101', 'Ali', '0500', 'Diesel', '', '0')")
+        Sql("INSERT INTO DefCard1 (FTYPE, PIC, NAME) VALUES ('920', '51', 'Hassan'), ('921', '51', 'Diesel')")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     Dim f = Open(Of Form54)(Main().MaintOrderTSM)
+                     f.BtnNew.PerformClick()
+                     f.ChkImpRecCar.Checked = True
+                     f.CmbRecImp.SelectedIndex = f.CmbRecImp.FindStringExact("1")
+                     f.BtnRecImp.PerformClick()
+                     f.TxtKmRead.Text = "12000"
+                     f.CmbMaintKind.SelectedIndex = 0
+                     f.CmbTechName.SelectedIndex = 0
+                     f.BtnSave.PerformClick()
+                     f.BtnNew.PerformClick()
+                     Assert.Equal("2", f.TXTNO.Text)
+                     f.TxtserNo.Text = "8"
+                     f.TxtLwhaNo.Text = "XYZ 9"
+                     f.TxtCustAccName.Text = "Omar"
+                     f.BtnSave.PerformClick()
+                     Assert.Empty(answers.Texts)
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+        Dim ord = Sql("SELECT CarLwhano, CustName, CustMobile, KmRead, FuelName, TechName, RecDocNo, MaintName FROM MntOrd1 ORDER BY DocNo")
+        Assert.Equal(2, ord.Rows.Count)
+        Assert.Equal({"ABC 123", "Ali", "0500", "12000", "Diesel", "Hassan", "1"}, ord.Rows(0).ItemArray.Take(7).Select(Function(v) CStr(v)).ToArray())
+        Assert.Equal({"XYZ 9", "Omar", "", "0", "", "", "", ""}, ord.Rows(1).ItemArray.Select(Function(v) CStr(v)).ToArray())
+        Assert.Equal("1", Sql("SELECT MntOrdNo FROM RecCar1").Rows(0)(0))
     End Sub
 
 End Class
