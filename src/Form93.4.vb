@@ -34,8 +34,9 @@ Partial Public Class Form93
             ' When no row matches, no control is changed. The opening balances below are still
             ' refreshed.
             If MyDataTable.Rows.Count > 0 Then
-                ' Every field below is written only when its column's trimmed text is non-blank. A
-                ' DBNull column gives "" and leaves the control holding whatever it showed before.
+                ' Every field below but the VAT ones is written only when its column's trimmed text is
+                ' non-blank. A DBNull column gives "" and leaves the control holding whatever it showed
+                ' before. The VAT fields are written also when blank, so none stays from another item.
                 If Trim(MyDataTable.Rows(0)("ItmNo").ToString) <> "" Then TxtCode.Text = Trim(MyDataTable.Rows(0)("ItmNo").ToString)
                 If Trim(MyDataTable.Rows(0)("DLevel").ToString) <> "" Then TxtLevel.Text = MyDataTable.Rows(0)("DLevel")
                 If Trim(MyDataTable.Rows(0)("ItmName1").ToString) <> "" Then TxtDesc1.Text = Trim(MyDataTable.Rows(0)("ItmName1").ToString)
@@ -148,25 +149,25 @@ Partial Public Class Form93
                 ' throws and the catch skips the remaining VAT fields, the grid prices and the
                 ' opening balances.
                 ChkRVat.Checked = MyDataTable.Rows(0)("ChkRVat")
-                If Trim(MyDataTable.Rows(0)("VatRName").ToString) <> "" Then CmbRVatName.Text = Trim(MyDataTable.Rows(0)("VatRName").ToString)
-                If Trim(MyDataTable.Rows(0)("VatRArName").ToString) <> "" Then LblRVatArName.Text = Trim(MyDataTable.Rows(0)("VatRArName").ToString)
-                If Trim(MyDataTable.Rows(0)("VatREnName").ToString) <> "" Then LblRVatEnName.Text = Trim(MyDataTable.Rows(0)("VatREnName").ToString)
+                CmbRVatName.Text = Trim(MyDataTable.Rows(0)("VatRName").ToString)
+                LblRVatArName.Text = Trim(MyDataTable.Rows(0)("VatRArName").ToString)
+                LblRVatEnName.Text = Trim(MyDataTable.Rows(0)("VatREnName").ToString)
                 ' The rate is shown as stored, without FormatNumber, unlike the prices.
-                If Trim(MyDataTable.Rows(0)("VatRPer").ToString) <> "" Then TxtRVatPer.Text = MyDataTable.Rows(0)("VatRPer")
-                If Trim(MyDataTable.Rows(0)("VatRAccNo").ToString) <> "" Then TxtRVatAccNo.Text = Trim(MyDataTable.Rows(0)("VatRAccNo").ToString)
-                If Trim(MyDataTable.Rows(0)("VatRAccName").ToString) <> "" Then TxtRVatAccName.Text = Trim(MyDataTable.Rows(0)("VatRAccName").ToString)
-                If Trim(MyDataTable.Rows(0)("VatRNo").ToString) <> "" Then LblVatRNo.Text = Trim(MyDataTable.Rows(0)("VatRNo").ToString)
+                TxtRVatPer.Text = Trim(MyDataTable.Rows(0)("VatRPer").ToString)
+                TxtRVatAccNo.Text = Trim(MyDataTable.Rows(0)("VatRAccNo").ToString)
+                TxtRVatAccName.Text = Trim(MyDataTable.Rows(0)("VatRAccName").ToString)
+                LblVatRNo.Text = Trim(MyDataTable.Rows(0)("VatRNo").ToString)
 
 
                 ChkPVat.Checked = MyDataTable.Rows(0)("ChkPVat")
-                If Trim(MyDataTable.Rows(0)("VatPName").ToString) <> "" Then CmbPVatName.Text = Trim(MyDataTable.Rows(0)("VatPName").ToString)
-                If Trim(MyDataTable.Rows(0)("VatPArName").ToString) <> "" Then LblPVatArName.Text = Trim(MyDataTable.Rows(0)("VatPArName").ToString)
-                If Trim(MyDataTable.Rows(0)("VatPEnName").ToString) <> "" Then LblPVatEnName.Text = Trim(MyDataTable.Rows(0)("VatPEnName").ToString)
-                If Trim(MyDataTable.Rows(0)("VatPPer").ToString) <> "" Then TxtPVatPer.Text = MyDataTable.Rows(0)("VatPPer")
+                CmbPVatName.Text = Trim(MyDataTable.Rows(0)("VatPName").ToString)
+                LblPVatArName.Text = Trim(MyDataTable.Rows(0)("VatPArName").ToString)
+                LblPVatEnName.Text = Trim(MyDataTable.Rows(0)("VatPEnName").ToString)
+                TxtPVatPer.Text = Trim(MyDataTable.Rows(0)("VatPPer").ToString)
 
-                If Trim(MyDataTable.Rows(0)("VatPAccNo").ToString) <> "" Then TxtPVatAccNo.Text = Trim(MyDataTable.Rows(0)("VatPAccNo").ToString)
-                If Trim(MyDataTable.Rows(0)("VatPAccName").ToString) <> "" Then TxtPVatAccName.Text = Trim(MyDataTable.Rows(0)("VatPAccName").ToString)
-                If Trim(MyDataTable.Rows(0)("VatPNo").ToString) <> "" Then LblVatPNo.Text = Trim(MyDataTable.Rows(0)("VatPNo").ToString)
+                TxtPVatAccNo.Text = Trim(MyDataTable.Rows(0)("VatPAccNo").ToString)
+                TxtPVatAccName.Text = Trim(MyDataTable.Rows(0)("VatPAccName").ToString)
+                LblVatPNo.Text = Trim(MyDataTable.Rows(0)("VatPNo").ToString)
 
 
 

@@ -69,6 +69,8 @@ Partial Public Class Form93
             CmbCategory4.Text = ""
             ChkPVat.Checked = False
             ChkRVat.Checked = False
+            CmbRVatName.SelectedIndex = -1 : CmbRVatName.Text = "" : LblVatRNo.Text = "" : LblRVatArName.Text = "" : LblRVatEnName.Text = "" : TxtRVatPer.Text = "" : TxtRVatAccNo.Text = "" : TxtRVatAccName.Text = ""
+            CmbPVatName.SelectedIndex = -1 : CmbPVatName.Text = "" : LblVatPNo.Text = "" : LblPVatArName.Text = "" : LblPVatEnName.Text = "" : TxtPVatPer.Text = "" : TxtPVatAccNo.Text = "" : TxtPVatAccName.Text = ""
             PIC1.ImageLocation = Nothing
             PIC1.Image = Nothing
             PIC1.Tag = ""

@@ -487,4 +487,54 @@ Public Class SalesTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ItemCardSavesAnItemWithoutVatAfterOneWithVatWithoutTheOthersVat()
+        Dim vat = Function() Sql("Select VatRName, VatRArName, VatREnName, VatRAccNo, VatRAccName, VatRNo, VatPName, VatPArName, VatPEnName, VatPAccNo, VatPAccName, VatPNo, VatRPer, VatPPer From Itms1 Where ItmNo = '202'").Rows(0).ItemArray.Select(Function(x) x.ToString).ToArray()
+        Dim none = Enumerable.Repeat("", 12).Concat({"0", "0"}).ToArray()
+        OnUi(Sub()
+                 Dim main = OpenWarehouse()
+                 Sql("Insert Into VatPrep1 (VatArName, VatEnName, VatAccNo, VatAccName, VatPer, VatType, VatClass, VatClassName) Values ('VAT out', 'VAT out', '2301', 'Output VAT', 15, 0, 101, 'Tax bill')")
+                 Sql("Insert Into VatPrep1 (VatArName, VatEnName, VatAccNo, VatAccName, VatPer, VatType, VatClass, VatClassName) Values ('VAT in', 'VAT in', '1301', 'Input VAT', 15, 1, 201, 'Tax purchases')")
+                 LANG = 1
+                 Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
+                     main.ItmCardTSM.PerformClick()
+                     Dim f = Child(Of Form93)()
+                     For Each itm In {"201", "202"}
+                         f.BtnNew.PerformClick()
+                         Assert.Equal({"", "", "", ""}, {f.CmbRVatName.Text, f.LblVatRNo.Text, f.CmbPVatName.Text, f.TxtPVatAccNo.Text})
+                         f.TxtCode.Text = itm
+                         f.TxtDesc1.Text = "Item " & itm
+                         f.TxtDesc2.Text = "Item " & itm
+                         f.CmbType.SelectedIndex = 0
+                         f.CmbCostWay.SelectedIndex = 0
+                         f.CmbU1Name.Text = "PC"
+                         f.TxtU1Price.Text = "2"
+                         f.TxtU1LPrice.Text = "1.5"
+                         If itm = "201" Then
+                             f.ChkRVat.Checked = True
+                             f.ChkPVat.Checked = True
+                             f.CmbRVatName.SelectedIndex = f.CmbRVatName.FindStringExact("Tax bill")
+                             f.CmbPVatName.SelectedIndex = f.CmbPVatName.FindStringExact("Tax purchases")
+                         End If
+                         f.BtnSave.PerformClick()
+                     Next
+                     Assert.Equal({"The item has no sales or purchase VAT. Do you want to save it?"}, answers.Texts)
+                     Assert.Equal("2301", Sql("Select VatRAccNo From Itms1 Where ItmNo = '201'").Rows(0)(0))
+                     Assert.Equal(none, vat())
+                     ' Edit: item 201 shown, then the no-VAT item 202 shows and saves unchanged.
+                     f.BtnEdit.PerformClick()
+                     f.CombNo.SelectedIndex = f.CombNo.FindStringExact("201")
+                     Assert.Equal("Tax bill", f.CmbRVatName.Text)
+                     f.CombNo.SelectedIndex = f.CombNo.FindStringExact("202")
+                     Assert.Equal({"", "", "", ""}, {f.CmbRVatName.Text, f.LblVatRNo.Text, f.CmbPVatName.Text, f.TxtPVatAccNo.Text})
+                     f.BtnSave.PerformClick()
+                     Assert.Equal(2, answers.Texts.Count)
+                     Assert.Empty(modals.Names)
+                     Assert.Empty(ErrorWindows())
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Equal(none, vat())
+    End Sub
+
 End Class
