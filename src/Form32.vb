@@ -127,6 +127,7 @@ Public Class Form32
         End With
         Form8.Lbl1.Text = TTitle
         Form8.Text = TTitle
+        Form8.TXTHLEVEL.Text = 0
         Form8.MdiParent = MDIParent1
         FORMZ.Hide()
         Form8.WindowState = FormWindowState.Normal

@@ -246,6 +246,7 @@ Partial Public Class Form43
         DataTableI = New DataTable("CustTbl")
         DataAdapterI.Fill(DataTableI)
         If DataTableI.Rows.Count > 0 Then
+            Form8.DGV1.Rows.Clear()
             Form8.DGV1.ColumnCount = DataTableI.Rows.Count
             ''''
             For iColIndx = 0 To DataTableI.Rows.Count - 1

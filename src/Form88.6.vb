@@ -272,6 +272,7 @@ Partial Public Class Form88
         ' share a date and time keep their DNum order.
         RepGridBuilt01("DvsDes", "DvsDes", "01", TheVatTmpName.Trim, TheVatTmpName.Trim, 2, "", " ORDER BY FDATE ASC , U_Time_A Asc , DNum Asc")
         Form8.TXTCURRLEVEL.Text = 1
+        Form8.TXTHLEVEL.Text = 0
         Form8.Txtsmn.Text = 0
         ' LANG = 0 selects the Arabic titles; any other value selects English.
         If LANG = 0 Then

@@ -220,6 +220,7 @@ Partial Public Class MDIParent1
         Dim dt As New DataTable
         Form8.TxtDesFile.Text = "IAIDES01"
         Form8.TxtDesTbl.Text = "IAIDES01"
+        Form8.TXTHLEVEL.Text = 0
         ' CURBAL is computed by the server as opening plus credit minus debit, the same rule the
         ' Access path applies per grid row.
         sql = "Insert Into " & i.Trim() & " (DCODE1,DCODE2,DNAME,DOLDACC,DDACC,DCACC,        CURBAL     ,DLEVEL)  Select                              DCODE1,DCODE2,DNAME,DOLDACC,DDACC,DCACC,DoldAcc+DcAcc-DdAcc,DLEVEL From Cod" & Brn_NO & " WHERE DSECONDRY = 0 Order By DCode1 ASC "

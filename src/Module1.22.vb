@@ -14,6 +14,7 @@ Partial Module Module1
         Dim LastLevel As Integer
         Form8.TxtDesFile.Text = DesDbName & RDsnFileNo
         Form8.TxtDesTbl.Text = Destbl & RDsnFileNo
+        Form8.TXTHLEVEL.Text = 0
         Destbl = DesDbName & RDsnFileNo
 
         Dim CN As New OleDb.OleDbConnection

@@ -22,6 +22,7 @@ Partial Module Module1
         Form8.DGV1.ColumnHeadersDefaultCellStyle.BackColor = Color.FromKnownColor(KnownColor.LightSkyBlue)
         Form8.TxtDesFile.Text = DesDbName & RDsnFileNo
         Form8.TxtDesTbl.Text = Destbl
+        Form8.TXTHLEVEL.Text = 0
         '################################################################################
         Dim desconn As New OleDbConnection
         Dim dataconn As New OleDbConnection

@@ -19,6 +19,7 @@ Partial Module Module1
         Dim MaxDlevel As Integer = 0
         Form8.TxtDesFile.Text = DesDbName + RDsnFileNo
         Form8.TxtDesTbl.Text = Destbl
+        Form8.TXTHLEVEL.Text = 0
         ' Clears rows with DACC_TYPE0 '3' or '4' of the data table before the profit or loss is
         ' posted. The name passed drops its last four characters, e.g. "ACC01.mdb" becomes "ACC01".
         GeneralOleDbCommand("DELETE  FROM " & Datatbl & " WHERE DACC_TYPE0 = '3' Or DACC_TYPE0 = '4' ", 3, Left(Trim(DataDbName), Len(DataDbName) - 4), "")

@@ -14,6 +14,7 @@ Partial Module Module1
         Dim HeadsE() As String = {"No.", "Cost Center", "Opening", "Debit", "Credit", "Balance", "Open. Debit", "Open. Credit", "Total Debit", "Total Credit", "Level", "Name E", "Parent", "Sub"}
         Form8.DGV1.Rows.Clear()
         Form8.DGV1.ColumnCount = HeadsA.Length
+        Form8.TXTHLEVEL.Text = 0
         For c As Integer = 0 To HeadsA.Length - 1
             Form8.DGV1.Columns(c).HeaderText = If(LANG = 1, HeadsE(c), HeadsA(c))
             Form8.DGV1.Columns(c).Visible = (c <= 9)

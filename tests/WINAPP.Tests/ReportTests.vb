@@ -865,4 +865,34 @@ Public Class ReportTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AStatementAfterATrialBalanceOffersNoLevelAndTheIncomeListShowsOnlyItsRows()
+        Dim main = Start()
+        AddAcc("1", "Assets", "", secondary:=True)
+        AddAcc("11", "Cash", "1")
+        AddAcc("2", "Customers", "", secondary:=True)
+        AddAcc("21", "Customer A", "2")
+        AddVou("018", 1, "2024-01-05", "21", "11", 100)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.PTBRMenu.PerformClick()
+                     Child(Of Form43)(main).BTNTrailRep.PerformClick()
+                     Dim r = WINAPP.My.MyProject.Forms.Form8
+                     Assert.True(r.BtnLevelUp.Enabled)
+                     main.SFAMenu.PerformClick()
+                     Dim f = Child(Of Form7)(main)
+                     f.Combaccname.SelectedItem = "Customer A"
+                     f.BtnShow.PerformClick()
+                     Assert.Equal({"05/01/2024", "100.00"}, {Shown()(1)(0), Shown()(1)(5)})
+                     Assert.False(r.BtnLevelUp.Enabled)
+                     Assert.False(r.BtnLevelDn.Enabled)
+                     main.IncomeListTSM.PerformClick()
+                     Child(Of Form43)(main).BtnIncmLst.PerformClick()
+                     Assert.Equal(9, Shown().Count)
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
 End Class
