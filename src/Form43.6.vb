@@ -168,6 +168,9 @@ Partial Public Class Form43
                 ' The valuation below reads and writes these copies, which are made again on every
                 ' run.
                 FileCopy(DATA_PATH & "\Itms" & Brn_NO & ".Mdb", Temp_Path & Trim(ItmTempFNm))
+                ' The valuation works on the main database, so its copy of the branch's items is a temp table there.
+                Dim ItmTempTbl As String = KillTempFileSql("Itms" & Brn_NO)
+                GeneralOleDbCommand01("Select * Into " & ItmTempTbl & " from Itms" & Brn_NO & " ;", "")
                 '''''''''''''''''''''''''''''''''
                 TxtPrg.Text = TxtPrg.Text & vbCrLf & _
                        "Temporary folder: Move file balances .. " & Now
@@ -179,10 +182,10 @@ Partial Public Class Form43
                         "Processing temporary files   " & Now
                 If RdAll.Checked = True Then
                     FLGoods_PrepTempFile(Now, Now, IsLocation, _
-                    DATA_PATH, Brn_NO, Temp_Path & Trim(WhsTempFNm), Temp_Path & Trim(ItmTempFNm), "Itms")
+                    DATA_PATH, Brn_NO, Temp_Path & Trim(WhsTempFNm), Temp_Path & Trim(ItmTempFNm), ItmTempTbl)
                 ElseIf RdInd.Checked = True Then
                     FLGoods_PrepTempFile(MskFrom.Text, MskTo.Text, IsLocation, _
-                       DATA_PATH, Brn_NO, Temp_Path & Trim(WhsTempFNm), Temp_Path & Trim(ItmTempFNm), "Itms", 3)
+                       DATA_PATH, Brn_NO, Temp_Path & Trim(WhsTempFNm), Temp_Path & Trim(ItmTempFNm), ItmTempTbl, 3)
                 End If
 
                 ''''''''''''''''
@@ -191,12 +194,12 @@ Partial Public Class Form43
                     ' For the whole period, opening stock is ISOLDQ*ItmCPrice per item. For a date
                     ' range it is QntOpenPr*CostOpenPr. For example, 10 units at 4.5 add 45 to the
                     ' total.
-                    MatOpnPr = CDbl(GetGeneralDoble(Temp_Path & Trim(ItmTempFNm), "Itms", "Select Sum(ISOLDQ*ItmCPrice) AS M0FGV From Itms ", "M0FGV"))
+                    MatOpnPr = CDbl(GetGeneralDoble(Temp_Path & Trim(ItmTempFNm), "Itms", "Select Sum(ISOLDQ*ItmCPrice) AS M0FGV From " & ItmTempTbl, "M0FGV"))
                 ElseIf RdInd.Checked = True Then
-                    MatOpnPr = CDbl(GetGeneralDoble(Temp_Path & Trim(ItmTempFNm), "Itms", "Select Sum(QntOpenPr*CostOpenPr) AS M0FGV From Itms ", "M0FGV"))
+                    MatOpnPr = CDbl(GetGeneralDoble(Temp_Path & Trim(ItmTempFNm), "Itms", "Select Sum(QntOpenPr*CostOpenPr) AS M0FGV From " & ItmTempTbl, "M0FGV"))
                 End If
                 ''''''''''''''''
-                MatLastfPr = CDbl(GetGeneralDoble(Temp_Path & Trim(ItmTempFNm), "Itms", "Select Sum(QntBlncLstPr*CostLstPr) AS M0LGV From Itms ", "M0LGV"))
+                MatLastfPr = CDbl(GetGeneralDoble(Temp_Path & Trim(ItmTempFNm), "Itms", "Select Sum(QntBlncLstPr*CostLstPr) AS M0LGV From " & ItmTempTbl, "M0LGV"))
                 ' Closing stock always uses QntBlncLstPr*CostLstPr. Opening stock is tagged
                 ' '11'/'11' and closing stock '11'/'12', both at level 2. The cost of sales
                 ' queries find these rows by exactly these values.

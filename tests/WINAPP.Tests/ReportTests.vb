@@ -865,4 +865,46 @@ Public Class ReportTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub IncomeStatementValuesTheClosingStockOfAWarehousesPurchases()
+        Dim main = Start(4)
+        For Each no In {"100", "101"}
+            Sql("INSERT INTO Itms1 (ITMNO, ITMNAME1, ITMNAME2, ITMUNIT1, ITMUNITF1, ITMTYPE) VALUES (?, ?, ?, 'PC', '1', 0)", no, "Item " & no, "Item " & no)
+            Sql("INSERT INTO Whs1 (ITMNO, ITMNAME1, ITMNAME2) VALUES (?, ?, ?)", no, "Item " & no, "Item " & no)
+        Next
+        AddAcc("1", "Assets", "", True, "1")
+        AddAcc("11", "Cash", "1", True, "1", "1")
+        AddAcc("1101", "Cash Box", "11", False, "1", "1", type2:="1")
+        AddAcc("4", "Expenses", "", True, "4")
+        AddAcc("41", "Purchases", "4", False, "4", "1")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     ' Two cash purchases in the warehouse: 100: 4 at 2.5 and 101: 2 at 1, then 100: 4 at 3.5 and 101: 2 at 2.
+                     For Each prices In {New String() {"2.5", "1"}, New String() {"3.5", "2"}}
+                         main.PurCashTSM.PerformClick()
+                         Dim f = Child(Of Form74)(main)
+                         f.BtnNew.PerformClick()
+                         f.CmbVendorName.SelectedIndex = f.CmbVendorName.FindStringExact("Cash Box")
+                         f.CmbPurAcc.SelectedIndex = f.CmbPurAcc.FindStringExact("Purchases")
+                         StockTests.TypeCell(f, 0, 1, "100") : StockTests.TypeCell(f, 0, 6, "4") : StockTests.TypeCell(f, 0, 7, prices(0))
+                         StockTests.TypeCell(f, 1, 1, "101") : StockTests.TypeCell(f, 1, 6, "2") : StockTests.TypeCell(f, 1, 7, prices(1))
+                         f.BtnSave.PerformClick()
+                         f.Close()
+                     Next
+                     ChooseBranch(main)
+                     main.IncomeListTSM.PerformClick()
+                     Dim r = Child(Of Form43)(main)
+                     r.RdAll.Checked = True
+                     r.BtnIncmLst.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Assert.Empty(ErrorWindows())
+                 ' At the average purchase cost: 8 of 100 at 3.0 and 4 of 101 at 1.5.
+                 Dim rows = Shown().ToDictionary(Function(x) x(8))
+                 Assert.Equal("30.00", rows("Purchase")(2))
+                 Assert.Equal("30.00", rows("Last - time goods")(2))
+             End Sub)
+        Assert.Equal(4, Sql("SELECT * FROM PurInv1 WHERE OriFTYPE = '011' And CODE2 = '41'").Rows.Count)
+    End Sub
+
 End Class

@@ -38,7 +38,7 @@ Public Class StockTests
     ''' Types a value into a cell of an invoice grid: double-click opens the cell editor (C1), the
     ''' text is typed and the Down key writes it back (and looks up the item on column 1).
     ''' </summary>
-    Private Sub TypeCell(f As Form, row As Integer, col As Integer, text As String)
+    Friend Shared Sub TypeCell(f As Form, row As Integer, col As Integer, text As String)
         Dim g = CType(f.Controls.Find("DGV1", True)(0), DataGridView)
         Dim c1 = CType(f.Controls.Find("C1", True)(0), TextBox)
         g.CurrentCell = g.Rows(row).Cells(col)
