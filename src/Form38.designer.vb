@@ -506,6 +506,7 @@ Partial Class Form38
         Me.DGVP.RowsDefaultCellStyle = DataGridViewCellStyle4
         Me.DGVP.Size = New System.Drawing.Size(535, 176)
         Me.DGVP.TabIndex = 10
+        Me.DGVP.Visible = False
         '
         'CmbCurrency
         '

@@ -332,6 +332,7 @@ Partial Class Form39
         Me.DGVP.RowsDefaultCellStyle = DataGridViewCellStyle5
         Me.DGVP.Size = New System.Drawing.Size(535, 176)
         Me.DGVP.TabIndex = 11
+        Me.DGVP.Visible = False
         '
         'CmbCurrency
         '
@@ -379,6 +380,7 @@ Partial Class Form39
         Me.DGV1.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
         Me.DGV1.EnableHeadersVisualStyles = False
         Me.DGV1.GridColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.DGV1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DGV1.Location = New System.Drawing.Point(6, 50)
         Me.DGV1.MultiSelect = False
         Me.DGV1.Name = "DGV1"

@@ -69,4 +69,8 @@ Public Class Form53
         Me.Close()
     End Sub
 
+    Private Sub Form53_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        HomePageShow()
+    End Sub
+
 End Class

@@ -1182,7 +1182,7 @@ Partial Class Form72
         '
         Me.GRB9.Controls.Add(Me.TxtItmQnt)
         Me.GRB9.Controls.Add(Me.LblTOTDB)
-        Me.GRB9.Location = New System.Drawing.Point(594, 519)
+        Me.GRB9.Location = New System.Drawing.Point(594, 673)
         Me.GRB9.Name = "GRB9"
         Me.GRB9.Size = New System.Drawing.Size(104, 100)
         Me.GRB9.TabIndex = 185
@@ -1223,7 +1223,7 @@ Partial Class Form72
         Me.GRB8.Controls.Add(Me.CmbCurrency)
         Me.GRB8.Controls.Add(Me.C1)
         Me.GRB8.Controls.Add(Me.DGV1)
-        Me.GRB8.Location = New System.Drawing.Point(3, 357)
+        Me.GRB8.Location = New System.Drawing.Point(3, 511)
         Me.GRB8.Name = "GRB8"
         Me.GRB8.Size = New System.Drawing.Size(976, 162)
         Me.GRB8.TabIndex = 184
@@ -1382,7 +1382,7 @@ Partial Class Form72
         Me.GRB10.Controls.Add(Me.Label14)
         Me.GRB10.Controls.Add(Me.TxtDiscNet)
         Me.GRB10.Controls.Add(Me.Label15)
-        Me.GRB10.Location = New System.Drawing.Point(704, 519)
+        Me.GRB10.Location = New System.Drawing.Point(704, 673)
         Me.GRB10.Name = "GRB10"
         Me.GRB10.Size = New System.Drawing.Size(275, 97)
         Me.GRB10.TabIndex = 197
@@ -1485,7 +1485,7 @@ Partial Class Form72
         Me.GRB11.Controls.Add(Me.Label17)
         Me.GRB11.Controls.Add(Me.TxtAmntTot)
         Me.GRB11.Controls.Add(Me.Label18)
-        Me.GRB11.Location = New System.Drawing.Point(3, 518)
+        Me.GRB11.Location = New System.Drawing.Point(3, 672)
         Me.GRB11.Name = "GRB11"
         Me.GRB11.Size = New System.Drawing.Size(558, 101)
         Me.GRB11.TabIndex = 198
@@ -1724,7 +1724,7 @@ Partial Class Form72
         Me.GRB12.Controls.Add(Me.LblNot02)
         Me.GRB12.Controls.Add(Me.TxtNot01)
         Me.GRB12.Controls.Add(Me.LblNot01)
-        Me.GRB12.Location = New System.Drawing.Point(3, 327)
+        Me.GRB12.Location = New System.Drawing.Point(3, 309)
         Me.GRB12.Name = "GRB12"
         Me.GRB12.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.GRB12.Size = New System.Drawing.Size(401, 200)
@@ -1979,7 +1979,7 @@ Partial Class Form72
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(984, 622)
+        Me.ClientSize = New System.Drawing.Size(984, 776)
         Me.Controls.Add(Me.GRB2)
         Me.Controls.Add(Me.GRB12)
         Me.Controls.Add(Me.GroupBox1)

@@ -128,7 +128,7 @@ Partial Public Class MDIParent1
     Private Sub VouLinesRep(ByVal sender As Object, ByVal TWhere As String)
         Try
             If SYS_ENTER_OK = 0 Then Exit Sub
-            Dim Frm53 As New Form53
+            Dim Frm53 As Form53 = Form53
             FORMZ.Hide()
             Frm53.MdiParent = Me
             Frm53.Text = CType(sender, ToolStripItem).Text
