@@ -312,7 +312,7 @@ Partial Class Form26
         'Txtparaccname
         '
         Me.Txtparaccname.BackColor = System.Drawing.Color.White
-        Me.Txtparaccname.Location = New System.Drawing.Point(149, 93)
+        Me.Txtparaccname.Location = New System.Drawing.Point(6, 93)
         Me.Txtparaccname.Name = "Txtparaccname"
         Me.Txtparaccname.Size = New System.Drawing.Size(197, 20)
         Me.Txtparaccname.TabIndex = 56
@@ -569,7 +569,7 @@ Partial Class Form26
         'Chkindivd
         '
         Me.Chkindivd.AutoSize = True
-        Me.Chkindivd.Location = New System.Drawing.Point(359, 18)
+        Me.Chkindivd.Location = New System.Drawing.Point(216, 18)
         Me.Chkindivd.Name = "Chkindivd"
         Me.Chkindivd.Size = New System.Drawing.Size(14, 13)
         Me.Chkindivd.TabIndex = 3
@@ -580,7 +580,7 @@ Partial Class Form26
         '
         Me.Chkgeneral.AutoSize = True
         Me.Chkgeneral.Checked = True
-        Me.Chkgeneral.Location = New System.Drawing.Point(496, 16)
+        Me.Chkgeneral.Location = New System.Drawing.Point(353, 16)
         Me.Chkgeneral.Name = "Chkgeneral"
         Me.Chkgeneral.Size = New System.Drawing.Size(14, 13)
         Me.Chkgeneral.TabIndex = 2
@@ -600,7 +600,7 @@ Partial Class Form26
         'Lblacctype
         '
         Me.Lblacctype.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.Lblacctype.Location = New System.Drawing.Point(459, 120)
+        Me.Lblacctype.Location = New System.Drawing.Point(316, 120)
         Me.Lblacctype.Name = "Lblacctype"
         Me.Lblacctype.Size = New System.Drawing.Size(124, 24)
         Me.Lblacctype.TabIndex = 53
@@ -608,7 +608,7 @@ Partial Class Form26
         'Lblaccno
         '
         Me.Lblaccno.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.Lblaccno.Location = New System.Drawing.Point(459, 14)
+        Me.Lblaccno.Location = New System.Drawing.Point(316, 14)
         Me.Lblaccno.Name = "Lblaccno"
         Me.Lblaccno.Size = New System.Drawing.Size(124, 24)
         Me.Lblaccno.TabIndex = 50
@@ -616,7 +616,7 @@ Partial Class Form26
         'Txtparaccno
         '
         Me.Txtparaccno.BackColor = System.Drawing.Color.White
-        Me.Txtparaccno.Location = New System.Drawing.Point(347, 93)
+        Me.Txtparaccno.Location = New System.Drawing.Point(204, 93)
         Me.Txtparaccno.Name = "Txtparaccno"
         Me.Txtparaccno.Size = New System.Drawing.Size(107, 20)
         Me.Txtparaccno.TabIndex = 49
@@ -624,7 +624,7 @@ Partial Class Form26
         'Txtaccen
         '
         Me.Txtaccen.BackColor = System.Drawing.Color.White
-        Me.Txtaccen.Location = New System.Drawing.Point(149, 67)
+        Me.Txtaccen.Location = New System.Drawing.Point(6, 67)
         Me.Txtaccen.Name = "Txtaccen"
         Me.Txtaccen.Size = New System.Drawing.Size(304, 20)
         Me.Txtaccen.TabIndex = 6
@@ -632,7 +632,7 @@ Partial Class Form26
         'Txtaccar
         '
         Me.Txtaccar.BackColor = System.Drawing.Color.White
-        Me.Txtaccar.Location = New System.Drawing.Point(149, 42)
+        Me.Txtaccar.Location = New System.Drawing.Point(6, 42)
         Me.Txtaccar.Name = "Txtaccar"
         Me.Txtaccar.Size = New System.Drawing.Size(304, 20)
         Me.Txtaccar.TabIndex = 5
@@ -640,7 +640,7 @@ Partial Class Form26
         'Txtaccno
         '
         Me.Txtaccno.BackColor = System.Drawing.Color.White
-        Me.Txtaccno.Location = New System.Drawing.Point(201, 16)
+        Me.Txtaccno.Location = New System.Drawing.Point(58, 16)
         Me.Txtaccno.Name = "Txtaccno"
         Me.Txtaccno.Size = New System.Drawing.Size(252, 20)
         Me.Txtaccno.TabIndex = 4
@@ -653,7 +653,7 @@ Partial Class Form26
         'Lblparentacc
         '
         Me.Lblparentacc.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.Lblparentacc.Location = New System.Drawing.Point(460, 93)
+        Me.Lblparentacc.Location = New System.Drawing.Point(317, 93)
         Me.Lblparentacc.Name = "Lblparentacc"
         Me.Lblparentacc.Size = New System.Drawing.Size(124, 24)
         Me.Lblparentacc.TabIndex = 45
@@ -661,7 +661,7 @@ Partial Class Form26
         'Lblaccen
         '
         Me.Lblaccen.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.Lblaccen.Location = New System.Drawing.Point(459, 66)
+        Me.Lblaccen.Location = New System.Drawing.Point(316, 66)
         Me.Lblaccen.Name = "Lblaccen"
         Me.Lblaccen.Size = New System.Drawing.Size(124, 24)
         Me.Lblaccen.TabIndex = 44
@@ -669,7 +669,7 @@ Partial Class Form26
         'Lblaccar
         '
         Me.Lblaccar.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.Lblaccar.Location = New System.Drawing.Point(459, 40)
+        Me.Lblaccar.Location = New System.Drawing.Point(316, 40)
         Me.Lblaccar.Name = "Lblaccar"
         Me.Lblaccar.Size = New System.Drawing.Size(124, 24)
         Me.Lblaccar.TabIndex = 43

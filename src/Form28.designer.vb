@@ -733,6 +733,7 @@ Partial Class Form28
         Me.Btn1.TabIndex = 97
         Me.Btn1.Text = "Choose Account "
         Me.Btn1.UseVisualStyleBackColor = False
+        Me.Btn1.Visible = False
         'Form28
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font

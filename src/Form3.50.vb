@@ -78,6 +78,7 @@ Partial Public Class Form3
             TrV1.SelectedNode = Nodes(0)
             Txtaccar.Text = ""
             Chkgeneral.Checked = True
+            Chkgeneral_Click(Chkgeneral, EventArgs.Empty)
             STAT = 1
             Dim ds As DataTable = Qry("SELECT DCODE1 FROM Cod" & Brn_NO & " WHERE DLEVEL = ? ORDER BY DCODE1 ASC", "1")
             If ds.Rows.Count > 0 Then

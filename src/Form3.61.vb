@@ -257,10 +257,11 @@ Partial Public Class Form3
     End Sub
 
     ''' <summary>
-    ''' The type lists share one place beside the kind caption: choosing general shows the account
-    ''' type (Combtype1), choosing individual the kind (CmbSubtype1: customer, supplier, ...).
+    ''' The type lists share one place beside the kind caption: general shows the account type
+    ''' (Combtype1), individual the kind (CmbSubtype1: customer, supplier, ...), however the box is
+    ''' ticked (a click, a new account, the account shown).
     ''' </summary>
-    Private Sub Chkgeneral_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chkgeneral.Click, Chkindivd.Click
+    Private Sub Chkgeneral_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chkgeneral.Click, Chkindivd.Click, Chkgeneral.CheckedChanged, Chkindivd.CheckedChanged
         Combtype1.Visible = Chkgeneral.Checked
         CmbSubtype1.Visible = Chkindivd.Checked
     End Sub

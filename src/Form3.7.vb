@@ -37,6 +37,7 @@ Partial Public Class Form3
             Else
                 Chkindivd.Checked = True
             End If
+            Chkgeneral_Click(Chkgeneral, EventArgs.Empty)
             TxtOpBDb.Text = FormatNumber(Val(R.Item("DOLDACC1").ToString), DECIMAL_NO)
             TxtOpBCr.Text = FormatNumber(Val(R.Item("DOLDACC2").ToString), DECIMAL_NO)
             TxtDDACC.Text = FormatNumber(Val(R.Item("DDACC").ToString), DECIMAL_NO)

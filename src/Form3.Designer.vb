@@ -366,9 +366,9 @@ Partial Class Form3
         '
         Me.Combtype1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Combtype1.FormattingEnabled = True
-        Me.Combtype1.Location = New System.Drawing.Point(-18, 117)
+        Me.Combtype1.Location = New System.Drawing.Point(6, 118)
         Me.Combtype1.Name = "Combtype1"
-        Me.Combtype1.Size = New System.Drawing.Size(151, 21)
+        Me.Combtype1.Size = New System.Drawing.Size(101, 21)
         Me.Combtype1.TabIndex = 8
         '
         'Combtype0
