@@ -142,9 +142,9 @@ Public Class Form65
     ''' The movement of item TItmNo in the centers TCenters (location type and number, as in
     ''' the lines' CODE2 and the Whs columns OpenQnt + center). With TDateFound only TFromDate..TToDate
     ''' is listed and the earlier movements join the opening quantity; movements after TToDate are
-    ''' left out. Quantities are QUAN * ItmShad (QUAN where ItmShad is not set); document types 051
-    ''' and 052 move no stock. TRepCase 1 only returns the closing quantity; any other case also
-    ''' shows the statement in Form8.
+    ''' left out. Quantities are QUAN * ItmShad (QUAN where ItmShad is not set); document types 051,
+    ''' 052 and stock counts (033) move no stock. TRepCase 1 only returns the closing quantity; any
+    ''' other case also shows the statement in Form8.
     ''' </summary>
     Public Function ItmStatmentReport(ByVal TRepCase As Integer, ByVal TDateFound As Boolean, ByVal TFromDate As String, ByVal TToDate As String, ByVal TItmName As String, ByVal TItmNo As String, ByVal TCenters As List(Of String)) As Double
         Dim TBalance As Double = 0
@@ -177,11 +177,11 @@ Public Class Form65
                 TCentCond = TCentCond & If(I = 0, "", " Or ") & "CODE2 = ?"
             Next
             ' Every document table whose lines move stock (SAVE_Itm01): sales, purchases and the
-            ' second inventory (transfers, stocktakes).
+            ' second inventory (transfers; a stocktake moves none until applied).
             Dim TTbls() As String = {"SalInv", "PurInv", "SecSalInv", "SecPurInv"}
             Dim SSQL As String = ""
             For Each TTbl As String In TTbls
-                SSQL = SSQL & If(SSQL = "", "", " UNION ALL ") & "SELECT FDATE , FTime , OriFTYPE , FTYPE , Onumber , DocTypeName , CODE2 , QUAN , ItmShad , InOutCase FROM " & TTbl & Brn_NO & " WHERE ItmNo = ? And OriFTYPE <> '051' And OriFTYPE <> '052' And ( " & TCentCond & " ) "
+                SSQL = SSQL & If(SSQL = "", "", " UNION ALL ") & "SELECT FDATE , FTime , OriFTYPE , FTYPE , Onumber , DocTypeName , CODE2 , QUAN , ItmShad , InOutCase FROM " & TTbl & Brn_NO & " WHERE ItmNo = ? And OriFTYPE <> '051' And OriFTYPE <> '052' And OriFTYPE <> '033' And ( " & TCentCond & " ) "
                 If TDateFound Then SSQL = SSQL & " And FDATE <= ? "
             Next
             SSQL = SSQL & " ORDER BY FDATE ASC , FTime ASC , Onumber ASC "

@@ -258,7 +258,7 @@ Partial Public Class Form84
             ' The new document number is the ONumber of the row with the highest Dnum plus one.
             ' Every corrected item in this run shares that single number. With no rows, Val gives
             ' 0 and numbering starts at 1.
-            SerNO = Val(GetGeneralString(Trim(DATA_PATH & "\ItmMov" & Brn_NO & ".Mdb"), " ItmMov ", "Select ONumber From itmMov Order By Dnum DESC", "ONumber"))
+            SerNO = Val(GetGeneralString(Trim(DATA_PATH & "\ItmMov" & Brn_NO & ".Mdb"), " ItmMov ", "Select ONumber From itmMov" & Brn_NO & " Order By Dnum DESC", "ONumber"))
             SerNO = Val(SerNO) + 1
             PRG9.Visible = True
             PRG9.Minimum = 0
@@ -271,9 +271,10 @@ Partial Public Class Form84
 
                 If DGV901.Rows(n).Cells(6).Value Is Nothing OrElse DGV901.Rows(n).Cells(6).Value Is DBNull.Value OrElse String.IsNullOrEmpty(DGV901.Rows(n).Cells(6).Value.ToString()) Then
                 Else
-                    ' A non-negative difference is written as an inbound movement (InOutCase 1)
-                    ' and a negative one as outbound (0). Quan below always takes the absolute
-                    ' value, so a difference of -3.5 posts InOutCase 0 with Quan 3.50.
+                    ' Cell 5 is book minus counted: a non-negative difference is written as an
+                    ' outbound movement (InOutCase 1) and a negative one as inbound (0). Quan below
+                    ' always takes the absolute value, so a difference of -3.5 posts InOutCase 0
+                    ' with Quan 3.50, and the stock ends at the counted quantity.
                     If DGV901.Rows(n).Cells(5).Value >= 0 Then
                         CDcase = 1
                     ElseIf DGV901.Rows(n).Cells(5).Value < 0 Then
@@ -286,15 +287,16 @@ Partial Public Class Form84
                 ' Amounts are written with two decimals, so 1234.567 becomes 1234.57. The movement
                 ' date is taken from the end date box, and the same time of day fills UTIMEA,
                 ' UTIMEE and FTime.
-                StrValuesStatment = " '033'  ,'033','تعديل الرصيد'," & CDcase & ",'" & SqlText(Trim(Lbl09WhsNo.Text)) & "', " & SerNO & " ,'" & SqlText(Msk09TO.Text) & "' ,'" & SqlText(Trim(DGV901.Rows(n).Cells(1).Value)) & "','" & SqlText(Trim(DGV901.Rows(n).Cells(2).Value)) & "',  ''    ,   ''   ,  0  ," & Format(CDbl(DGV901.Rows(n).Cells(3).Value), "##0.00") & "," & Format(CDbl(DGV901.Rows(n).Cells(4).Value), "##0.00") & "," & Format(CDbl(DGV901.Rows(n).Cells(5).Value), "##0.00") & " ," & Format(CDbl(DGV901.Rows(n).Cells(6).Value), "##0.00") & "," & Format(CDbl(DGV901.Rows(n).Cells(7).Value), "##0.00") & "," & Format(CDbl(DGV901.Rows(n).Cells(8).Value), "##0.00") & "," & Format(CDbl(DGV901.Rows(n).Cells(9).Value), "##0.00") & " ,  0   ,   0   ," & USERNO & ",'" & SqlText(USERNAME) & "','" & DateValue(Date.Now) & "',   ''   , ''   ,'" & SqlText(Trim(DGV901.Rows(n).Cells(10).Value)) & "' , " & Format(CDbl(DGV901.Rows(n).Cells(11).Value), "##0.00") & " , " & Format(Math.Abs(CDbl(DGV901.Rows(n).Cells(5).Value)), "##0.00") & " , '" & TimeOfDay.ToString("h:mm:ss tt") & "'  ,'" & DateValue(Date.Now) & "' , '" & TimeOfDay.ToString("h:mm:ss tt") & "' , '" & TimeOfDay.ToString("h:mm:ss tt") & "'"
-                SqlCommand = New System.Data.OleDb.OleDbCommand("Insert Into ItmMov (" & StrSqlStatment & " ) values (" & StrValuesStatment & " ) ", SqlConnection)
+                StrValuesStatment = " '033'  ,'033','تعديل الرصيد'," & CDcase & ",'" & SqlText(Trim(Lbl09WhsNo.Text)) & "', " & SerNO & " ,'" & Format(DateValue(Msk09TO.Text), "MM/dd/yyyy") & "' ,'" & SqlText(Trim(DGV901.Rows(n).Cells(1).Value)) & "','" & SqlText(Trim(DGV901.Rows(n).Cells(2).Value)) & "',  ''    ,   ''   ,  0  ," & Format(CDbl(DGV901.Rows(n).Cells(3).Value), "##0.00") & "," & Format(CDbl(DGV901.Rows(n).Cells(4).Value), "##0.00") & "," & Format(CDbl(DGV901.Rows(n).Cells(5).Value), "##0.00") & " ," & Format(CDbl(DGV901.Rows(n).Cells(6).Value), "##0.00") & "," & Format(CDbl(DGV901.Rows(n).Cells(7).Value), "##0.00") & "," & Format(CDbl(DGV901.Rows(n).Cells(8).Value), "##0.00") & "," & Format(CDbl(DGV901.Rows(n).Cells(9).Value), "##0.00") & " ,  0   ,   0   ," & USERNO & ",'" & SqlText(USERNAME) & "','" & Format(Date.Now, "MM/dd/yyyy") & "',   ''   , ''   ,'" & SqlText(Trim(DGV901.Rows(n).Cells(10).Value)) & "' , " & Format(CDbl(DGV901.Rows(n).Cells(11).Value), "##0.00") & " , " & Format(Math.Abs(CDbl(DGV901.Rows(n).Cells(5).Value)), "##0.00") & " , '" & TimeOfDay.ToString("h:mm:ss tt") & "'  ,'" & Format(Date.Now, "MM/dd/yyyy") & "' , '" & TimeOfDay.ToString("h:mm:ss tt") & "' , '" & TimeOfDay.ToString("h:mm:ss tt") & "'"
+                SqlCommand = New System.Data.OleDb.OleDbCommand("Insert Into ItmMov" & Brn_NO & " (" & StrSqlStatment & " ) values (" & StrValuesStatment & " ) ", SqlConnection)
                 SqlCommand.ExecuteNonQuery()
                 SqlCommand.Dispose()
                 PRG9.Value += 1
             Next
 
             ' The movement rows use this form's own connection, which is closed here. The invoice
-            ' flags are then set through the general helper against the PurInv file.
+            ' flags are then set through the general helper: the lines of each count ticked on the
+            ' apply page (SecPurInv of the branch, '033') are marked POSTED, so the list no longer offers it.
             SqlConnection.Close()
 
             ' update invoice as exe

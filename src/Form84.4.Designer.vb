@@ -380,6 +380,7 @@ Partial Class Form84
         '
         'DGV901
         '
+        Me.DGV901.AllowUserToAddRows = False
         Me.DGV901.AllowUserToDeleteRows = False
         Me.DGV901.AllowUserToResizeRows = False
         DataGridViewCellStyle11.BackColor = System.Drawing.Color.WhiteSmoke

@@ -542,4 +542,51 @@ Public Class StockTests
         Assert.Equal({0.0, 10.0, 0.0, 0.0}, {Whs("OutQnt42"), Whs("Blnc42"), Whs("InQnt43"), Whs("Blnc43")})
     End Sub
 
+    <Fact>
+    Public Sub StockBalanceAdjustmentBringsTheClosingStockToTheCount()
+        NewWarehouse()
+        Ui(Sub()
+               Using answers As New MessageAnswerer(DialogResult.Yes)
+                   Dim main = WINAPP.My.MyProject.Forms.MDIParent1
+                   Dim f = NewDoc(Of Form74)(main.PurCashTSM)
+                   Pick(f, "CmbVendorName", "Cash Box")
+                   Pick(f, "CmbPurAcc", "Purchases")
+                   OneLine(f, "4", "2.5")
+                   Save(f)
+                   f.Close()
+                   Dim c = NewDoc(Of Form18)(main.IvtStokTSM)
+                   OneLine(c, "3", "2.5")
+                   Save(c)
+                   c.Close()
+                   Stepp("adjust")
+                   main.IvtExeTSM.PerformClick()
+                   Dim g = Child(Of Form84)()
+                   g.TabControl01.SelectedTab = g.TP7
+                   CType(g.GRB71.Controls("1"), CheckBox).Checked = True
+                   Pick(g, "CmbWhsName", "Store 2")
+                   g.RdCurrBlnce.Checked = True
+                   g.Btn07Save.PerformClick()
+                   g.TabControl01.SelectedTab = g.TP9
+                   Assert.Equal(1.0, CDbl(g.DGV901.Rows(0).Cells(5).Value))
+                   g.Btn9Exe.PerformClick()
+                   Assert.Empty(ErrorWindows())
+                   g.Close()
+                   Stepp("income statement")
+                   ChooseBranch(main)
+                   main.IncomeListTSM.PerformClick()
+                   Dim r = Child(Of Form43)()
+                   r.RdAll.Checked = True
+                   r.BtnIncmLst.PerformClick()
+                   Assert.Empty(ErrorWindows())
+                   Dim closing = WINAPP.My.MyProject.Forms.Form8.DGV1.Rows.Cast(Of DataGridViewRow)().Single(Function(x) "Last - time goods".Equals(x.Cells(8).Value))
+                   Assert.Equal("7.50", closing.Cells(2).Value)
+                   Assert.Empty(answers.Texts)
+               End Using
+           End Sub)
+        Dim mov = Sql("Select CODE2, INOUTCASE, QUAN From ItmMov1 Where OriFTYPE = '033'")
+        Assert.Equal(1, mov.Rows.Count)
+        Assert.Equal({"42", "1", "1"}, {mov.Rows(0)("CODE2").ToString, mov.Rows(0)("INOUTCASE").ToString, mov.Rows(0)("QUAN").ToString})
+        Assert.True(CBool(Rows("SecPurInv1", "033").Rows(0)("POSTED")))  ' the count is marked applied
+    End Sub
+
 End Class
