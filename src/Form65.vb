@@ -177,11 +177,12 @@ Public Class Form65
                 TCentCond = TCentCond & If(I = 0, "", " Or ") & "CODE2 = ?"
             Next
             ' Every document table whose lines move stock (SAVE_Itm01): sales, purchases and the
-            ' second inventory (transfers; a stocktake moves none until applied).
-            Dim TTbls() As String = {"SalInv", "PurInv", "SecSalInv", "SecPurInv"}
+            ' second inventory (transfers; a stocktake moves none until applied), and the other
+            ' movements (ItmMov: the applied balance adjustments, '033').
+            Dim TTbls() As String = {"SalInv", "PurInv", "SecSalInv", "SecPurInv", "ItmMov"}
             Dim SSQL As String = ""
             For Each TTbl As String In TTbls
-                SSQL = SSQL & If(SSQL = "", "", " UNION ALL ") & "SELECT FDATE , FTime , OriFTYPE , FTYPE , Onumber , DocTypeName , CODE2 , QUAN , ItmShad , InOutCase FROM " & TTbl & Brn_NO & " WHERE ItmNo = ? And OriFTYPE <> '051' And OriFTYPE <> '052' And OriFTYPE <> '033' And ( " & TCentCond & " ) "
+                SSQL = SSQL & If(SSQL = "", "", " UNION ALL ") & "SELECT FDATE , FTime , OriFTYPE , FTYPE , Onumber , DocTypeName , CODE2 , QUAN , ItmShad , InOutCase FROM " & TTbl & Brn_NO & " WHERE ItmNo = ? And OriFTYPE <> '051' And OriFTYPE <> '052' " & If(TTbl = "ItmMov", "", "And OriFTYPE <> '033' ") & "And ( " & TCentCond & " ) "
                 If TDateFound Then SSQL = SSQL & " And FDATE <= ? "
             Next
             SSQL = SSQL & " ORDER BY FDATE ASC , FTime ASC , Onumber ASC "
