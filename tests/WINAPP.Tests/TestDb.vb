@@ -29,7 +29,14 @@ Public Module TestDb
                                         UiForm = New Form()
                                         Dim h = UiForm.Handle
                                         ready.Set()
-                                        Application.Run()
+                                        ' A loop that an Application.Exit or an escaped paint error ends starts again.
+                                        Do
+                                            Try
+                                                Application.Run()
+                                            Catch ex As Exception
+                                                Console.Error.WriteLine(ex)
+                                            End Try
+                                        Loop
                                     End Sub)
                 t.IsBackground = True
                 t.SetApartmentState(ApartmentState.STA)
