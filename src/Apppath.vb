@@ -4,13 +4,12 @@ Public Class Apppath
 
 
     ''' <summary>
-    ''' The dialog result is not checked. On Cancel the box gets FBD1's current SelectedPath, and
+    ''' The box is set only when the dialog returns OK. On Cancel it keeps its value, and
     ''' FBD1 is shared by all eight browse buttons.
     ''' </summary>
     Private Sub BTN1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN1.Click
         On Error GoTo er
-        FBD1.ShowDialog()
-        TXT1.Text = FBD1.SelectedPath
+        If FBD1.ShowDialog() = DialogResult.OK Then TXT1.Text = FBD1.SelectedPath
 
         Exit Sub
 ' Any error ends the handler here without a message, and the box keeps its previous text.
@@ -21,8 +20,7 @@ er:
 
     Private Sub BTN2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN2.Click
         On Error GoTo er
-        FBD1.ShowDialog()
-        TXT2.Text = FBD1.SelectedPath
+        If FBD1.ShowDialog() = DialogResult.OK Then TXT2.Text = FBD1.SelectedPath
 
         Exit Sub
 er:
@@ -31,8 +29,7 @@ er:
 
     Private Sub BTN3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN3.Click
         On Error GoTo er
-        FBD1.ShowDialog()
-        TXT3.Text = FBD1.SelectedPath
+        If FBD1.ShowDialog() = DialogResult.OK Then TXT3.Text = FBD1.SelectedPath
 
         Exit Sub
 er:
@@ -299,8 +296,7 @@ er:
 
     Private Sub BTN5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN5.Click
         On Error GoTo er
-        FBD1.ShowDialog()
-        Txt5.Text = FBD1.SelectedPath
+        If FBD1.ShowDialog() = DialogResult.OK Then Txt5.Text = FBD1.SelectedPath
 
         Exit Sub
 er:
@@ -309,8 +305,7 @@ er:
 
     Private Sub BTN6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN6.Click
         On Error GoTo er
-        FBD1.ShowDialog()
-        Txt6.Text = FBD1.SelectedPath
+        If FBD1.ShowDialog() = DialogResult.OK Then Txt6.Text = FBD1.SelectedPath
 
         Exit Sub
 er:
@@ -319,8 +314,7 @@ er:
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn7.Click
         On Error GoTo er
-        FBD1.ShowDialog()
-        Txt7.Text = FBD1.SelectedPath
+        If FBD1.ShowDialog() = DialogResult.OK Then Txt7.Text = FBD1.SelectedPath
 
         Exit Sub
 er:
@@ -329,8 +323,7 @@ er:
 
     Private Sub Btn8_Click(sender As Object, e As EventArgs) Handles Btn8.Click
         On Error GoTo er
-        FBD1.ShowDialog()
-        Txt8.Text = FBD1.SelectedPath
+        If FBD1.ShowDialog() = DialogResult.OK Then Txt8.Text = FBD1.SelectedPath
 
         Exit Sub
 er:
