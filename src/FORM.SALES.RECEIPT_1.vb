@@ -46,9 +46,9 @@ Partial Public Class Form69
             ' Tax is cell 31 percent of net, e.g. 5% of 180 = 9, line total 189.
             DGV1.Rows(CurrRowNo).Cells(32).Value = FormatNumber((DGV1.Rows(CurrRowNo).Cells(31).Value * DGV1.Rows(CurrRowNo).Cells(9).Value) / 100, DECIMAL_NO)
             DGV1.Rows(CurrRowNo).Cells(33).Value = Double.Parse(DGV1.Rows(CurrRowNo).Cells(9).Value) + Double.Parse(DGV1.Rows(CurrRowNo).Cells(32).Value)
-            ' Price per unit is net divided by cell 12, read from the grid's current row, e.g. 180
+            ' Price per unit is net divided by cell 12, e.g. 180
             ' / 4 = 45.
-            DGV1.Rows(DGV1.CurrentRow.Index).Cells(13).Value = FormatNumber(DGV1.Rows(DGV1.CurrentRow.Index).Cells(9).Value / DGV1.Rows(DGV1.CurrentRow.Index).Cells(12).Value, DECIMAL_NO)
+            DGV1.Rows(CurrRowNo).Cells(13).Value = FormatNumber(DGV1.Rows(CurrRowNo).Cells(9).Value / DGV1.Rows(CurrRowNo).Cells(12).Value, DECIMAL_NO)
 EventExitSub:
             Exit Function
         Catch ex As Exception
