@@ -137,7 +137,11 @@ Partial Public Class Form22
                     HideAllGroupbox()
                     If node.SelectedImageIndex = 0 Then
                         GRB5.Visible = True
-                        Chk10106.Text = "محاسبة"
+                        If LANG = 0 Then
+                            Chk10106.Text = "محاسبة"
+                        Else
+                            Chk10106.Text = "Accounting"
+                        End If
                         LblLocName.Text = LblInfo04.Text
                         GRB1.Enabled = False
                         GRB2.Enabled = False
@@ -195,7 +199,7 @@ Partial Public Class Form22
                 ' OleDb binds "?" placeholders by position, not by name. These four parameters
                 ' must stay in the order userno, ftype, code, bran to match the query.
                 da.SelectCommand.Parameters.AddWithValue("@ftype", Trim(TrV1.SelectedNode.Tag))
-                da.SelectCommand.Parameters.AddWithValue("@code", Trim(TrV1.SelectedNode.Name))
+                da.SelectCommand.Parameters.AddWithValue("@code", Trim(LblInfo05.Text))
                 da.SelectCommand.Parameters.AddWithValue("@bran", Brn_NO)
             End If
             dt = New DataTable("CustTbl")
