@@ -14,15 +14,16 @@ Partial Public Class Form30
     ''' whole load at that point and is passed to ERROR_CODE.
     ''' </summary>
     Private Sub AddIconsFromMdb()
+        Dim O_CNNDB2 As Connection = Nothing, O_RECDB2 As Recordset = Nothing
         Try
             Dim BtnMdul As New Button, m As Integer = 0
             Dim _LeftMargin As Integer = 0, _topMargin As Integer = 0, _RightMargin As Integer = 0, _BottomMargin As Integer = 0
             Dim _fontName As String = "", _fontsize As Integer
             Dim nmbr As Integer
             Dim _fontBackColor As Color, _fontForeColor As Color
-            Dim O_CNNDB2 As New Connection
+            O_CNNDB2 = New Connection
             O_CNNDB2.Open(SqlProviderStr)
-            Dim RsButCTR As New Recordset, O_RECDB2 As Recordset = RsButCTR
+            Dim RsButCTR As New Recordset : O_RECDB2 = RsButCTR
             With O_RECDB2
 
                 ' Only rows with Tdis = 1, TaskType = 0 and at least one non-empty panel column
@@ -127,7 +128,7 @@ Partial Public Class Form30
                             If Trim(O_RECDB2.Fields("TFontName").Value.ToString) <> "" Then
                                 _fontName = O_RECDB2.Fields("TFontName").Value
                             Else
-                                _fontName = "TimeNewRomans"
+                                _fontName = "Times New Roman"
                             End If
                             If Trim(O_RECDB2.Fields("TFontSize").Value.ToString) <> "" Then
                                 _fontsize = O_RECDB2.Fields("TFontSize").Value
@@ -139,7 +140,7 @@ Partial Public Class Form30
                             If Trim(O_RECDB2.Fields("TFontNameEn").Value.ToString) <> "" Then
                                 _fontName = O_RECDB2.Fields("TFontNameEn").Value
                             Else
-                                _fontName = "TimeNewRomans"
+                                _fontName = "Times New Roman"
                             End If
                             If Trim(O_RECDB2.Fields("TFontSizeEn").Value.ToString) <> "" Then
                                 _fontsize = O_RECDB2.Fields("TFontSizeEn").Value
@@ -163,8 +164,6 @@ Partial Public Class Form30
                                 BtnMdul_War.Image = System.Drawing.Image.FromFile(Img_PATH & "\" & O_RECDB2.Fields("TImagPath").Value.ToString)
                                 BtnMdul_show.Image = System.Drawing.Image.FromFile(Img_PATH & "\" & O_RECDB2.Fields("TImagPath").Value.ToString)
                             End If
-
-                            BtnMdul.Image = System.Drawing.Bitmap.FromFile(Img_PATH & "\" & O_RECDB2.Fields("TImagPath").Value.ToString)
 
                         End If
 
@@ -318,6 +317,8 @@ Partial Public Class Form30
             ERROR_CODE("'" + Err.Description + "'",
                   Trim(Me.Text) + ":" + Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "",
                   Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString(), Microsoft.VisualBasic.Len(st.ToString()) - st.ToString().LastIndexOf("e") - 1)))
+            If O_RECDB2 IsNot Nothing AndAlso O_RECDB2.State <> ObjectStateEnum.adStateClosed Then O_RECDB2.Close()
+            If O_CNNDB2 IsNot Nothing AndAlso O_CNNDB2.State <> ObjectStateEnum.adStateClosed Then O_CNNDB2.Close()
         End Try
     End Sub
 
