@@ -43,8 +43,9 @@ Public Class FRMERR
         ' same file name.
         PhotoPath = Trim(PHOTO_PATH & "\" & "Err" & Now.ToString("ddMMyyyyHHmmss") & ".Jpeg")
         If Not PicError.Image Is Nothing Then
-            Dim PBMP As New Bitmap(PicError.Image)
-            PBMP.Save(Trim(PhotoPath))
+            Using PBMP As New Bitmap(PicError.Image)
+                PBMP.Save(Trim(PhotoPath))
+            End Using
         End If
         Call SendEmail("support@helpdesk.example", "رسالة خطا  ", STRTITLE, Trim(TxtMobilNo.Text), Trim(TxtCustName.Text), Trim(PhotoPath))
         LblInfo.Text = " Complete Sending At .. " & Now
