@@ -38,7 +38,7 @@ Partial Public Class Form10
             ' LANG 0 hides the English name column.
             If LANG = 0 Then
                 DGV801.Columns(1).Visible = False
-            ElseIf LANG = 0 Then
+            Else
                 DGV801.Columns(0).Visible = False
             End If
 
@@ -209,7 +209,7 @@ Partial Public Class Form10
                 If Trim(DataTable.Rows(0).Item("Chk016").ToString) <> "" Then V10Prt = DataTable.Rows(0).Item("Chk016")
                 ' A true Chk129 hides the cost text box and its label together. This is separate
                 ' from the button rights below.
-                If DataTable.Rows(0).Item("Chk129") = True Then TxtInvCost.Visible = False : Label17.Visible = False
+                If Trim(DataTable.Rows(0).Item("Chk129").ToString) <> "" AndAlso DataTable.Rows(0).Item("Chk129") = True Then TxtInvCost.Visible = False : Label17.Visible = False
                 If V10New = False Then BtnNew.Enabled = False
                 If V10Edit = False Then BtnEdit.Enabled = False
                 If V10Del = False Then BtnDelete.Enabled = False
@@ -221,6 +221,11 @@ Partial Public Class Form10
             DataAdapter.Dispose()
             Connection.Close()
         Catch ex As Exception
+            ' The rights could not be read, so every guarded button is kept off.
+            V10New = False : V10Edit = False : V10Del = False
+            V10Rev = False : V10Sav = False : V10Prt = False
+            BtnNew.Enabled = False : BtnEdit.Enabled = False : BtnDelete.Enabled = False
+            BtnReview.Enabled = False : Btnprint.Enabled = False
             Dim Trace As Object = New System.Diagnostics.StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Right(Trace.ToString, Len(Trace.ToString) - Trace.ToString.LastIndexOf("e") - 1)))
         End Try
