@@ -82,6 +82,7 @@ Partial Public Class Form10
             If Trim(TxtDiscNet.Text) = "" Then TxtDiscNet.Text = 0
             If Trim(TxtItmTotDisc.Text) = "" Then TxtItmTotDisc.Text = 0
 
+            TxtItmTotDisc.Text = FormatNumber(TotItmTotDisc, DECIMAL_NO)
             TxtDiscTot.Text = FormatNumber((Double.Parse(TxtDiscNet.Text) + Double.Parse(TxtItmTotDisc.Text)), DECIMAL_NO)  'DISCOUNT SPECIAL + DISCOUNT ITEMS
             TxtAmntTot.Text = FormatNumber(LblAmontBDisc.Text - TxtDiscNet.Text, DECIMAL_NO)
 
