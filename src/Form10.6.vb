@@ -122,9 +122,12 @@ Partial Public Class Form10
         Dim sql As String = "INSERT INTO " & TblName & " (" & DataInto & ") values (" & DataFrom & ") "
         Dim cmd As New System.Data.OleDb.OleDbCommand
         cmd = New OleDb.OleDbCommand(sql, cn)
-        cmd.ExecuteNonQuery()
-        cmd.Dispose()
-        cn.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            cmd.Dispose()
+            cn.Close()
+        End Try
     End Sub
 
     Private Sub TxtAmntTot_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtAmntTot.TextChanged
