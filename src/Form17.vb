@@ -161,8 +161,9 @@ Public Class Form17
             myCmd.Parameters.AddWithValue("dacc_type0", TxtMToAcctype0.Text.ToString)
             myCmd.Parameters.AddWithValue("dacc_type", TxtMToAcctype.Text.ToString)
             myCmd.Parameters.AddWithValue("dcode1", Trim(MAccNo.Text))
+            Try
             Trans_Conn.Open()
-            myCmd.ExecuteReader()
+            myCmd.ExecuteNonQuery()
 
             ' Adds the moved account's opening debit and credit and its running debit and credit
             ' to the new parent. FormatNumber with two decimals and no grouping keeps each amount
@@ -170,7 +171,7 @@ Public Class Form17
             SqlStr = "update cod" & Brn_NO & "  set doldacc1 = doldacc1 + " & FormatNumber(TxtAccOldDB.Text, 2, TriState.False, TriState.False, TriState.False) & " , doldacc2 = doldacc2 + " & FormatNumber(TxtAccOldCr.Text, 2, TriState.False, TriState.False, TriState.False) & " , doldacc = doldacc - " & FormatNumber(TxtAccOldCr.Text, 2, TriState.False, TriState.False, TriState.False) & " + " & FormatNumber(TxtAccOldDB.Text, 2, TriState.False, TriState.False, TriState.False) & " , ddacc = ddacc + " & FormatNumber(TxtAccDb.Text, 2, TriState.False, TriState.False, TriState.False) & "  , dcacc = dcacc + " & FormatNumber(TxtAccCr.Text, 2, TriState.False, TriState.False, TriState.False) & "  WHERE DSECONDRY = 1 and dcode1 = ? ;"
             myCmd = New OleDb.OleDbCommand(SqlStr, Trans_Conn)
             myCmd.Parameters.AddWithValue("dcode1", Trim(TxtMToAccno.Text))
-            myCmd.ExecuteReader()
+            myCmd.ExecuteNonQuery()
 
             ' Recomputes the parent's opening balance from its two opening columns, whatever the
             ' previous statement left in it. For example, doldacc1 = 100 and doldacc2 = 250 gives
@@ -178,23 +179,25 @@ Public Class Form17
             SqlStr = "update cod" & Brn_NO & "  set doldacc = doldacc2 - doldacc1 WHERE DSECONDRY = 1 and dcode1 = ? ;"
             myCmd = New OleDb.OleDbCommand(SqlStr, Trans_Conn)
             myCmd.Parameters.AddWithValue("dcode1", Trim(TxtMToAccno.Text))
-            myCmd.ExecuteReader()
+            myCmd.ExecuteNonQuery()
 
             ' Mirrors the statement above with the signs reversed, so the same amounts leave the
             ' old parent.
             SqlStr = "update cod" & Brn_NO & "  set doldacc1 = doldacc1 - " & FormatNumber(TxtAccOldDB.Text, 2, TriState.False, TriState.False, TriState.False) & " , doldacc2 = doldacc2 - " & FormatNumber(TxtAccOldCr.Text, 2, TriState.False, TriState.False, TriState.False) & " , doldacc = doldacc + " & FormatNumber(TxtAccOldCr.Text, 2, TriState.False, TriState.False, TriState.False) & " - " & FormatNumber(TxtAccOldDB.Text, 2, TriState.False, TriState.False, TriState.False) & " , ddacc = ddacc - " & FormatNumber(TxtAccDb.Text, 2, TriState.False, TriState.False, TriState.False) & "  , dcacc = dcacc - " & FormatNumber(TxtAccCr.Text, 2, TriState.False, TriState.False, TriState.False) & "  WHERE DSECONDRY = 1 and dcode1 = ? ;"
             myCmd = New OleDb.OleDbCommand(SqlStr, Trans_Conn)
             myCmd.Parameters.AddWithValue("dcode1", Trim(TxtParAccNo.Text))
-            myCmd.ExecuteReader()
+            myCmd.ExecuteNonQuery()
 
 
             ' Same recalculation as for the new parent, run after the subtraction.
             SqlStr = "update cod" & Brn_NO & "  set doldacc = doldacc2 - doldacc1 WHERE DSECONDRY = 1 and dcode1 = ? ;"
             myCmd = New OleDb.OleDbCommand(SqlStr, Trans_Conn)
             myCmd.Parameters.AddWithValue("dcode1", Trim(TxtParAccNo.Text))
-            myCmd.ExecuteReader()
+            myCmd.ExecuteNonQuery()
 
+            Finally
             Trans_Conn.Close()
+            End Try
 
             MsgBox("تمت عملية النقل بنجاح يجب اعادة تحميل شجرة الحسابات لاستكمال عملية النقل" & vbNewLine & "The transfer completed successfully The account tree must be reloaded to complete the transfer", MsgBoxStyle.Critical, "معلومات .. Information")
             ' The tree is reloaded only after every update has run, so it shows the new parent and
