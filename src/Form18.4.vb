@@ -36,9 +36,10 @@ Partial Public Class Form18
             End If
             RS4 = New DataTable("CustTbl")
             RsNw.Fill(RS4)
-            ' Shrinking to one row drops the lines of a previously shown document. If the query
-            ' returns nothing, the grid stays at one row and the notes and reference boxes keep
-            ' their earlier text.
+            ' Clearing and then setting one row drops the lines of a previously shown document. If
+            ' the query returns nothing, the grid keeps one empty row and the notes and reference
+            ' boxes are emptied.
+            DGV1.Rows.Clear()
             DGV1.RowCount = 1
             If RS4.Rows.Count > 0 Then
                 ' The grid's new-row placeholder is counted in RowCount, and under Mono values set
@@ -283,6 +284,11 @@ Partial Public Class Form18
                     End If
 
                 Next
+            Else
+                TxtNotes.Text = ""
+                TxtRef.Text = ""
+                TxtEntryData.Text = ""
+                TxtIvtName.Text = ""
             End If
             RS4.Clear()
             RsNw.Dispose()
