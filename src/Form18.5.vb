@@ -33,7 +33,7 @@ Partial Public Class Form18
                 Else
                     DGV1.Rows(TRowno).Cells(18).Value = 1
                 End If
-                If Not Trim(DGV1.Rows(TRowno).Cells(7).Value.ToString) = "" Then
+                If Not Trim(DGV1.Rows(TRowno).Cells(7).Value) = "" Then
                     DGV1.Rows(TRowno).Cells(7).Value = FormatNumber(DGV1.Rows(TRowno).Cells(7).Value, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
                 Else
                     DGV1.Rows(TRowno).Cells(7).Value = 0
@@ -43,7 +43,7 @@ Partial Public Class Form18
                 Else
                     DGV1.Rows(TRowno).Cells(8).Value = 0
                 End If
-                If Not Trim(DGV1.Rows(TRowno).Cells(9).Value.ToString) = "" Then
+                If Not Trim(DGV1.Rows(TRowno).Cells(9).Value) = "" Then
                     DGV1.Rows(TRowno).Cells(9).Value = FormatNumber(DGV1.Rows(TRowno).Cells(9).Value, DECIMAL_NO, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
                 Else
                     DGV1.Rows(TRowno).Cells(9).Value = 0
@@ -171,7 +171,7 @@ Partial Public Class Form18
             DGV1.Rows(TRowNo).Cells(9).Value = 0
             DGV1.Rows(TRowNo).Cells(10).Value = ""
             DGV1.Rows(TRowNo).Cells(11).Value = ""
-            DGV1.Rows(TRowNo).Cells(12).Value = 0
+            DGV1.Rows(TRowNo).Cells(12).Value = 1
             DGV1.Rows(TRowNo).Cells(13).Value = 0
             DGV1.Rows(TRowNo).Cells(14).Value = ""
             DGV1.Rows(TRowNo).Cells(15).Value = ""
