@@ -22,6 +22,7 @@ Partial Public Class Form18
                 If Trim(UnitName) = "" Then Exit Function
                 Dim ObjCOnnn As New Connection
                 ObjCOnnn.Open(SqlProviderStr)
+                Try
                 Dim ObjRs As New ADODB.Recordset
                 ' Single quotes are doubled because both values are placed inside quoted SQL
                 ' literals.
@@ -161,7 +162,9 @@ Partial Public Class Form18
                     .Close()
 UnitDone:
                 End With
+                Finally
                 ObjCOnnn.Close()
+                End Try
             End If
         Catch ex As Exception
             Dim st As Object = New StackTrace(ex, True)
@@ -184,6 +187,17 @@ UnitDone:
         End Try
     End Sub
 
+
+    Private m_CurrencyDownKey As Boolean
+
+    Private Sub CmbCurrency_KeyDownArrow(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbCurrency.KeyDown
+        If e.KeyCode = Keys.Down Then
+            m_CurrencyDownKey = True
+            CmbCurrency_KeyPress(sender, New System.Windows.Forms.KeyPressEventArgs(ChrW(0)))
+            m_CurrencyDownKey = False
+            e.Handled = True
+        End If
+    End Sub
 
     Private Sub CmbCurrency_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CmbCurrency.KeyPress
         Try
@@ -225,7 +239,7 @@ UnitDone:
                     I = I + 1
                 Loop
                 mouse_Dclick_dgv1()
-            ElseIf e.KeyChar = Convert.ToChar(Keys.Down) Then
+            ElseIf m_CurrencyDownKey Then
                 CmbCurrency.Visible = False
                 ' On the last row a row is added and the combo text is not written to the cell. On
                 ' any other row it is written.
