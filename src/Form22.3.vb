@@ -104,6 +104,7 @@ Partial Public Class Form22
     '=============================================================================================
     '=============================================================================================
     Private Sub SAVEE(ByVal TSender As String)
+        Dim Conn As OleDbConnection = Nothing
         Try
 
             Dim strBran As String
@@ -120,7 +121,6 @@ Partial Public Class Form22
             End If
 
 
-            Dim Conn As New OleDbConnection
             Conn = New Data.OleDb.OleDbConnection(SqlProviderStr)
             Conn.Open()
 
@@ -282,8 +282,11 @@ Partial Public Class Form22
                 For Each insertValue As String In insertValues
                     comm.Parameters.AddWithValue("?", insertValue)
                 Next
-                comm.ExecuteNonQuery()
-                comm.Dispose()
+                Try
+                    comm.ExecuteNonQuery()
+                Finally
+                    comm.Dispose()
+                End Try
                 '----------------------------------------------------------
             End If
 
@@ -298,6 +301,8 @@ Partial Public Class Form22
         Catch ex As Exception
             Dim trace As Object = New System.Diagnostics.StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(trace.ToString, Len(trace.ToString) - trace.ToString.LastIndexOf("e") - 1)))
+        Finally
+            If Conn IsNot Nothing Then Conn.Dispose()
         End Try
     End Sub
     ''=================================================================================================
