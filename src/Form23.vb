@@ -153,7 +153,7 @@ Public Class Form23
                     FORMZ.TabControl2.Visible = False
                     FORMZ.TabControl3.Visible = True
                     FORMZ.Lbl4.Text = Brn_name
-                    If LANG = 0 Then FORMZ.Lbl2.Text = "الفترة الحالية - ورش الصيانة" Else FORMZ.Lbl2.Text = "Current period - warehouses"
+                    If LANG = 0 Then FORMZ.Lbl2.Text = "الفترة الحالية - ورش الصيانة" Else FORMZ.Lbl2.Text = "Current period - maintenance workshops"
                     FORMZ.LblLocName.Text = ShRoom_name
                     FORMZ.LblLocNo.Text = ShRoom_NO
                 End If
