@@ -101,7 +101,8 @@ Partial Public Class Form27
                                             Val(form27list) = 7410 Or Val(form27list) = 7411 Or Val(form27list) = 7510 Or _
                                             Val(form27list) = 7511 Or Val(form27list) = 7610 Or Val(form27list) = 7611 Or _
                                             Val(form27list) = 7710 Or Val(form27list) = 7711 Or Val(form27list) = 7810 Or _
-                                            Val(form27list) = 7811 Or Val(form27list) = 7311 Or Val(form27list) = 7911 Or Val(form27list) = 1811 Then
+                                            Val(form27list) = 7811 Or Val(form27list) = 7311 Or Val(form27list) = 7911 Or Val(form27list) = 1811 Or _
+                                            Val(form27list) = 7310 Or Val(form27list) = 7910 Or Val(form27list) = 1810 Then
                 If LANG = 0 Then Me.Text = "البحث عن فاتورة مبيعات نقدية " Else Me.Text = "Search for cash sales invoice "
                 If LANG = 0 Then
                     Me.CombBrn.Items.Add("الرقم") : Me.CombBrn.Items.Add("العميل")
@@ -219,7 +220,7 @@ Partial Public Class Form27
                     Me.CombBrn.Items.Add("اسم العميل")
                 ElseIf LANG = 1 Then
                     Me.CombBrn.Items.Add("No.") : Me.CombBrn.Items.Add("Car plate AR")
-                    Me.CombBrn.Items.Add("Car chassis")
+                    Me.CombBrn.Items.Add("Customer Name")
                 End If
                 DGV1.ColumnCount = 4
                 DGV1.RowCount = 1
@@ -238,7 +239,7 @@ Partial Public Class Form27
                 If LANG = 0 Then Me.Text = "البحث عن سند استلام سيارة " Else Me.Text = "Quick search for rrecept Care Document"
                 If LANG = 0 Then
                     Me.CombBrn.Items.Add("الرقم") : Me.CombBrn.Items.Add("اللوحه AR")
-                    Me.CombBrn.Items.Add("الهيكل") : Me.CombBrn.Items.Add("الهيكل")
+                    Me.CombBrn.Items.Add("الهيكل")
                 ElseIf LANG = 1 Then
                     Me.CombBrn.Items.Add("No.") : Me.CombBrn.Items.Add("Car plate AR")
                     Me.CombBrn.Items.Add("Car chassis")
@@ -315,7 +316,7 @@ Partial Public Class Form27
                 R3.Checked = True
 
             ElseIf Val(form27list) = 8901 Or Val(form27list) = 2002 Or Val(form27list) = 2502 Or Val(form27list) = 4804 Or Val(form27list) = 4904 Or Val(form27list) = 4905 Or Val(form27list) = 5204 Or Val(form27list) = 5404 Then
-                If LANG = 0 Then Me.Text = "البحث بقائمة السيــارات" Else Me.Text = "البحث بقائمة السيــارات"
+                If LANG = 0 Then Me.Text = "البحث بقائمة السيــارات" Else Me.Text = "Search the list of cars"
                 If LANG = 0 Then
                     Me.CombBrn.Items.Add("الرقم") : Me.CombBrn.Items.Add("نوع السيارة")
                     Me.CombBrn.Items.Add("اللوحة") : Me.CombBrn.Items.Add("الهيكل")
@@ -341,8 +342,8 @@ Partial Public Class Form27
                     DGV1.Columns(8).Width = 20 : DGV1.Columns(8).Name = "الملكيه"
                 ElseIf LANG = 1 Then
                     DGV1.Columns(0).Width = 50 : DGV1.Columns(0).Name = "Ser"
-                    DGV1.Columns(1).Width = 85 : DGV1.Columns(1).Name = "الرقم"
-                    DGV1.Columns(2).Width = 125 : DGV1.Columns(2).Name = "No."
+                    DGV1.Columns(1).Width = 85 : DGV1.Columns(1).Name = "No."
+                    DGV1.Columns(2).Width = 125 : DGV1.Columns(2).Name = "Car Type"
                     DGV1.Columns(3).Width = 85 : DGV1.Columns(3).Name = "Lawha"
                     DGV1.Columns(4).Width = 85 : DGV1.Columns(4).Name = "Chassis"
                     DGV1.Columns(5).Width = 85 : DGV1.Columns(5).Name = "Owner"
