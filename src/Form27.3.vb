@@ -71,7 +71,8 @@ Partial Public Class Form27
     Try
       Dim G As Integer
       If DGV1.RowCount = 0 Then Exit Sub
-      ' This needs a selected row. An empty grid exits before this line.
+      If DGV1.SelectedRows.Count = 0 Then Exit Sub
+      ' This needs a selected row. An empty grid or no selection exits before this line.
       G = DGV1.SelectedRows(0).Index
       If e.KeyCode = Keys.Down Then
         If DGV1.SelectedRows(0).Index = DGV1.RowCount - 1 Then Exit Sub
@@ -123,7 +124,8 @@ Partial Public Class Form27
       showHideRowsByObject(TXTSEARCH, DGV1, CombBrn.SelectedIndex + 1)
       Dim as1 As DataGridViewRowCollection = DGV1.Rows
       ' Filtering can hide the selected row, so the first visible row is selected.
-      DGV1.Rows(as1.GetFirstRow(DataGridViewElementStates.Visible)).Selected = True
+      Dim FirstVisible As Integer = as1.GetFirstRow(DataGridViewElementStates.Visible)
+      If FirstVisible <> -1 Then DGV1.Rows(FirstVisible).Selected = True
     Catch ex As Exception
       Dim st As New StackTrace(ex, True)
       ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
