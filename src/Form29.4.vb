@@ -85,7 +85,7 @@ Partial Public Class Form29
             DGV1.Rows(TRowNo).Cells(9).Value = 0
             DGV1.Rows(TRowNo).Cells(10).Value = ""
             DGV1.Rows(TRowNo).Cells(11).Value = ""
-            DGV1.Rows(TRowNo).Cells(12).Value = 0
+            DGV1.Rows(TRowNo).Cells(12).Value = 1
             DGV1.Rows(TRowNo).Cells(13).Value = 0
             DGV1.Rows(TRowNo).Cells(14).Value = ""
             DGV1.Rows(TRowNo).Cells(15).Value = ""
