@@ -198,11 +198,11 @@ Partial Public Class Form3
         End Try
     End Sub
     Private Sub DESIGN_PROPERTIES()
+        Dim CON As New OleDbConnection
         Try
 
             ''' Langues Display ***********************************************************************
 
-            Dim CON As New OleDbConnection
             CON = New OleDbConnection(SqlProviderStr)
             CON.Open()
             Dim da As New Data.OleDb.OleDbDataAdapter
@@ -286,6 +286,8 @@ Partial Public Class Form3
         Catch ex As Exception
             Dim st As Object = New StackTrace(ex, True)
             ERROR_CODE("'" + Err.Description + "'", Trim(Me.Text) + ":" + Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        Finally
+            CON.Close()
         End Try
     End Sub
     Private Sub msges()
