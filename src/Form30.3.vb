@@ -8,6 +8,8 @@ Partial Public Class Form30
     ''' present.
     ''' </summary>
     Private Sub AddIconsFromMdb02()
+        Dim MyCn1 As New ADODB.Connection
+        Dim RsRecordSet As New ADODB.Recordset
         Try
 
             Dim img As Button = New Button
@@ -21,9 +23,7 @@ Partial Public Class Form30
             Dim wObjHeight As Integer
             Dim wBtColor As Color = Color.Empty
             Dim wFoColor As Color = Color.Empty
-            Dim MyCn1 As New ADODB.Connection
             MyCn1.Open(SqlProviderStr)
-            Dim RsRecordSet As New ADODB.Recordset
 
             With RsRecordSet
                 ' Cursor type 1 is a keyset cursor and lock type 2 is pessimistic locking, in
@@ -36,7 +36,7 @@ Partial Public Class Form30
                         img = New Button
                         ' Button1_Click later drops the first character of this name to build the
                         ' lookup key for the screen to open.
-                        img.Name = !TIconTitle.Value.ToString
+                        img.Name = "B" & !TIconTitle.Value.ToString
                         ' Copied into DocTypeNo when the button is clicked.
                         img.Tag = !DocType.Value.ToString
                         If Trim(!TForColor.Value.ToString) <> "" Then
@@ -95,7 +95,7 @@ Partial Public Class Form30
                         If Trim(!TFontName.Value.ToString) <> "" Then
                             wFontName = CStr(!TFontName.Value)
                         Else
-                            wFontName = "TimeNewRomans"
+                            wFontName = "Times New Roman"
                         End If
                         If Trim(!TFontSize.Value.ToString) <> "" Then
                             wSize = CInt(!TFontSize.Value)
@@ -225,6 +225,8 @@ Partial Public Class Form30
 
 
         Catch ex As Exception
+            If RsRecordSet IsNot Nothing AndAlso RsRecordSet.State <> 0 Then RsRecordSet.Close()
+            If MyCn1.State <> 0 Then MyCn1.Close()
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" + Err.Description + "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
             Exit Sub
@@ -247,6 +249,8 @@ Partial Public Class Form30
             DocTypeNo = ""
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
+            DocTypeNo = ""
+            Me.Cursor = Cursors.Arrow
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" + Err.Description + "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
             Exit Sub
