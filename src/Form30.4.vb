@@ -44,9 +44,12 @@ Partial Class Form30
             DA.Fill(DT)
             If DT.Rows.Count > 0 Then
 
-                ' The locals are kept across rows, so a blank field shows the previous row's
-                ' value. A blank date on the first row shows Date's default value.
+                ' The description is kept across rows, so a blank description shows the previous
+                ' row's value. A blank date shows Date's default value.
                 For I = 0 To DT.Rows.Count - 1
+                    REGDAT = Nothing
+                    IMPDATE = Nothing
+                    ATTACH = ""
                     If Trim(DT.Rows(I).Item("RegDate").ToString) <> "" Then
                         ' FormatDateTime returns a string, which is converted back to Date using
                         ' the current culture.
@@ -109,7 +112,7 @@ Partial Class Form30
                     GeneralOleDbCommand("DELETE * FROM UserJobs Where JobDesc = '" & Replace(Trim(DGV1.Rows(DGV1.SelectedRows(0).Index).Cells(1).Value), "'", "''") & "'", 0, "UserJobs", "")
 
                     ' Only the grid row is removed here, so the grid does not have to be reloaded.
-                    DGV1.Rows.Remove(DGV1.Rows(DGV1.CurrentRow.Index))
+                    DGV1.Rows.Remove(DGV1.Rows(DGV1.SelectedRows(0).Index))
                 End If
             End If
         Catch ex As Exception
