@@ -101,7 +101,7 @@ Partial Public Class Form30
     ''' Returns the handle of this window's system menu. Passing False gives the live menu to edit,
     ''' while True resets it to the default copy.
     ''' </summary>
-    <DllImport("user32.dll", CallingConvention:=CallingConvention.Cdecl)> _
+    <DllImport("user32.dll", CallingConvention:=CallingConvention.StdCall)> _
     Private Shared Function GetSystemMenu(ByVal hWnd As IntPtr, ByVal bRevert As Boolean) As IntPtr
     End Function
 
