@@ -139,7 +139,7 @@ Partial Class Form38
                         DGV1.Rows(I2).Cells(11).Value = FormatNumber(1, DECIMAL_NO)
                     Else
                     End If
-                    CurrCharge(DGV1.CurrentRow.Index)
+                    CurrCharge(I2)
                 Else
                 End If
             Next
