@@ -111,7 +111,7 @@ Partial Public Class Form39
                 End If
                 ' A blank cell 11 defaults to 1, formatted to DECIMAL_NO places.
                 If Trim(DGV1.Rows(i).Cells(11).Value) = "" Then DGV1.Rows(i).Cells(11).Value = FormatNumber(1, DECIMAL_NO)
-                CurrCharge(DGV1.CurrentRow.Index)
+                CurrCharge(i)
             Next
             TXTTOTDB.Text = FormatNumber(TOTDB, DECIMAL_NO)
             TXTTOTCR.Text = FormatNumber(0, DECIMAL_NO)
