@@ -342,7 +342,7 @@ Partial Public Class Form4
                     ' later entries.
                     If Not Trim(Data2.Rows(i).Item("FIELD").ToString) = "" Then
                         xc = Val(Data2.Rows(i).Item("FIELD").ToString)
-                        If Not Trim(Data2.Rows(i).Item("MAXLEN")) = "" Then
+                        If Not Trim(Data2.Rows(i).Item("MAXLEN").ToString) = "" Then
                             ' Entries are appended, and the list is not cleared here, so each call
                             ' adds another set.
                             c1_MaxLen.Add(Data2.Rows(i).Item("MAXLEN"))
