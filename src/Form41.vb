@@ -13,7 +13,8 @@ Public Class Form41
     Const HWND_TOPMOST As Short = -1
     Const HWND_NOTOPMOST As Short = -2
     ''' <summary>
-    ''' LASTROW is set by CellClick and read by B3_Click for most destinations.
+    ''' LASTROW is set by CellClick and by the keys pressed in the search box, and read by B3_Click
+    ''' for most destinations.
     ''' </summary>
     Dim LASTROW As Integer
     Dim PREVIEWROW As Integer
@@ -27,7 +28,7 @@ Public Class Form41
     ''' </summary>
     Const MF_BYPOSITION = &H400
 
-    <DllImport("user32.dll", CallingConvention:=CallingConvention.Cdecl)> _
+    <DllImport("user32.dll")> _
     Private Shared Function GetSystemMenu(ByVal hWnd As IntPtr, ByVal bRevert As Boolean) As IntPtr
     End Function
 
@@ -79,6 +80,7 @@ Public Class Form41
 
         'Open Connection
         accessConnection.Open()
+        Try
         selectCmd.Connection = accessConnection
         accessDataAdapter.SelectCommand = selectCmd
 
@@ -92,8 +94,10 @@ Public Class Form41
         DGV1.AutoGenerateColumns = True
         DGV1.DataSource = accessDataSet.Tables(0)
 
+        Finally
         'Close Connection
         accessConnection.Close()
+        End Try
         ' The counter is refreshed because rebinding moves the current row.
         GetRowNoByCurrRow()
     End Sub
@@ -466,7 +470,8 @@ Public Class Form41
                 lblSelectString.Text = "Select Command = " & selectString
 
             Catch ex As Exception
-
+                Dim st As New StackTrace(ex, True)
+                ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
             End Try
         Catch ex As Exception
             Dim st As New StackTrace(ex, True)
@@ -720,6 +725,7 @@ Public Class Form41
     Private Sub TXTSEARCH_KeyDown(sender As Object, e As KeyEventArgs) Handles TXTSEARCH.KeyDown
 
         Try
+            If DGV1.SelectedRows.Count = 0 Then Exit Sub
             Dim currentd As Integer = DGV1.SelectedRows(0).Index
 
             If e.KeyCode = Keys.Down Then
@@ -768,6 +774,7 @@ Public Class Form41
                 End If
             End If
             GetRowNoBySelectRow()
+            LASTROW = DGV1.SelectedRows(0).Index
         Catch ex As Exception
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
