@@ -355,7 +355,7 @@ Partial Public Class Form43
         ' and not split again; a row can end with both CurrDbBalance and CurrCrBalance above zero.
         TxtPrg.Text = TxtPrg.Text & vbCrLf & "Fisr Blnc                                :" & Now
         'Current Period
-        StrSQlQrystring = "UPDATE Ptdata inner join DepData on PtData.Dcode1 = DepData.DDep_Code set PtData.DdAcc = PtData.DdAcc + depData.DepBal  , CurrDbBalance = CurrDbBalance + depData.DepBal , DepAmount = depData.DepBal   Where DepData.DDep_Code <> '' And depData.DepBal <> 0 And depData.DSECONDRY = 0  "
+        StrSQlQrystring = "UPDATE Ptdata inner join DepData on PtData.Dcode1 = DepData.DDep_Code set PtData.DdAcc = PtData.DdAcc + depData.DepBal  , CurrDbBalance = CurrDbBalance + depData.DepBal , CurrNetBalance = CurrNetBalance - depData.DepBal , DepAmount = depData.DepBal   Where DepData.DDep_Code <> '' And depData.DepBal <> 0 And depData.DSECONDRY = 0  "
         StrSqlcmndcmd = New OleDb.OleDbCommand(StrSQlQrystring, StrSqlcnnstring)
         StrSqlcmndcmd.ExecuteNonQuery()
         StrSqlcmndcmd.Dispose()
