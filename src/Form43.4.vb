@@ -24,6 +24,7 @@ Partial Public Class Form43
         Dim mDSupd As New System.Data.DataSet()
         ConStRupd = New OleDb.OleDbConnection(SqlProviderStr)
         ConStRupd.Open()
+        Try
         Dim Comstr_Udp As String = ""
         Dim comstr As String = ""
         Dim cd2 As String
@@ -87,8 +88,10 @@ Partial Public Class Form43
             DaRcd.Dispose()
             mCommand.Dispose()
         Next I
+        Finally
         ConStr.Close()
         ConStRupd.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -111,6 +114,7 @@ Partial Public Class Form43
         Dim mDSupd As New System.Data.DataSet()
         Dim Comstr_Udp As String = ""
         Dim comstr As String = ""
+        Try
         For I = MAXLEVELE To 2 Step -1
             mCommand.CommandText = " select * from " & SqlDBPathName.Trim() & " WHERE DLevel  = " & Val(I) - 1 & " And DSECONDRY = 1 "
             mCommand.Connection = ConStr
@@ -149,8 +153,10 @@ Partial Public Class Form43
             DaRcd.Dispose()
             mCommand.Dispose()
         Next I
+        Finally
         ConStr.Close()
         ConStr.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -180,6 +186,7 @@ Partial Public Class Form43
             ConStrCod.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DBPathName
             ConStrCod.Open()
             mCommand_CODE_2.Connection = ConStrCod
+            Try
 
             mCommand.CommandText = " Select * from COD" & Brn_NO & " WHERE DSECONDRY= 0 "
             ConStra.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DBPathName
@@ -247,9 +254,11 @@ L0:
             Next
             mDataSet.Clear()
             mDataSetDEF.Clear()
+            Finally
             ConStra.Close()
             ConStr.Close()
             ConStrCod.Close()
+            End Try
         Catch ex As Exception
             Dim st As Object = New System.Diagnostics.StackTrace(ex, True)
             ' Updates run without a transaction, so an error part-way leaves the totals already
