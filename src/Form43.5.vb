@@ -14,6 +14,9 @@ Partial Public Class Form43
         ' the debit side, then '2'/'3' and '1'/'2' on the credit side. Each update is written as
         ' soon as it runs, with no transaction, so an exception part-way leaves everything already
         ' written in place.
+        Dim Conn1 As New OleDb.OleDbConnection
+        Dim Conn02 As New OleDb.OleDbConnection
+        Dim Connpar As New OleDb.OleDbConnection
         Try
 
             ' GPNAME1 is the code of the ancestor being updated. Each chain walk exits only when
@@ -31,10 +34,7 @@ Partial Public Class Form43
             Dim DA As New OleDbDataAdapter
             Dim DACommand As New OleDb.OleDbCommand
 
-            Dim Conn1 As New OleDb.OleDbConnection
-
             Dim DACommand02 As New OleDb.OleDbCommand
-            Dim Conn02 As New OleDb.OleDbConnection
 
             ' Conn02 carries the updates and Connpar the parent lookups, and both stay open across
             ' all passes. Conn1 only feeds each pass's detail list.
@@ -46,8 +46,6 @@ Partial Public Class Form43
 
             Dim dapar As New OleDbDataAdapter
             Dim DACommandpar As New OleDb.OleDbCommand
-
-            Dim Connpar As New OleDb.OleDbConnection
 
             Connpar.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DBPathName
             Connpar.Open()
@@ -393,6 +391,9 @@ Partial Public Class Form43
                              "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString(), _
                              Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
 
+            Conn1.Close()
+            Conn02.Close()
+            Connpar.Close()
         End Try
     End Sub
 End Class
