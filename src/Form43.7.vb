@@ -215,7 +215,7 @@ Partial Public Class Form43
             ' Purchase balances come out negative because debits are subtracted, so the sign is
             ' flipped, e.g. debits of 800 with no opening or credits give -800, which is shown and
             ' totalled as 800.
-            Form8.DGV1.Rows.Add("**", PurStr, (-1 * WhsBalnceDtTbl.Rows(0).Item("M11")), "", AddStr, "1")
+            Form8.DGV1.Rows.Add("**", PurStr, If(IsDBNull(WhsBalnceDtTbl.Rows(0).Item("M11")), WhsBalnceDtTbl.Rows(0).Item("M11"), (-1 * WhsBalnceDtTbl.Rows(0).Item("M11"))), "", AddStr, "1")
             Form8.DGV1.Rows(Form8.DGV1.RowCount - 1).Cells(0).Style.BackColor = System.Drawing.Color.LightBlue
             Form8.DGV1.Rows(Form8.DGV1.RowCount - 1).Cells(1).Style.BackColor = System.Drawing.Color.LightBlue
             If Trim(WhsBalnceDtTbl.Rows(0).Item("M11").ToString) <> "" Then
@@ -291,7 +291,7 @@ Partial Public Class Form43
         If WhsBalnceDtTbl.Rows.Count > 0 Then
             ' Expenses are negated for the same reason as purchases, so they are subtracted from
             ' profit as positive amounts.
-            Form8.DGV1.Rows.Add("**", MasrofatStr, (-1 * WhsBalnceDtTbl.Rows(0).Item("M16")), "", DiscStr, "1")
+            Form8.DGV1.Rows.Add("**", MasrofatStr, If(IsDBNull(WhsBalnceDtTbl.Rows(0).Item("M16")), WhsBalnceDtTbl.Rows(0).Item("M16"), (-1 * WhsBalnceDtTbl.Rows(0).Item("M16"))), "", DiscStr, "1")
             Form8.DGV1.Rows(Form8.DGV1.RowCount - 1).Cells(0).Style.BackColor = System.Drawing.Color.LightBlue
             Form8.DGV1.Rows(Form8.DGV1.RowCount - 1).Cells(1).Style.BackColor = System.Drawing.Color.LightBlue
             If Trim(WhsBalnceDtTbl.Rows(0).Item("M16").ToString) <> "" Then
