@@ -31,7 +31,7 @@ Partial Public Class Form45
             End If
 
             Select Case Val(form6list)
-                Case 401, 402, 4701, 4702, 4201, 8903, 8904, 2003, 9001, 9103, 1201, 1202, 2801, 1301, 1302, 999, 701, 3701, 2801, 3601, 3602, 3603, 3604, 3801, 3802, 3803, 3901, 3902, 3903, 171, 6006, 6012, 6007, 6008, 6906, 6907, 9206, 9207, 7006, 7007, 7008, 7106, 7107, 7206, 7207, 7406, 7412, 7407, 7506, 7507, 7606, 7607, 7608, 7706, 7707, 7806, 7807, 8401, 8408, 8409, 8402, 8403, 8404, 8405, 8006, 8106, 2260, 2207, 706, 5206, 5406
+                Case 401, 402, 4701, 4702, 4201, 8903, 8904, 2003, 9001, 9103, 1201, 1202, 2801, 1301, 1302, 999, 701, 3701, 2801, 3601, 3602, 3603, 3604, 3801, 3802, 3803, 3901, 3902, 3903, 171, 6006, 6012, 6007, 6008, 6906, 6907, 9206, 9207, 7006, 7007, 7008, 7106, 7107, 7206, 7207, 7406, 7412, 7407, 7506, 7507, 7606, 7607, 7608, 7706, 7707, 7806, 7807, 8401, 8408, 8409, 8402, 8403, 8404, 8405, 8006, 8106, 2206, 2207, 706, 5206, 5406
                     Dim codTable As DataTable = accessDataSet.Tables("COD" & Brn_NO)
                 Case 3201
                     Dim ccCodTable As DataTable = accessDataSet.Tables("CCCOD" & Brn_NO)
@@ -50,17 +50,13 @@ Partial Public Class Form45
             End If
 
             ' Filters are appended with And, so the base statement must already end in a
-            ' condition; only code 3701 in part-of-word mode starts its own Where.
+            ' condition.
             If RdFromFirst.Checked Then
                 SearchString = GSelectStatment & " And " & Trim(CmbFields.Text) & " Like "
             ElseIf RdWholWord.Checked Then
                 SearchString = GSelectStatment & " And " & Trim(CmbFields.Text) & " = "
             ElseIf RdPartOfWord.Checked Then
-                If Val(form6list) = 3701 Then
-                    SearchString = GSelectStatment & " Where " & Trim(CmbFields.Text) & " Like "
-                Else
-                    SearchString = GSelectStatment & " And " & Trim(CmbFields.Text) & " Like "
-                End If
+                SearchString = GSelectStatment & " And " & Trim(CmbFields.Text) & " Like "
             End If
 
             ' Any failure while loading is swallowed so a half-typed search raises nothing; the
@@ -77,7 +73,7 @@ Partial Public Class Form45
                 End If
 
                 Select Case Val(form6list)
-                    Case 401, 402, 4701, 4702, 4201, 8903, 8904, 2003, 9001, 9103, 1201, 1202, 2801, 1301, 1302, 999, 701, 3701, 2801, 3601, 3602, 3603, 3604, 3801, 3802, 3803, 3901, 3902, 3903, 171, 6006, 6012, 6007, 6008, 6906, 6907, 9206, 9207, 7006, 7007, 7008, 7106, 7107, 7206, 7207, 7406, 7412, 7407, 7506, 7507, 7606, 7607, 7608, 7706, 7707, 7806, 7807, 8401, 8408, 8409, 8402, 8403, 8404, 8405, 8006, 8106, 2260, 2207, 706, 5206, 5406
+                    Case 401, 402, 4701, 4702, 4201, 8903, 8904, 2003, 9001, 9103, 1201, 1202, 2801, 1301, 1302, 999, 701, 3701, 2801, 3601, 3602, 3603, 3604, 3801, 3802, 3803, 3901, 3902, 3903, 171, 6006, 6012, 6007, 6008, 6906, 6907, 9206, 9207, 7006, 7007, 7008, 7106, 7107, 7206, 7207, 7406, 7412, 7407, 7506, 7507, 7606, 7607, 7608, 7706, 7707, 7806, 7807, 8401, 8408, 8409, 8402, 8403, 8404, 8405, 8006, 8106, 2206, 2207, 706, 5206, 5406
                         loadData(SearchString, "COD" & Brn_NO, DATA_PATH & "\COD" & Brn_NO & ".Mdb")
                     Case 3201
                         loadData(SearchString, "CCCOD" & Brn_NO, DATA_PATH & "\CCCOD" & Brn_NO & ".Mdb")
