@@ -904,9 +904,9 @@ Partial Public Class Form45
                             FRM.CombNo.Items.Clear()
                             If Trim(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString) <> "" Then
                                 FRM.CombNo.Items.Add(DGrid01.Rows(DGrid01.SelectedRows(0).Index).Cells(0).Value.ToString)
+                                FRM.CombNo.SelectedIndex = 0
                             End If
                         End With
-                        FRM.CombNo.SelectedIndex = 0
                         FRM.CombNo.Select()
                     ' Debit account pick for form12. There is no blank test here, so blank columns
                     ' overwrite the fields.
