@@ -31,7 +31,7 @@ Partial Public Class Form45
 
     Private Sub btnNavNext_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNavNext.Click
         Try
-            If DGrid01.RowCount = 1 Then Exit Sub
+            If DGrid01.RowCount <= 1 Then Exit Sub
             ' Stops at the last row, so this button never wraps around to the top.
             If DGrid01.CurrentRow.Index = DGrid01.RowCount - 1 Then Exit Sub
             Dim n_Index As Integer = DGrid01.CurrentRow.Index + 1
@@ -56,7 +56,7 @@ Partial Public Class Form45
 
     Private Sub btnNavPrev_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNavPrev.Click
         Try
-            If DGrid01.RowCount = 1 Then Exit Sub
+            If DGrid01.RowCount <= 1 Then Exit Sub
             ' Stops at the first row, so this button never wraps around to the bottom.
             If DGrid01.CurrentRow.Index = 0 Then Exit Sub
             Dim n_Index As Integer = DGrid01.CurrentRow.Index - 1
