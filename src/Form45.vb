@@ -20,7 +20,7 @@ Partial Public Class Form45
 
     Dim selectForFirstTime As Boolean = True
     ' To disabled Close X
-    <DllImport("user32.dll", EntryPoint:="GetSystemMenu", CallingConvention:=CallingConvention.Cdecl)> _
+    <DllImport("user32.dll", EntryPoint:="GetSystemMenu", CallingConvention:=CallingConvention.StdCall)> _
     Private Shared Function GetSystemMenu(ByVal hWnd As IntPtr, ByVal bRevert As Boolean) As IntPtr
     End Function
     ''' <summary>
