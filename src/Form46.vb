@@ -125,6 +125,8 @@ Public Class Form46
             .Open("SELECT PIC , TASK  , NO FROM Dsitm WHERE TASK= '900'", cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockPessimistic)
             If .BOF And .EOF Then
                 ' With no rows, every message stays Nothing.
+                .Close()
+                cn.Close()
                 Exit Sub
             End If
             .MoveFirst()
@@ -148,11 +150,14 @@ Public Class Form46
     'DISCRIPTION:      INSERT ROOT NEW NODE  TO TREE
     '=================================================================================
     Private Sub BtnRoot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRoot.Click
+        If STAT = 1 Then
+            Exit Sub
+        End If
         Dim cn As New Connection
         cn.Open(SqlProviderStr)
         Dim rs As New Recordset
         CLEARALL()
-        If TrV1.Nodes.Count > 0 Then
+        If TrV1.SelectedNode IsNot Nothing Then
             Dim treeNodez() As TreeNode = TrV1.Nodes.Find(TrV1.SelectedNode.Name, True)
         End If
         TrV1.Nodes.Add("newacc", "حساب جديد")
@@ -235,6 +240,8 @@ Public Class Form46
         With rs
             .Open("SELECT DCODE1 ,  DSECONDRY from Itmtree WHERE DCODE1 = '" + Replace(TrV1.SelectedNode.Name, "'", "''") + "' ", cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockPessimistic)
             If .BOF And .EOF Then
+                .Close()
+                cn.Close()
                 Exit Sub
             Else
                 ' A group whose DSECONDRY is False cannot take children. The "newacc" placeholder
@@ -242,6 +249,8 @@ Public Class Form46
                 If .Fields("DSECONDRY").Value = False Then
                     MsgBox(MSGS_FTRE(27), MsgBoxStyle.Critical, "رساله تنبيــه")
                     BtnNew.Checked = False
+                    .Close()
+                    cn.Close()
                     Exit Sub
                 End If
             End If
@@ -326,10 +335,10 @@ Public Class Form46
             Exit Sub
         End If
         Dim subItmExists As Boolean
-        ' The checks run on the code in Txtaccno, not on the node name; NODE_DATA keeps the two in
-        ' step. The order is: items filed under the group, then child groups, then a Yes/No
+        ' The checks run on the selected node's name, which is the group code; the "newacc"
+        ' placeholder has no row. The order is: items filed under the group, then child groups, then a Yes/No
         ' confirm. A group that has either items or children is never deleted.
-        subItmExists = AccHasSubItms(Trim(Txtaccno.Text))
+        subItmExists = AccHasSubItms(Trim(TrV1.SelectedNode.Name))
         If subItmExists = True Then
             MsgBox(" < " + "الحساب يشمل علي اصناف فرعية .." + TrV1.SelectedNode.FullPath, MsgBoxStyle.Critical, MSGS_FTRE(21))
             Exit Sub
@@ -341,7 +350,7 @@ Public Class Form46
         cn.Open(SqlProviderStr)
         Dim rs As New Recordset
         With rs
-            .Open("SELECT DCODE2 from Itmtree WHERE DCODE2 = '" + Replace(Trim(Txtaccno.Text), "'", "''") + "' ", cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockPessimistic)
+            .Open("SELECT DCODE2 from Itmtree WHERE DCODE2 = '" + Replace(Trim(TrV1.SelectedNode.Name), "'", "''") + "' ", cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockPessimistic)
             If .BOF And .EOF Then
             Else
                 MsgBox(" < " + MSGS_FTRE(19) + TrV1.SelectedNode.FullPath, MsgBoxStyle.Critical, MSGS_FTRE(21))
@@ -350,7 +359,7 @@ Public Class Form46
                 Exit Sub
             End If
             .Close()
-            .Open("SELECT * FROM Itmtree WHERE DCODE1 = '" + Replace(Trim(Txtaccno.Text), "'", "''") + "' ", cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockPessimistic)
+            .Open("SELECT * FROM Itmtree WHERE DCODE1 = '" + Replace(Trim(TrV1.SelectedNode.Name), "'", "''") + "' ", cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockPessimistic)
             If .BOF And .EOF Then
             Else
                 Dim MSGBOXTYP As Integer = MsgBox(" < " + MSGS_FTRE(25) + TrV1.SelectedNode.FullPath, MsgBoxStyle.YesNo, MSGS_FTRE(13))
@@ -359,6 +368,7 @@ Public Class Form46
                     .Update()
                 Else
                     .Close()
+                    cn.Close()
                     TrV1.Select()
                     Exit Sub
                 End If
@@ -443,8 +453,8 @@ Public Class Form46
     End Sub
 
     Private Sub Txtaccno_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles Txtaccno.LostFocus
-        ' Runs only for new entries. It warns and reselects the text, and savee does not repeat
-        ' the check.
+        ' Runs only for new entries. It warns and reselects the text; savee checks again before
+        ' inserting.
         If STAT = 2 Or STAT = 1 Then
             DUPLICATE_BrnNo()
         End If
@@ -485,9 +495,24 @@ Public Class Form46
                 .Open("SELECT DLEVEL from Itmtree WHERE DCODE1 = '" + Replace(TrV1.SelectedNode.Parent.Name, "'", "''") + "' ", cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockPessimistic)
                 If .BOF And .EOF Then
                     MsgBox("المستوي الاب غير محدد")
+                    .Close()
+                    cn.Close()
                     Exit Sub
                 Else
                     MyEXTSONNO1 = (.Fields("DLEVEL").Value) + 1
+                End If
+                .Close()
+            End With
+        End If
+        If STAT = 1 Or STAT = 2 Then
+            With rs
+                .Open("SELECT DCODE1 from Itmtree WHERE DCODE1 = '" + Replace(Trim(Txtaccno.Text), "'", "''") + "' ", cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockPessimistic)
+                If Not (.BOF And .EOF) Then
+                    .Close()
+                    cn.Close()
+                    MsgBox(MSGS_FTRE(1), MsgBoxStyle.Critical, MSGS_FTRE(13))
+                    Txtaccno.Select()
+                    Exit Sub
                 End If
                 .Close()
             End With
