@@ -23,17 +23,17 @@ Partial Public Class Form48
                 End If
                 'CASH DS
                 If Trim(Me.DGV1.Rows(TRowno).Cells(16).Value) <> "" Then
-                    Me.DGV1.Rows(TRowno).Cells(16).Value = FormatNumber(DGV1.Rows(TRowno).Cells(16).Value, DECIMAL_NO)
+                    Me.DGV1.Rows(TRowno).Cells(16).Value = DGV1.Rows(TRowno).Cells(16).Value
                 Else
                     Me.DGV1.Rows(TRowno).Cells(16).Value = 1
                 End If
                 If Trim(Me.DGV1.Rows(TRowno).Cells(17).Value) <> "" Then
-                    Me.DGV1.Rows(TRowno).Cells(17).Value = FormatNumber(DGV1.Rows(TRowno).Cells(17).Value, DECIMAL_NO)
+                    Me.DGV1.Rows(TRowno).Cells(17).Value = DGV1.Rows(TRowno).Cells(17).Value
                 Else
                     Me.DGV1.Rows(TRowno).Cells(17).Value = 1
                 End If
                 If Trim(Me.DGV1.Rows(TRowno).Cells(18).Value) <> "" Then
-                    Me.DGV1.Rows(TRowno).Cells(18).Value = FormatNumber(DGV1.Rows(TRowno).Cells(18).Value, DECIMAL_NO)
+                    Me.DGV1.Rows(TRowno).Cells(18).Value = DGV1.Rows(TRowno).Cells(18).Value
                 Else
                     Me.DGV1.Rows(TRowno).Cells(18).Value = 1
                 End If
@@ -187,7 +187,7 @@ Partial Public Class Form48
             ' This works on DGV1.CurrentRow, not on CurrRowNo, so callers must pass the current
             ' row. Column 13 is column 9 divided by column 12. For example, 90 over a volume of 3
             ' gives 30.
-            DGV1.Rows(DGV1.CurrentRow.Index).Cells(13).Value = FormatNumber(DGV1.Rows(DGV1.CurrentRow.Index).Cells(9).Value / DGV1.Rows(DGV1.CurrentRow.Index).Cells(12).Value, DECIMAL_NO)
+            If Val(DGV1.Rows(DGV1.CurrentRow.Index).Cells(12).Value) <> 0 Then DGV1.Rows(DGV1.CurrentRow.Index).Cells(13).Value = FormatNumber(DGV1.Rows(DGV1.CurrentRow.Index).Cells(9).Value / DGV1.Rows(DGV1.CurrentRow.Index).Cells(12).Value, DECIMAL_NO)
         Catch ex As Exception
             Dim st As New StackTrace(ex, True)
             Call ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
