@@ -36,7 +36,7 @@ Partial Public Class Form51
             MDIParent1.TPrg1.Minimum = 0
             MDIParent1.TPrg1.Maximum = Get_MaxLevel("Archives" & Brn_NO, "Archives" & Brn_NO)
             MDIParent1.TPrg1.Value = 0
-            MDIParent1.TPrg1.Visible = True
+            MDIParent1.TPrg1.Visible = MDIParent1.TPrg1.Maximum > 0
 
             For I = 1 To Get_MaxLevel("Archives" & Brn_NO, "Archives" & Brn_NO)
 
@@ -193,8 +193,8 @@ Partial Public Class Form51
     ''' name, and only the first such row is used.
     ''' </summary>
     Private Sub DESIGN_PROPERTIES()
+        Dim mycon As New OleDbConnection
         Try
-            Dim mycon As New OleDbConnection
             mycon = New OleDbConnection(SqlProviderStr)
             mycon.Open()
 
@@ -301,6 +301,7 @@ Partial Public Class Form51
             Dim st = New StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString) _
                        , "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+            mycon.Close()
             Exit Sub
 
         End Try
