@@ -119,6 +119,8 @@ Partial Public Class Form51
 
 
     Private Sub NODE_DATA()
+        Dim SqlConn As New System.Data.OleDb.OleDbConnection
+        Dim SqlComm As New OleDbDataAdapter
         Try
             ' Clear the fields first. The loads below only write a field when the column is
             ' non-empty, so skipping this would leave the previous account's values showing.
@@ -131,12 +133,10 @@ Partial Public Class Form51
             Txtaccno.Text = Me.TrV1.SelectedNode.Name
             Dim PARNODE As Integer = 0
             LEVLE.Text = ""
-            Dim SqlConn As New System.Data.OleDb.OleDbConnection
 
             SqlConn = New OleDb.OleDbConnection(SqlProviderStr)
 
             SqlConn.Open()
-            Dim SqlComm As New OleDbDataAdapter
 
             ' Each branch has its own archive table, picked by Brn_NO. OleDb parameters are
             ' matched by position to "?", not by name.
@@ -280,6 +280,8 @@ Partial Public Class Form51
             PicBarCode.BackgroundImage = Code128(Trim(Txtaccno.Text), "A")
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        Finally
+            SqlComm.Dispose() : SqlConn.Dispose()
         End Try
     End Sub
 
@@ -314,9 +316,9 @@ Partial Public Class Form51
 
         If ds.Tables(0).Rows.Count > 0 Then
             If Trim(ds.Tables(0).Rows(0)("PhotoPath").ToString()) <> "" Then
-                If Dir(ds.Tables(0).Rows(0)("PhotoName").ToString()) <> "" Then
+                If Dir(Trim(ds.Tables(0).Rows(0)("PhotoPath").ToString())) <> "" Then
 
-                    Pic1.Image = Image.FromFile(ds.Tables(0).Rows(0)("PhotoName").ToString())
+                    Pic1.Image = Image.FromFile(Trim(ds.Tables(0).Rows(0)("PhotoPath").ToString()))
                 End If
             End If
         End If
@@ -333,15 +335,15 @@ Partial Public Class Form51
     ''' Chkindivd_Click relies on that.
     ''' </summary>
     Private Sub DETECT_LEVEL()
+        Dim SqlConn As New System.Data.OleDb.OleDbConnection
+        Dim SqlComm As New OleDbDataAdapter
         Try
             Dim PARNODE As Integer = 0
             LEVLE.Text = ""
-            Dim SqlConn As New System.Data.OleDb.OleDbConnection
 
             SqlConn = New OleDb.OleDbConnection(SqlProviderStr)
 
             SqlConn.Open()
-            Dim SqlComm As New OleDbDataAdapter
 
             Dim Dset As New DataTable
 
@@ -367,6 +369,8 @@ Partial Public Class Form51
             SqlComm.Dispose() : SqlConn.Close()
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString(), Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
+        Finally
+            SqlComm.Dispose() : SqlConn.Dispose()
         End Try
     End Sub
 
@@ -417,7 +421,9 @@ Partial Public Class Form51
             TxtOpBCr.Text = FormatNumber(0, DECIMAL_NO)
             TxtOpBDb.Text = FormatNumber(0, DECIMAL_NO)
 
+            Dim OldImage As Image = Pic1.Image
             Pic1.Image = Nothing
+            If OldImage IsNot Nothing Then OldImage.Dispose()
 
             LnkPhoto.Text = ""
             PicBarCode.Image = Nothing
