@@ -21,12 +21,14 @@ Partial Public Class Form51
                     MsgBox("مسار الصوره طويل لا يمكن الاحتفاظ به" & vbNewLine & "The image path is too long to keep", MsgBoxStyle.Critical, "رسالة تنبيه..Alert Message")
                     Exit Sub
                 Else
+                    Dim oldImg As System.Drawing.Image = Pic1.Image
                     Pic1.Image = Nothing
+                    If oldImg IsNot Nothing Then oldImg.Dispose()
                     LnkPhoto.Text = ""
-                    LnkPhoto.Text = ofd.FileName.ToString
                     ' Image.FromFile keeps the file open until the image is disposed. If loading
-                    ' fails, LnkPhoto already shows the new path and Pic1 is left empty.
+                    ' fails, LnkPhoto and Pic1 are both left empty.
                     Pic1.Image = System.Drawing.Image.FromFile(ofd.FileName.ToString)
+                    LnkPhoto.Text = ofd.FileName.ToString
                 End If
 
             End If
@@ -177,6 +179,7 @@ Partial Public Class Form51
             Dim conn As New OleDbConnection()
             conn = New OleDbConnection(SqlProviderStr)
             conn.Open()
+            Try
             Dim da As New OleDbDataAdapter()
             Dim dt As New DataTable()
             ' The archive table name carries the branch number. OLE DB binds the "?" by position,
@@ -199,7 +202,9 @@ Partial Public Class Form51
             End If
             dt.Clear()
             da.Dispose()
-            conn.Close()
+            Finally
+                conn.Close()
+            End Try
             If BtnNew.Enabled = True Then
                 BtnNew.Enabled = False
             End If
