@@ -263,7 +263,7 @@ Partial Public Class Form54
         tmpLable.BackColor = Color.Transparent
         tmpLable.BorderStyle = BorderStyle.Fixed3D
         tmpLable.TextAlign = ContentAlignment.MiddleCenter
-        tmpLable.Font = New Font("Time New Romans", 12, FontStyle.Bold)
+        tmpLable.Font = New Font("Times New Roman", 12, FontStyle.Bold)
         tmpLable.Text = Trim(QMntSgn)
         tmpLable.ForeColor = Color.DarkBlue
 
