@@ -162,12 +162,12 @@ Partial Public Class Form54
                 Else
                     DGV1.Rows(TRowno).Cells(4).Value = 1
                 End If
-                If Trim(DGV1.Rows(TRowno).Cells(5).Value.ToString) <> "" Then
+                If Trim(DGV1.Rows(TRowno).Cells(5).Value) <> "" Then
                     DGV1.Rows(TRowno).Cells(5).Value = FormatNumber(DGV1.Rows(TRowno).Cells(5).Value, DECIMAL_NO)
                 Else
                     DGV1.Rows(TRowno).Cells(5).Value = 0
                 End If
-                If Trim(DGV1.Rows(TRowno).Cells(6).Value.ToString) <> "" Then
+                If Trim(DGV1.Rows(TRowno).Cells(6).Value) <> "" Then
                     DGV1.Rows(TRowno).Cells(6).Value = FormatNumber(DGV1.Rows(TRowno).Cells(6).Value, DECIMAL_NO)
                 Else
                     DGV1.Rows(TRowno).Cells(6).Value = 0
