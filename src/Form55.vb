@@ -13,19 +13,19 @@ Public Class Form55
     Private Sub AddNewCard(ByVal ClearFlpNew As Byte, ByVal ClearFlpRec As Byte, ByVal ClearFlpWrk As Byte, ByVal ClearFlpEnd As Byte, ByVal ClearFlpBak As Byte)
         Try
             If ClearFlpNew = 1 Then
-                FLPNew.Controls.Clear()
+                ClearCards(FLPNew)
             End If
             If ClearFlpRec = 1 Then
-                FLPREc.Controls.Clear()
+                ClearCards(FLPREc)
             End If
             If ClearFlpWrk = 1 Then
-                FLPWrk.Controls.Clear()
+                ClearCards(FLPWrk)
             End If
             If ClearFlpEnd = 1 Then
-                FLPEnd.Controls.Clear()
+                ClearCards(FLPEnd)
             End If
             If ClearFlpBak = 1 Then
-                FLPBak.Controls.Clear()
+                ClearCards(FLPBak)
             End If
             Dim OleDbCon1 As New OleDb.OleDbConnection
             Dim OleDbDa1 As New OleDb.OleDbDataAdapter
@@ -253,6 +253,31 @@ Public Class Form55
             Dim ST As New System.Diagnostics.StackTrace(EX, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(ST.ToString, Len(ST.ToString) - ST.ToString.LastIndexOf("e") - 1)))
         End Try
+    End Sub
+    Private Sub ClearCards(ByVal Flp As Control)
+        Dim Cards As New System.Collections.Generic.List(Of Control)
+        For Each Card As Control In Flp.Controls
+            Cards.Add(Card)
+        Next
+        Flp.Controls.Clear()
+        For Each Card As Control In Cards
+            Dim Fonts As New System.Collections.Generic.List(Of Font)
+            Dim Imgs As New System.Collections.Generic.List(Of Image)
+            For Each Ctr As Control In Card.Controls
+                If TypeOf Ctr Is PictureBox AndAlso DirectCast(Ctr, PictureBox).Image IsNot Nothing Then
+                    Imgs.Add(DirectCast(Ctr, PictureBox).Image)
+                ElseIf Ctr.Font IsNot Card.Font AndAlso Not Fonts.Contains(Ctr.Font) Then
+                    Fonts.Add(Ctr.Font)
+                End If
+            Next
+            Card.Dispose()
+            For Each F As Font In Fonts
+                F.Dispose()
+            Next
+            For Each Img As Image In Imgs
+                Img.Dispose()
+            Next
+        Next
     End Sub
     Private Sub Button1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         WCardNo = ""
