@@ -56,13 +56,13 @@ Public Class Form57
         EngDes()
     End Sub
     Sub p_loadtree_001(trev As TreeView)
+        Dim ConnectionODB As New ADODB.Connection
         Try
-            ' Nodde holds indices 0 to 10, so at most 11 branch rows fit. A twelfth throws, and
-            ' the Catch leaves the remaining rows unloaded.
+            ' Nodde starts with indices 0 to 10 and is enlarged when a further branch row
+            ' arrives.
             Dim Nodde(10) As TreeNode
             Dim nd As New TreeNode
             Dim n As Integer = 0
-            Dim ConnectionODB As New ADODB.Connection
             Dim Recordset As New ADODB.Recordset
             ConnectionODB.Open(SqlProviderStr)
 
@@ -84,6 +84,7 @@ Public Class Form57
 
                             Else
 
+                                If Trv_Indx > UBound(Nodde) Then ReDim Preserve Nodde(Trv_Indx)
                                 Nodde(Trv_Indx) = New TreeNode(.Fields("code").Value.ToString)
                                 ' This key, "0" plus the branch number, is what AddPers searches
                                 ' for. Tag keeps the Dnum.
@@ -110,6 +111,7 @@ Public Class Form57
         Catch ex As Exception
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" & Err().Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name().ToString), "", Err().Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+            If ConnectionODB.State <> ADODB.ObjectStateEnum.adStateClosed Then ConnectionODB.Close()
 
         End Try
 
@@ -345,7 +347,7 @@ Public Class Form57
                         If .Fields("ftype").Value = "0" And .Fields("bran").Value = "0" And .Fields("code").Value = "0" Then
 
                         Else
-                            T_Trv.Nodes.Add(Nodde(Trv_Indx))
+                            If Trv_Indx <= UBound(Nodde) AndAlso Nodde(Trv_Indx) IsNot Nothing Then T_Trv.Nodes.Add(Nodde(Trv_Indx))
 
                             T_Trv.Nodes.Add(GetNumchromBran(.Fields("Bran").Value.ToString), "  محاسبة : " & .Fields("name").Value.ToString, 0, 0)
 
@@ -359,6 +361,7 @@ Public Class Form57
             End If
             .Close()
         End With
+        ConnectionODB.Close()
 
     End Sub
 
@@ -408,6 +411,7 @@ Public Class Form57
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Dim SelectedNode As TreeNode = TrV1.SelectedNode
         Dim SepPerd_DirName As String
+        Dim SepPerd_Dnum As String = ""
 
         If SelectedNode Is Nothing Then
             MsgBox("لابد من اختيار الفرع المطلوب " & vbNewLine & "The required branch must be selected", , "رسالة تنبيه..Alert Message")
@@ -429,6 +433,7 @@ Public Class Form57
                 DATA_PATH = Mid(Trim(SelectedNode.Parent.Name), 2, Len(Trim(SelectedNode.Parent.Name)))
             End If
             If SelectedNode.SelectedImageIndex = 0 Then
+                SepPerd_Dnum = Trim(SelectedNode.Parent.Name)
                 SepPerd_DirName = GetGeneralString(Trim(TxtOriDataPath.Text) & "\SepPerds.mdb", "SepPerds", " Select DirName From SepPerds Where Dnum = " & Trim(SelectedNode.Parent.Name) & " ", "DirName")
                 Brn_NO = GetGeneralString(Trim(TxtOriDataPath.Text) & "\SepPerds.mdb", "SepPerds", " Select BrnNo From SepPerds Where Dnum = " & Trim(SelectedNode.Parent.Name) & " ", "BrnNo")
             ElseIf SelectedNode.SelectedImageIndex = 4 Or SelectedNode.SelectedImageIndex = 5 Then
@@ -437,9 +442,9 @@ Public Class Form57
                 ' such as "\Per1", and the Mid below drops that backslash.
                 SepPerd_DirName = Trim(SelectedNode.Parent.Name).Substring(Trim(SelectedNode.Parent.Name).LastIndexOf("\"))
                 SepPerd_DirName = Mid(Trim(SepPerd_DirName), 2, Len(SepPerd_DirName))
-                ' The branch is found by DirName alone, so this relies on each DirName naming a
-                ' single separated period.
-                Brn_NO = GetGeneralString(Trim(TxtOriDataPath.Text) & "\SepPerds.mdb", "SepPerds", " Select BrnNo From SepPerds Where DirName = '" & Replace(Trim(SepPerd_DirName), "'", "''") & "' ", "BrnNo")
+                ' The branch is found by the period's Dnum, the key of the group node's parent.
+                SepPerd_Dnum = Trim(SelectedNode.Parent.Parent.Name)
+                Brn_NO = GetGeneralString(Trim(TxtOriDataPath.Text) & "\SepPerds.mdb", "SepPerds", " Select BrnNo From SepPerds Where Dnum = " & SepPerd_Dnum & " ", "BrnNo")
 
             End If
             ' LOC_TYPE takes the icon index, so it is 0, 4 or 5 here. These are the same values
@@ -453,7 +458,7 @@ Public Class Form57
             FORMZ.LblLocNo.Text = ""
             FORMZ.LblLocName.Text = ""
 
-            FORMZ.LblSepPeriodName.Text = GetGeneralString(Trim(TxtOriDataPath.Text) & "\SepPerds.mdb", "SepPerds", " Select SepTitle From SepPerds Where DirName = '" & Replace(Trim(SepPerd_DirName), "'", "''") & "'  ", "SepTitle")
+            FORMZ.LblSepPeriodName.Text = GetGeneralString(Trim(TxtOriDataPath.Text) & "\SepPerds.mdb", "SepPerds", " Select SepTitle From SepPerds Where Dnum = " & SepPerd_Dnum & "  ", "SepTitle")
 
             ' Lbl1 takes the name of the 0/0/0 row in the chosen period's Wshow.mdb. Lbl4 takes
             ' the branch row whose BRAN and CODE both equal Brn_NO.
@@ -476,7 +481,7 @@ Public Class Form57
                 If LANG = 0 Then
                     FORMZ.Lbl2.Text = "الفترة المفصولة - محاسبة"
                 ElseIf LANG = 1 Then
-                    FORMZ.Lbl2.Text = "Current period - Accounting"
+                    FORMZ.Lbl2.Text = "Separated Period - Accounting"
                 End If
                 FORMZ.LblLocName.Text = FORMZ.Lbl4.Text
                 FORMZ.LblLocNo.Text = Brn_NO
