@@ -97,8 +97,8 @@ Partial Public Class Form60
         If DGV801.Visible Then
             dgv608_Prep() : FillDgv608()
             With Me
-                For g As Integer = 0 To .DGV801.RowCount - 1
-                    .DGV1.Columns(g).SortMode = DataGridViewColumnSortMode.NotSortable
+                For g As Integer = 0 To .DGV801.ColumnCount - 1
+                    .DGV801.Columns(g).SortMode = DataGridViewColumnSortMode.NotSortable
                 Next
             End With
         Else
@@ -115,7 +115,7 @@ Partial Public Class Form60
             If LANG = 0 Then
                 ' In Arabic mode the English-name column is hidden.
                 DGV801.Columns(1).Visible = False
-            ElseIf LANG = 0 Then
+            ElseIf LANG = 1 Then
                 DGV801.Columns(0).Visible = False
             End If
             If LANG = 0 Then
@@ -328,7 +328,7 @@ Partial Public Class Form60
                     ' into the next.
                     ctrlStyle = FontStyle.Regular
                     If OBJCTRL IsNot Nothing Then
-                        If Trim(DTB01.Rows(C7).Item("FONTZ").ToString) <> "" And DTB01.Rows(C7).Item("FONTZ") > 0 Then
+                        If Trim(DTB01.Rows(C7).Item("FONTZ").ToString) <> "" AndAlso DTB01.Rows(C7).Item("FONTZ") > 0 Then
                             ctrlSize = DTB01.Rows(C7).Item("FONTZ")
                         Else : ctrlSize = 9
                         End If
