@@ -86,7 +86,7 @@ Partial Public Class Form60
                 If Trim(LtaDt.Rows(0)("Chk016").ToString) <> "" Then V60Prt = LtaDt.Rows(0)("Chk016")
 
                 ' Chk129 set to True hides the cost field together with its label.
-                If LtaDt.Rows(0)("Chk129") = True Then
+                If Trim(LtaDt.Rows(0)("Chk129").ToString) <> "" AndAlso LtaDt.Rows(0)("Chk129") = True Then
                     TxtInvCost.Visible = False
                     Label17.Visible = False
                 End If
@@ -102,6 +102,11 @@ Partial Public Class Form60
             LtaCmd.Dispose()
             ConAccT.Close()
         Catch ex As Exception
+            ' The rights could not be read, so every guarded button is kept off.
+            V60New = False : V60Edit = False : V60Del = False
+            V60Rev = False : V60Sav = False : V60Prt = False
+            BtnNew.Enabled = False : BtnEdit.Enabled = False : BtnDelete.Enabled = False
+            BtnReview.Enabled = False : BtnSave.Enabled = False : Btnprint.Enabled = False
             Dim st As Object = New StackTrace(ex, True)
             ' Keeps the text after the last letter e of the trace. When the trace ends with "line
             ' N", that text is N.
