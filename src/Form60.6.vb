@@ -1,6 +1,8 @@
 Partial Public Class Form60
     Inherits System.Windows.Forms.Form
 
+    Private PayWayUpdating As Boolean = False
+
     ''' <summary>
     ''' Totals every DGV1 row into the summary fields, then works out cash and balance. On any error
     ''' it logs and stops, so the fields not yet reached keep their earlier values.
@@ -86,6 +88,7 @@ Partial Public Class Form60
 
             If Trim(TxtDiscNet.Text) = "" Then TxtDiscNet.Text = 0
             If Trim(TxtItmTotDisc.Text) = "" Then TxtItmTotDisc.Text = 0
+            TxtItmTotDisc.Text = FormatNumber(TOT3333VAT1, DECIMAL_NO)
             TxtDiscTot.Text = FormatNumber(Double.Parse(TxtDiscNet.Text) + Double.Parse(TxtItmTotDisc.Text), DECIMAL_NO)
 
 
@@ -133,6 +136,8 @@ Partial Public Class Form60
     ''' </summary>
     Private Function AddPayWay() As Double
         AddPayWay = 0
+        PayWayUpdating = True
+        Try
         For RRR As Integer = 0 To DGV801.RowCount - 1
             If DGV801.Rows(RRR).Cells(LANG).Value IsNot Nothing AndAlso DGV801.Rows(RRR).Cells(LANG).Value IsNot DBNull.Value AndAlso
        Not String.IsNullOrEmpty(DGV801.Rows(RRR).Cells(LANG).Value.ToString) Then
@@ -147,12 +152,16 @@ Partial Public Class Form60
                 End If
             End If
         Next
+        Finally
+            PayWayUpdating = False
+        End Try
     End Function
     ''' <summary>
     ''' Recomputes cash and balance when a payment changes, using the current after-VAT label
     ''' without re-totalling DGV1.
     ''' </summary>
     Private Sub DGV801_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV801.CellValueChanged
+        If PayWayUpdating Then Exit Sub
         AddPayWay()
         'TxtCash**********************
         TxtCashPay.Text = FormatNumber(FormatNumber(LblTotAmntAfVat.Text, DECIMAL_NO, TriState.True, TriState.False, TriState.False) - AddPayWay(), DECIMAL_NO, TriState.True, TriState.False, TriState.False)
