@@ -130,8 +130,8 @@ Partial Public Class Form60
                 End If
 
                 ' The column text is converted to Boolean for this comparison, so it must read
-                ' True or False.
-                If Trim(DtSet1.Rows(0).Item("ChkRVat").ToString) = True Then
+                ' True or False; a blank value counts as False.
+                If Trim(DtSet1.Rows(0).Item("ChkRVat").ToString) <> "" AndAlso Trim(DtSet1.Rows(0).Item("ChkRVat").ToString) = True Then
 
                     If Trim(DtSet1.Rows(0).Item("VatRPer").ToString) <> "" Then
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(DtSet1.Rows(0).Item("VatRPer"), DECIMAL_NO)
@@ -167,8 +167,12 @@ Partial Public Class Form60
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                     End If
 
-                ElseIf Trim(DtSet1.Rows(0).Item("ChkRVat").ToString) = False Then
+                Else
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(34).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(35).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(36).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                     C1.Text = ""
 
                 End If
