@@ -67,16 +67,17 @@ Partial Public Class Form60
                 If Trim(SERACH_DT.Rows(0)("PDisc").ToString) <> "" Then DGV1.Rows(DGV1.CurrentRow.Index).Cells(8).Value = FormatNumber(SERACH_DT.Rows(0)("PDisc"), DECIMAL_NO) Else DGV1.Rows(DGV1.CurrentRow.Index).Cells(8).Value = FormatNumber(0, DECIMAL_NO) : C1.Text = ""
 
                 ' The flag's text is converted to Boolean, so only "True" or "False" pass. An
-                ' empty value cannot convert and drops into the Catch block, with the cells above
-                ' already filled.
-                If Trim(SERACH_DT.Rows(0)("ChkRVat").ToString) Then
+                ' empty value is treated as False.
+                If Trim(SERACH_DT.Rows(0)("ChkRVat").ToString) <> "" AndAlso Trim(SERACH_DT.Rows(0)("ChkRVat").ToString) Then
                     If Trim(SERACH_DT.Rows(0)("VatRPer").ToString) <> "" Then DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(SERACH_DT.Rows(0)("VatRPer"), DECIMAL_NO) Else DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = 0
                     If Trim(SERACH_DT.Rows(0)("VatRAccNo").ToString) <> "" Then DGV1.Rows(DGV1.CurrentRow.Index).Cells(34).Value = SERACH_DT.Rows(0)("VatRAccNo") Else DGV1.Rows(DGV1.CurrentRow.Index).Cells(34).Value = ""
                     If Trim(SERACH_DT.Rows(0)("VatRAccName").ToString) <> "" Then DGV1.Rows(DGV1.CurrentRow.Index).Cells(35).Value = SERACH_DT.Rows(0)("VatRAccName") Else DGV1.Rows(DGV1.CurrentRow.Index).Cells(35).Value = ""
                     If Trim(SERACH_DT.Rows(0)("VatRNo").ToString) <> "" Then DGV1.Rows(DGV1.CurrentRow.Index).Cells(36).Value = SERACH_DT.Rows(0)("VatRNo") Else DGV1.Rows(DGV1.CurrentRow.Index).Cells(36).Value = ""
                     If Trim(SERACH_DT.Rows(0)("VatRName").ToString) <> "" Then DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = SERACH_DT.Rows(0)("VatRName") Else DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
-                ElseIf Trim(SERACH_DT.Rows(0)("ChkRVat").ToString) = False Then
+                ElseIf Trim(SERACH_DT.Rows(0)("ChkRVat").ToString) = "" OrElse Trim(SERACH_DT.Rows(0)("ChkRVat").ToString) = False Then
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO) : C1.Text = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(34).Value = "" : DGV1.Rows(DGV1.CurrentRow.Index).Cells(35).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(36).Value = "" : DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                 End If
 
                 ' This runs only after every cell of the row has been written, so it sees the new
