@@ -45,8 +45,8 @@ Partial Public Class Form67
                 If Not Trim(CustTable.Rows(I).Item("FontColor").ToString) = "" Then btn.ForeColor = Drawing.Color.FromArgb(CustTable.Rows(I).Item("FontColor"))
                 btn.BorderStyle = BorderStyle.FixedSingle
                 btn.Multiline = True
-                btn.BringToFront()
                 GRB1.Controls.Add(btn)
+                btn.BringToFront()
 
                 ' The box is added to GRB1 before it is registered with GRB1 as its container for
                 ' moving and resizing.
