@@ -62,8 +62,8 @@ Partial Public Class Form67
             txt.BorderStyle = BorderStyle.FixedSingle
             ' Multiline lets the 24 pixel height hold instead of following the font height.
             txt.Multiline = True
-            txt.BringToFront()
             GRB1.Controls.Add(txt)
+            txt.BringToFront()
             ' Each new control goes into GRB1 and into worker's list before bindControls runs, so
             ' it can be moved and resized like the others.
             worker.boundControls.Add(New controlHandler.boundControl(GRB1, txt))
@@ -276,6 +276,7 @@ Again:
                     g.DrawImage(bmp, recOut, recIn, GraphicsUnit.Pixel)
                 End Using
                 PB.Image = bmp2
+                bmp.Dispose()
                 ' Tag keeps the source path, while the control shows only the 106 by 100 copy.
                 PB.Tag = OpenD1.FileName
                 GRB1.Controls.Add(PB)
