@@ -10,11 +10,11 @@ Partial Public Class Form67
     ''' all elements in "01".
     ''' </summary>
     Private Sub SaveDes(ByVal S_Case As Integer, ByVal S_DbName As String, ByVal S_TblName As String)
+        Dim LCONDB As New OleDb.OleDbConnection
         Try
             If Trim(TxtDsnName.Text) = "" Then
             Else
             End If
-            Dim LCONDB As New OleDb.OleDbConnection
             LCONDB = New OleDb.OleDbConnection(SqlProviderStr)
             LCONDB.Open()
             Dim OleDbCommand1 As New OleDb.OleDbCommand
@@ -58,7 +58,7 @@ Partial Public Class Form67
 
                     ' Txt controls are only updated, matched by ObjName. If no row has that name,
                     ' nothing is written for the control and its row state is unchanged.
-                    STR1 = "Update " & S_DbName & "  Set PLeft = " & C.Left & " , PTop = " & C.Top & " , PWidth = " & C.Width & " , PHeight = " & C.Height & "  , BColor = '" & C.BackColor.ToArgb & "'   , FontName = '" & C.Font.Name & "'  , FontSize = " & C.Font.Size & " , FontColor = '" & C.ForeColor.ToArgb & "' ,FontBold = " & Math.Abs(Val(C.Font.Bold)) & " , FontItalic = " & Math.Abs(Val(C.Font.Italic)) & " , SDis = 1 , TextHAlign = " & Ctl.TextAlign & " , FiledType = '" & S_FiledType.Trim & "' Where ObjName = '" & Trim(C.Name) & "' "
+                    STR1 = "Update " & S_DbName & "  Set PLeft = " & C.Left & " , PTop = " & C.Top & " , PWidth = " & C.Width & " , PHeight = " & C.Height & "  , BColor = '" & C.BackColor.ToArgb & "'   , FontName = '" & C.Font.Name & "'  , FontSize = " & C.Font.Size.ToString(System.Globalization.CultureInfo.InvariantCulture) & " , FontColor = '" & C.ForeColor.ToArgb & "' ,FontBold = " & Math.Abs(Val(C.Font.Bold)) & " , FontItalic = " & Math.Abs(Val(C.Font.Italic)) & " , SDis = 1 , TextHAlign = " & Ctl.TextAlign & " , FiledType = '" & S_FiledType.Trim & "' Where ObjName = '" & Trim(C.Name) & "' "
                     OleDbCommand1 = New OleDb.OleDbCommand(STR1, LCONDB)
                     OleDbCommand1.ExecuteNonQuery()
                     OleDbCommand1.Dispose()
@@ -73,7 +73,7 @@ Partial Public Class Form67
 
                     ' OleDb binds parameters by position, not by name. The single ? must stay the
                     ' only placeholder, and it supplies TitleA.
-                    STR1 = "Insert Into " & S_DbName & "  (SKind,     FiledType       ,        PLeft     ,        PTop     ,        PWidth     ,        PHeight     ,             BColor               ,          FontName       ,          FontSize     ,          FontColor             ,          FontBold                    ,          FontItalic                    , SDis ,       ObjName      ,ftype ,      TextHAlign     ,        TitleA           ) Values    ('02' ,'" & S_FiledType.Trim & "'," & C.Left & " ," & C.Top & " ," & C.Width & " ," & C.Height & " ,'" & C.BackColor.ToArgb & "'   ,'" & C.Font.Name & "' ," & C.Font.Size & " ,'" & C.ForeColor.ToArgb & "' ," & Math.Abs(Val(C.Font.Bold)) & " ," & Math.Abs(Val(C.Font.Italic)) & " ,  1   ,'" & C.Name & "' , 'S'  ," & Ctl.TextAlign & ",?)        "
+                    STR1 = "Insert Into " & S_DbName & "  (SKind,     FiledType       ,        PLeft     ,        PTop     ,        PWidth     ,        PHeight     ,             BColor               ,          FontName       ,          FontSize     ,          FontColor             ,          FontBold                    ,          FontItalic                    , SDis ,       ObjName      ,ftype ,      TextHAlign     ,        TitleA           ) Values    ('02' ,'" & S_FiledType.Trim & "'," & C.Left & " ," & C.Top & " ," & C.Width & " ," & C.Height & " ,'" & C.BackColor.ToArgb & "'   ,'" & C.Font.Name & "' ," & C.Font.Size.ToString(System.Globalization.CultureInfo.InvariantCulture) & " ,'" & C.ForeColor.ToArgb & "' ," & Math.Abs(Val(C.Font.Bold)) & " ," & Math.Abs(Val(C.Font.Italic)) & " ,  1   ,'" & C.Name & "' , 'S'  ," & Ctl.TextAlign & ",?)        "
                     OleDbCommand1 = New OleDb.OleDbCommand(STR1, LCONDB)
                     OleDbCommand1.Parameters.AddWithValue("?", Trim(C.Text))
                     OleDbCommand1.ExecuteNonQuery()
@@ -178,6 +178,8 @@ Partial Public Class Form67
         Catch ex As Exception
             Dim st As New StackTrace(ex, True)
             Call ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        Finally
+            LCONDB.Dispose()
         End Try
     End Sub
 
@@ -287,6 +289,7 @@ Partial Public Class Form67
                     graph.DrawImage(OriginalImg, DestRect, OrigRec, GraphicsUnit.Pixel)
                 End Using
                 Pho.Image = CType(ScaledImg, Image)
+                OriginalImg.Dispose()
 
                 ' SaveDes matches on the "Pho" prefix to save this as a picture.
                 Pho.Name = GetPhotoName()
