@@ -56,8 +56,8 @@ Partial Public Class Form67
 
             dravilix.Parent = NewCanvas
 
-            NewCanvas.BringToFront()
             GRB1.Controls.Add(NewCanvas)
+            NewCanvas.BringToFront()
             ' Clearing first means TextChanged fires even when the new value equals the old one.
             TxtTblH.Text = "" : TxtTblH.Text = Theight
             TxtTblT.Text = "" : TxtTblT.Text = Ttop
@@ -81,6 +81,7 @@ Partial Public Class Form67
                     If Trim(CTL.Name) = "TblCanvas" Then
                         With GRB1.Controls
                             .Remove(CTL)
+                            CTL.Dispose()
                             ' The arguments are read from the text boxes after the old canvas is
                             ' removed. If either box holds empty or non-numeric text, CSng throws
                             ' and no canvas replaces the removed one.
@@ -102,6 +103,7 @@ Partial Public Class Form67
                     If Trim(CTL.Name) = "TblCanvas" Then
                         With GRB1.Controls
                             .Remove(CTL)
+                            CTL.Dispose()
                             AddTblDrw(2, 831, CSng(TxtTblT.Text), CSng(TxtTblH.Text))
                         End With
                     End If
@@ -149,6 +151,7 @@ Partial Public Class Form67
                     If Trim(CTL.Name) = "RowCanvas" Then
                         With GRB1.Controls
                             .Remove(CTL)
+                            CTL.Dispose()
                             ' Left 2 and width 831 match the border boxes the buttons create, so
                             ' the preview spans the same width.
                             AddRowDrw(2, 831, CSng(TxtRowT.Text), CSng(TxtRowH.Text))
@@ -169,6 +172,7 @@ Partial Public Class Form67
                     If Trim(CTL.Name) = "RowCanvas" Then
                         With GRB1.Controls
                             .Remove(CTL)
+                            CTL.Dispose()
                             AddRowDrw(2, 831, CSng(TxtRowT.Text), CSng(TxtRowH.Text))
                         End With
                     End If
@@ -212,8 +216,13 @@ Partial Public Class Form67
         Try
             ' Clearing first drops the previous layout's objects, border boxes and preview
             ' canvases before the new layout is loaded.
+            Dim OldCtls(GRB1.Controls.Count - 1) As Control
+            GRB1.Controls.CopyTo(OldCtls, 0)
             GRB1.Controls.Clear()
             worker.deselectAll()
+            For Each OldCtl As Control In OldCtls
+                OldCtl.Dispose()
+            Next
             ' The layout file name is "PDes" followed by the matching row's DesType and then its
             ' DesNum. For example, type "3" and number "12" give "PDes312". Single quotes are
             ' doubled so names containing them remain valid SQL literals.
