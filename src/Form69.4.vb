@@ -50,7 +50,7 @@ Partial Public Class Form69
                 End If
                 ' When this column is True, the invoice cost box and its label are hidden.
                 ' Otherwise their visibility is left unchanged.
-                If DsSm30.Rows(0).Item("Chk129") = True Then
+                If Trim(DsSm30.Rows(0).Item("Chk129").ToString) <> "" AndAlso DsSm30.Rows(0).Item("Chk129") = True Then
                     TxtInvCost.Visible = False
                     Label17.Visible = False
                 End If
@@ -80,6 +80,11 @@ Partial Public Class Form69
             ConSm30.Close()
 
         Catch ex As Exception
+            ' The rights could not be read, so every guarded button is kept off.
+            V69New = False : V69Edit = False : V69Del = False
+            V69Rev = False : V69Sav = False : V69Prt = False
+            BtnNew.Enabled = False : BtnEdit.Enabled = False : BtnDelete.Enabled = False
+            BtnReview.Enabled = False : BtnSave.Enabled = False : Btnprint.Enabled = False
             Dim st As New StackTrace(ex, True)
             Call ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
         End Try
