@@ -101,9 +101,9 @@ Partial Class Form69
                     C1.Text = ""
                 End If
 
-                ' ChkRVat text is converted to Boolean for the compare. A blank or non-boolean
-                ' value raises a cast error, which the Catch below handles.
-                If Trim(dt.Rows(0)("ChkRVat").ToString) = True Then
+                ' ChkRVat text is converted to Boolean for the compare. A blank value counts as no
+                ' VAT; a non-boolean value raises a cast error, which the Catch below handles.
+                If Trim(dt.Rows(0)("ChkRVat").ToString) <> "" AndAlso Trim(dt.Rows(0)("ChkRVat").ToString) = True Then
                     If Trim(dt.Rows(0)("VatRPer").ToString) <> "" Then
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(dt.Rows(0)("VatRPer"), DECIMAL_NO)
                     Else
@@ -130,8 +130,12 @@ Partial Class Form69
                     Else
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                     End If
-                ElseIf Trim(dt.Rows(0)("ChkRVat").ToString) = False Then
+                Else
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(34).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(35).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(36).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                     C1.Text = ""
                 End If
 
@@ -233,9 +237,9 @@ Partial Class Form69
                     C1.Text = ""
                 End If
 
-                ' The same Boolean conversion as in Itm_No01 applies, so a blank ChkRVat ends in
-                ' the Catch.
-                If Trim(dt.Rows(0)("ChkRVat").ToString) = True Then
+                ' The same Boolean conversion as in Itm_No01 applies, so a blank ChkRVat counts as
+                ' no VAT.
+                If Trim(dt.Rows(0)("ChkRVat").ToString) <> "" AndAlso Trim(dt.Rows(0)("ChkRVat").ToString) = True Then
                     If Trim(dt.Rows(0)("VatRPer").ToString) <> "" Then
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(dt.Rows(0)("VatRPer"), DECIMAL_NO)
                     Else
@@ -261,8 +265,12 @@ Partial Class Form69
                     Else
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                     End If
-                ElseIf Trim(dt.Rows(0)("ChkRVat").ToString) = False Then
+                Else
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(34).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(35).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(36).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                     C1.Text = ""
                 End If
 
