@@ -87,7 +87,7 @@ Partial Public Class Form69
             DGV1.Rows(CurrRowNo).Cells(32).Value = FormatNumber(DGV1.Rows(CurrRowNo).Cells(31).Value * DGV1.Rows(CurrRowNo).Cells(9).Value / 100, DECIMAL_NO)
             DGV1.Rows(CurrRowNo).Cells(33).Value = DGV1.Rows(CurrRowNo).Cells(9).Value - DGV1.Rows(CurrRowNo).Cells(32).Value
             ' A net of 90 over a cell 12 of 3 gives 30 per unit.
-            DGV1.Rows(DGV1.CurrentRow.Index).Cells(13).Value = FormatNumber(DGV1.Rows(DGV1.CurrentRow.Index).Cells(9).Value / DGV1.Rows(DGV1.CurrentRow.Index).Cells(12).Value, DECIMAL_NO)
+            DGV1.Rows(CurrRowNo).Cells(13).Value = FormatNumber(DGV1.Rows(CurrRowNo).Cells(9).Value / DGV1.Rows(CurrRowNo).Cells(12).Value, DECIMAL_NO)
 
         Catch ex As Exception
             Dim trace As Object = New System.Diagnostics.StackTrace(ex, True)
