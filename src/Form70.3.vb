@@ -149,7 +149,7 @@ Partial Public Class Form70
                 If Trim(Dt.Rows(0)("Chk030").ToString) <> "" Then V70Rev = Dt.Rows(0)("Chk030")
                 If Trim(Dt.Rows(0)("Chk031").ToString) <> "" Then V70Sav = Dt.Rows(0)("Chk031")
                 If Trim(Dt.Rows(0)("Chk032").ToString) <> "" Then V70Prt = Dt.Rows(0)("Chk032")
-                If Dt.Rows(0)("Chk129") = True Then
+                If Not IsDBNull(Dt.Rows(0)("Chk129")) AndAlso Dt.Rows(0)("Chk129") = True Then
                     Me.TxtInvCost.Visible = False
                     Me.Label17.Visible = False
                 End If
@@ -166,6 +166,11 @@ Partial Public Class Form70
             Da.Dispose()
             Cn.Close()
         Catch ex As Exception
+            ' The rights could not be read, so every guarded button is kept off.
+            V70New = False : V70Edit = False : V70Del = False
+            V70Rev = False : V70Sav = False : V70Prt = False
+            BtnNew.Enabled = False : BtnEdit.Enabled = False : BtnDelete.Enabled = False
+            BtnReview.Enabled = False : BtnSave.Enabled = False : Btnprint.Enabled = False
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Strings.Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Strings.Trim(Strings.Right(st.ToString, Len(st.ToString) - st.ToString().LastIndexOf("e") - 1)))
         End Try
