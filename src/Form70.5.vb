@@ -40,9 +40,9 @@ Partial Public Class Form70
             Next
             LblAmWithoutDisc.Text = ItmTotDisc
             LblAmontBDisc.Text = FormatNumber(AccAmount, DECIMAL_NO)
-            ' TxtItmTotDisc still holds the value written by the previous run of this method. It
-            ' is refreshed only further down, from ItmTotNet.
-            TxtDiscTot.Text = Double.Parse(TxtDiscNet.Text) + Double.Parse(TxtItmTotDisc.Text)
+            ' This pass's ItmTotNet is used directly. TxtItmTotDisc is refreshed only further
+            ' down, from ItmTotNet.
+            TxtDiscTot.Text = Double.Parse(TxtDiscNet.Text) + ItmTotNet
             ' LblAmontBDisc was just formatted, so CDbl parses it back using the current culture.
             ' With two decimals, 1250.5 less a net discount of 50 gives 1,200.50.
             TxtAmntTot.Text = FormatNumber(CDbl(LblAmontBDisc.Text) - CDbl(TxtDiscNet.Text), DECIMAL_NO)
