@@ -185,7 +185,7 @@ Partial Public Class Form71
                 End If
                 ' When Chk129 is set, the invoice cost box and its label are hidden, keeping cost
                 ' figures from this user.
-                If dt1.Rows(0).Item("Chk129") = True Then
+                If Trim(dt1.Rows(0).Item("Chk129").ToString) <> "" AndAlso dt1.Rows(0).Item("Chk129") = True Then
                     TxtInvCost.Visible = False
                     Label17.Visible = False
                 End If
@@ -214,6 +214,11 @@ Partial Public Class Form71
             adp1.Dispose()
             con1.Close()
         Catch ex As Exception
+            ' The rights could not be read, so every guarded button is kept off.
+            V71New = False : V71Edit = False : V71Del = False
+            V71Rev = False : V71Sav = False : V71Prt = False
+            BtnNew.Enabled = False : BtnEdit.Enabled = False : BtnDelete.Enabled = False
+            BtnReview.Enabled = False : BtnSave.Enabled = False : Btnprint.Enabled = False
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
         End Try
