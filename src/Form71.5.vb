@@ -44,7 +44,7 @@ Partial Public Class Form71
 
             LblAmWithoutDisc.Text = TDisc
             LblAmontBDisc.Text = FormatNumber(TAt, DECIMAL_NO)
-            TxtDiscTot.Text = CStr(Double.Parse(TxtDiscNet.Text) + Double.Parse(TxtItmTotDisc.Text))
+            TxtDiscTot.Text = CStr(Double.Parse(TxtDiscNet.Text) + TDiscV)
 
             ' LblAmontBDisc is read back from its formatted text. For example, TAt 1234.5 with
             ' DECIMAL_NO 2 shows "1,234.50", and minus TxtDiscNet 34.5 gives "1,200.00".
