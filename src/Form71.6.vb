@@ -84,10 +84,17 @@ Partial Public Class Form71
                 'check the designated location type to be retailer ,wholeseller,center.....
                 If LOC_TYPE = "4" Then
                     ' The price column name is built at run time. With LOC_TYPE "4" and WrHouse_NO
-                    ' "2" it reads Sal0Price42. For any other LOC_TYPE the price cell 7 is not
-                    ' touched here.
+                    ' "2" it reads Sal0Price42. For any other LOC_TYPE the price cell 7 comes
+                    ' from ItmSPRICE1.
                     If Trim(dt.Rows(0).Item("Sal0Price" & LOC_TYPE & WrHouse_NO).ToString) <> "" Then
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(7).Value = FormatNumber(dt.Rows(0).Item("Sal0Price" & LOC_TYPE & WrHouse_NO), DECIMAL_NO)
+                    Else
+                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(7).Value = FormatNumber(0, DECIMAL_NO)
+                        C1.Text = ""
+                    End If
+                Else
+                    If Trim(dt.Rows(0).Item("ItmSPRICE1").ToString) <> "" Then
+                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(7).Value = FormatNumber(dt.Rows(0).Item("ItmSPRICE1"), DECIMAL_NO)
                     Else
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(7).Value = FormatNumber(0, DECIMAL_NO)
                         C1.Text = ""
@@ -101,9 +108,8 @@ Partial Public Class Form71
                 End If
 
                 ' The ChkRVat text is converted to Boolean, so the column must read as True or
-                ' False. A matched item leaves the tax percent, the tax account and the tax number
-                ' cells as they were when neither branch runs.
-                If Trim(dt.Rows(0).Item("ChkRVat").ToString) Then
+                ' False; a blank value counts as False.
+                If Trim(dt.Rows(0).Item("ChkRVat").ToString) <> "" AndAlso Trim(dt.Rows(0).Item("ChkRVat").ToString) Then
                     If Trim(dt.Rows(0).Item("VatRPer").ToString) <> "" Then
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(dt.Rows(0).Item("VatRPer"), DECIMAL_NO)
                     Else
@@ -134,8 +140,12 @@ Partial Public Class Form71
                     End If
 
 
-                ElseIf Trim(dt.Rows(0).Item("ChkRVat").ToString) = False Then
+                Else
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(34).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(35).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(36).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                     C1.Text = ""
 
                 End If
@@ -259,8 +269,9 @@ Partial Public Class Form71
                     C1.Text = ""
                 End If
 
-                ' ChkPVat must read as True or False, because its text is converted to Boolean.
-                If Trim(dt.Rows(0).Item("ChkPVat").ToString) Then
+                ' ChkPVat must read as True or False, because its text is converted to Boolean; a
+                ' blank value counts as False.
+                If Trim(dt.Rows(0).Item("ChkPVat").ToString) <> "" AndAlso Trim(dt.Rows(0).Item("ChkPVat").ToString) Then
                     If Trim(dt.Rows(0).Item("VatPPer").ToString) <> "" Then
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(dt.Rows(0).Item("VatPPer"), DECIMAL_NO)
                     Else
@@ -289,8 +300,12 @@ Partial Public Class Form71
                     End If
 
 
-                ElseIf Trim(dt.Rows(0).Item("ChkPVat").ToString) = False Then
+                Else
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(34).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(35).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(36).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                     C1.Text = ""
 
                 End If
