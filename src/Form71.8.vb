@@ -23,6 +23,7 @@ Partial Public Class Form71
             If Trim(UnitName) = "" Then Exit Function
             Dim CONN As New OleDbConnection
             CONN = New OleDbConnection(SqlProviderStr)
+            Using CONN
             CONN.Open()
 
             Dim DAORS As New OleDb.OleDbDataAdapter
@@ -222,6 +223,7 @@ Partial Public Class Form71
             DAORS.Dispose()
 a:
             CONN.Close()
+            End Using
         Catch ex As Exception
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description + "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Microsoft.VisualBasic.Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
@@ -239,6 +241,7 @@ a:
 
             Dim CONN As New OleDbConnection
             CONN = New OleDbConnection(SqlProviderStr)
+            Using CONN
             CONN.Open()
 
             Dim DAORS As New OleDb.OleDbDataAdapter
@@ -266,6 +269,7 @@ a:
             DTSTOCOK.Clear()
             DAORS.Dispose()
             CONN.Close()
+            End Using
         Catch ex As Exception
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description + "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Microsoft.VisualBasic.Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
@@ -358,7 +362,8 @@ a:
                 Call mouse_Dclick_dgv1()
 
 
-            ElseIf e.KeyChar = Convert.ToChar(Keys.Down) Then
+            ElseIf e.KeyChar = Convert.ToChar(Keys.Down) AndAlso sender Is Nothing Then
+                ' The down arrow arrives only from CmbCurrency_DownArrow, which passes no sender.
                 CmbCurrency.Visible = False
 
                 ' On the last row a new row is added and the combo text is not written. On any
@@ -387,6 +392,13 @@ a:
 
     End Sub
 
+
+    Private Sub CmbCurrency_DownArrow(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbCurrency.KeyDown
+        If e.KeyCode = Keys.Down Then
+            e.Handled = True
+            CmbCurrency_KeyPress(Nothing, New KeyPressEventArgs(Convert.ToChar(Keys.Down)))
+        End If
+    End Sub
 
     Private Sub DGV1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV1.CellDoubleClick
         Try
