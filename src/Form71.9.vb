@@ -48,8 +48,8 @@ Partial Public Class Form71
                 MDIParent1.Enabled = False
                 Form45.Show()
             End If
-            ' The parent stays disabled after this handler returns, whichever branch ran.
-            MdiParent.Enabled = False
+            ' The parent stays disabled after this handler returns only when a search window was opened.
+            If StockSearchType <> 1 Then MdiParent.Enabled = False
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
         End Try
@@ -66,7 +66,7 @@ Partial Public Class Form71
                 MDIParent1.Enabled = False
                 Form45.Show()
             End If
-            MdiParent.Enabled = False
+            If StockSearchType <> 1 Then MdiParent.Enabled = False
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
         End Try
@@ -145,10 +145,13 @@ Partial Public Class Form71
 
         Dim sqlStr As String = "INSERT INTO " & TblName & " (" & DataInto & ") values (" & DataFrom & ") "
         Dim Cmd03 As New System.Data.OleDb.OleDbCommand
-        Cmd03 = New System.Data.OleDb.OleDbCommand(sqlStr, MyConnection)
-        Cmd03.ExecuteNonQuery()
-        Cmd03.Dispose()
-        MyConnection.Close()
+        Try
+            Cmd03 = New System.Data.OleDb.OleDbCommand(sqlStr, MyConnection)
+            Cmd03.ExecuteNonQuery()
+        Finally
+            Cmd03.Dispose()
+            MyConnection.Close()
+        End Try
     End Sub
     '' Design 
     Private Sub DGV1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1.GotFocus, DGV1.GotFocus
@@ -166,14 +169,14 @@ Partial Public Class Form71
         End Try
     End Sub
     ''' <summary>
-    ''' Tab order is restored for top-level controls and group box children. Buttons inside group
-    ''' boxes stay out of it.
+    ''' Tab order is restored for top-level controls and the children of group boxes and flow
+    ''' layout panels. Buttons inside them stay out of it.
     ''' </summary>
     Private Sub DGV1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1.LostFocus, DGV1.LostFocus
         Try
             For Each objContrl As Control In Me.Controls
                 objContrl.TabStop = True
-                If TypeOf (objContrl) Is GroupBox Then
+                If TypeOf (objContrl) Is GroupBox Or TypeOf (objContrl) Is FlowLayoutPanel Then
                     For Each subobj As Control In objContrl.Controls
                         If TypeOf (subobj) Is Button Then
                             subobj.TabStop = False
@@ -267,6 +270,9 @@ Partial Public Class Form71
 
             End If
         Next
+        ' The item grid sits in a group box, out of the loop's reach, and its cell edits do not
+        ' raise TextChanged, so they are watched here.
+        AddHandler DGV1.CellValueChanged, AddressOf SomethingChanged
     End Sub
     Private Sub SomethingChanged()
         ' Changes count only in mode 1 or 2, which the buttons below tie to New and Edit.
@@ -317,8 +323,12 @@ Partial Public Class Form71
         Form85.TxtDsnTbl.Text = "DesSalReCr"
 
         Form85.Show()
+        ' The controls are bound and given the handlers below only the first time this item is
+        ' used; they stay bound until the window closes.
+        Dim Bound71 As Boolean = worker.boundControls.Count > 0
         For Each myObj In oList71
             myObj.Enabled = True
+            If Bound71 Then Continue For
 
             ' The mode buttons are left out so they cannot be moved or resized.
             If Not (Trim(myObj.Name) = "BtnNew" Or Trim(myObj.Name) = "BtnEdit" Or Trim(myObj.Name) = "BtnDelete" Or Trim(myObj.Name) = "BtnReview" Or Trim(myObj.Name) = "BtnSave" Or Trim(myObj.Name) = "Btnprint" Or Trim(myObj.Name) = "BtnExit") Then
@@ -333,7 +343,7 @@ Partial Public Class Form71
         Next
         worker.bindControls()
 
-        ' Each click on this menu item adds another set of these handlers.
+        If Bound71 Then Exit Sub
         For Me03 = 0 To oList71.Count - 1
             AddHandler oList71.Item(Me03).Click, AddressOf Form2_Paint
             AddHandler oList71.Item(Me03).Move, AddressOf Form2_Paint
