@@ -123,7 +123,7 @@ Partial Public Class Form72
                 If Trim(dt.Rows(0)("Chk079").ToString) <> "" Then V72Sav = dt.Rows(0)("Chk079")
                 If Trim(dt.Rows(0)("Chk080").ToString) <> "" Then V72Prt = dt.Rows(0)("Chk080")
                 ' When this right is set, the invoice cost box and its label are hidden.
-                If dt.Rows(0)("Chk129") = True Then TxtInvCost.Visible = False : Label17.Visible = False
+                If Trim(dt.Rows(0)("Chk129").ToString) <> "" AndAlso dt.Rows(0)("Chk129") = True Then TxtInvCost.Visible = False : Label17.Visible = False
                 If V72New = False Then BtnNew.Enabled = False
                 If V72Edit = False Then BtnEdit.Enabled = False
                 If V72Del = False Then BtnDelete.Enabled = False
@@ -135,6 +135,11 @@ Partial Public Class Form72
             da.Dispose()
             comm.Close()
         Catch ex As Exception
+            ' The rights could not be read, so every guarded button is kept off.
+            V72New = False : V72Edit = False : V72Del = False
+            V72Rev = False : V72Sav = False : V72Prt = False
+            BtnNew.Enabled = False : BtnEdit.Enabled = False : BtnDelete.Enabled = False
+            BtnReview.Enabled = False : BtnSave.Enabled = False : Btnprint.Enabled = False
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
         End Try
     End Sub
