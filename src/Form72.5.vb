@@ -14,7 +14,7 @@ Partial Public Class Form72
                     DGV1.Rows(TRowno).Cells(6).Value = FormatNumber(DGV1.Rows(TRowno).Cells(6).Value, DECIMAL_NO)
                 Else : DGV1.Rows(TRowno).Cells(6).Value = 1
                 End If
-                If Trim(DGV1.Rows(TRowno).Cells(7).Value.ToString) <> "" Then
+                If Trim(DGV1.Rows(TRowno).Cells(7).Value) <> "" Then
                     DGV1.Rows(TRowno).Cells(7).Value = FormatNumber(DGV1.Rows(TRowno).Cells(7).Value, DECIMAL_NO)
                 Else : DGV1.Rows(TRowno).Cells(7).Value = 0
                 End If
@@ -22,7 +22,7 @@ Partial Public Class Form72
                     DGV1.Rows(TRowno).Cells(8).Value = FormatNumber(DGV1.Rows(TRowno).Cells(8).Value, DECIMAL_NO)
                 Else : DGV1.Rows(TRowno).Cells(8).Value = 0
                 End If
-                If Trim(DGV1.Rows(TRowno).Cells(9).Value.ToString) <> "" Then
+                If Trim(DGV1.Rows(TRowno).Cells(9).Value) <> "" Then
                     DGV1.Rows(TRowno).Cells(9).Value = FormatNumber(DGV1.Rows(TRowno).Cells(9).Value, DECIMAL_NO)
                 Else : DGV1.Rows(TRowno).Cells(9).Value = 0
                 End If
@@ -101,7 +101,7 @@ Partial Public Class Form72
             ' Double.Parse throws on an empty string, so blanks become 0 first.
             If Trim(TxtDiscNet.Text) = "" Then TxtDiscNet.Text = 0
             If Trim(TxtItmTotDisc.Text) = "" Then TxtItmTotDisc.Text = 0
-            TxtDiscTot.Text = Double.Parse(TxtDiscNet.Text) + Double.Parse(TxtItmTotDisc.Text)
+            TxtDiscTot.Text = Double.Parse(TxtDiscNet.Text) + Tot_itmDisc
             ' Relies on Visual Basic converting the label and text box strings to numbers. For
             ' example, 500 before discount minus 50 net discount shows 450.
             TxtAmntTot.Text = FormatNumber(LblAmontBDisc.Text - TxtDiscNet.Text, DECIMAL_NO)
