@@ -90,9 +90,10 @@ Partial Public Class Form72
                 DGV1.Rows(DGV1.CurrentRow.Index).Cells(8).Value = FormatNumber(0, DECIMAL_NO)
                 C1.Text = ""
             End If
-            ' ChkRVat text is converted to Boolean here. A value that does not convert raises an
-            ' error that the Catch reports, and no VAT cells or charges are filled.
-            If Trim(myTable.Rows(0).Item("ChkRVat").ToString) Then
+            ' ChkRVat text is converted to Boolean here; a blank value counts as False. Any other
+            ' value that does not convert raises an error that the Catch reports, and no VAT cells
+            ' or charges are filled.
+            If Trim(myTable.Rows(0).Item("ChkRVat").ToString) <> "" AndAlso Trim(myTable.Rows(0).Item("ChkRVat").ToString) Then
                 If Trim(myTable.Rows(0).Item("VatRPer").ToString) <> "" Then
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(myTable.Rows(0).Item("VatRPer"), DECIMAL_NO)
                 Else
@@ -120,11 +121,14 @@ Partial Public Class Form72
                 Else
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                 End If
-            ElseIf Not Trim(myTable.Rows(0).Item("ChkRVat").ToString) Then
+            Else
 
-                ' Only the VAT percent is reset for a non-VAT item. Cells 34 to 37 keep whatever
-                ' an earlier item left in this row.
+                ' For a non-VAT item the VAT percent is reset and cells 34 to 37 are cleared.
                 DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
+                DGV1.Rows(DGV1.CurrentRow.Index).Cells(34).Value = ""
+                DGV1.Rows(DGV1.CurrentRow.Index).Cells(35).Value = ""
+                DGV1.Rows(DGV1.CurrentRow.Index).Cells(36).Value = ""
+                DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                 C1.Text = ""
             End If
             'CHARGES CALCULATON
@@ -235,7 +239,7 @@ Partial Public Class Form72
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(8).Value = FormatNumber(0, DECIMAL_NO)
                     C1.Text = ""
                 End If
-                If Trim(myTable.Rows(0).Item("ChkRVat").ToString) Then
+                If Trim(myTable.Rows(0).Item("ChkRVat").ToString) <> "" AndAlso Trim(myTable.Rows(0).Item("ChkRVat").ToString) Then
                     If Trim(myTable.Rows(0).Item("VatRPer").ToString) <> "" Then
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(myTable.Rows(0).Item("VatRPer"), DECIMAL_NO)
                     Else
@@ -261,9 +265,13 @@ Partial Public Class Form72
                     Else
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                     End If
-                ElseIf Not Trim(myTable.Rows(0).Item("ChkRVat").ToString) Then
+                Else
 
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(34).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(35).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(36).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                     C1.Text = ""
                 End If
                 'CHARGES CALCULATON
