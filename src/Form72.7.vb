@@ -43,7 +43,7 @@ Partial Public Class Form72
             ' remains after taking it off.
             DGV1.Rows(CurrRowNo).Cells(32).Value() = FormatNumber((DGV1.Rows(CurrRowNo).Cells(31).Value * DGV1.Rows(CurrRowNo).Cells(9).Value) / 100, DECIMAL_NO)
             DGV1.Rows(CurrRowNo).Cells(33).Value() = DGV1.Rows(CurrRowNo).Cells(9).Value - DGV1.Rows(CurrRowNo).Cells(32).Value
-            DGV1.Rows(DGV1.CurrentRow.Index).Cells(13).Value() = FormatNumber(DGV1.Rows(DGV1.CurrentRow.Index).Cells(9).Value / DGV1.Rows(DGV1.CurrentRow.Index).Cells(12).Value, DECIMAL_NO)
+            DGV1.Rows(CurrRowNo).Cells(13).Value() = FormatNumber(DGV1.Rows(CurrRowNo).Cells(9).Value / DGV1.Rows(CurrRowNo).Cells(12).Value, DECIMAL_NO)
 
 
         Catch ex As Exception
