@@ -117,7 +117,7 @@ Partial Public Class Form73
                 If Trim(dsrec1.Rows(0)("Chk104").ToString) <> "" Then V73Prt = dsrec1.Rows(0)("Chk104")
                 ' When Chk129 is set, the invoice cost box and its label are hidden from this
                 ' user.
-                If dsrec1.Rows(0)("Chk129") = True Then 'sales cost 
+                If Not IsDBNull(dsrec1.Rows(0)("Chk129")) AndAlso dsrec1.Rows(0)("Chk129") = True Then 'sales cost 
                     Me.TxtInvCost.Visible = False
                     Me.Label17.Visible = False
                 End If
@@ -132,6 +132,11 @@ Partial Public Class Form73
             dscmd1.Dispose()
             cn.Close()
         Catch ex As Exception
+            ' The rights could not be read, so every guarded button is kept off.
+            V73New = False : V73Edit = False : V73Del = False
+            V73Rev = False : V73Sav = False : V73Prt = False
+            BtnNew.Enabled = False : BtnEdit.Enabled = False : BtnDelete.Enabled = False
+            BtnReview.Enabled = False : BtnSave.Enabled = False : Btnprint.Enabled = False
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" + Err.Description + "'", Trim(Me.Text) & ":" & Trim(MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
         End Try
