@@ -79,9 +79,9 @@ Partial Public Class Form74
             If Trim(TxtItmTotDisc.Text) = "" Then
                 TxtItmTotDisc.Text = 0
             End If
-            ' TxtDiscTot uses the item discount shown before this pass, because TxtItmTotDisc only
-            ' receives this pass's DI sum further down.
-            TxtDiscTot.Text = Double.Parse(TxtDiscNet.Text) + Double.Parse(TxtItmTotDisc.Text)
+            ' TxtDiscTot uses this pass's DI sum directly, because TxtItmTotDisc only
+            ' receives it further down.
+            TxtDiscTot.Text = Double.Parse(TxtDiscNet.Text) + DI
             ' LblAmontBDisc holds text formatted with group separators, and CDbl reads it back in
             ' the current culture. For example, CA = 1234.5 with DECIMAL_NO = 2 gives "1,234.50",
             ' and subtracting a TxtDiscNet of 34.5 gives 1,200.00.
