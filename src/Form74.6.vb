@@ -81,10 +81,10 @@ Partial Public Class Form74
                     C1.Text = ""
                 End If
 
-                If Trim(SearchDS.Rows(0).Item("ItmUnitF1").ToString) <> "" Then
+                If IsNumeric(Trim(SearchDS.Rows(0).Item("ItmUnitF1").ToString)) Then
                     ' FormatNumber stores a formatted string, not a number. For example,
-                    ' DECIMAL_NO = 2 turns 1 into "1.00". A value that is not numeric raises an
-                    ' error that goes to the Catch block.
+                    ' DECIMAL_NO = 2 turns 1 into "1.00". A value that is not numeric takes the
+                    ' Else branch and is stored as 0.
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(SearchDS.Rows(0).Item("ItmUnitF1"), DECIMAL_NO)
                 Else
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(0, DECIMAL_NO)
@@ -96,25 +96,24 @@ Partial Public Class Form74
                 DGV1.Rows(DGV1.CurrentRow.Index).Cells(17).Value = FormatNumber(1, DECIMAL_NO)
                 DGV1.Rows(DGV1.CurrentRow.Index).Cells(18).Value = FormatNumber(1, DECIMAL_NO)
 
-                If Trim(SearchDS.Rows(0).Item("ItmSPRICE1").ToString) <> "" Then
+                If IsNumeric(Trim(SearchDS.Rows(0).Item("ItmSPRICE1").ToString)) Then
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(7).Value = FormatNumber(SearchDS.Rows(0).Item("ItmSPRICE1"), DECIMAL_NO)
                 Else
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(7).Value = FormatNumber(0, DECIMAL_NO)
                     C1.Text = ""
                 End If
 
-                If Trim(SearchDS.Rows(0).Item("PDisc").ToString) <> "" Then
+                If IsNumeric(Trim(SearchDS.Rows(0).Item("PDisc").ToString)) Then
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(8).Value = FormatNumber(SearchDS.Rows(0).Item("PDisc"), DECIMAL_NO)
                 Else
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(8).Value = FormatNumber(0, DECIMAL_NO)
                     C1.Text = ""
                 End If
 
-                ' The ChkPVat text is converted to Boolean for this comparison. Text that is not a
-                ' Boolean, including an empty value, raises an error handled by Catch, and
-                ' CurrCharge is then skipped.
-                If Trim(SearchDS.Rows(0).Item("ChkPVat").ToString) = True Then
-                    If Trim(SearchDS.Rows(0).Item("VatPPer").ToString) <> "" Then
+                ' The ChkPVat text is converted to Boolean by VatFlagOn. Text that is not a
+                ' Boolean, including an empty value, is taken as False.
+                If VatFlagOn(SearchDS.Rows(0).Item("ChkPVat").ToString) Then
+                    If IsNumeric(Trim(SearchDS.Rows(0).Item("VatPPer").ToString)) Then
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(SearchDS.Rows(0).Item("VatPPer"), DECIMAL_NO)
                     Else
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = 0
@@ -139,8 +138,12 @@ Partial Public Class Form74
                     Else
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                     End If
-                ElseIf Trim(SearchDS.Rows(0).Item("ChkPVat").ToString) = False Then
+                Else
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(34).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(35).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(36).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                     C1.Text = ""
                 End If
                 ' CurrCharge runs only when a match is found, after all the cells above have been
@@ -154,6 +157,13 @@ Partial Public Class Form74
         Catch ex As Exception
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        End Try
+    End Function
+    Private Function VatFlagOn(ByVal FlagText As String) As Boolean
+        Try
+            Return CBool(Trim(FlagText))
+        Catch
+            Return False
         End Try
     End Function
     ''' <summary>
