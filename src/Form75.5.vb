@@ -104,9 +104,8 @@ Partial Public Class Form75
             ' Blanks become 0 so that Double.Parse does not throw on them.
             If Trim(TxtDiscNet.Text) = "" Then TxtDiscNet.Text = 0
             If Trim(TxtItmTotDisc.Text) = "" Then TxtItmTotDisc.Text = 0
-            ' TxtItmTotDisc is read here before it is refreshed below, so this sum uses the item
-            ' discount from the previous pass. Example: net 50 + item 20 = 70.
-            TxtDiscTot.Text = Double.Parse(TxtDiscNet.Text) + Double.Parse(TxtItmTotDisc.Text)
+            ' This sum uses the item discount totalled in this pass. Example: net 50 + item 20 = 70.
+            TxtDiscTot.Text = Double.Parse(TxtDiscNet.Text) + TotItmDisc
 
             ' This reads back the formatted label text, so CDbl must accept the group separators
             ' that FormatNumber added. Example: "1,250.00" - 50 = 1,200.00.
