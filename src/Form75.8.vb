@@ -60,7 +60,7 @@ Partial Public Class Form75
             End If
             ' The MDI parent is disabled here, so the search window has to enable it again when it
             ' closes.
-            Me.MdiParent.Enabled = False
+            If StockSearchType <> 1 Then Me.MdiParent.Enabled = False
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString()), , Err.Number, Trim(Microsoft.VisualBasic.Right(New System.Diagnostics.StackTrace(ex, True).ToString(), Len(New System.Diagnostics.StackTrace(ex, True).ToString()) - (New System.Diagnostics.StackTrace(ex, True).ToString()).LastIndexOf("e") - 1)))
         End Try
@@ -79,7 +79,7 @@ Partial Public Class Form75
                 MDIParent1.Enabled = False
                 Form45.Show()
             End If
-            Me.MdiParent.Enabled = False
+            If StockSearchType <> 1 Then Me.MdiParent.Enabled = False
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString()), , Err.Number, Trim(Microsoft.VisualBasic.Right(New System.Diagnostics.StackTrace(ex, True).ToString(), Len(New System.Diagnostics.StackTrace(ex, True).ToString()) - (New System.Diagnostics.StackTrace(ex, True).ToString()).LastIndexOf("e") - 1)))
         End Try
@@ -158,13 +158,16 @@ Partial Public Class Form75
     Private Sub AddControl(ByVal Path As String, ByVal FileName As String, ByVal TblName As String, ByVal DataFrom As String, ByVal DataInto As String)
         Dim cnADO As New OleDbConnection
         cnADO = New OleDbConnection(SqlProviderStr)
-        cnADO.Open()
-        Dim strSQL As String = "INSERT INTO " & TblName & " (" & DataInto & ") values (" & DataFrom & ") "
         Dim cmdToExecute As OleDbCommand = New OleDbCommand
-        cmdToExecute = New OleDbCommand(strSQL, cnADO)
-        cmdToExecute.ExecuteNonQuery()
-        cmdToExecute.Dispose()
-        cnADO.Close()
+        Try
+            cnADO.Open()
+            Dim strSQL As String = "INSERT INTO " & TblName & " (" & DataInto & ") values (" & DataFrom & ") "
+            cmdToExecute = New OleDbCommand(strSQL, cnADO)
+            cmdToExecute.ExecuteNonQuery()
+        Finally
+            cmdToExecute.Dispose()
+            cnADO.Close()
+        End Try
     End Sub
 #End Region
 
@@ -291,8 +294,8 @@ Partial Public Class Form75
 
 
     ''' <summary>
-    ''' Only direct children of the form get the handler, not controls inside group boxes or panels.
-    ''' Each call adds the handler again.
+    ''' Only direct children of the form get the handler, not controls inside group boxes or panels;
+    ''' the item grid DGV1, inside GRB8, is added by name. Each call adds the handler again.
     ''' </summary>
     Private Sub CheckChange()
         For Each ctrl As Control In Me.Controls
@@ -301,10 +304,11 @@ Partial Public Class Form75
             ElseIf TypeOf ctrl Is TextBox Then
                 AddHandler DirectCast(ctrl, TextBox).TextChanged, AddressOf SomethingChanged
             ElseIf TypeOf ctrl Is DataGridView Then
-                AddHandler DirectCast(ctrl, DataGridView).TextChanged, AddressOf SomethingChanged
+                AddHandler DirectCast(ctrl, DataGridView).CellValueChanged, AddressOf SomethingChanged
             Else
             End If
         Next
+        AddHandler DGV1.CellValueChanged, AddressOf SomethingChanged
     End Sub
     ''' <summary>
     ''' Changes count as unsaved only in mode 1 (New) or 2 (Edit). Typing in Review mode never sets
@@ -365,8 +369,12 @@ Partial Public Class Form75
         Form85.TxtDsnTbl.Text = "DesPurCredit"
         Form85.Show()
 
+        ' The controls are bound only the first time this item is used; they stay bound until the
+        ' window closes.
+        Dim Bound75 As Boolean = worker.boundControls.Count > 0
         For K As Integer = 0 To oList75.Count - 1
             oList75(K).Enabled = True
+            If Bound75 Then Continue For
             If Not (Trim(oList75(K).Name) = "BtnNew" Or Trim(oList75(K).Name) = "BtnEdit" Or Trim(oList75(K).Name) = "BtnDelete" Or Trim(oList75(K).Name) = "BtnReview" Or Trim(oList75(K).Name) = "BtnSave" Or Trim(oList75(K).Name) = "Btnprint" Or Trim(oList75(K).Name) = "BtnExit") Then
                 ' Labels and check boxes are made resizeable directly. Every other control is
                 ' bound to the worker with its parent.
@@ -379,9 +387,12 @@ Partial Public Class Form75
         Next
         ' Binds only after all controls are added to the worker's list.
         worker.bindControls()
-        ' Each time this menu item runs, another set of Click, Move and Resize handlers is
-        ' attached.
+        ' Any earlier Click, Move and Resize handlers are removed before they are attached
+        ' again.
         For K As Integer = 0 To oList75.Count - 1
+            RemoveHandler oList75(K).Click, AddressOf Form2_Paint
+            RemoveHandler oList75(K).Move, AddressOf Form2_Paint
+            RemoveHandler oList75(K).Resize, AddressOf Form2_Paint
             AddHandler oList75(K).Click, AddressOf Form2_Paint
             AddHandler oList75(K).Move, AddressOf Form2_Paint
             AddHandler oList75(K).Resize, AddressOf Form2_Paint
