@@ -200,6 +200,11 @@ Partial Public Class Form76
             DA2.Dispose()
             CN2.Close()
         Catch ex As Exception
+            ' The rights could not be read, so every guarded button is kept off.
+            V76New = False : V76Edit = False : V76Del = False
+            V76Rev = False : V76Sav = False : V76Prt = False
+            BtnNew.Enabled = False : BtnEdit.Enabled = False : BtnDelete.Enabled = False
+            BtnReview.Enabled = False : BtnSave.Enabled = False : Btnprint.Enabled = False
             Dim st As New StackTrace(ex, True)
             Call ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(MethodInfo.GetCurrentMethod.Name.ToString),
                             "", Err.Number,
