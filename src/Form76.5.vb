@@ -49,9 +49,10 @@ Partial Public Class Form76
             LblAmontBDisc.Text = FormatNumber(Amount_With_Disc, DECIMAL_NO)
 
 
-            ' TxtItmTotDisc is read here before it is refreshed from the grid sum further down, so
-            ' this total uses the value left by the previous run. An empty TxtDiscNet or
-            ' TxtItmTotDisc makes Double.Parse throw, and everything below is then skipped.
+            ' TxtItmTotDisc is refreshed from the grid sum before this total reads it. A blank
+            ' TxtDiscNet is set to 0 first, so the conversions below never convert "" to Double.
+            TxtItmTotDisc.Text = vDiscAmnt
+            If Trim(TxtDiscNet.Text) = "" Then TxtDiscNet.Text = 0
             TxtDiscTot.Text = Double.Parse(TxtDiscNet.Text) + Double.Parse(TxtItmTotDisc.Text)
             ' Parses the formatted label back to a number. For example, 1,250.00 with a TxtDiscNet
             ' of 50 gives 1,200.00.
@@ -60,8 +61,6 @@ Partial Public Class Form76
             LblVatAmnt.Text = PurAmnt
             ' For example, a column 33 sum of 1,380 less a TxtDiscNet of 50 gives 1,330.
             LblTotAmntAfVat.Text = vRDisc - CDbl(TxtDiscNet.Text)
-
-            TxtItmTotDisc.Text = vDiscAmnt
 
             CalcDiscountAmount()
 
