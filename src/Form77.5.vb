@@ -64,10 +64,10 @@ Partial Public Class Form77
             Next
             LblAmWithoutDisc.Text = DgvAmount
             LblAmontBDisc.Text = FormatNumber(DgvIDic, DECIMAL_NO)
-            ' This uses the TxtItmTotDisc value from before this pass, because TxtItmTotDisc is
-            ' only refreshed at the end. An empty or non-numeric TxtDiscNet or TxtItmTotDisc
+            ' This uses the item tax discount summed in this pass, the same value written to
+            ' TxtItmTotDisc at the end. An empty or non-numeric TxtDiscNet
             ' throws here and leaves the later totals unchanged.
-            TxtDiscTot.Text = Double.Parse(TxtDiscNet.Text) + Double.Parse(TxtItmTotDisc.Text)
+            TxtDiscTot.Text = Double.Parse(TxtDiscNet.Text) + DgvITaxDisc
             ' LblAmontBDisc is read back from its formatted text. For example, column 9 rows of
             ' 150 and 50 give 200, and a net discount of 20 gives 180.
             TxtAmntTot.Text = FormatNumber(CDbl(LblAmontBDisc.Text) - CDbl(TxtDiscNet.Text), DECIMAL_NO)
