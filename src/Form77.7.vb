@@ -9,9 +9,9 @@ Partial Public Class Form77
             If e.KeyCode = Windows.Forms.Keys.F2 Then
                 ' The search is chosen by the sender's Name, so renaming a control changes which
                 ' window F2 opens. A name matching no branch does nothing.
-                If Trim(sender.name) = "CmbCustName" Then
+                If Trim(sender.name) = "CmbVendorName" Then
                     BtnCustSearch_Click(sender, e)
-                ElseIf Trim(sender.name) = "CmbSalesAcc" Then
+                ElseIf Trim(sender.name) = "CmbPurAcc" Then
                     BtnSalesSearch_Click(sender, e)
                 ElseIf Trim(sender.name) = "CmbCostCenter" Then
                     BtnCCSearch_Click(sender, e)
@@ -78,10 +78,9 @@ Partial Public Class Form77
                 Form45.searchTxt.Select()
                 MDIParent1.Enabled = False
                 Form45.Show()
+                ' The parent is disabled only when a search window is shown.
+                Me.MdiParent.Enabled = False
             End If
-            ' The parent is disabled even when StockSearchType is 1 and no window is shown.
-            ' Nothing here enables it again.
-            Me.MdiParent.Enabled = False
         Catch ex As Exception
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
@@ -99,8 +98,8 @@ Partial Public Class Form77
                 Form45.searchTxt.Select()
                 MDIParent1.Enabled = False
                 Form45.Show()
+                Me.MdiParent.Enabled = False
             End If
-            Me.MdiParent.Enabled = False
         Catch ex As Exception
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
@@ -193,11 +192,14 @@ Partial Public Class Form77
         Dim comm As New OleDbCommand
 
 
-        comm = New OleDbCommand(sql, connection)
-        comm.ExecuteNonQuery()
-        comm.Dispose()
+        Try
+            comm = New OleDbCommand(sql, connection)
+            comm.ExecuteNonQuery()
+        Finally
+            comm.Dispose()
 
-        connection.Close()
+            connection.Close()
+        End Try
 
     End Sub
 
@@ -321,8 +323,9 @@ Partial Public Class Form77
     End Sub
 
     ''' <summary>
-    ''' Only top-level text boxes and grids are watched. Controls inside containers, check boxes and
-    ''' radio buttons never set the change flag. Each call adds another handler.
+    ''' Only top-level text boxes and grids are watched, and the cell edits of the item grid DGV1
+    ''' (inside GRB8). Other controls inside containers, check boxes and radio buttons never set the
+    ''' change flag. Each call adds another handler.
     ''' </summary>
     Private Sub CheckChange()
         For Each ctl As Control In Me.Controls
@@ -336,6 +339,7 @@ Partial Public Class Form77
             End If
 
         Next
+        AddHandler DGV1.CellValueChanged, AddressOf SomethingChanged
     End Sub
 
     Private Sub SomethingChanged()
