@@ -25,7 +25,7 @@ Partial Public Class Form78
                     DGV1.Rows(TRowno).Cells(6).Value = 1
                 End If
 
-                If Trim(DGV1.Rows(TRowno).Cells(7).Value.ToString) <> "" Then
+                If Trim(DGV1.Rows(TRowno).Cells(7).Value) <> "" Then
                     DGV1.Rows(TRowno).Cells(7).Value = FormatNumber(DGV1.Rows(TRowno).Cells(7).Value, DECIMAL_NO)
                 Else
                     DGV1.Rows(TRowno).Cells(7).Value = 0
@@ -37,7 +37,7 @@ Partial Public Class Form78
                     DGV1.Rows(TRowno).Cells(8).Value = 0
                 End If
 
-                If Trim(DGV1.Rows(TRowno).Cells(9).Value.ToString) <> "" Then
+                If Trim(DGV1.Rows(TRowno).Cells(9).Value) <> "" Then
                     DGV1.Rows(TRowno).Cells(9).Value = FormatNumber(DGV1.Rows(TRowno).Cells(9).Value, DECIMAL_NO)
                 Else
                     DGV1.Rows(TRowno).Cells(9).Value = 0
@@ -141,10 +141,9 @@ Partial Public Class Form78
             If Trim(TxtItmTotDisc.Text) = "" Then TxtItmTotDisc.Text = 0
 
 
-            ' TxtItmTotDisc still holds its value from the previous pass here, because it is
-            ' refreshed from column 30 only further down, so this total uses the old item
-            ' discount.
-            TxtDiscTot.Text = FormatNumber(Double.Parse(TxtDiscNet.Text) + Double.Parse(TxtItmTotDisc.Text), DECIMAL_NO)
+            ' The item discount part of this total is the column 30 sum from this pass;
+            ' TxtItmTotDisc itself is refreshed from that sum further down.
+            TxtDiscTot.Text = FormatNumber(Double.Parse(TxtDiscNet.Text) + rowItmDisc, DECIMAL_NO)
             ' This reads back the formatted label text, so CDbl must accept group separators. For
             ' example, "1,200.00" minus 50 gives 1,150.
             TxtAmntTot.Text = FormatNumber(CDbl(LblAmontBDisc.Text) - CDbl(TxtDiscNet.Text), DECIMAL_NO)
