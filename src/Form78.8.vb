@@ -28,9 +28,9 @@ Partial Public Class Form78
     Private Sub CmbSalesAcc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbCostCenter.KeyDown, CmbPurAcc.KeyDown, CmbVendorName.KeyDown
         Try
             If e.KeyCode = Keys.F2 Then
-                If Trim(sender.name) = "CmbCustName" Then
+                If Trim(sender.name) = "CmbVendorName" Then
                     Call BtnCustSearch_Click(sender, e)
-                ElseIf Trim(sender.name) = "CmbSalesAcc" Then
+                ElseIf Trim(sender.name) = "CmbPurAcc" Then
                     Call BtnSalesSearch_Click(sender, e)
                 ElseIf Trim(sender.name) = "CmbCostCenter" Then
                     Call BtnCCSearch_Click(sender, e)
@@ -115,7 +115,7 @@ Partial Public Class Form78
 
             End If
             ' The parent stays disabled until something sets Enabled back to True.
-            Me.MdiParent.Enabled = False
+            If StockSearchType <> 1 Then Me.MdiParent.Enabled = False
 
         Catch ex As Exception
 
@@ -140,7 +140,7 @@ Partial Public Class Form78
                 Form45.Show()
 
             End If
-            Me.MdiParent.Enabled = False
+            If StockSearchType <> 1 Then Me.MdiParent.Enabled = False
 
         Catch ex As Exception
 
@@ -226,12 +226,15 @@ Partial Public Class Form78
         READCMD = "INSERT INTO " & TblName & " (" & DataInto & ") values (" & DataFrom & ") "
 
         Dim READCOMMAND As New OleDbCommand()
-        READCOMMAND = New OleDbCommand(READCMD, MIConn)
+        Try
+            READCOMMAND = New OleDbCommand(READCMD, MIConn)
 
-        READCOMMAND.ExecuteNonQuery()
-        READCOMMAND.Dispose()
+            READCOMMAND.ExecuteNonQuery()
+        Finally
+            READCOMMAND.Dispose()
 
-        MIConn.Close()
+            MIConn.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -373,8 +376,9 @@ Partial Public Class Form78
 
     End Sub
     ''' <summary>
-    ''' Only top-level TextBox and DataGridView controls are watched. Check boxes, radio buttons and
-    ''' nested controls do not set the change flag.
+    ''' Only top-level TextBox and DataGridView controls are watched, and the cell edits of the item
+    ''' grid DGV1 (inside GRB8). Check boxes, radio buttons and other nested controls do not set the
+    ''' change flag.
     ''' </summary>
     Private Sub CheckChange()
         For Each ctrl As Control In Me.Controls
@@ -390,6 +394,7 @@ Partial Public Class Form78
             Else
             End If
         Next
+        AddHandler DGV1.CellValueChanged, AddressOf SomethingChanged
     End Sub
 
     Private Sub SomethingChanged()
