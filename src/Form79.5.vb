@@ -201,7 +201,7 @@ Partial Class Form79
     End Function
 
     ''' <summary>
-    ''' Resets cells 0 to 26 of one row. Quantity goes to 1 and the amount cells go to 0, so
+    ''' Resets cells 0 to 26 of one row. Quantity and the cell 12 divisor go to 1 and the amount cells go to 0, so
     ''' CurrCharge can multiply them. Cell 26 is set to "" and not 0.
     ''' </summary>
     Private Sub PrepEmptyRpw(ByVal TRowNo As Integer)
@@ -218,7 +218,7 @@ Partial Class Form79
             DGV1.Rows(TRowNo).Cells(9).Value = 0
             DGV1.Rows(TRowNo).Cells(10).Value = ""  'Batch No
             DGV1.Rows(TRowNo).Cells(11).Value = ""
-            DGV1.Rows(TRowNo).Cells(12).Value = 0
+            DGV1.Rows(TRowNo).Cells(12).Value = 1
             DGV1.Rows(TRowNo).Cells(13).Value = 0
             DGV1.Rows(TRowNo).Cells(14).Value = ""
             DGV1.Rows(TRowNo).Cells(15).Value = ""
