@@ -104,9 +104,16 @@ Public Class Form80
             MyCmd01.Parameters.AddWithValue("TCode", Trim(TxtCustNo.Text))
         End If
 
-        Dim UpdateRows01 As Integer = MyCmd01.ExecuteNonQuery()
-        MyCmd01.Dispose()
-        myConnect.Close()
+        Try
+            Dim UpdateRows01 As Integer = MyCmd01.ExecuteNonQuery()
+        Catch ex As Exception
+            Dim st As StackTrace = New StackTrace(ex, True)
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Microsoft.VisualBasic.Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+            Exit Sub
+        Finally
+            MyCmd01.Dispose()
+            myConnect.Close()
+        End Try
         GeneralOleDbCommand01("update " & TempTb.Trim & " Set VatAmnt = 1 * VatAmnt Where OriFType = '005' or OriFType = '006'  ", Temp_Path & "\" & TempTb & "")
         Prg1.Value = 50
         ' SQL PROGRAM STATMENT
@@ -353,9 +360,12 @@ Public Class Form80
                 MyCmd01.Parameters.AddWithValue("FCode", Trim(TxtCustNo.Text))
                 MyCmd01.Parameters.AddWithValue("TCode", Trim(TxtCustNo.Text))
             End If
-            Dim UpdateRows01 As Integer = MyCmd01.ExecuteNonQuery()
-            MyCmd01.Dispose()
-            myConnect.Close()
+            Try
+                Dim UpdateRows01 As Integer = MyCmd01.ExecuteNonQuery()
+            Finally
+                MyCmd01.Dispose()
+                myConnect.Close()
+            End Try
             GeneralOleDbCommand01("update " & TempTb.Trim & " Set VatAmnt = 1 * VatAmnt Where OriFType = '013' or OriFType = '014'  ", Temp_Path & "\" & TempTb & "")
             Prg1.Value = 50
             ' SQL PROGRAM STATMENT
@@ -445,7 +455,7 @@ Public Class Form80
                 MDIParent1.Enabled = False
                 Form45.Show()
             End If
-            Me.MdiParent.Enabled = False
+            If StockSearchType <> 1 Then Me.MdiParent.Enabled = False
         Catch ex As Exception
             Dim st As StackTrace = New StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Microsoft.VisualBasic.Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
