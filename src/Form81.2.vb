@@ -3,6 +3,8 @@ Partial Public Class Form81
     Inherits System.Windows.Forms.Form
 
     Private Sub B4_Click_01(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim cn As OleDbConnection = Nothing, cn1 As OleDbConnection = Nothing, cn2 As OleDbConnection = Nothing
+        Dim cmd As OleDbCommand = Nothing, cmd3 As OleDbCommand = Nothing
         Try
             ' The start time is paired with stop_time after the grid is built to measure
             ' elapsed_time.
@@ -82,7 +84,7 @@ Partial Public Class Form81
             Form8.DGV1.ColumnHeadersDefaultCellStyle.Font = New Font("TAHOMA", 9, FontStyle.Bold Or FontStyle.Regular)
             Form8.TxtDesFile.Text = "MiDES01"
             Form8.TxtDesTbl.Text = "MiDES"
-            Dim cn As New OleDbConnection
+            cn = New OleDbConnection
             Dim da As New OleDbDataAdapter
             Dim dt As New DataTable
             cn = New OleDbConnection(SqlProviderStr)
@@ -128,6 +130,7 @@ Partial Public Class Form81
                 If Dir(Application.StartupPath & "\TEMP\" & RSTR1, FileAttribute.Normal) = "" Then GoTo Aa1
                 If IRST = 10 Then MsgBox("لا يمكن انشاء الملف المؤقت برجاء اعادة المحاولة مرة اخري  ") : Exit Sub
                 IRST = IRST + 1
+                System.Threading.Thread.Sleep(1000)
             Loop Until IRST > 10
 Aa1:
             If Not Trim(RSTR1) = "" Then
@@ -139,8 +142,8 @@ Aa1:
                 MsgBox("لا يمكن نسخ الملف المؤقت برجاء اعادة المحاولة مرة اخري  ")
                 Exit Sub
             End If
-            Dim cn1 As New OleDbConnection
-            Dim cn2 As New OleDbConnection
+            cn1 = New OleDbConnection
+            cn2 = New OleDbConnection
             cn1 = New OleDbConnection(SqlProviderStr) : cn1.Open()
             cn2 = New OleDbConnection(SqlProviderStr) : cn2.Open()
             ' The INSERT ... SELECT pairs columns by position, not by name, so DeStr and Dstr2
@@ -153,7 +156,7 @@ Aa1:
             ' The same SJOIN is used for all three sources, so each table must have ftype and
             ' fdate columns.
             Dim Strsql As String = "INSERT INTO Midata (" & DeStr & ") SELECT " & Dstr2 & " FROM " & DATA_PATH & "\SalInv" & Brn_NO & ".SalInv " & SJOIN & ""
-            Dim cmd As New OleDbCommand
+            cmd = New OleDbCommand
             cmd = New OleDbCommand(Strsql, cn2)
             cmd.ExecuteNonQuery()
             cmd.Dispose()
@@ -189,7 +192,7 @@ Aa1:
             '____________________________________________________________________________________________________________
             cn = New OleDbConnection(SqlProviderStr) : cn.Open()
             da = New OleDbDataAdapter("SELECT *  FROM MiData ", cn)
-            Dim cmd3 As New OleDbCommand
+            cmd3 = New OleDbCommand
             Dim strsql2 As String = ""
             ' Quantity columns are keyed on OriFtype, while the filter used ftype. Each update
             ' sets one per-type column and one direction column. Sales 003/004 count as out, and
@@ -234,6 +237,11 @@ Aa1:
         Catch ex As Exception
             Dim st As New Diagnostics.StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+            If cmd IsNot Nothing Then cmd.Dispose()
+            If cmd3 IsNot Nothing Then cmd3.Dispose()
+            If cn1 IsNot Nothing Then cn1.Close()
+            If cn2 IsNot Nothing Then cn2.Close()
+            If cn IsNot Nothing Then cn.Close()
         End Try
     End Sub
 
