@@ -56,7 +56,7 @@ Partial Public Class Form81
                 MDIParent1.Enabled = False
                 Form45.Show()
             End If
-            Me.MdiParent.Enabled = False
+            If StockSearchType <> 1 Then Me.MdiParent.Enabled = False
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(Reflection.MethodBase.GetCurrentMethod().Name.ToString.ToString) & "", "", Err.Number.ToString(), Trim(Microsoft.VisualBasic.Right((New System.Diagnostics.StackTrace(ex, True)).ToString, (Microsoft.VisualBasic.Len((New System.Diagnostics.StackTrace(ex, True)).ToString) - (New System.Diagnostics.StackTrace(ex, True)).ToString.LastIndexOf("e")) - 1)))
         End Try
