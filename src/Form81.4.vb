@@ -67,6 +67,7 @@ Partial Public Class Form81
         SQLAdapter = New OleDb.OleDbDataAdapter("SELECT * FROM " & TmpItmsTblName & " WHere ItmType = 0 ", SQLConn)
         ' SQLConn stays open for all the update commands below and is closed at the end.
         SQLConn.Open()
+        Try
         SQLDTbl = New DataTable("Itms01Cust")
         SQLAdapter.Fill(SQLDTbl)
 
@@ -95,6 +96,7 @@ Partial Public Class Form81
         Da2 = New OleDb.OleDbConnection(SqlProviderStr)
         '=================================================================
         Da2.Open()
+        Try
 
         Dim SQLCmd2 As New OleDb.OleDbCommand
         ' Every accumulator is zeroed before the += updates below. Without this, a second run
@@ -189,7 +191,7 @@ Partial Public Class Form81
             End If
         End If
         '--------------------------------------------------------------------
-        If SpecialCase <> 1 Then
+        If SpecialCase <> 1 And TPrdCase <> 1 Then
             '-----------------------------------------------------------------------------------
             If TPrdCase = 0 Then
                 ' Period mode 0 has no date filter, so all history counts as in-period. Every
@@ -251,7 +253,7 @@ Partial Public Class Form81
             '----------------------------------------
         End If
         '--------------------------------------------------------------------
-        If SpecialCase <> 1 Then
+        If SpecialCase <> 1 And TPrdCase <> 1 Then
 
             If TPrdCase = 0 Then
                 D = New OleDb.OleDbDataAdapter("SELECT * FROM SalInv" & Brn_NO & " Where " & Trim(Qur) & " And OriFType = '032' " & Trim(ItmsNosCond) & " ", Da)
@@ -340,6 +342,7 @@ Partial Public Class Form81
             End If
         End If
         '--------------------------------------------------------------------
+        If TPrdCase <> 1 Then
         If TPrdCase = 0 Then
             G = New OleDb.OleDbDataAdapter("SELECT * FROM PurInv" & Brn_NO & " Where " & Trim(Qur) & " And OriFType <> '031' " & Trim(ItmsNosCond) & " ", F)
         End If
@@ -390,8 +393,9 @@ Partial Public Class Form81
         End If
         H.Clear()
         G.Dispose()
+        End If
         '--------------------------------------------------------------------
-        If SpecialCase <> 1 Then
+        If SpecialCase <> 1 And TPrdCase <> 1 Then
             If TPrdCase = 0 Then
                 G = New OleDb.OleDbDataAdapter("SELECT * FROM PurInv" & Brn_NO & " Where " & Trim(Qur) & " And OriFType = '031' " & Trim(ItmsNosCond) & " ", F)
             End If
@@ -458,7 +462,7 @@ Partial Public Class Form81
         ' Runs last because it reads the quantities and costs set above. Net sales also count
         ' deliveries, and net purchases also count receipts. Stock values are quantity times
         ' the matching average cost.
-        SQLCmd = New OleDb.OleDbCommand("Update " & TmpItmsTblName & " Set   QntNtSalBfPr = QntSalBfPr + QntDelvBfPr - QntReSalBfPr , QntNtPurBfPr = QntPurBfPr + QntRecBfPr - QntRePurBfPr  , QntNtSalDurPr = QntSalDurPr + QntDelvDurPr - QntReSalDurPr , QntNtPurDurPr = QntPurDurPr + QntRecDurPr - QntRePurDurPr , AmntNtPurBfPr = AmntPurBfPr - AmntRePurBfPr , AmntNtPurDurPr = AmntPurDurPr - AmntRePurDurPr , AmntOriOpenStok = ISoldQ * ItmCPrice , AmntOpenPrStok = QntOpenPr * CostOpenPr , AmntLstBlncPrStok = QntBlncLstPr * CostLstPr " & Trim(ItmsNosCond).Replace("And", "Where") & " ", SQLConn)
+        SQLCmd = New OleDb.OleDbCommand("Update " & TmpItmsTblName & " Set   QntNtSalBfPr = QntSalBfPr + QntDelvBfPr - QntReSalBfPr , QntNtPurBfPr = QntPurBfPr + QntRecBfPr - QntRePurBfPr  , QntNtSalDurPr = QntSalDurPr + QntDelvDurPr - QntReSalDurPr , QntNtPurDurPr = QntPurDurPr + QntRecDurPr - QntRePurDurPr , AmntNtPurBfPr = AmntPurBfPr - AmntRePurBfPr , AmntNtPurDurPr = AmntPurDurPr - AmntRePurDurPr , AmntOriOpenStok = ISoldQ * ItmCPrice , AmntOpenPrStok = QntOpenPr * CostOpenPr , AmntLstBlncPrStok = QntBlncLstPr * CostLstPr " & Microsoft.VisualBasic.Replace(Trim(ItmsNosCond), "And", "Where", 1, 1) & " ", SQLConn)
         SQLCmd.ExecuteNonQuery()
         SQLCmd.Dispose()
 
@@ -466,7 +470,7 @@ Partial Public Class Form81
         ' into IAVAILQ and ItmCost. In this mode only purchases were read, so sales, receipts
         ' and deliveries are not in these values.
         If SpecialCase = 1 Then
-            SQLCmd = New OleDb.OleDbCommand("Update " & TmpItmsTblName & " Set IAVAILQ = QntBlncLstPr , ItmCost =  CostLstPr " & Trim(ItmsNosCond).Replace("And", "Where") & " ", SQLConn)
+            SQLCmd = New OleDb.OleDbCommand("Update " & TmpItmsTblName & " Set IAVAILQ = QntBlncLstPr , ItmCost =  CostLstPr " & Microsoft.VisualBasic.Replace(Trim(ItmsNosCond), "And", "Where", 1, 1) & " ", SQLConn)
             SQLCmd.ExecuteNonQuery()
             SQLCmd.Dispose()
         End If
@@ -474,11 +478,15 @@ Partial Public Class Form81
         SQLDTbl.Clear()
         ' Da and F are never opened here, because each Fill opens and closes them itself.
         ' SQLConn and Da2 were opened explicitly and are closed here.
+        Finally
         Da.Close()
         F.Close()
         SQLCnn.Close()
-        SQLConn.Close()
         Da2.Close()
+        End Try
+        Finally
+        SQLConn.Close()
+        End Try
     End Sub
 
 End Class
