@@ -126,6 +126,7 @@ Partial Public Class Form81
             Dim CN As New OleDb.OleDbConnection
             CN = New OleDb.OleDbConnection(SqlProviderStr)
             CN.Open()
+            Try
             Dim vQRYCREAT, vQRYCREAT01, vQRYCREAT02, vQRYCREAT2, CMDSTR2 As String
             Dim CMD2 As OleDb.OleDbCommand
             vQRYCREAT = "OriFtype     , FTYPE      ,       DoctypeName ,        CODE2,       MNUMBER,       FDATE,       ItmNo,       ItmName1,   " & _
@@ -172,7 +173,7 @@ Partial Public Class Form81
             vCmd2 = New OleDb.OleDbCommand("Update " & vTblNameTmp.Trim & " " & "Set SalesQnt = Quan , OutQnt = Quan" & " " & "Where OriFtype  = '003' OR OriFtype  = '004'", CN)
             vCmd2.ExecuteNonQuery()
             vCmd2.Dispose()
-            vCmd2 = New OleDb.OleDbCommand("Update " & vTblNameTmp.Trim & " " & "Set SalesQnt = 1 * Quan , InQnt = Quan" & " " & "Where OriFtype  = '005' OR OriFtype  = '006'", CN)
+            vCmd2 = New OleDb.OleDbCommand("Update " & vTblNameTmp.Trim & " " & "Set SalesQnt = -1 * Quan , InQnt = Quan" & " " & "Where OriFtype  = '005' OR OriFtype  = '006'", CN)
             vCmd2.ExecuteNonQuery()
             vCmd2.Dispose()
             vCmd2 = New OleDb.OleDbCommand("Update " & vTblNameTmp.Trim & " " & "Set PurOnt =  Quan , InQnt = Quan" & " " & "Where OriFtype  = '011' OR OriFtype  = '012'", CN)
@@ -188,7 +189,9 @@ Partial Public Class Form81
             vCmd2.ExecuteNonQuery()
             vCmd2.Dispose()
             Prg1.Value = 30
+            Finally
             CN.Close()
+            End Try
             Dim vConFilter As String = ""
             If ChkCond.Checked = True Then
                 If TxtSqlCond.Text <> "" Then
