@@ -156,9 +156,8 @@ Partial Public Class Form84
                     MDIParent1.Enabled = False
                     Form45.Show()
             End Select
-            ' The parent stays disabled while the search form is open, whichever search type is
-            ' used.
-            Me.MdiParent.Enabled = False
+            ' The parent stays disabled while the search form is open.
+            If StockSearchType <> 1 Then Me.MdiParent.Enabled = False
         Catch ex As Exception
             Dim st As New StackTrace(ex, True)
             ' The text after the last "e" of the trace is the line number from its ":line N"
@@ -239,9 +238,9 @@ Partial Public Class Form84
     End Sub
 
     Private Sub Btn9Exe_Click(sender As System.Object, e As System.EventArgs) Handles Btn9Exe.Click
+        Dim SqlCommand As OleDbCommand = Nothing
+        Dim SqlConnection As New OleDbConnection
         Try
-            Dim SqlCommand As OleDbCommand
-            Dim SqlConnection As New OleDbConnection
             Dim StrSqlStatment As String
             Dim StrValuesStatment As String
             Dim CDcase As Byte
@@ -270,6 +269,8 @@ Partial Public Class Form84
             For n = 0 To DGV901.RowCount - 1
 
                 If DGV901.Rows(n).Cells(6).Value Is Nothing OrElse DGV901.Rows(n).Cells(6).Value Is DBNull.Value OrElse String.IsNullOrEmpty(DGV901.Rows(n).Cells(6).Value.ToString()) Then
+                    PRG9.Value += 1
+                    Continue For
                 Else
                     ' Cell 5 is book minus counted: a non-negative difference is written as an
                     ' outbound movement (InOutCase 1) and a negative one as inbound (0). Quan below
@@ -316,6 +317,9 @@ Partial Public Class Form84
         Catch ex As Exception
             Dim st As New StackTrace(ex, True)
             ERROR_CODE(("'" & Err.Description & "'"), Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, (Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1))))
+        Finally
+            If SqlCommand IsNot Nothing Then SqlCommand.Dispose()
+            SqlConnection.Dispose()
         End Try
     End Sub
     Private Sub Btn9Exit_Click(sender As System.Object, e As System.EventArgs) Handles Btn9Exit.Click
