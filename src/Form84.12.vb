@@ -71,16 +71,16 @@ Partial Public Class Form84
                     BtnExit.Text = "Exit"
                 ElseIf Trim(TabControl01.TabPages(i).Name.ToString()) = "TP2" Then
                     Label1.Left = 54
-                    Label1.Text = "مصروف الديزل / مدين"
+                    Label1.Text = "Diesel Exp. / Debit"
 
                     Label22.Left = 54
-                    Label22.Text = "مصروف الديزل / دائن"
+                    Label22.Text = "Diesel Exp. / Credit"
                     Label2.Left = 54
-                    Label2.Text = "مصروف الرد / مدين"
+                    Label2.Text = "Rad Exp. / Debit"
                     Label3.Left = 54
-                    Label3.Text = "مصروف الرد / دائن"
+                    Label3.Text = "Rad Exp. / Credit"
                     Label4.Left = 54
-                    Label4.Text = "ح الضريبة للنقليات"
+                    Label4.Text = "Transport Vat Acc."
 
                     BtnOwnerSearch.Left = 434
                     Button1.Left = 434
@@ -179,7 +179,7 @@ Partial Public Class Form84
                     Btn05ReprsSave.text = "Save Desgin"
 
 
-                    Label35.text = "تقرير اعمار الديون "
+                    Label35.text = "Amount Age Report"
 
 
                     Label0101.left = 1
@@ -233,8 +233,8 @@ Partial Public Class Form84
                     NUD1201.left = 140
                     NUD1202.left = 236
 
-                    Label51.left = 140
-                    Label52.left = 236
+                    Label26.left = 140
+                    Label27.left = 236
 
                     Label25.text = " Period By Amount Age"
                     Label26.text = "From Date"
@@ -546,6 +546,10 @@ Partial Public Class Form84
     End Sub
 
     Private Sub Btn10Save_Click(sender As System.Object, e As System.EventArgs) Handles Btn10Save.Click
+        If PIC10Photo.Image Is Nothing Then
+            MsgBox("برجاء كتابة اسم المجموعة/اختيار الصورة" & vbCrLf & "Please Write Group Name / Select Photo", MsgBoxStyle.Critical, "رسالة تنبيه  .. Alert Message")
+            Exit Sub
+        End If
         ' If only one name is typed, it is copied into the other, so both name columns are always
         ' filled on insert.
         If Trim(Txt10GroupNameAr.Text) <> "" And Trim(Txt10GroupNameEn.Text) = "" Then
