@@ -292,6 +292,9 @@ Partial Public Class Form84
 
         ElseIf LANG = 1 Then
             Lbl11DocNo.Text = GetGeneralString(Trim(Application.StartupPath & "\Data\DsnLst.mdb"), " DsnLst ", "select * from PrntPrep WHere DocNameEn = '" & Replace(Trim(Cmb11DocType.Text), "'", "''") & "' ", "DesType")
+            Cmb11PrntDes.Items.Clear()
+            Call GFILL_cmbbox(Trim(Application.StartupPath & "\Data\DsnLst.mdb"), "select * from DsnLst WHere DesType = '" & Replace(Trim(Lbl11DocNo.Text), "'", "''") & "' ", "DesName", Cmb11PrntDes)
+            Cmb11PrntDes.SelectedIndex = -1
             Cmb11Prnters.Text = GetGeneralString(Trim(Application.StartupPath & "\Data\DsnLst.mdb"), " PrntPrep ", "select * from PrntPrep WHere DocNameEn = '" & Replace(Trim(Cmb11DocType.Text), "'", "''") & "' ", "CurrPrnter")
             Cmb11PrntDes.Text = GetGeneralString(Trim(Application.StartupPath & "\Data\DsnLst.mdb"), " PrntPrep ", "select * from PrntPrep WHere DocNameEn = '" & Replace(Trim(Cmb11DocType.Text), "'", "''") & "' ", "CurrDes")
         End If
@@ -341,6 +344,7 @@ Partial Public Class Form84
                         ' The thumbnail is 100 x 80, leaving the bottom 20 px for the caption,
                         ' which is aligned bottom-centre.
                         Dim ThumbNailimage11 As Bitmap = New Bitmap(bmpt5, Btn5.Width, Btn5.Height - 20)
+                        bmpt5.Dispose()
 
                         Btn5.Image = ThumbNailimage11
                         ThumbNailimage11 = Nothing
