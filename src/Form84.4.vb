@@ -20,7 +20,7 @@ Partial Public Class Form84
         TxtArOmlaOneS.Text = ""
         TxtArOmlaOneG.Text = ""
         TxtEnOmlaOneS.Text = ""
-        TxtEnOmlaOneS.Text = ""
+        TxtEnOmlaOneG.Text = ""
 
 
         TxtArOmlaPrtS.Text = ""
@@ -85,6 +85,7 @@ Partial Public Class Form84
         Dim Da As New OleDbDataAdapter
         Dim DT As New DataTable
         Dim Str As String
+        Try
         Str = "Select * from Wshow Where FTYPE = '0' And BRAN = '0' And CODE = '0'"
         Da = New OleDbDataAdapter(Str, cn)
         DT = New DataTable("Cust8401Tbl")
@@ -151,11 +152,13 @@ Partial Public Class Form84
 
         End If
 
+        Exit Sub
+        Finally
         ' Releases the adapter and closes the connection on both the row and no-row paths.
         DT.Clear()
         Da.Dispose()
         cn.Close()
-        Exit Sub
+        End Try
     End Sub
 
     ''' <summary>
@@ -402,8 +405,8 @@ Partial Public Class Form84
     Private Sub BtnCustSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnCustSearch.Click
         Try
             form15list = 6006
-            ' The search form opens only when StockSearchType is not 1. form15list is set and the
-            ' MDI parent is disabled on both paths.
+            ' The search form opens only when StockSearchType is not 1. form15list is set on both
+            ' paths, and the MDI parent is disabled only when the search form opens.
             If StockSearchType = 1 Then
             Else
                 form6list = 8401
@@ -418,7 +421,7 @@ Partial Public Class Form84
                 Form45.Show()
             End If
 
-            MdiParent.Enabled = False
+            If StockSearchType <> 1 Then MdiParent.Enabled = False
         Catch ex As Exception
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Strings.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
