@@ -34,10 +34,14 @@ Partial Public Class Form84
             End If
         Next
 
-        ' Blank becomes 0. Any other non-numeric text still throws at the PSiz update, after every
-        ' field row has already been written.
+        ' Blank becomes 0. Any other non-numeric text stops the save here, before any field row
+        ' has been written.
         If Trim(TxtNWidth.Text) = "" Then TxtNWidth.Text = 0
         If Trim(TxtNHeight.Text) = "" Then TxtNHeight.Text = 0
+        If Not IsNumeric(TxtNWidth.Text) OrElse Not IsNumeric(TxtNHeight.Text) Then
+            MsgBox("Invalid Label Size")
+            Exit Sub
+        End If
 
         ' The table name is "PDesBRC" plus the string the DsnLst lookup returns for the selected
         ' design. For example, a result of "3" gives "PDesBRC3". Single quotes are doubled so a
@@ -104,7 +108,7 @@ Partial Public Class Form84
 
         ' Only the width and height of the PSiz row change. This row holds the label size, not a
         ' printed field.
-        GeneralOleDbCommand01(" Update  " & Trim(StrTabName) & "  Set  PWidth = " & CType(TxtNWidth.Text, Single) & " , PHeight = " & CType(TxtNHeight.Text, Single) & "  Where ObjName = 'PSiz' ", DATA_PATH & "\" & Trim(StrTabName))
+        GeneralOleDbCommand01(" Update  " & Trim(StrTabName) & "  Set  PWidth = " & CType(TxtNWidth.Text, Single).ToString(System.Globalization.CultureInfo.InvariantCulture) & " , PHeight = " & CType(TxtNHeight.Text, Single).ToString(System.Globalization.CultureInfo.InvariantCulture) & "  Where ObjName = 'PSiz' ", DATA_PATH & "\" & Trim(StrTabName))
 
         ' A blank printer choice stores an empty string instead of keeping the previous printer.
         If Not (CmbInstPrnts.Text.Trim = "") Then
