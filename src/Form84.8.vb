@@ -276,7 +276,7 @@ Partial Public Class Form84
                 DSTUSER = New DataTable("CustTbl")
                 ADDUSER.Fill(DSTUSER)
                 If DSTUSER.Rows.Count > 0 Then
-                    DGV1.RowCount = DSTUSER.Rows.Count
+                    DGV5.Rows.Clear()
 
                     For I As Integer = 0 To DSTUSER.Rows.Count - 1
                         If Trim(DSTUSER.Rows(I)("bran").ToString) <> "" Then
