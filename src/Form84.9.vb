@@ -45,10 +45,10 @@ Partial Public Class Form84
         ' all the reasons in one message.
         For p = 0 To DGV5.RowCount - 1
             If Not (DGV5.Rows(p).Cells(1).Value IsNot Nothing AndAlso DGV5.Rows(p).Cells(1).Value IsNot DBNull.Value _
-            AndAlso String.IsNullOrEmpty(DGV5.Rows(p).Cells(1).Value) & DGV5.Rows(p).Cells(2).Value IsNot Nothing AndAlso DGV5.Rows(p).Cells(2).Value IsNot DBNull.Value _
-            AndAlso String.IsNullOrEmpty(DGV5.Rows(p).Cells(2).Value) & DGV5.Rows(p).Cells(3).Value IsNot Nothing AndAlso DGV5.Rows(p).Cells(3).Value IsNot DBNull.Value _
-            AndAlso String.IsNullOrEmpty(DGV5.Rows(p).Cells(3).Value) & DGV5.Rows(p).Cells(4).Value IsNot Nothing AndAlso DGV5.Rows(p).Cells(4).Value IsNot DBNull.Value) _
-            OrElse (String.IsNullOrEmpty(DGV5.Rows(p).Cells(4).Value) = True) Then
+            AndAlso Not String.IsNullOrEmpty(DGV5.Rows(p).Cells(1).Value.ToString) AndAlso DGV5.Rows(p).Cells(2).Value IsNot Nothing AndAlso DGV5.Rows(p).Cells(2).Value IsNot DBNull.Value _
+            AndAlso Not String.IsNullOrEmpty(DGV5.Rows(p).Cells(2).Value.ToString) AndAlso DGV5.Rows(p).Cells(3).Value IsNot Nothing AndAlso DGV5.Rows(p).Cells(3).Value IsNot DBNull.Value _
+            AndAlso Not String.IsNullOrEmpty(DGV5.Rows(p).Cells(3).Value.ToString) AndAlso DGV5.Rows(p).Cells(4).Value IsNot Nothing AndAlso DGV5.Rows(p).Cells(4).Value IsNot DBNull.Value _
+            AndAlso Not String.IsNullOrEmpty(DGV5.Rows(p).Cells(4).Value.ToString)) Then
                 If LANG = 0 Then
                     STRC = STRC & vbCrLf & " واحد من الحسابات بالجدول مطلوبة "
                 Else
@@ -92,7 +92,9 @@ Partial Public Class Form84
             Dim MyConn21 As New OleDbConnection
             Dim MyQuery21 As String = ""
             Dim MyCommand221 As New OleDbCommand
+            Dim MyTrans21 As OleDbTransaction = Nothing
             MyConn21 = New OleDbConnection(SqlProviderStr)
+            Try
             MyConn21.Open()
             ' Index 0 saves the opening and closing goods accounts (FrstGds/LstGds). Index 1 saves
             ' the stock and cost accounts (StkAcc/CostAcc) instead. The load routine reads the
@@ -117,7 +119,8 @@ Partial Public Class Form84
                     MyQuery21 = " update Wshow Set StkSysType = " & CmbStkSysType.SelectedIndex & " , LstPrftAccName = '" & Trim(CmbLosPrftAcc.Text).Replace("'", "''") & "', LstPrftAccNo = '" & Trim(LblLosPrftAcc.Text).Replace("'", "''") & "'" _
                & " ,AllAccInOne = " & Math.Abs(Val(ChkOneAcc.Checked)) _
                 & " Where Ftype = '0' And Bran = '" & Brn_NO & "' And Code = '" & Brn_NO & "' "
-                    MyCommand221 = New OleDbCommand(MyQuery21, MyConn21)
+                    MyTrans21 = MyConn21.BeginTransaction()
+                    MyCommand221 = New OleDbCommand(MyQuery21, MyConn21, MyTrans21)
                     MyCommand221.ExecuteNonQuery()
                     MyCommand221.Dispose()
 
@@ -132,7 +135,7 @@ Partial Public Class Form84
                         ' Site rows are matched on Ftype '4', the branch and the site code kept in
                         ' cell 7.
                         MyQuery21 = MyQuery21 & " Where Ftype = '4' And Bran = '" & Brn_NO & "' And Code = '" & Trim(DGV5.Rows(p).Cells(7).Value.ToString).Replace("'", "''") & "' "
-                        MyCommand221 = New OleDbCommand(MyQuery21, MyConn21)
+                        MyCommand221 = New OleDbCommand(MyQuery21, MyConn21, MyTrans21)
                         MyCommand221.ExecuteNonQuery()
                         MyCommand221.Dispose()
 
@@ -140,6 +143,7 @@ Partial Public Class Form84
 
                     ' These queries have already run. Without the jump, the shared execution below
                     ' would run the last site's update a second time.
+                    MyTrans21.Commit()
                     GoTo mylsrt1
                 End If
             End If
@@ -150,6 +154,10 @@ Partial Public Class Form84
             MyCommand221.Dispose()
 mylsrt1:
             MyConn21.Close()
+            Finally
+                If MyTrans21 IsNot Nothing Then MyTrans21.Dispose()
+                MyConn21.Dispose()
+            End Try
             ' This is called only after a save that passed validation.
             GetStokSysVariable()
 
