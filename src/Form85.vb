@@ -122,12 +122,12 @@ Public Class Form85
     ''' <summary>
     ''' Takes the first open form whose Name matches and searches all nested controls for the
     ''' target. Find returns an empty array when no control has the name, so indexing (0) throws,
-    ''' and the Catch below reports it. rr is not cleared, so when no form matches it keeps the
-    ''' previous target.
+    ''' and the Catch below reports it. rr is cleared first, so when no form matches or the
+    ''' lookup fails it stays Nothing.
     ''' </summary>
     Private Sub GetControl()
         Try
-
+            rr = Nothing
             For Each frm As Form In Application.OpenForms
                 If frm.Name.Equals(TxtTFormName.Text.Trim) Then
                     rr = frm.Controls.Find(Trim(TxtTControlName.Text), True)(0)
@@ -198,6 +198,10 @@ Public Class Form85
         ' Empty grid rows are cleared before the target is looked up and hidden.
         DGV1_Refresh()
         GetControl()
+        If rr Is Nothing Then
+            MsgBox("برجاء اعادة اختيار الهدف" & vbNewLine & "Please re-select the target", 16 + 0 + 0 + 0, "رسالة تنبيه .. Alert Message")
+            Exit Sub
+        End If
         Me.Invalidate()
         ' The control is hidden before the UPDATE is built, because SDis is taken from rr.Visible.
         ' The row then records the hidden state, and Form85_Load lists it again.
@@ -207,6 +211,7 @@ Public Class Form85
         Dim CON_STR As New OleDbConnection
         CON_STR = New OleDbConnection(SqlProviderStr)
         CON_STR.Open()
+        Try
         Dim Upd As String  ' sql Command
         Dim CmD_Upd As New OleDbCommand
         Dim I As Byte = 0
@@ -226,7 +231,9 @@ Public Class Form85
             End If
         End If
 
-        CON_STR.Close()
+        Finally
+            CON_STR.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -241,9 +248,9 @@ Public Class Form85
         Try
             Dim I As Integer
 
-            ' Stopping at RowCount - 2 leaves out the last row. With AllowUserToAddRows at its
+            ' Starting at RowCount - 2 leaves out the last row. With AllowUserToAddRows at its
             ' default, that row is the uncommitted new row, and it cannot be removed.
-            For I = 0 To (DGV1.RowCount) - 2
+            For I = (DGV1.RowCount) - 2 To 0 Step -1
                 If Trim(DGV1.Rows(I).Cells(0).Value) = "" Then DGV1.Rows.RemoveAt(I)
                 DGV1.Refresh()
             Next
@@ -281,6 +288,7 @@ L1:
         Dim CON_STR As New OleDbConnection
         CON_STR = New OleDbConnection(SqlProviderStr)
         CON_STR.Open()
+        Try
         Dim Upd As String  ' sql Command
         Dim rr As Object
         Dim dsnda As New OleDbDataAdapter
@@ -337,9 +345,9 @@ L1:
                          TypeOf (conl(J)) Is ListBox Then
                         ' ToArgb stores the colour as a signed integer; for example, Color.White
                         ' is stored as -1.
-                        Upd = "Update " & QuoteName(TxtDsnTbl.Text) & " Set " & W & " = " & rr.Width & " , " & Y & " = " & rr.Top & " , " & X & " = " & rr.Left & " , " & H & " = " & rr.Height & " , BAKCOLOR = " & rr.BackColor.ToArgb & " , FORCOLOR = " & rr.forecolor.ToArgb & " , TFONTNAME = '" & Replace(rr.Font.Name, "'", "''") & "' , FONTZ = " & rr.Font.Size & "  Where FIELD = '" & Replace(Trim(conl(J).Name), "'", "''") & "'  "
+                        Upd = "Update " & QuoteName(TxtDsnTbl.Text) & " Set " & W & " = " & rr.Width & " , " & Y & " = " & rr.Top & " , " & X & " = " & rr.Left & " , " & H & " = " & rr.Height & " , BAKCOLOR = " & rr.BackColor.ToArgb & " , FORCOLOR = " & rr.forecolor.ToArgb & " , TFONTNAME = '" & Replace(rr.Font.Name, "'", "''") & "' , FONTZ = " & CSng(rr.Font.Size).ToString(System.Globalization.CultureInfo.InvariantCulture) & "  Where FIELD = '" & Replace(Trim(conl(J).Name), "'", "''") & "'  "
                     Else
-                        Upd = "Update " & QuoteName(TxtDsnTbl.Text) & " Set " & W & " = " & rr.Width & " , " & Y & " = " & rr.Top & " , " & X & " = " & rr.Left & " , " & H & " = " & rr.Height & " , BAKCOLOR = " & rr.BackColor.ToArgb & " , FORCOLOR = " & rr.forecolor.ToArgb & " , TFONTNAME = '" & Replace(rr.Font.Name, "'", "''") & "' , FONTZ = " & rr.Font.Size & " , TXTALIN = " & rr.TextAlign & " , FontBold = " & I & "  Where FIELD = '" & Replace(Trim(conl(J).Name), "'", "''") & "'  "
+                        Upd = "Update " & QuoteName(TxtDsnTbl.Text) & " Set " & W & " = " & rr.Width & " , " & Y & " = " & rr.Top & " , " & X & " = " & rr.Left & " , " & H & " = " & rr.Height & " , BAKCOLOR = " & rr.BackColor.ToArgb & " , FORCOLOR = " & rr.forecolor.ToArgb & " , TFONTNAME = '" & Replace(rr.Font.Name, "'", "''") & "' , FONTZ = " & CSng(rr.Font.Size).ToString(System.Globalization.CultureInfo.InvariantCulture) & " , TXTALIN = " & rr.TextAlign & " , FontBold = " & I & "  Where FIELD = '" & Replace(Trim(conl(J).Name), "'", "''") & "'  "
                     End If
                     If Upd <> "" And Trim(conl(J).Name) <> "" Then
                         CmD_Upd = New OleDbCommand(Upd, CON_STR)
@@ -349,7 +357,9 @@ L1:
                 End If
             End If
         Next
-        CON_STR.Close()
+        Finally
+            CON_STR.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -510,7 +520,7 @@ L1:
             Return
         End If
         ' Same lookup as GetControl but with no Try. An unknown control name throws to the caller:
-        ' BtnLeft_Click catches it, BtnUp_Click does not.
+        ' BtnLeft_Click and BtnUp_Click catch it.
         For Each frm As Form In Application.OpenForms
             If frm.Name.Equals(TxtTFormName.Text.Trim) Then
                 rr = frm.Controls.Find(Trim(TxtTControlName.Text), True)(0)
@@ -519,6 +529,7 @@ L1:
         Next
     End Sub
     Private Sub BtnUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUp.Click, BtnR.Click, BtnL.Click, BtnDn.Click
+        Try
         If Trim(Trim(TxtTFormName.Text)) = "" Then Exit Sub
         GetE_rr_variable()
         If rr Is Nothing Then
@@ -542,6 +553,9 @@ L1:
         TxtLeftDist.Text = rr.left
         LblLeft.Text = rr.left & " * " & rr.top
         LblHeight.Text = rr.width & " * " & rr.height
+        Catch ex As Exception
+            ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New System.Diagnostics.StackTrace(ex, True).ToString, Len(New System.Diagnostics.StackTrace(ex, True).ToString) - New System.Diagnostics.StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
+        End Try
     End Sub
 
     Private Sub BtnLeft_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnLeft.Click, BtnRight.Click, BtnCenter.Click
@@ -555,11 +569,23 @@ L1:
             ' which the Catch reports.
             Select Case sender.name
                 Case "BtnLeft"
-                    rr.TextAlign = 64
+                    If TypeOf rr.TextAlign Is ContentAlignment Then
+                        rr.TextAlign = ContentAlignment.MiddleLeft
+                    Else
+                        rr.TextAlign = HorizontalAlignment.Left
+                    End If
                 Case "BtnRight"
-                    rr.TextAlign = HorizontalAlignment.Right
+                    If TypeOf rr.TextAlign Is ContentAlignment Then
+                        rr.TextAlign = ContentAlignment.MiddleRight
+                    Else
+                        rr.TextAlign = HorizontalAlignment.Right
+                    End If
                 Case "BtnCenter"
-                    rr.TextAlign = HorizontalAlignment.Center
+                    If TypeOf rr.TextAlign Is ContentAlignment Then
+                        rr.TextAlign = ContentAlignment.MiddleCenter
+                    Else
+                        rr.TextAlign = HorizontalAlignment.Center
+                    End If
             End Select
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New System.Diagnostics.StackTrace(ex, True).ToString, Len(New System.Diagnostics.StackTrace(ex, True).ToString) - New System.Diagnostics.StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
@@ -577,10 +603,12 @@ L1:
             CC = Application.OpenForms("Form60")
             Select Case Trim(sender.name)
                 Case "DGV1"
+                    If DGV1.Rows(DGV1.CurrentRow.Index).Cells(1).Value Is Nothing Then Exit Sub
                     rr = CC.Controls.Find(Trim(DGV1.Rows(DGV1.CurrentRow.Index).Cells(1).Value.ToString), True)(0)
                     rr.Visible = True
                     DGV1.Rows.RemoveAt(DGV1.CurrentRow.Index)
                 Case "DGV2"
+                    If DGV2.Rows(DGV2.CurrentRow.Index).Cells(1).Value Is Nothing Then Exit Sub
                     rr = CC.Controls.Find(Trim(DGV2.Rows(DGV2.CurrentRow.Index).Cells(1).Value.ToString), True)(0)
                     rr.Visible = True
                     DGV2.Rows.RemoveAt(DGV2.CurrentRow.Index)
@@ -591,7 +619,7 @@ L1:
     Private Sub Label3_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label3.DoubleClick
         ' Continues only when the typed text equals the fixed code below. Cancel returns an empty
         ' string, so it also returns.
-        Dim config As String = InputBox("هل تريد بالتاكيد اضافة الادوات الغير محفوظة" & vbNewLine & "Are you sure you want to add unsaved tools", 0, "رسالة تاكيد .. Alert Message")
+        Dim config As String = InputBox("هل تريد بالتاكيد اضافة الادوات الغير محفوظة" & vbNewLine & "Are you sure you want to add unsaved tools", "رسالة تاكيد .. Alert Message", "")
         If config = "ADMIN_CODE_PLACEHOLDER" Then
         Else
             Return
@@ -599,6 +627,7 @@ L1:
         Dim CON_STR As New OleDbConnection
         CON_STR = New OleDbConnection(SqlProviderStr)
         CON_STR.Open()
+        Try
         Dim Upd As String  ' sql Command
         Dim rr As Object
         Dim CmD_Upd As New OleDbCommand
@@ -644,9 +673,9 @@ L1:
                               TypeOf (conl(J)) Is DateTimePicker Then
                             ' -1 is the value Access stores for a Yes/No True, so the new row
                             ' starts enabled.
-                            Upd = "Insert Into " & QuoteName(TxtDsnTbl.Text) & "  (Task,Field,Width,XTOP," & X & ",HEIGHT,BAKCOLOR,FORCOLOR,TFONTNAME,FONTZ, ENABLE) Values (101,'" & Replace(Trim(conl.Item(J).Name), "'", "''") & "'," & rr.Width & " , " & rr.Top & " , " & rr.Left & " , " & rr.Height & " , " & rr.BackColor.ToArgb & " , " & rr.forecolor.ToArgb & " , '" & Replace(rr.Font.Name, "'", "''") & "' , " & rr.Font.Size & " , -1 ) "
+                            Upd = "Insert Into " & QuoteName(TxtDsnTbl.Text) & "  (Task,Field,Width,XTOP," & X & ",HEIGHT,BAKCOLOR,FORCOLOR,TFONTNAME,FONTZ, ENABLE) Values (101,'" & Replace(Trim(conl.Item(J).Name), "'", "''") & "'," & rr.Width & " , " & rr.Top & " , " & rr.Left & " , " & rr.Height & " , " & rr.BackColor.ToArgb & " , " & rr.forecolor.ToArgb & " , '" & Replace(rr.Font.Name, "'", "''") & "' , " & CSng(rr.Font.Size).ToString(System.Globalization.CultureInfo.InvariantCulture) & " , -1 ) "
                         Else
-                            Upd = "Insert Into " & QuoteName(TxtDsnTbl.Text) & "  (Task,Field,Width,XTOP," & X & ",HEIGHT,BAKCOLOR,FORCOLOR,TFONTNAME,FONTZ,TXTALIN,FontBold,SDis, ENABLE) Values (101,'" & Replace(Trim(conl.Item(J).Name), "'", "''") & "', " & rr.Width & " , " & rr.Top & " , " & rr.Left & " , " & rr.Height & " , " & rr.BackColor.ToArgb & " , " & rr.forecolor.ToArgb & " , '" & Replace(rr.Font.Name, "'", "''") & "' , " & rr.Font.Size & " , " & rr.TextAlign & " , " & I & " , " & rr.Visible & " , -1 ) "
+                            Upd = "Insert Into " & QuoteName(TxtDsnTbl.Text) & "  (Task,Field,Width,XTOP," & X & ",HEIGHT,BAKCOLOR,FORCOLOR,TFONTNAME,FONTZ,TXTALIN,FontBold,SDis, ENABLE) Values (101,'" & Replace(Trim(conl.Item(J).Name), "'", "''") & "', " & rr.Width & " , " & rr.Top & " , " & rr.Left & " , " & rr.Height & " , " & rr.BackColor.ToArgb & " , " & rr.forecolor.ToArgb & " , '" & Replace(rr.Font.Name, "'", "''") & "' , " & CSng(rr.Font.Size).ToString(System.Globalization.CultureInfo.InvariantCulture) & " , " & rr.TextAlign & " , " & I & " , " & rr.Visible & " , -1 ) "
                         End If
                         If Upd <> "" And Trim(conl.Item(J).Name) <> "" Then
                             CmD_Upd = New OleDbCommand(Upd, CON_STR)
@@ -657,7 +686,9 @@ L1:
                 End If
             End If
         Next
-        CON_STR.Close()
+        Finally
+            CON_STR.Close()
+        End Try
     End Sub
 
     Private Sub Label3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label3.Click
@@ -675,6 +706,7 @@ L1:
         Dim CON_STR As New OleDbConnection
         CON_STR = New OleDbConnection(SqlProviderStr)
         CON_STR.Open()
+        Try
         Dim Upd As String  ' sql Command
         Dim rr As Object
         Dim dsnda As New OleDbDataAdapter
@@ -728,9 +760,9 @@ L1:
                             TypeOf (conl(J)) Is ContainerControl Then
                             ' Both the Arabic and the English geometry columns get the same
                             ' values, so the two layouts start identical for a new control.
-                            Upd = "Insert Into " & QuoteName(TxtDsnTbl.Text) & "  ( Task , Field ,  Width,WidthE,XTOP,XTOPE,LEFTA,LEFTE,HEIGHT,HEIGHTE,BAKCOLOR,FORCOLOR,TFONTNAME,FONTZ,SDis,ENABLE,HEADA) Values                      ( '101' , '" & Replace(Trim(conl.Item(J).Name), "'", "''") & "' ,   " & rr.Width & " ," & rr.Width & " , " & rr.Top & " , " & rr.Top & " , " & rr.Left & " , " & rr.Left & " , " & rr.Height & " , " & rr.Height & " , " & rr.BackColor.ToArgb & " , " & rr.ForeColor.ToArgb & " , '" & Replace(rr.Font.Name, "'", "''") & "' , " & rr.Font.Size & " , " & Math.Abs(Val(rr.Visible)) & " , " & Math.Abs(Val(rr.Enabled)) & " , '" & Replace(rr.Text, "'", "''") & "'  ) "
+                            Upd = "Insert Into " & QuoteName(TxtDsnTbl.Text) & "  ( Task , Field ,  Width,WidthE,XTOP,XTOPE,LEFTA,LEFTE,HEIGHT,HEIGHTE,BAKCOLOR,FORCOLOR,TFONTNAME,FONTZ,SDis,ENABLE,HEADA) Values                      ( '101' , '" & Replace(Trim(conl.Item(J).Name), "'", "''") & "' ,   " & rr.Width & " ," & rr.Width & " , " & rr.Top & " , " & rr.Top & " , " & rr.Left & " , " & rr.Left & " , " & rr.Height & " , " & rr.Height & " , " & rr.BackColor.ToArgb & " , " & rr.ForeColor.ToArgb & " , '" & Replace(rr.Font.Name, "'", "''") & "' , " & CSng(rr.Font.Size).ToString(System.Globalization.CultureInfo.InvariantCulture) & " , " & Math.Abs(Val(rr.Visible)) & " , " & Math.Abs(Val(rr.Enabled)) & " , '" & Replace(rr.Text, "'", "''") & "'  ) "
                         Else
-                            Upd = "Insert Into " & QuoteName(TxtDsnTbl.Text) & "  ( Task , Field ,Width,WidthE,XTOP,XTOPE,LEFTA,LEFTE,HEIGHT,HEIGHTE,BAKCOLOR,FORCOLOR,TFONTNAME,FONTZ,TXTALIN,FontBold,SDis) Values ( '101' , '" & Replace(Trim(conl.Item(J).Name), "'", "''") & "' , " & rr.Width & " , " & rr.Width & " , " & rr.Top & " , " & rr.Top & " , " & rr.Left & " , " & rr.Left & " , " & rr.Height & " , " & rr.Height & " , " & rr.BackColor.ToArgb & " , " & rr.ForeColor.ToArgb & " , '" & Replace(rr.Font.Name, "'", "''") & "' , " & rr.Font.Size & " , " & rr.TextAlign & " , " & Math.Abs(Val(I)) & " , " & Math.Abs(Val(rr.Visible)) & " ) "
+                            Upd = "Insert Into " & QuoteName(TxtDsnTbl.Text) & "  ( Task , Field ,Width,WidthE,XTOP,XTOPE,LEFTA,LEFTE,HEIGHT,HEIGHTE,BAKCOLOR,FORCOLOR,TFONTNAME,FONTZ,TXTALIN,FontBold,SDis) Values ( '101' , '" & Replace(Trim(conl.Item(J).Name), "'", "''") & "' , " & rr.Width & " , " & rr.Width & " , " & rr.Top & " , " & rr.Top & " , " & rr.Left & " , " & rr.Left & " , " & rr.Height & " , " & rr.Height & " , " & rr.BackColor.ToArgb & " , " & rr.ForeColor.ToArgb & " , '" & Replace(rr.Font.Name, "'", "''") & "' , " & CSng(rr.Font.Size).ToString(System.Globalization.CultureInfo.InvariantCulture) & " , " & rr.TextAlign & " , " & Math.Abs(Val(I)) & " , " & Math.Abs(Val(rr.Visible)) & " ) "
                         End If
                         If Upd <> "" And Trim(conl.Item(J).Name) <> "" Then
                             ' A message box appears before each insert, so adding many controls
@@ -746,6 +778,8 @@ L1:
                 End If
             End If
         Next
-        CON_STR.Close()
+        Finally
+            CON_STR.Close()
+        End Try
     End Sub
 End Class
