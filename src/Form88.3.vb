@@ -32,7 +32,7 @@ Partial Public Class Form88
             Me.ChkVou.Name = "018"
 
 
-            VatNo.Clear() : VatAccNo.Clear()
+            VatNo.Clear() : VatAccNo.Clear() : VatAccName.Clear()
 
             Dim MyConn As OleDbConnection = New OleDbConnection()
             Dim MyDa As OleDbDataAdapter = New OleDbDataAdapter()
