@@ -96,10 +96,13 @@ Partial Public Class Form88
 
             Dim com As New OleDbCommand
             com = New OleDbCommand(sql, cnn1)
-            com.ExecuteNonQuery()
-            com.Dispose()
-            cnn.Close()
-            cnn1.Close()
+            Try
+                com.ExecuteNonQuery()
+            Finally
+                com.Dispose()
+                cnn.Close()
+                cnn1.Close()
+            End Try
             Prg1.Value = 50
             ' Runs only after the rows are copied. For types 003, 004, 013 and 014 the VAT moves
             ' from Paid into Recebt and Paid becomes 0, so receipt VAT sits in its own column.
@@ -114,7 +117,7 @@ Partial Public Class Form88
                 My.Forms.Form8.Lbl1.Text = My.Forms.Form8.Text & " تقرير دفتر القيود اليومية عن الفتره : كامله "
             ElseIf RdInd.Checked = True Then
                 ' Only the range option adds the From/To dates to the title.
-                My.Forms.Form8.Lbl1.Text = My.Forms.Form8.Text & " تقرير دفتر القيود اليومية عن الفتره : كامله " & "  الفترة : من " & Trim(MskFROM.Text) & " الي " & Trim(MskTO.Text)
+                My.Forms.Form8.Lbl1.Text = My.Forms.Form8.Text & " تقرير دفتر القيود اليومية " & "  الفترة : من " & Trim(MskFROM.Text) & " الي " & Trim(MskTO.Text)
             End If
             Prg1.Visible = False
         Catch ex As Exception
