@@ -189,6 +189,7 @@ Partial Public Class Form88
 
         ' Two connections are opened. ConStr2 only reads the voucher numbers, and ConStr runs
         ' every INSERT. ConStr2 is closed once the loop ends.
+        Try
         ConStr = New OleDbConnection(SqlProviderStr)
         ConStr.Open()
         ConStr2 = New OleDbConnection(SqlProviderStr)
@@ -263,7 +264,10 @@ Partial Public Class Form88
         InsertCmd = New OleDbCommand(InsertStr, ConStr)
         InsertCmd.ExecuteNonQuery()
         InsertCmd.Dispose()
+        Finally
         ConStr.Close()
+        ConStr2.Close()
+        End Try
         Prg1.Value = 90
         Prg1.Refresh()
 
