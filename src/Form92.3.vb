@@ -13,7 +13,7 @@ Partial Public Class Form92
                     With Me.Msk03From
                         .Focus()
                         .SelectionStart = 0
-                        .SelectionLength = Len(Me.MskFrom.Text)
+                        .SelectionLength = Len(Me.Msk03From.Text)
                     End With
 
                 Case "Msk03To"
@@ -21,7 +21,7 @@ Partial Public Class Form92
                     With Me.Msk03To
                         .Focus()
                         .SelectionStart = 0
-                        .SelectionLength = Len(Me.MskTo.Text)
+                        .SelectionLength = Len(Me.Msk03To.Text)
                     End With
 
             End Select
@@ -162,10 +162,13 @@ Partial Public Class Form92
         Dim InsertCmd As New OleDbCommand
         InsertCmd = New OleDbCommand(Insert, CDB2)
 
-        InsertCmd.ExecuteNonQuery()
-        InsertCmd.Dispose()
-        CDB1.Close()
-        CDB2.Close()
+        Try
+            InsertCmd.ExecuteNonQuery()
+        Finally
+            InsertCmd.Dispose()
+            CDB1.Close()
+            CDB2.Close()
+        End Try
 
         PRG4.Value = 50
 
@@ -178,7 +181,7 @@ Partial Public Class Form92
 
         Call RepGridBuiltSql("mntDes", "MntDes", "01", FileName.Trim, FileName.Trim, 2, "", Trim(SqlCondStr), " ORDER BY ID ASC , DLevel Asc")
 
-        PRG3.Value = 60
+        PRG4.Value = 60
         Form8.TXTCURRLEVEL.Text = 1
         Form8.Txtsmn.Text = 0
 
@@ -188,18 +191,18 @@ Partial Public Class Form92
             Form8.Text = "Maintenance Order report"
         End If
 
-        If (RdAll.Checked = True) Then
+        If (Rd04All.Checked = True) Then
             If LANG = 0 Then
                 Form8.Lbl1.Text = Form8.Text & " تقرير بيانات طلب الصيانة عن الفتره : كامله "
             Else
                 Form8.Lbl1.Text = Form8.Text & "Maintenance order for the period: full "
             End If
-        ElseIf (RdInd.Checked = True) Then
+        ElseIf (Rd04Ind.Checked = True) Then
 
             If LANG = 0 Then
-                Form8.Lbl1.Text = Form8.Text & " تقرير بيانات طلب الصيانة عن    الفترة : من " & Trim(MskFrom.Text) & " الي " & Trim(MskTo.Text)
+                Form8.Lbl1.Text = Form8.Text & " تقرير بيانات طلب الصيانة عن    الفترة : من " & Trim(Msk04From.Text) & " الي " & Trim(Msk04To.Text)
             Else
-                Form8.Lbl1.Text = Form8.Text & " Recept Customers Data    Period: from " & Trim(MskFrom.Text) & " TO : " & Trim(MskTo.Text)
+                Form8.Lbl1.Text = Form8.Text & " Recept Customers Data    Period: from " & Trim(Msk04From.Text) & " TO : " & Trim(Msk04To.Text)
             End If
         End If
 
@@ -236,7 +239,7 @@ Partial Public Class Form92
                     With Me.Msk04From
                         .Focus()
                         .SelectionStart = 0
-                        .SelectionLength = Len(Me.MskFrom.Text)
+                        .SelectionLength = Len(Me.Msk04From.Text)
                     End With
 
                 Case "Msk04To"
@@ -244,7 +247,7 @@ Partial Public Class Form92
                     With Me.Msk04To
                         .Focus()
                         .SelectionStart = 0
-                        .SelectionLength = Len(Me.MskTo.Text)
+                        .SelectionLength = Len(Me.Msk04To.Text)
                     End With
 
             End Select
@@ -425,10 +428,13 @@ Partial Public Class Form92
             InsertCmd.Parameters.AddWithValue("?", PrmVal)
         Next
 
-        InsertCmd.ExecuteNonQuery()
-        InsertCmd.Dispose()
-        CDB1.Close()
-        CDB2.Close()
+        Try
+            InsertCmd.ExecuteNonQuery()
+        Finally
+            InsertCmd.Dispose()
+            CDB1.Close()
+            CDB2.Close()
+        End Try
 
         PRG5.Value = 50
 
@@ -451,18 +457,18 @@ Partial Public Class Form92
             Form8.Text = "Events Order report"
         End If
 
-        If (RdAll.Checked = True) Then
+        If (Rd05All.Checked = True) Then
             If LANG = 0 Then
                 Form8.Lbl1.Text = Form8.Text & " تقرير بيانات طلب الصيانة عن الفتره : كامله "
             Else
                 Form8.Lbl1.Text = Form8.Text & "Events for the period: full "
             End If
-        ElseIf (RdInd.Checked = True) Then
+        ElseIf (Rd05Ind.Checked = True) Then
 
             If LANG = 0 Then
-                Form8.Lbl1.Text = Form8.Text & " تقرير بيانات ألاجراءات عن    الفترة : من " & Trim(MskFrom.Text) & " الي " & Trim(MskTo.Text)
+                Form8.Lbl1.Text = Form8.Text & " تقرير بيانات ألاجراءات عن    الفترة : من " & Trim(Msk05From.Text) & " الي " & Trim(Msk05To.Text)
             Else
-                Form8.Lbl1.Text = Form8.Text & " Recept Customers Data    Period: from " & Trim(MskFrom.Text) & " TO : " & Trim(MskTo.Text)
+                Form8.Lbl1.Text = Form8.Text & " Recept Customers Data    Period: from " & Trim(Msk05From.Text) & " TO : " & Trim(Msk05To.Text)
             End If
         End If
 
