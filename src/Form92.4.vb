@@ -76,9 +76,9 @@ Partial Public Class Form92
                 TxtCardNo.Text = ""
                 Txt03CustName.Text = ""
                 If ChkMaintcard.Checked = True Then
-                    TxtCardNo.ReadOnly = True
-                    Txt03CustName.ReadOnly = True
-                ElseIf ChkMaintcard.Checked = True Then
+                    TxtCardNo.ReadOnly = False
+                    Txt03CustName.ReadOnly = False
+                ElseIf ChkMaintcard.Checked = False Then
                     TxtCardNo.ReadOnly = True
                     Txt03CustName.ReadOnly = True
                 End If
