@@ -153,7 +153,7 @@ Partial Public Class Form93
 
 
             If Trim(CmbCostWay.Text) = "" Then
-                FOUND = False : FOUND_DESC = MSGS93(13)
+                FOUND = False : FOUND_DESC = FOUND_DESC & vbCrLf & MSGS93(13)
             End If
 
             If FOUND = False Then
@@ -310,7 +310,6 @@ Partial Public Class Form93
 
             Dim CnCom1 As New OleDbConnection
             CnCom1 = New OleDbConnection(SqlProviderStr)
-            CnCom1.Open()
 
             Dim STR1, STR2, STR3 As String
             STR1 = ""
@@ -452,9 +451,13 @@ Partial Public Class Form93
                     cmd11.Parameters.AddWithValue("?", ARG)
                 Next
             End If
-            cmd11.ExecuteNonQuery()
-            cmd11.Dispose()
-            CnCom1.Close()
+            Try
+                CnCom1.Open()
+                cmd11.ExecuteNonQuery()
+            Finally
+                cmd11.Dispose()
+                CnCom1.Close()
+            End Try
 
             Dim SearchData As String, WHSEXIST As Boolean
             SearchData = ""
@@ -467,7 +470,7 @@ Partial Public Class Form93
                 If Not Trim(DGV1.Rows(XR).Cells(6).Value) = "" Then
                     If Not Trim(DGV1.Rows(XR).Cells(1).Value) = "" Then
                         If Trim(DGV1.Rows(XR).Cells(3).Value.ToString) = "" Then DGV1.Rows(XR).Cells(3).Value = 0
-                        Module1.GeneralOleDbCommand("update Whs" & Brn_NO & " Set OpenQnt" & DGV1.Rows(XR).Cells(6).Value & Trim(DGV1.Rows(XR).Cells(1).Value) & "  = " & DGV1.Rows(XR).Cells(3).Value & " , Blnc" & DGV1.Rows(XR).Cells(6).Value & Trim(DGV1.Rows(XR).Cells(1).Value) & " = " & DGV1.Rows(XR).Cells(3).Value & " + InQnt" & DGV1.Rows(XR).Cells(6).Value & Trim(DGV1.Rows(XR).Cells(1).Value) & " - OutQnt" & DGV1.Rows(XR).Cells(6).Value & Trim(DGV1.Rows(XR).Cells(1).Value) & " ,  RackNo" & DGV1.Rows(XR).Cells(6).Value & Trim(DGV1.Rows(XR).Cells(1).Value) & "  = '" & SqlText(Convert.ToString(DGV1.Rows(XR).Cells(5).Value)) & "' Where Itmno = '" & SqlText(Trim(Me.TxtCode.Text)) & "'", 0, "WHS" & Brn_NO & " ", Brn_NO)
+                        Module1.GeneralOleDbCommand("update Whs" & Brn_NO & " Set OpenQnt" & DGV1.Rows(XR).Cells(6).Value & Trim(DGV1.Rows(XR).Cells(1).Value) & "  = " & Val(DGV1.Rows(XR).Cells(3).Value) & " , Blnc" & DGV1.Rows(XR).Cells(6).Value & Trim(DGV1.Rows(XR).Cells(1).Value) & " = " & Val(DGV1.Rows(XR).Cells(3).Value) & " + InQnt" & DGV1.Rows(XR).Cells(6).Value & Trim(DGV1.Rows(XR).Cells(1).Value) & " - OutQnt" & DGV1.Rows(XR).Cells(6).Value & Trim(DGV1.Rows(XR).Cells(1).Value) & " ,  RackNo" & DGV1.Rows(XR).Cells(6).Value & Trim(DGV1.Rows(XR).Cells(1).Value) & "  = '" & SqlText(Convert.ToString(DGV1.Rows(XR).Cells(5).Value)) & "' Where Itmno = '" & SqlText(Trim(Me.TxtCode.Text)) & "'", 0, "WHS" & Brn_NO & " ", Brn_NO)
                     End If
                 End If
             Next
