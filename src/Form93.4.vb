@@ -68,7 +68,7 @@ Partial Public Class Form93
                     If Trim(MyDataTable.Rows(0)("ItmCat1").ToString) <> "" Then CmbCategory1.Text = Trim(MyDataTable.Rows(0)("ItmCat1").ToString)
                 ElseIf LANG = 1 Then
 
-                    If Trim(MyDataTable.Rows(0)("GroupEN").ToString) <> "" Then CmbCategory1.Text = Trim(MyDataTable.Rows(0)("ItmCat1").ToString)
+                    If Trim(MyDataTable.Rows(0)("GroupEN").ToString) <> "" Then CmbCategory1.Text = Trim(MyDataTable.Rows(0)("GroupEN").ToString)
                 End If
                 If Trim(MyDataTable.Rows(0)("ItmCat2").ToString) <> "" Then CmbCategory2.Text = Trim(MyDataTable.Rows(0)("ItmCat2").ToString)
                 If Trim(MyDataTable.Rows(0)("ItmCat3").ToString) <> "" Then CmbCategory3.Text = Trim(MyDataTable.Rows(0)("ItmCat3").ToString)
@@ -130,6 +130,7 @@ Partial Public Class Form93
                 ' The picture and its Tag are cleared first, so a previous item's photo never
                 ' stays on screen. Tag holds a path only when an image was actually loaded.
                 PIC1.Tag = ""
+                If PIC1.Image IsNot Nothing Then PIC1.Image.Dispose()
                 PIC1.Image = Nothing
                 PIC1.Invalidate()
                 If Trim(MyDataTable.Rows(0)("PHOTO").ToString) <> "" Then
