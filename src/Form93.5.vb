@@ -82,6 +82,7 @@ Partial Public Class Form93
             oDT84.Clear()
             oDA84.Dispose()
             oCon84.Close()
+            PrntFont.Dispose()
             Exit Sub
         End If
         Dim WNd09 As String = ""
@@ -132,6 +133,7 @@ Partial Public Class Form93
                         If oDT84.Rows(mI).Item("SDis") = True Then
                             e.Graphics.DrawImageUnscaled(Barcode, oDT84.Rows(mI).Item("Pleft"), oDT84.Rows(mI).Item("PTop"), oDT84.Rows(mI).Item("PWidth"), oDT84.Rows(mI).Item("PHeight"))
                         End If
+                        Barcode.Dispose()
 
                     ElseIf Trim(oDT84.Rows(mI).Item("ObjName").ToString) = "OCompanyNo" Then
 
@@ -209,6 +211,7 @@ Partial Public Class Form93
         oPrtDT84.Clear()
         oPrtDA84.Dispose()
         oPrtCon84.Close()
+        PrntFont.Dispose()
     End Sub
 
     ''' <summary>
@@ -291,10 +294,14 @@ Partial Public Class Form93
         Form85.TxtDsnFile.Text = "DesItmCard"
         Form85.TxtDsnTbl.Text = "DesItmCard"
         Form85.Show()
+        ' The controls are bound and given the handlers below only the first time this item is
+        ' used; they stay bound until the window closes.
+        Dim Bound93 As Boolean = worker.boundControls.Count > 0
         For Ic As Integer = 0 To oList93.Count - 1
             ' Every control is enabled, the toolbar radio buttons included, so it can take mouse
             ' input while the form is being redesigned.
             oList93(Ic).Enabled = True
+            If Bound93 Then Continue For
             ' The toolbar radio buttons are left out of moving and resizing.
             If Trim(oList93(Ic).Name) = "BtnNew" Or Trim(oList93(Ic).Name) = "BtnEdit" Or Trim(oList93(Ic).Name) = "BtnDelete" Or Trim(oList93(Ic).Name) = "BtnReview" Or Trim(oList93(Ic).Name) = "BtnSave" Or Trim(oList93(Ic).Name) = "Btnprint" Or Trim(oList93(Ic).Name) = "BtnExit" Then Continue For
             ' Labels and check boxes get a ResizeableControl. Other controls are bound to the
@@ -307,6 +314,7 @@ Partial Public Class Form93
         Next
         ' Binding runs once, after all controls have been added to boundControls.
         worker.bindControls()                         'for Moved and/or resized event.
+        If Bound93 Then Exit Sub
         For I = 0 To oList93.Count - 1
             ' Clicking, moving or resizing any control calls Form2_Paint.
             AddHandler oList93(I).Click, AddressOf Me.Form2_Paint
