@@ -48,6 +48,7 @@ Public Class Form97
             DGV1.Columns(7).Width = 55
         End If
     End Sub
+    Private Declare Function GetWindowThreadProcessId Lib "user32.dll" (hWnd As IntPtr, ByRef lpdwProcessId As Integer) As Integer
     Private Sub KillExcelProcess()
         Try
             Dim vProcesses As System.Diagnostics.Process()
@@ -94,9 +95,15 @@ Public Class Form97
                 Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
                 Dim oRange As Microsoft.Office.Interop.Excel.Range
                 'Start Excel and get Application object.
+                Dim excelPid As Integer = 0
+                Try
+                    GetWindowThreadProcessId(New IntPtr(oExcel.Hwnd), excelPid)
+                Catch ex As Exception
+                End Try
 
                 'Open existing workbook and static cell values
                 oBooks = oExcel.Workbooks
+                Try
                 oBook = oBooks.Open(rFile)
                 'Taking the first sheet, assuming that data you need is in it 
                 oSheet = oBook.Worksheets(1)
@@ -111,9 +118,9 @@ Public Class Form97
                         ' last row is copied.
                         Prg1.Maximum = oRange.Rows.Count
                         For rowind = 1 To oRange.Rows.Count
-                            ' The grid has 18 columns from Dgv1Prepare, so the sheet is expected
-                            ' to use at most 18 columns.
-                            For colind = 1 To oRange.Columns.Count
+                            ' The grid has 18 columns from Dgv1Prepare, so sheet columns past
+                            ' the 18th are not copied.
+                            For colind = 1 To Math.Min(oRange.Columns.Count, .ColumnCount)
                                 ' Range.Text returns the cell as Excel displays it, so numbers and
                                 ' dates arrive as formatted strings and an empty cell arrives as
                                 ' "".
@@ -128,18 +135,24 @@ Public Class Form97
                         Next
                     End If
                 End If
+                Finally
                 ' The workbook is closed before Quit so the instance has no open book when asked
                 ' to exit.
-                oBook.Close()
+                If oBook IsNot Nothing Then oBook.Close()
                 'Releases the variables
                 oExcel.Quit()
+                End Try
                 oSheet = Nothing
                 oBooks = Nothing
                 oBook = Nothing
                 oExcel = Nothing
-                ' This ends every process named EXCEL on the machine, including workbooks the user
-                ' opened separately, not only the instance started above.
-                KillExcelProcess()
+                ' This ends only the Excel process started above, if it is still running.
+                If excelPid <> 0 Then
+                    Try
+                        System.Diagnostics.Process.GetProcessById(excelPid).Kill()
+                    Catch ex As Exception
+                    End Try
+                End If
             Else
                 MessageBox.Show("Pls. input correct attributes", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
@@ -279,6 +292,7 @@ Public Class Form97
         Dim Tb1 As New DataTable
         cn = New OleDb.OleDbConnection(SqlProviderStr)
         cn.Open()
+        Try
         ' The loop starts at grid row 2, so the first two rows read from the sheet (sheet rows 1
         ' and 2) are never checked for duplicate plates.
         For xro As Integer = 2 To DGV1.RowCount - 1
@@ -304,6 +318,9 @@ Public Class Form97
                 End If
             End If
         Next
+        Finally
+            cn.Dispose()
+        End Try
         ' One message covers all duplicates found; the purple rows show which ones.
         If flagsave Then
             MsgBox("ارقام لوحات مكرره " & vbCrLf & "Duplicate number plates", MsgBoxStyle.OkOnly, "رسالة تنبيه .. Alert Message")

@@ -66,6 +66,13 @@ Namespace Global.Microsoft.Office.Interop.Excel
             End Set
         End Property
 
+        ' The stand-in runs in this process and has no window of its own.
+        Public ReadOnly Property Hwnd As Integer
+            Get
+                Return 0
+            End Get
+        End Property
+
         Public Sub Quit()
             For Each wb As Workbook In mWorkbooks.ToArray()
                 wb.Close()
