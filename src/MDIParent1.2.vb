@@ -121,7 +121,7 @@ Partial Public Class MDIParent1
                         e.Cancel = False
                         ' The backup runs while closing goes on. The file name is Bkp plus a
                         ' two-digit year, month, day, hour, minute and second.
-                        Form96.BakUpProcGoExit(BAk_PATH & "\Bkp" & DateTime.Now.ToString("yyMMddhhmmss") & ".ZIP", TPrg1, "", 0, StatusStrip.Items("TlSp9"))
+                        Form96.BakUpProcGoExit(BAk_PATH & "\Bkp" & DateTime.Now.ToString("yyMMddHHmmss") & ".ZIP", TPrg1, "", 0, StatusStrip.Items("TlSp9"))
 
                     ElseIf resu1 = Windows.Forms.DialogResult.No Then
                     End If
