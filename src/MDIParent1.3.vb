@@ -68,16 +68,17 @@ Partial Public Class MDIParent1
         End With
         con.Close()
         Dim con2 As New ADODB.Connection
-        con2.Open(SqlProviderStr)
         Dim rsData As New ADODB.Recordset
+        Dim con3 As New ADODB.Connection
+        Dim rsCod As New ADODB.Recordset
+        Try
+        con2.Open(SqlProviderStr)
         rsData.Open("SELECT * FROM IAIDATA", con2, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockPessimistic)
         Dim total1 As Single
         Dim total2 As Single
         total1 = 0
         total2 = 0
-        Dim con3 As New ADODB.Connection
         con3.Open(SqlProviderStr)
-        Dim rsCod As New ADODB.Recordset
         With rsCod
             ' This count only sizes the progress bar; the rows themselves are read again by the
             ' next query.
@@ -92,7 +93,7 @@ Partial Public Class MDIParent1
                 TPrg1.Visible = True
                 .Close()
                 .Open("SELECT * FROM COD" & Brn_NO & " WHERE DSECONDRY = 0  ORDER BY DCODE1", con3, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockPessimistic)
-                .MoveFirst()
+                If Not .EOF Then .MoveFirst()
                 recNo = 1
                 colNo = 0
                 Do While Not .EOF
@@ -122,12 +123,16 @@ Partial Public Class MDIParent1
             M1SC4 = 0
             M1SC6 = 0
             M1SC7 = 0
-            M1SC2 = CDbl(.Fields("S2").Value)
-            M1SC3 = CDbl(.Fields("S3").Value)
-            M1SC4 = CDbl(.Fields("S4").Value)
+            If Not IsDBNull(.Fields("S2").Value) Then M1SC2 = CDbl(.Fields("S2").Value)
+            If Not IsDBNull(.Fields("S3").Value) Then M1SC3 = CDbl(.Fields("S3").Value)
+            If Not IsDBNull(.Fields("S4").Value) Then M1SC4 = CDbl(.Fields("S4").Value)
         End With
-        con2.Close()
-        con3.Close()
+        Finally
+            If rsCod.State <> 0 Then rsCod.Close()
+            If rsData.State <> 0 Then rsData.Close()
+            If con2.State <> 0 Then con2.Close()
+            If con3.State <> 0 Then con3.Close()
+        End Try
         Dim con4 As New ADODB.Connection
         con4.Open(SqlProviderStr)
         Dim rsRep As New ADODB.Recordset
@@ -228,12 +233,12 @@ Partial Public Class MDIParent1
         cmd.ExecuteNonQuery()
         cmd.Dispose()
         ' DNum is added after the insert so that every copied row gets a number. The grid below is
-        ' read ORDER BY DNum.
+        ' read in DCode1 order.
         cmd = New OleDbCommand("Alter table " & i.Trim() & " add DNum int primary key identity(1,1);", con)
         cmd.ExecuteNonQuery()
         cmd.Dispose()
         con.Close()
-        RepGridBuilt01("IAIDes", "IAIDes", "01", i.Trim(), i.Trim(), 2, "", " ORDER BY DNum Asc")
+        RepGridBuilt01("IAIDes", "IAIDes", "01", i.Trim(), i.Trim(), 2, "", " ORDER BY DCode1 Asc, DNum Asc")
         Form8.Lbl1.Text = Trim(IAIMenu.Text)
         Form8.Text = Form8.Lbl1.Text
     End Function
