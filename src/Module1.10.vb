@@ -97,6 +97,8 @@ Partial Module Module1
                         g.DrawImage(imgSource, rectDest, rectSource, GraphicsUnit.Pixel)
                     End Using
                     e.Graphics.DrawImage(imgDest, 2, 2)
+                    imgDest.Dispose()
+                    imgSource.Dispose()
                 End If
 
                 If Dir(PHOTO_PATH + "\Taz01.jpg", FileAttribute.Normal) <> "" Then
@@ -111,6 +113,8 @@ Partial Module Module1
                         g.DrawImage(imgSource, rectDest, rectSource, GraphicsUnit.Pixel)
                     End Using
                     e.Graphics.DrawImage(imgDest, 2, 1065)
+                    imgDest.Dispose()
+                    imgSource.Dispose()
                 End If
             End Using
         End If
@@ -156,7 +160,7 @@ Partial Module Module1
             XAxix = PaperOrintation
             For Coll = 0 To VList.Count - 1
                 Using ffff As New Font("Times New Roman", 12, FontStyle.Regular)
-                    If Trim(DGV.Rows(rowcount).Cells(VList(Coll)).Value) <> "" Then
+                    If Trim(Convert.ToString(DGV.Rows(rowcount).Cells(VList(Coll)).Value)) <> "" Then
                         e.Graphics.DrawString(DGV.Rows(rowcount).Cells(VList(Coll)).Value.ToString, ffff, Brushes.Black, XAxix - 1, LineposY - 15, StringFormat)
                     End If
                     e.Graphics.DrawLine(Pens.Black, XAxix, LineposY, XAxix, LineposY - 30)
@@ -181,7 +185,7 @@ Partial Module Module1
 
         End While
 
-        If rowcount >= DGV.RowCount - 1 Then
+        If rowcount >= DGV.RowCount Then
             rowcount = 0
             Page = 0
         Else
@@ -314,8 +318,8 @@ NextCode:
         SDB_Adapter08.Fill(SDB_Table08)
         If SDB_Table08.Rows.Count > 0 Then
 
-            ' Formatting to dd/MM/yyyy text before converting back to Date drops any time part.
-            VouDate01 = Format(SDB_Table08.Rows(0).Item("minFDate"), "dd/MM/yyyy")
+            ' Taking only the Date part drops any time part.
+            If Not IsDBNull(SDB_Table08.Rows(0).Item("minFDate")) Then VouDate01 = CDate(SDB_Table08.Rows(0).Item("minFDate")).Date
 
         End If
         SDB_Table08.Clear()
@@ -339,7 +343,7 @@ NextCode:
         SDB_Table08 = New DataTable("CustTbl")
         SDB_Adapter08.Fill(SDB_Table08)
         If SDB_Table08.Rows.Count > 0 Then
-            VoDate01 = Format(SDB_Table08.Rows(0).Item("maxFDate"), "dd/MM/yyyy")
+            If Not IsDBNull(SDB_Table08.Rows(0).Item("maxFDate")) Then VoDate01 = CDate(SDB_Table08.Rows(0).Item("maxFDate")).Date
         End If
 
         SDB_Table08.Clear()
