@@ -23,6 +23,9 @@ Partial Module Module1
         ' An empty currency table leaves the picker empty with nothing selected.
         If RSMenuCurr.BOF And RSMenuCurr.EOF Then
             CmbCurrItms.Items.Clear()
+            RSMenuCurr.Close()
+            RSMenuCurr = Nothing
+            Con.Close()
             Exit Sub
         Else
 
@@ -30,7 +33,7 @@ Partial Module Module1
             Do While Not RSMenuCurr.EOF
                 ' Rows with a blank DNUM or a blank CURR are skipped, so the picker holds only
                 ' named currencies.
-                If Trim(RSMenuCurr.Fields("DNUM").Value) <> "" Then
+                If Trim(RSMenuCurr.Fields("DNUM").Value.ToString) <> "" Then
                     If Not Trim(RSMenuCurr.Fields("CURR").Value.ToString) = "" Then
                         CmbCurrItms.Items.Add(RSMenuCurr.Fields("CURR").Value)
                     End If
