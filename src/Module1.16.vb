@@ -11,6 +11,7 @@ Partial Module Module1
         Dim FMConnInv As New OleDbConnection
         FMConnInv = New OleDbConnection(SqlProviderStr)
         FMConnInv.Open()
+        Try
         Dim FMDadItm As New OleDbDataAdapter
         Dim FMDtstItm As New DataTable
         ' The table name is built from the module's Brn_NO.
@@ -24,7 +25,10 @@ Partial Module Module1
                 End If
             Next
         End If
-        FMDtstItm.Clear() : FMDadItm.Dispose() : FMConnInv.Close()
+        FMDtstItm.Clear() : FMDadItm.Dispose()
+        Finally
+            FMConnInv.Close()
+        End Try
         Return TLocLst
     End Function
 
@@ -74,6 +78,7 @@ Partial Module Module1
         Next
         ' Each connection is opened once and reused for every grid row, then closed after the
         ' loop.
+        Try
         FmConnfxqnt = New OleDbConnection
         FmConnfxqnt = New OleDbConnection(SqlProviderStr)
         FmConnfxqnt.Open()
@@ -225,6 +230,7 @@ Partial Module Module1
             ' amounts − InOutCase 1 amounts) / (opening qty + InOutCase 0 qty − InOutCase 1 qty).
             ' Example: opening 10 at 5 = 50, InOutCase 0 adds 20 units for 260, InOutCase 1 takes
             ' 5 units for 60, so (50 + 260 − 60) / (10 + 20 − 5) = 250 / 25 = 10.
+            If (TOpnValUsd + TSalValUsd - TSalValUsd01) = 0 Then Continue For
             Tcost = (TOpnValAmnt + TSalValAmnt - TSalValAmnt01) / (TOpnValUsd + TSalValUsd - TSalValUsd01)
             ' The cost is rounded to DECIMAL_NO places and the cell 6 value is taken as is. VB
             ' converts both strings back to numbers for the product. Example: cost 10.456 with
@@ -242,10 +248,12 @@ Partial Module Module1
         Next
         ' The connections are closed only after the last row has been handled, including the
         ' update on FmConnfxprice.
-        FmConnfxqnt.Close()
-        FmConnfxprice.Close()
-        FmConnfxPur03.Close()
-        FmConnfxSal02.Close()
+        Finally
+            If FmConnfxqnt IsNot Nothing Then FmConnfxqnt.Close()
+            If FmConnfxprice IsNot Nothing Then FmConnfxprice.Close()
+            If FmConnfxPur03 IsNot Nothing Then FmConnfxPur03.Close()
+            If FmConnfxSal02 IsNot Nothing Then FmConnfxSal02.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -281,6 +289,7 @@ Partial Module Module1
                 LocNo = LocNo & " +  OpenQnt" & LOC_TYPE & Trim(TWhrLst.Item(I))
             End If
         Next
+        Try
         FmConnfxqnt = New OleDbConnection
         FmConnfxqnt = New OleDbConnection(SqlProviderStr)
         FmConnfxqnt.Open()
@@ -376,6 +385,7 @@ Partial Module Module1
             FMDtstfxPur02.Clear() : FMDadfxPur02.Dispose()
             ' Opening value plus the '011'/'012' rows, less the '013'/'014' rows, divided by the
             ' matching quantities. No date filter applies here, so every row for the item counts.
+            If (TOpnValUsd + TPurValUsd - TPurValUsd01) = 0 Then Continue For
             Tcost = (TOpnValAmnt + TPurValAmnt - TPurValAmnt01) / (TOpnValUsd + TPurValUsd - TPurValUsd01)
             ' Unlike CalcItmCost_AvPur02Copy, this method always writes the cost back to the item
             ' record.
@@ -383,9 +393,11 @@ Partial Module Module1
             FMCmItm.Parameters.AddWithValue("?", Trim(IDgv.Rows(I).Cells(1).Value.ToString))
             FMCmItm.ExecuteNonQuery() : FMCmItm.Dispose()
         Next
-        FmConnfxqnt.Close()
-        FmConnfxprice.Close()
-        FmConnfxPur02.Close()
+        Finally
+            If FmConnfxqnt IsNot Nothing Then FmConnfxqnt.Close()
+            If FmConnfxprice IsNot Nothing Then FmConnfxprice.Close()
+            If FmConnfxPur02 IsNot Nothing Then FmConnfxPur02.Close()
+        End Try
     End Function
 
 End Module
