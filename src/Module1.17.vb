@@ -42,6 +42,7 @@ GDocNotes As String, GDocRef As String)
         Dim cn As New ADODB.Connection()
         cn.Open(SqlProviderStr)
         Dim rs As New ADODB.Recordset
+        Try
 
         ' Cursor type 1 (keyset) with lock type 2 (pessimistic) gives an updatable recordset,
         ' which AddNew and Update need.
@@ -181,6 +182,13 @@ GDocNotes As String, GDocRef As String)
         ' The recordset is already closed above; only the connection remains to close.
         rs = Nothing
         cn.Close()
+        Finally
+            If rs IsNot Nothing AndAlso rs.State <> 0 Then
+                If rs.EditMode = ADODB.EditModeEnum.adEditAdd Then rs.CancelUpdate()
+                rs.Close()
+            End If
+            If cn.State <> 0 Then cn.Close()
+        End Try
 
         ' HasErr is never set, so this returns False on every path; failures surface as
         ' exceptions.

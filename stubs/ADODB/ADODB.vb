@@ -38,6 +38,12 @@ Namespace Global.ADODB
         adStateOpen = 1
     End Enum
 
+    Public Enum EditModeEnum
+        adEditNone = 0
+        adEditInProgress = 1
+        adEditAdd = 2
+    End Enum
+
     Friend Module AdoErrors
         Friend Function Fail(ByVal number As Integer, ByVal text As String) As COMException
             Return New COMException(text, number)
@@ -235,6 +241,20 @@ Namespace Global.ADODB
                 Return If(_open, ObjectStateEnum.adStateOpen, ObjectStateEnum.adStateClosed)
             End Get
         End Property
+
+        Public ReadOnly Property EditMode As EditModeEnum
+            Get
+                Return If(_adding, EditModeEnum.adEditAdd, If(_editing, EditModeEnum.adEditInProgress, EditModeEnum.adEditNone))
+            End Get
+        End Property
+
+        ' Drops the pending AddNew or field changes without writing them.
+        Public Sub CancelUpdate()
+            If Not _open Then Throw IsClosed()
+            _adding = False
+            _editing = False
+            _changed.Clear()
+        End Sub
 
         Public ReadOnly Property BOF As Boolean
             Get
