@@ -30,6 +30,7 @@ Partial Module Module1
 		Dim SqlStr As String
 		Dim CmdNewTotcq As New OleDbCommand
 		Dim Rflag As Boolean = False
+		Try
 		For I As Integer = 0 To Dt.Rows.Count - 1
 			' Lines with a null or blank Quan are skipped and change no stock.
 			If Dt.Rows(I)("Quan").ToString = "" Then
@@ -63,13 +64,16 @@ Partial Module Module1
                 CmdNewTotcq.Dispose()
             End If
         Next I
-        NewConnection.Close()
+        Finally
+            NewConnection.Close()
+        End Try
         Dt.Clear()
         DA.Dispose()
 
 		' The lines were read into Dt before this step, so the stock is reversed from those rows
 		' before the rows themselves are removed.
 		ConNew.Open()
+		Try
 		If TLocation = 4 Then
 			' Code2 is the location type digit followed by the location number.
 			CmdNew = New OleDbCommand("delete  from " & TTblName & " Where Code2 = ? And ONUMBER = ? And OriFtype  = ? And Ftype  = ? ", ConNew)
@@ -83,7 +87,9 @@ Partial Module Module1
 		CmdNew.Parameters.AddWithValue("?", If(FTYPE, ""))
 		CmdNew.ExecuteNonQuery()
 		CmdNew.Dispose()
-		ConNew.Close()
+		Finally
+			ConNew.Close()
+		End Try
 		Return Rflag
 	End Function
 
@@ -91,6 +97,7 @@ Partial Module Module1
         Dim NewConnection As New OleDbConnection
         NewConnection = New OleDbConnection(SqlProviderStr)
         NewConnection.Open()
+        Try
         Dim SqlStr As String
         ' There are 11 placeholders, one for each field in ItemsFields, in the same order.
         Dim ItemsValues As String = " ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ?  "
@@ -111,7 +118,9 @@ Partial Module Module1
         CmdWrite.Parameters.AddWithValue("?", If(REMARK, ""))
         CmdWrite.ExecuteNonQuery()
         CmdWrite.Dispose()
-        NewConnection.Close()
+        Finally
+            NewConnection.Close()
+        End Try
     End Function
 
 	Public Sub TransToExc(EDgv As DataGridView, ELblTxt As String)
@@ -183,7 +192,7 @@ Partial Module Module1
 
 		' The title is merged across exactly the number of exported columns.
 		oExcel.Range(oExcel.Cells(1, 1), oExcel.Cells(1, ColList.Count)).Merge()
-		oExcel.Cells(1, 1).HorizontalAlignment = HorizontalAlignment.Right
+		oExcel.Cells(1, 1).HorizontalAlignment = -4152 ' Excel xlRight
 		' Row 1 holds the title and row 2 the headers; this moves RowIndex past the title before
 		' the row loop.
 		RowIndex = RowIndex + 1
@@ -209,9 +218,9 @@ Partial Module Module1
 			ExlExpPath = BAk_PATH
 		End If
 		If Directory.Exists(Trim(ExlExpPath)) = False Then ExlExpPath = "C:"
-		' The name changes each second, but hh is a 12-hour clock, so the same clock reading in
-		' the morning and afternoon gives the same name.
-		Dim FNam As String = ExlExpPath & "\Exp" & Format(Now(), "ddMMyyyyhhmmss") & ".xls"
+		' The name changes each second; HH is a 24-hour clock, so morning and afternoon
+		' readings give different names.
+		Dim FNam As String = ExlExpPath & "\Exp" & Format(Now(), "ddMMyyyyHHmmss") & ".xls"
 		Dim Rflag As Boolean = False
 		Try
 			' OpenWrite creates the file if it is absent, so this probe leaves an empty file
