@@ -434,7 +434,9 @@ Ender1:
             mydbAdapt01.SelectCommand.Parameters.AddWithValue("@ItmNo", Trim(ItmNo))
             mydbDataTable01 = New DataTable("CustTbl")
             mydbAdapt01.Fill(mydbDataTable01)
-            ReturnValue += mydbDataTable01.Rows(0).Item("ee")
+            For Each TRow As DataRow In mydbDataTable01.Rows
+                ReturnValue += TRow.Item("ee")
+            Next
             mydbDataTable01.Clear()
             mydbAdapt01.Dispose()
 
@@ -442,7 +444,9 @@ Ender1:
             mydbAdapt01.SelectCommand.Parameters.AddWithValue("@ItmNo", Trim(ItmNo))
             mydbDataTable01 = New DataTable("CustTbl")
             mydbAdapt01.Fill(mydbDataTable01)
-            ReturnValue -= mydbDataTable01.Rows(0).Item("ee")
+            For Each TRow As DataRow In mydbDataTable01.Rows
+                ReturnValue -= TRow.Item("ee")
+            Next
             mydbDataTable01.Clear()
             mydbAdapt01.Dispose()
             mydb01.Close()
