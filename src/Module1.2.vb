@@ -25,6 +25,9 @@ Partial Module Module1
             Return alist
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return alist
+        Finally
+            CurConStr.Dispose()
         End Try
     End Function
     Public Function ReadTblFielsInStr(ByVal RTblName As String)
@@ -56,6 +59,9 @@ Partial Module Module1
             Return AllTblsFlds
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return AllTblsFlds
+        Finally
+            CurConStr.Dispose()
         End Try
     End Function
     Public Function SendEmail(ByVal ToAddress As String, ByVal MSG_Subject As String, ByVal MSG_Body As String,
@@ -96,7 +102,7 @@ Partial Module Module1
             Const sPort As String = "587"
 
             ' Create the mail object.
-            Dim mail As New System.Net.Mail.SmtpClient(Email_Server)
+            Using mail As New System.Net.Mail.SmtpClient(Email_Server)
             mail.EnableSsl = True ' Use encryption.
 
             ' Add login information.
@@ -104,10 +110,13 @@ Partial Module Module1
             mail.Port = sPort
             mail.Timeout = 20000
             mail.Send(msgMail)
+            End Using
             MessageBox.Show("Successfully Mail Sent." + vbNewLine + "تم ارسال الرساله بنجاح")
         Catch ex As Exception 'something went wrong - error handling goes in here.
             MessageBox.Show(ex.Message)
             Exit Function
+        Finally
+            msgMail.Dispose()
         End Try
     End Function
     Private Function TakeScreenShot() As Bitmap
