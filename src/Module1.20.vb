@@ -299,6 +299,8 @@ Partial Module Module1
 
             If .EOF = True And .BOF = True Then
                 MsgBox(MSG_GENRAL(6), vbCritical, MSG_GENRAL(1))
+                .Close()
+                cnTmpRepCostDet.Close()
 
                 Exit Function
             Else
@@ -511,6 +513,8 @@ Partial Module Module1
 
             If .EOF = True And .BOF = True Then
                 MsgBox(MSG_GENRAL(6), vbCritical, MSG_GENRAL(1))
+                .Close()
+                cnTmpRepCostDet.Close()
                 Exit Function
             Else
 
