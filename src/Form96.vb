@@ -45,7 +45,7 @@ Public Class Form96
     Private Sub BtnBakUp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnBakUp.Click
         Try
             If Trim(TxtBakPath.Text) = "" Then Exit Sub
-            If BakUpProcGoExit(Trim(TxtBakPath.Text) & "\Bkp" & DateTime.Now.ToString("yyMMddhhmmss") & ".ZIP", TPrg1, "", 1, TlSp1) Then
+            If BakUpProcGoExit(Trim(TxtBakPath.Text) & "\Bkp" & DateTime.Now.ToString("yyMMddHHmmss") & ".ZIP", TPrg1, "", 1, TlSp1) Then
                 LblLastBkp.Text = Now
             End If
         Catch ex As Exception
