@@ -406,6 +406,26 @@ Public Class AccountsTests
     End Sub
 
     <Fact>
+    Public Sub AccountNumberChangeSearchFiltersTheAccountsAndHandsTheChosenOneBack()
+        Dim main = OpenBranch()
+        AddAccounts()
+        OnUi(Sub()
+                 Using New MessageAnswerer(DialogResult.OK)
+                     main.AccNoChangeMenu.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form37)().Single()
+                     f.BtnSearch.PerformClick()
+                     Dim q = WINAPP.My.MyProject.Forms.Form45
+                     q.searchTxt.Text = "Ba"
+                     Assert.Equal({2, "12"}, {q.DGrid01.RowCount, q.DGrid01.Rows(0).Cells(0).Value})
+                     q.B3.PerformClick()
+                     Assert.Equal("12", f.Txtaccno.Text)
+                     Assert.Empty(ErrorWindows())
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub IncomeListShowsRevenuesExpensesAndTheNetProfit()
         Dim main = OpenBranch()
         AddAccounts()
