@@ -186,6 +186,29 @@ Public Class AdminTests
     End Sub
 
     <Fact>
+    Public Sub RightsAccountSearchFiltersTheAccountsAndHandsTheChosenOneBack()
+        AtBranch(True)
+        Sql("INSERT INTO Cod1 (DCODE1, DNAME, DNAME2, DCODE2, DLEVEL, DSECONDRY) VALUES ('11', 'Cash', 'Cash', '1', 2, 0)")
+        Sql("INSERT INTO Cod1 (DCODE1, DNAME, DNAME2, DCODE2, DLEVEL, DSECONDRY) VALUES ('12', 'Bank', 'Bank', '1', 2, 0)")
+        OnUi(Sub()
+                 KeepingMenus(Sub()
+                                  Using answers As New MessageAnswerer(DialogResult.OK)
+                                      Dim f = Open(Of Form22)(Main().MnuUser)
+                                      Click(f.BtnAcc01Search)
+                                      Dim q = WINAPP.My.MyProject.Forms.Form45
+                                      q.searchTxt.Text = "Ba"
+                                      Assert.Equal({2, "12"}, {q.DGrid01.RowCount, q.DGrid01.Rows(0).Cells(0).Value})
+                                      q.B3.PerformClick()
+                                      Assert.Equal("12", f.TxtAcc01No.Text)
+                                      Assert.Empty(answers.Texts)
+                                      f.Close()
+                                  End Using
+                              End Sub)
+             End Sub)
+        Assert.Empty(ErrorWindows())
+    End Sub
+
+    <Fact>
     Public Sub BackupWritesTheDatabaseIntoAZipAndKeepsTheDate()
         AtBranch(True)
         Sql("INSERT INTO Path (DataPath) VALUES (?)", DATA_PATH)
