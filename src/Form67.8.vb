@@ -52,8 +52,8 @@ Partial Public Class Form67
             If Trim(R.Item("FontColor").ToString) <> "" Then Fld.ForeColor = Drawing.Color.FromArgb(R.Item("FontColor"))
             Fld.BorderStyle = BorderStyle.FixedSingle
             Fld.Multiline = True
-            Fld.BringToFront()
             GRB1.Controls.Add(Fld)
+            Fld.BringToFront()
             worker.boundControls.Add(New controlHandler.boundControl(GRB1, Fld))
             worker.bindControls()
             If EventCase = 0 And DgvAll.CurrentRow IsNot Nothing Then DgvAll.Rows.RemoveAt(DgvAll.CurrentRow.Index)
