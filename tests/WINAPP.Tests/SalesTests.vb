@@ -537,4 +537,45 @@ Public Class SalesTests
         Assert.Equal(none, vat())
     End Sub
 
+    <Fact>
+    Public Sub PrintSettingsInEnglishListTheDocumentsDesignsAndKeepItsLayout()
+        OnUi(Sub()
+                 Dim main = OpenWarehouse()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.VatPrepTSM.PerformClick()
+                     Dim f = Child(Of Form84)()
+                     f.TabControl01.SelectedTab = f.TP11
+                     f.Cmb11DocType.SelectedIndex = f.Cmb11DocType.FindStringExact("Cash Sales")
+                     Assert.Equal({"Cash Sales - plain"}, f.Cmb11PrntDes.Items.Cast(Of Object)().Select(Function(i) CStr(i)).ToArray())
+                     f.Btn11Save.PerformClick()
+                     Assert.Empty(answers.Texts)
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+        ' The cash sale is still printed with its design table PDes0031.
+        Assert.Equal({"Cash Sales - plain", "0031"}, Sql("Select CurrDes, PFileNo From PrntPrep Where DesType = '003'").Rows(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub LabelSizeThatIsNotANumberIsRefusedBeforeTheLabelDesignIsWritten()
+        Dim rows = Function() Sql("Select * From PDesBRC1 Order By ID").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).ToArray()
+        Dim before As String() = Nothing
+        OnUi(Sub()
+                 Dim main = OpenWarehouse()
+                 before = rows()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.BarCodPrepTSM.PerformClick()
+                     Dim f = Child(Of Form84)()
+                     f.CmbBrcList.SelectedIndex = f.CmbBrcList.FindStringExact("Item label - plain")
+                     f.TxtNWidth.Text = "5cm"
+                     f.BtnSave.PerformClick()
+                     Assert.Single(answers.Texts)
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+        Assert.Equal(before, rows())
+    End Sub
+
 End Class
