@@ -284,6 +284,26 @@ Public Class AdminTests
         Assert.Empty(ErrorWindows())
     End Sub
 
+    <Fact>
+    Public Sub ReDesignWindowHideWithNoControlChosenAsksForTheControl()
+        AtBranch()
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     Dim f = Open(Of Form4)(Main().MnuJV)
+                     f.ReDesWindow04TSM.PerformClick()
+                     Dim des = WINAPP.My.MyProject.Forms.Form85
+                     ' The hide button is on the tools tab; no control of the journal is chosen.
+                     des.TabControl1.SelectedTab = des.TabPage3
+                     des.BtnObjDel.PerformClick()
+                     Assert.Single(answers.Texts)
+                     Assert.Contains("Please re-select the target", answers.Texts(0))
+                     Assert.True(f.TXTNO.Visible)
+                     des.Close()
+                     f.Close()
+                 End Using
+             End Sub)
+    End Sub
+
     ''' <summary>Writes the rows into the first sheet of a new workbook, through the Excel stand-in.</summary>
     Private Shared Sub WriteSheet(file As String, rows As Object()())
         Dim xl As New Microsoft.Office.Interop.Excel.Application
