@@ -101,8 +101,9 @@ Partial Public Class Form71
             TxtInvCost.Text = FormatNumber(InvCost, DECIMAL_NO)
             If Trim(TxtDiscNet.Text) = "" Then TxtDiscNet.Text = 0
             If Trim(TxtItmTotDisc.Text) = "" Then TxtItmTotDisc.Text = 0
-            ' This sum uses the item discount already on screen, because TxtItmTotDisc is
-            ' refreshed from this pass only further down.
+            ' This sum uses the item discount from this pass, written to TxtItmTotDisc just
+            ' before it.
+            TxtItmTotDisc.Text = FormatNumber(TOtDISCITm, DECIMAL_NO)
             TxtDiscTot.Text = CStr(Double.Parse(TxtDiscNet.Text) + Double.Parse(TxtItmTotDisc.Text))
             ' Net amount is the before-discount total less the invoice discount, e.g. 1,000.00 −
             ' 50 = 950.00. The label is read back after FormatNumber, so it must parse as a
