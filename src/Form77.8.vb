@@ -156,9 +156,8 @@ Partial Public Class Form77
             ' Blanks become 0 so that Double.Parse does not throw on them.
             If Trim(TxtDiscNet.Text) = "" Then TxtDiscNet.Text = 0
             If Trim(TxtItmTotDisc.Text) = "" Then TxtItmTotDisc.Text = 0
-            ' TxtItmTotDisc is read here before it is refreshed below, so this sum uses the item
-            ' discount from the previous pass. Example: net 50 + item 20 = 70.
-            TxtDiscTot.Text = Double.Parse(TxtDiscNet.Text) + Double.Parse(TxtItmTotDisc.Text)
+            ' This sum uses the item discount totalled in this pass. Example: net 50 + item 20 = 70.
+            TxtDiscTot.Text = Double.Parse(TxtDiscNet.Text) + TotItmDisc
 
             ' This reads back the formatted label text, so CDbl must accept the group separators
             ' that FormatNumber added. Example: "1,250.00" - 50 = 1,200.00.
@@ -287,6 +286,7 @@ Partial Public Class Form77
                 If Not Trim(UnitName) = "" Then
                     Dim SqlConnection1 As New OleDb.OleDbConnection
                     SqlConnection1 = New OleDb.OleDbConnection(SqlProviderStr)
+                    Using SqlConnection1
                     SqlConnection1.Open()
                     ''البحث عن  I 
                     Dim DataAdapter1 As New OleDb.OleDbDataAdapter
@@ -482,7 +482,7 @@ Partial Public Class Form77
                     ''''''''''''''''''''''''
                     ''''''''''''''''''''''''
                     ''''''''''''''''''''''''
-                    DataAdapter1 = New OleDb.OleDbDataAdapter("SELECT * from itms" & Brn_NO & " WHERE Itmno = ? And ItmUNIT1 = ? or ItmUNIT2 = ?  or ItmUNIT3 = ? or ItmUNIT4 = ? or ItmUNIT5 = ? ORDER BY Dnum ASC", SqlConnection1)
+                    DataAdapter1 = New OleDb.OleDbDataAdapter("SELECT * from itms" & Brn_NO & " WHERE Itmno = ? And (ItmUNIT1 = ? or ItmUNIT2 = ?  or ItmUNIT3 = ? or ItmUNIT4 = ? or ItmUNIT5 = ?) ORDER BY Dnum ASC", SqlConnection1)
                     DataAdapter1.SelectCommand.Parameters.AddWithValue("?", ItmNo)
                     DataAdapter1.SelectCommand.Parameters.AddWithValue("?", UnitName)
                     DataAdapter1.SelectCommand.Parameters.AddWithValue("?", UnitName)
@@ -517,6 +517,7 @@ Partial Public Class Form77
 
                     SqlConnection1.Close()
                     Exit Function
+                    End Using
                 End If
 
             End If
@@ -585,6 +586,7 @@ Partial Public Class Form77
 
                 Dim SqlConnection1 As New OleDb.OleDbConnection
                 SqlConnection1 = New OleDb.OleDbConnection(SqlProviderStr)
+                Using SqlConnection1
                 SqlConnection1.Open()
                 ''البحث عن  I 
                 Dim DataAdapter1 As New OleDb.OleDbDataAdapter
@@ -616,6 +618,7 @@ Partial Public Class Form77
 
                 SqlConnection1.Close()
                 Exit Function
+                End Using
 
             End If
             Exit Function
@@ -750,7 +753,8 @@ Partial Public Class Form77
                 Call mouse_Dclick_dgv1()
 
 
-            ElseIf e.KeyChar = Convert.ToChar(Keys.Down) Then
+            ElseIf e.KeyChar = Convert.ToChar(Keys.Down) AndAlso sender Is Nothing Then
+                ' The down arrow arrives only from CmbCurrency_DownArrow, which passes no sender.
                 CmbCurrency.Visible = False
 
                 ' On the last row a new row is added and the combo text is not written. On any
@@ -777,6 +781,13 @@ Partial Public Class Form77
             ERROR_CODE("'" & Err.Description + "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Microsoft.VisualBasic.Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
         End Try
 
+    End Sub
+
+    Private Sub CmbCurrency_DownArrow(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbCurrency.KeyDown
+        If e.KeyCode = Keys.Down Then
+            e.Handled = True
+            CmbCurrency_KeyPress(Nothing, New KeyPressEventArgs(Convert.ToChar(Keys.Down)))
+        End If
     End Sub
 
     Private Sub CmbCurrency_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbCurrency.SelectedIndexChanged
