@@ -578,4 +578,28 @@ Public Class SalesTests
         Assert.Equal(before, rows())
     End Sub
 
+    <Fact>
+    Public Sub CashSalePaidPartlyByCardShowsTheCashStillDue()
+        OnUi(Sub()
+                 Dim main = OpenWarehouse()
+                 Account("1203", "12", "Card clearing", "1", "1", "2")
+                 Sql("Insert Into PayPrep1 (PayArName, PayEnName, PayAccno, PayAccName) Values ('Card', 'Card', '1203', 'Card clearing')")
+                 Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
+                     main.SalesCashTSM.PerformClick()
+                     Dim f = Child(Of Form60)()
+                     Assert.Equal("Card", f.DGV801.Rows(0).Cells(1).Value)
+                     f.BtnNew.PerformClick()
+                     f.CmbCustName.SelectedIndex = f.CmbCustName.FindStringExact("Cash customer")
+                     TypeCell(f, 0, 1, "100")
+                     TypeCell(f, 0, 6, "4")
+                     TypeCell(f, 0, 7, "5")
+                     ' The customer pays 5 of the 20 by card.
+                     f.DGV801.Rows(0).Cells(15).Value = "5"
+                     Assert.Equal(15, INV_NUM(f.TxtCashPay.Text))
+                     Assert.Equal(0, INV_NUM(f.LblBaki.Text))
+                     Assert.Empty(ErrorWindows())
+                     f.Close()
+                 End Using
+             End Sub)
+    End Sub
 End Class
