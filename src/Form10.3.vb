@@ -109,8 +109,8 @@ Partial Public Class Form10
         If DGV801.Visible Then
             dgv608_Prep()
             FillDgv608()
-            For J = 0 To DGV801.RowCount - 1
-                DGV1.Columns(J).SortMode = DataGridViewColumnSortMode.NotSortable
+            For J = 0 To DGV801.ColumnCount - 1
+                DGV801.Columns(J).SortMode = DataGridViewColumnSortMode.NotSortable
             Next
         Else
             DGV801.Columns.Clear()
