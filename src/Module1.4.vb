@@ -160,9 +160,9 @@ Partial Module Module1
             ' from the P fields. Other types leave columns 31 and 34 to 37 untouched.
             If GDocType = "003" Or GDocType = "004" Or GDocType = "005" Or GDocType = "006" Then
         
-                ' CBool on the trimmed text must parse as a boolean. A blank or non-boolean
-                ' ChkRVat raises an exception here.
-                If CBool(Trim(ds.Rows(0)("ChkRVat").ToString)) = True Then
+                ' CBool on the trimmed text must parse as a boolean. A blank ChkRVat counts as
+                ' False; a non-boolean one raises an exception here.
+                If Trim(ds.Rows(0)("ChkRVat").ToString) <> "" AndAlso CBool(Trim(ds.Rows(0)("ChkRVat").ToString)) = True Then
 
                     If Trim(ds.Rows(0).Item("VatRPer").ToString) <> "" Then
                     
@@ -190,17 +190,21 @@ Partial Module Module1
                     Else
                         TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(37).Value = ""
                     End If
-                ElseIf CBool(Trim(ds.Rows(0)("ChkRVat").ToString)) = False Then
+                Else
                     TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
+                    TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(34).Value = ""
+                    TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(35).Value = ""
+                    TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(36).Value = ""
+                    TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(37).Value = ""
                     If Not Tc1 Is Nothing Then Tc1.Text = ""
                 End If
 
                     
             ElseIf GDocType = "011" Or GDocType = "012" Or GDocType = "013" Or GDocType = "014" Then
             
-                ' CBool on the trimmed text must parse as a boolean. A blank or non-boolean
-                ' ChkPVat raises an exception here.
-                If CBool(Trim(ds.Rows(0)("ChkPVat").ToString)) = True Then
+                ' CBool on the trimmed text must parse as a boolean. A blank ChkPVat counts as
+                ' False; a non-boolean one raises an exception here.
+                If Trim(ds.Rows(0)("ChkPVat").ToString) <> "" AndAlso CBool(Trim(ds.Rows(0)("ChkPVat").ToString)) = True Then
                     If Trim(ds.Rows(0).Item("VatPPer").ToString) <> "" Then
                 
                         TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(31).Value = FormatNumber(ds.Rows(0).Item("VatPPer"), DECIMAL_NO)
@@ -227,8 +231,12 @@ Partial Module Module1
                     Else
                         TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(37).Value = ""
                     End If
-                ElseIf CBool(Trim(ds.Rows(0)("ChkPVat").ToString)) = False Then
+                Else
                     TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
+                    TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(34).Value = ""
+                    TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(35).Value = ""
+                    TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(36).Value = ""
+                    TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(37).Value = ""
                     Tc1.Text = ""
                 End If
 
