@@ -137,9 +137,9 @@ Partial Module Module1
             ' Types 003 to 006 take the sales VAT (R) fields and 011 to 014 take the purchase VAT
             ' (P) fields. Any other type leaves cells 31 and 34 to 37 unchanged.
             If GDocType = "003" Or GDocType = "004" Or GDocType = "005" Or GDocType = "006" Then
-                ' CBool on the trimmed text throws InvalidCastException for an empty or null flag,
-                ' so every matching item needs ChkRVat set. The same applies to ChkPVat below.
-                If CBool(Trim(DbTb_TbSTK.Rows(0).Item("ChkRVat").ToString)) = True Then
+                ' CBool on the trimmed text must parse as a boolean. An empty or null flag counts as
+                ' False. The same applies to ChkPVat below.
+                If Trim(DbTb_TbSTK.Rows(0).Item("ChkRVat").ToString) <> "" AndAlso CBool(Trim(DbTb_TbSTK.Rows(0).Item("ChkRVat").ToString)) = True Then
                     If Trim(DbTb_TbSTK.Rows(0).Item("VatRPer").ToString) <> "" Then
                         TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(31).Value = FormatNumber(DbTb_TbSTK.Rows(0).Item("VatRPer"), DECIMAL_NO)
                     Else
@@ -165,14 +165,16 @@ Partial Module Module1
                     Else
                         TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(37).Value = ""
                     End If
-                ElseIf CBool(Trim(DbTb_TbSTK.Rows(0).Item("ChkRVat").ToString)) = False Then
-                    ' Only the rate is zeroed here, so cells 34 to 37 keep whatever the row held
-                    ' before.
+                Else
                     TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
+                    TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(34).Value = ""
+                    TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(35).Value = ""
+                    TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(36).Value = ""
+                    TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(37).Value = ""
                     Tc1.Text = ""
                 End If
             ElseIf GDocType = "011" Or GDocType = "012" Or GDocType = "013" Or GDocType = "014" Then
-                If CBool(Trim(DbTb_TbSTK.Rows(0).Item("ChkPVat").ToString)) = True Then
+                If Trim(DbTb_TbSTK.Rows(0).Item("ChkPVat").ToString) <> "" AndAlso CBool(Trim(DbTb_TbSTK.Rows(0).Item("ChkPVat").ToString)) = True Then
                     If Trim(DbTb_TbSTK.Rows(0).Item("VatPPer").ToString) <> "" Then
                         TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(31).Value = FormatNumber(DbTb_TbSTK.Rows(0).Item("VatPPer"), DECIMAL_NO)
                     Else
@@ -198,8 +200,12 @@ Partial Module Module1
                     Else
                         TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(37).Value = ""
                     End If
-                ElseIf CBool(Trim(DbTb_TbSTK.Rows(0).Item("ChkPVat").ToString)) = False Then
+                Else
                     TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
+                    TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(34).Value = ""
+                    TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(35).Value = ""
+                    TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(36).Value = ""
+                    TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(37).Value = ""
                     Tc1.Text = ""
                 End If
             End If
