@@ -161,8 +161,9 @@ Partial Module Module1
             ' Types 003 to 006 take the R VAT fields and 011 to 014 take the P VAT fields. Any
             ' other type leaves cells 31 and 34 to 37 untouched.
             If GDocType = "003" Or GDocType = "004" Or GDocType = "005" Or GDocType = "006" Then
-                ' The flag text is converted to Boolean, so it must read as True or False.
-                If Trim(G2DT.Rows(0).Item("ChkRVat").ToString) = True Then
+                ' The flag text is converted to Boolean, so it must read as True or False; a blank
+                ' flag counts as False.
+                If Trim(G2DT.Rows(0).Item("ChkRVat").ToString) <> "" AndAlso Trim(G2DT.Rows(0).Item("ChkRVat").ToString) = True Then
                     If Trim(G2DT.Rows(0).Item("VatRPer").ToString) <> "" Then
                         TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(31).Value = FormatNumber(G2DT.Rows(0).Item("VatRPer"), DECIMAL_NO)
                     Else
@@ -190,15 +191,17 @@ Partial Module Module1
                         TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(37).Value = ""
                     End If
 
-                ElseIf Trim(G2DT.Rows(0).Item("ChkRVat").ToString) = False Then
-                    ' When the flag is off, only the rate is zeroed and cells 34 to 37 keep their
-                    ' earlier values.
+                Else
                     TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
+                    TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(34).Value = ""
+                    TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(35).Value = ""
+                    TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(36).Value = ""
+                    TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(37).Value = ""
                     If Not Tc1 Is Nothing Then Tc1.Text = ""
                 End If
 
             ElseIf GDocType = "011" Or GDocType = "012" Or GDocType = "013" Or GDocType = "014" Then
-                If Trim(G2DT.Rows(0).Item("ChkPVat").ToString) = True Then
+                If Trim(G2DT.Rows(0).Item("ChkPVat").ToString) <> "" AndAlso Trim(G2DT.Rows(0).Item("ChkPVat").ToString) = True Then
                     If Trim(G2DT.Rows(0).Item("VatPPer").ToString) <> "" Then
                         TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(31).Value = FormatNumber(G2DT.Rows(0).Item("VatPPer"), DECIMAL_NO)
                     Else
@@ -226,8 +229,12 @@ Partial Module Module1
                         TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(37).Value = ""
                     End If
 
-                ElseIf Trim(G2DT.Rows(0).Item("ChkPVat").ToString) = False Then
+                Else
                     TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
+                    TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(34).Value = ""
+                    TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(35).Value = ""
+                    TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(36).Value = ""
+                    TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(37).Value = ""
                     Tc1.Text = ""
                 End If
 
