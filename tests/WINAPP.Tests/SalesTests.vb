@@ -186,6 +186,38 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub CreditSaleLineChangedToAnItemWithoutVatSavesNoVatAccount()
+        OnUi(Sub()
+                 Dim main = OpenWarehouse()
+                 Sql("Insert Into Itms1 (ItmNo, ItmName1, ItmName2, ItmUnit1, ItmUnitF1, ItmSPrice1, ItmType, ChkPVat, ChkRVat, VatRPer, VatRAccNo, VatRAccName, VatRNo, VatRName, ItmCost) Values ('200', 'Nut', 'Nut', 'PC', '1', 5, 0, 0, 1, 15, '2301', 'Output VAT', '101', 'Tax bill', 2)")
+                 Sql("Insert Into Whs1 (ItmNo, ItmName1, ItmName2, OpenQnt41, Blnc41) Values ('200', 'Nut', 'Nut', 10, 10)")
+                 Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
+                     main.SalesCreditTSM.PerformClick()
+                     Dim f = Child(Of Form69)()
+                     f.BtnNew.PerformClick()
+                     f.CmbCustName.SelectedIndex = f.CmbCustName.FindStringExact("Customer A")
+                     f.CmbSalesAcc.SelectedIndex = f.CmbSalesAcc.FindStringExact("Sales")
+                     ' The line first gets item 200 (with VAT), then item 100 (without VAT).
+                     TypeCell(f, 0, 1, "200")
+                     Assert.Equal("2301", f.DGV1.Rows(0).Cells(34).Value)
+                     TypeCell(f, 0, 1, "100")
+                     TypeCell(f, 0, 6, "4")
+                     TypeCell(f, 0, 7, "5")
+                     Assert.Equal(20, INV_NUM(f.TxtAmntTot.Text))
+                     f.BtnSave.PerformClick()
+                     Assert.Empty(modals.Names)
+                     Assert.Empty(ErrorWindows())
+                     Assert.Empty(answers.Texts)
+                     f.Close()
+                 End Using
+             End Sub)
+        Dim inv = Sql("Select ItmNo, VatAccNo, VatAccNAme, VatClassNo, VatClassName From SalInv1 Where OriFTYPE = '004' And ONUMBER = 1")
+        Assert.Equal(1, inv.Rows.Count)
+        Assert.Equal("100", inv.Rows(0)("ItmNo"))
+        Assert.Equal({"", "", "", ""}, {inv.Rows(0)("VatAccNo").ToString, inv.Rows(0)("VatAccNAme").ToString, inv.Rows(0)("VatClassNo").ToString, inv.Rows(0)("VatClassName").ToString})
+    End Sub
+
+    <Fact>
     Public Sub CreditSaleReturnBringsTheStockBackAndPostsTheOtherWay()
         OnUi(Sub()
                  Dim main = OpenWarehouse()
