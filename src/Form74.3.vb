@@ -269,6 +269,11 @@ Partial Public Class Form74
             ContSqlConnection.Close()
 
         Catch ex As Exception
+            ' The rights could not be read, so every guarded button is kept off.
+            V74New = False : V74Edit = False : V74Del = False
+            V74Rev = False : V74Sav = False : V74Prt = False
+            BtnNew.Enabled = False : BtnEdit.Enabled = False : BtnDelete.Enabled = False
+            BtnReview.Enabled = False : BtnSave.Enabled = False : Btnprint.Enabled = False
             Dim st As New StackTrace(ex, True)
             Call ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString(), (Len(st.ToString()) - st.ToString().LastIndexOf("e")) - 1)))
 
