@@ -163,6 +163,11 @@ Partial Public Class Form75
             da.Dispose()
             cn.Close()
         Catch ex As Exception
+            ' The rights could not be read, so every guarded button is kept off.
+            V75New = False : V75Edit = False : V75Del = False
+            V75Rev = False : V75Sav = False : V75Prt = False
+            BtnNew.Enabled = False : BtnEdit.Enabled = False : BtnDelete.Enabled = False
+            BtnReview.Enabled = False : BtnSave.Enabled = False : Btnprint.Enabled = False
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
 
