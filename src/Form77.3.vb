@@ -164,6 +164,11 @@ Partial Public Class Form77
             OleDbDataAdapterV.Dispose()
             OledbConnV.Close()
         Catch ex As Exception
+            ' The rights could not be read, so every guarded button is kept off.
+            V77New = False : V77Edit = False : V77Del = False
+            V77Rev = False : V77Sav = False : V77Prt = False
+            BtnNew.Enabled = False : BtnEdit.Enabled = False : BtnDelete.Enabled = False
+            BtnReview.Enabled = False : BtnSave.Enabled = False : Btnprint.Enabled = False
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Microsoft.VisualBasic.Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
         End Try
