@@ -198,6 +198,11 @@ Partial Public Class Form78
             cn.Close()
 
         Catch ex As Exception
+            ' The rights could not be read, so every guarded button is kept off.
+            V78New = False : V78Edit = False : V78Del = False
+            V78Rev = False : V78Sav = False : V78Prt = False
+            BtnNew.Enabled = False : BtnEdit.Enabled = False : BtnDelete.Enabled = False
+            BtnReview.Enabled = False : BtnSave.Enabled = False : Btnprint.Enabled = False
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(MethodBase.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Microsoft.VisualBasic.Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
 
