@@ -183,6 +183,11 @@ Partial Public Class Form18
             DataAdapterV01.Dispose()
             ConV01.Close()
         Catch ex As Exception
+            ' The rights could not be read, so every guarded button is kept off.
+            V18New = False : V18Edit = False : V18Del = False
+            V18Rev = False : V18Sav = False : V18Prt = False
+            BtnNew.Enabled = False : BtnEdit.Enabled = False : BtnDelete.Enabled = False
+            BtnReview.Enabled = False : BtnSave.Enabled = False : Btnprint.Enabled = False
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" & VB.Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString), "", VB.Err.Number, (Trim(Microsoft.VisualBasic.Right(st.ToString, Len(st.ToString) - st.ToString.LastIndexOf("e") - 1))))
         End Try
