@@ -97,6 +97,9 @@ Partial Public Class Form70
 
             End If
         Next
+        ' The item grid sits in a group box, out of the loop's reach, and its cell edits do not
+        ' raise TextChanged, so they are watched here.
+        AddHandler DGV1.CellValueChanged, AddressOf SomethingChanged
     End Sub
 
     Private Sub LOCK_OBJECTS()
@@ -167,8 +170,8 @@ Partial Public Class Form70
                 MDIParent1.Enabled = False
                 Form45.Show()
             End If
-            ' The parent stays disabled after this handler returns, whichever branch ran.
-            MdiParent.Enabled = False
+            ' The parent stays disabled after this handler returns only when a search window was opened.
+            If StockSearchType <> 1 Then MdiParent.Enabled = False
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
         End Try
@@ -222,7 +225,7 @@ Partial Public Class Form70
                 MDIParent1.Enabled = False
                 Form45.Show()
             End If
-            MdiParent.Enabled = False
+            If StockSearchType <> 1 Then MdiParent.Enabled = False
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
         End Try
@@ -287,6 +290,7 @@ Partial Public Class Form70
                 If Not Trim(UnitName) = "" Then
                     Dim SqlConnection1 As New OleDb.OleDbConnection
                     SqlConnection1 = New OleDb.OleDbConnection(SqlProviderStr)
+                    Using SqlConnection1
                     SqlConnection1.Open()
                     ''البحث عن  I 
                     Dim DataAdapter1 As New OleDb.OleDbDataAdapter
@@ -482,7 +486,7 @@ Partial Public Class Form70
                     ''''''''''''''''''''''''
                     ''''''''''''''''''''''''
                     ''''''''''''''''''''''''
-                    DataAdapter1 = New OleDb.OleDbDataAdapter("SELECT * from itms" & Brn_NO & " WHERE Itmno = ? And ItmUNIT1 = ? or ItmUNIT2 = ?  or ItmUNIT3 = ? or ItmUNIT4 = ? or ItmUNIT5 = ? ORDER BY Dnum ASC", SqlConnection1)
+                    DataAdapter1 = New OleDb.OleDbDataAdapter("SELECT * from itms" & Brn_NO & " WHERE Itmno = ? And (ItmUNIT1 = ? or ItmUNIT2 = ?  or ItmUNIT3 = ? or ItmUNIT4 = ? or ItmUNIT5 = ?) ORDER BY Dnum ASC", SqlConnection1)
                     DataAdapter1.SelectCommand.Parameters.AddWithValue("?", ItmNo)
                     DataAdapter1.SelectCommand.Parameters.AddWithValue("?", UnitName)
                     DataAdapter1.SelectCommand.Parameters.AddWithValue("?", UnitName)
@@ -517,6 +521,7 @@ Partial Public Class Form70
 
                     SqlConnection1.Close()
                     Exit Function
+                    End Using
                 End If
 
             End If
@@ -630,6 +635,7 @@ Partial Public Class Form70
 
                 Dim SqlConnection1 As New OleDb.OleDbConnection
                 SqlConnection1 = New OleDb.OleDbConnection(SqlProviderStr)
+                Using SqlConnection1
                 SqlConnection1.Open()
                 ''البحث عن  I 
                 Dim DataAdapter1 As New OleDb.OleDbDataAdapter
@@ -661,6 +667,7 @@ Partial Public Class Form70
 
                 SqlConnection1.Close()
                 Exit Function
+                End Using
 
             End If
             Exit Function
@@ -851,7 +858,8 @@ Partial Public Class Form70
                 Call mouse_Dclick_dgv1()
 
 
-            ElseIf e.KeyChar = Convert.ToChar(Keys.Down) Then
+            ElseIf e.KeyChar = Convert.ToChar(Keys.Down) AndAlso sender Is Nothing Then
+                ' The down arrow arrives only from CmbCurrency_DownArrow, which passes no sender.
                 CmbCurrency.Visible = False
 
                 ' On the last row a new row is added and the combo text is not written. On any
@@ -878,6 +886,13 @@ Partial Public Class Form70
             ERROR_CODE("'" & Err.Description + "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Microsoft.VisualBasic.Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
         End Try
 
+    End Sub
+
+    Private Sub CmbCurrency_DownArrow(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbCurrency.KeyDown
+        If e.KeyCode = Keys.Down Then
+            e.Handled = True
+            CmbCurrency_KeyPress(Nothing, New KeyPressEventArgs(Convert.ToChar(Keys.Down)))
+        End If
     End Sub
 
     Private Sub CmbCurrency_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbCurrency.SelectedIndexChanged
