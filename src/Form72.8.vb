@@ -98,6 +98,9 @@ Partial Public Class Form72
 
             End If
         Next
+        ' The item grid sits in a group box, out of the loop's reach, and its cell edits do not
+        ' raise TextChanged, so they are watched here.
+        AddHandler DGV1.CellValueChanged, AddressOf SomethingChanged
     End Sub
 
     Private Sub LOCK_OBJECTS()
@@ -204,8 +207,8 @@ Partial Public Class Form72
                 MDIParent1.Enabled = False
                 Form45.Show()
             End If
-            ' The parent stays disabled after this handler returns, whichever branch ran.
-            MdiParent.Enabled = False
+            ' The parent stays disabled after this handler returns only when a search window was opened.
+            If StockSearchType <> 1 Then MdiParent.Enabled = False
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
         End Try
@@ -259,7 +262,7 @@ Partial Public Class Form72
                 MDIParent1.Enabled = False
                 Form45.Show()
             End If
-            MdiParent.Enabled = False
+            If StockSearchType <> 1 Then MdiParent.Enabled = False
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
         End Try
@@ -324,6 +327,7 @@ Partial Public Class Form72
                 If Not Trim(UnitName) = "" Then
                     Dim SqlConnection1 As New OleDb.OleDbConnection
                     SqlConnection1 = New OleDb.OleDbConnection(SqlProviderStr)
+                    Using SqlConnection1
                     SqlConnection1.Open()
                     ''البحث عن  I 
                     Dim DataAdapter1 As New OleDb.OleDbDataAdapter
@@ -519,7 +523,7 @@ Partial Public Class Form72
                     ''''''''''''''''''''''''
                     ''''''''''''''''''''''''
                     ''''''''''''''''''''''''
-                    DataAdapter1 = New OleDb.OleDbDataAdapter("SELECT * from itms" & Brn_NO & " WHERE Itmno = ? And ItmUNIT1 = ? or ItmUNIT2 = ?  or ItmUNIT3 = ? or ItmUNIT4 = ? or ItmUNIT5 = ? ORDER BY Dnum ASC", SqlConnection1)
+                    DataAdapter1 = New OleDb.OleDbDataAdapter("SELECT * from itms" & Brn_NO & " WHERE Itmno = ? And (ItmUNIT1 = ? or ItmUNIT2 = ?  or ItmUNIT3 = ? or ItmUNIT4 = ? or ItmUNIT5 = ?) ORDER BY Dnum ASC", SqlConnection1)
                     DataAdapter1.SelectCommand.Parameters.AddWithValue("?", ItmNo)
                     DataAdapter1.SelectCommand.Parameters.AddWithValue("?", UnitName)
                     DataAdapter1.SelectCommand.Parameters.AddWithValue("?", UnitName)
@@ -554,6 +558,7 @@ Partial Public Class Form72
 
                     SqlConnection1.Close()
                     Exit Function
+                    End Using
                 End If
 
             End If
@@ -574,6 +579,7 @@ Partial Public Class Form72
 
                 Dim SqlConnection1 As New OleDb.OleDbConnection
                 SqlConnection1 = New OleDb.OleDbConnection(SqlProviderStr)
+                Using SqlConnection1
                 SqlConnection1.Open()
                 ''البحث عن  I 
                 Dim DataAdapter1 As New OleDb.OleDbDataAdapter
@@ -605,6 +611,7 @@ Partial Public Class Form72
 
                 SqlConnection1.Close()
                 Exit Function
+                End Using
 
             End If
             Exit Function
