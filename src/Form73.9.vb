@@ -74,6 +74,9 @@ Partial Public Class Form73
 
             End If
         Next
+        ' The item grid sits in a group box, out of the loop's reach, and its cell edits do not
+        ' raise TextChanged, so they are watched here.
+        AddHandler DGV1.CellValueChanged, AddressOf SomethingChanged
     End Sub
 
     Private Sub LOCK_OBJECTS()
@@ -234,7 +237,7 @@ Partial Public Class Form73
                 Form45.Show()
 
             End If
-            Me.MdiParent.Enabled = False
+            If StockSearchType <> 1 Then Me.MdiParent.Enabled = False
 
         Catch ex As Exception
 
@@ -264,7 +267,7 @@ Partial Public Class Form73
 
             End If
             ' The parent stays disabled until something sets Enabled back to True.
-            Me.MdiParent.Enabled = False
+            If StockSearchType <> 1 Then Me.MdiParent.Enabled = False
 
         Catch ex As Exception
 
