@@ -214,6 +214,7 @@ Partial Public Class Form79
                 If Not Trim(UnitName) = "" Then
                     Dim SqlConnection1 As New OleDb.OleDbConnection
                     SqlConnection1 = New OleDb.OleDbConnection(SqlProviderStr)
+                    Using SqlConnection1
                     SqlConnection1.Open()
                     ''البحث عن  I 
                     Dim DataAdapter1 As New OleDb.OleDbDataAdapter
@@ -409,7 +410,7 @@ Partial Public Class Form79
                     ''''''''''''''''''''''''
                     ''''''''''''''''''''''''
                     ''''''''''''''''''''''''
-                    DataAdapter1 = New OleDb.OleDbDataAdapter("SELECT * from itms" & Brn_NO & " WHERE Itmno = ? And ItmUNIT1 = ? or ItmUNIT2 = ?  or ItmUNIT3 = ? or ItmUNIT4 = ? or ItmUNIT5 = ? ORDER BY Dnum ASC", SqlConnection1)
+                    DataAdapter1 = New OleDb.OleDbDataAdapter("SELECT * from itms" & Brn_NO & " WHERE Itmno = ? And (ItmUNIT1 = ? or ItmUNIT2 = ?  or ItmUNIT3 = ? or ItmUNIT4 = ? or ItmUNIT5 = ?) ORDER BY Dnum ASC", SqlConnection1)
                     DataAdapter1.SelectCommand.Parameters.AddWithValue("?", ItmNo)
                     DataAdapter1.SelectCommand.Parameters.AddWithValue("?", UnitName)
                     DataAdapter1.SelectCommand.Parameters.AddWithValue("?", UnitName)
@@ -444,6 +445,7 @@ Partial Public Class Form79
 
                     SqlConnection1.Close()
                     Exit Function
+                    End Using
                 End If
 
             End If
@@ -464,6 +466,7 @@ Partial Public Class Form79
 
                 Dim SqlConnection1 As New OleDb.OleDbConnection
                 SqlConnection1 = New OleDb.OleDbConnection(SqlProviderStr)
+                Using SqlConnection1
                 SqlConnection1.Open()
                 ''البحث عن  I 
                 Dim DataAdapter1 As New OleDb.OleDbDataAdapter
@@ -495,6 +498,7 @@ Partial Public Class Form79
 
                 SqlConnection1.Close()
                 Exit Function
+                End Using
 
             End If
             Exit Function
@@ -583,7 +587,7 @@ Partial Public Class Form79
                 Form45.Show()
 
             End If
-            Me.MdiParent.Enabled = False
+            If StockSearchType <> 1 Then Me.MdiParent.Enabled = False
 
         Catch ex As Exception
 
@@ -613,7 +617,7 @@ Partial Public Class Form79
 
             End If
             ' The parent stays disabled until something sets Enabled back to True.
-            Me.MdiParent.Enabled = False
+            If StockSearchType <> 1 Then Me.MdiParent.Enabled = False
 
         Catch ex As Exception
 
@@ -728,7 +732,8 @@ Partial Public Class Form79
                 Loop
                 mouse_Dclick_dgv1()
                 ''''''''''''''''''''''''''''''''''''''''''
-            ElseIf e.KeyChar = Convert.ToChar(40) Then
+            ElseIf e.KeyChar = Convert.ToChar(40) AndAlso sender Is Nothing Then
+                ' The down arrow arrives only from CmbCurrency_DownArrow, which passes no sender.
                 CmbCurrency.Visible = False
 
                 ' On the last row a row is added and the combo text is not written to the cell. On
@@ -753,6 +758,12 @@ Partial Public Class Form79
         Catch ex As Exception
             Call ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Strings.Right(New StackTrace(ex, True).ToString(), Microsoft.VisualBasic.Strings.Len(New StackTrace(ex, True).ToString()) - New StackTrace(ex, True).ToString().LastIndexOf("e") - 1)))
         End Try
+    End Sub
+    Private Sub CmbCurrency_DownArrow(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbCurrency.KeyDown
+        If e.KeyCode = Keys.Down Then
+            e.Handled = True
+            CmbCurrency_KeyPress(Nothing, New System.Windows.Forms.KeyPressEventArgs(Convert.ToChar(Keys.Down)))
+        End If
     End Sub
 
     Private Sub CmbCurrency_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbCurrency.SelectedIndexChanged
