@@ -693,7 +693,7 @@ Partial Class Form74
         Me.LblPayWay.Name = "LblPayWay"
         Me.LblPayWay.Size = New System.Drawing.Size(97, 24)
         Me.LblPayWay.TabIndex = 127
-        Me.LblPayWay.Text = "دفع / 2"
+        Me.LblPayWay.Text = "دفع / 3"
         Me.LblPayWay.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'LblPayWay1
