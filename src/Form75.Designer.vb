@@ -1097,7 +1097,7 @@ Partial Class Form75
         Me.LblPayWay.Name = "LblPayWay"
         Me.LblPayWay.Size = New System.Drawing.Size(97, 24)
         Me.LblPayWay.TabIndex = 127
-        Me.LblPayWay.Text = "دفع / 2"
+        Me.LblPayWay.Text = "دفع / 3"
         Me.LblPayWay.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'CmbPayWay1
