@@ -191,7 +191,7 @@ Partial Class Form77
         Me.LblPayWay.Name = "LblPayWay"
         Me.LblPayWay.Size = New System.Drawing.Size(97, 24)
         Me.LblPayWay.TabIndex = 127
-        Me.LblPayWay.Text = "دفع / 2"
+        Me.LblPayWay.Text = "دفع / 3"
         Me.LblPayWay.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'GRB3
