@@ -512,6 +512,28 @@ Public Class StockTests
     End Sub
 
     <Fact>
+    Public Sub VendorSearchWithTheUserDefinedSearchTypeLeavesTheMainWindowUsable()
+        NewWarehouse()
+        Ui(Sub()
+               Using answers As New MessageAnswerer(DialogResult.Yes)
+                   Dim main = WINAPP.My.MyProject.Forms.MDIParent1
+                   Dim f = NewDoc(Of Form75)(main.PurCreditTSM)
+                   ' Search type 1 (user defined, read from the Path table at the start) opens no
+                   ' search window.
+                   StockSearchType = 1
+                   Try
+                       Click(f, "BtnCustSearch")
+                   Finally
+                       StockSearchType = 0
+                   End Try
+                   Assert.False(Application.OpenForms.OfType(Of Form45)().Any(Function(x) x.Visible))
+                   Assert.True(main.Enabled)
+                   f.Close()
+               End Using
+           End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TransferOfTwoLinesMovesStockIntoTheOtherStoreAndBackOnDelete()
         NewWarehouse()
         Opening("2", 10)
