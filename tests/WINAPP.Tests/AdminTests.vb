@@ -375,6 +375,25 @@ Public Class AdminTests
     End Sub
 
     <Fact>
+    Public Sub PlateSheetWiderThanTheGridIsRead()
+        NewDatabase()
+        LogIn()
+        Dim book = Path.Combine(Folder, "wide.xlsx")
+        WriteSheet(book, {Enumerable.Range(1, 20).Select(Function(n) CObj("C" & n)).ToArray()})
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     Dim f = Open(Of Form97)(Main().CostCenterTestToolStripMenuItem)
+                     f.TxtSelectXlsFile.Text = book
+                     f.Button1.PerformClick()
+                     ' The grid's 18 columns take the sheet's first 18.
+                     Assert.Equal("C18", f.DGV1.Rows(0).Cells(17).Value)
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+    End Sub
+
+    <Fact>
     Public Sub ItemLabelCarriesTheItemCodeAsACode128Barcode()
         AtBranch()
         Sql("INSERT INTO Itms1 (ItmNo, ItmName1, ItmSPRICE1) VALUES ('A100', 'Pen', 4)")
