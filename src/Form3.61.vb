@@ -369,8 +369,12 @@ Partial Public Class Form3
         Form85.TxtDsnFile.Text = "EFIXTREE"
         Form85.TxtDsnTbl.Text = "EFIXTREE"
         Form85.Show()
+        ' The controls are bound only the first time this item is used; they stay bound until the
+        ' window closes.
+        Dim Bound03 As Boolean = worker.boundControls.Count > 0
         For Each myObj In oList03
             myObj.Enabled = True
+            If Bound03 Then Continue For
             If Not (Trim(myObj.Name) = "BtnRoot" Or Trim(myObj.Name) = "BtnNew" Or Trim(myObj.Name) = "BtnEdit" Or Trim(myObj.Name) = "BtnDelete" Or Trim(myObj.Name) = "BtnSave" Or Trim(myObj.Name) = "BtnMove" Or Trim(myObj.Name) = "Btnprint" Or Trim(myObj.Name) = "BtnTree" Or Trim(myObj.Name) = "BtnExit") Then
                 If TypeOf (myObj) Is Label Or TypeOf (myObj) Is CheckBox Then
                     rc = New ResizeableControl(myObj)
