@@ -30,8 +30,12 @@ Partial Public Class Form43
         Form85.TxtDsnFile.Text = "DesWinRep"
         Form85.TxtDsnTbl.Text = "Win43Rep"
         Form85.Show()
+        ' The controls are bound only the first time this item is used; they stay bound until the
+        ' window closes.
+        Dim Bound43 As Boolean = worker.boundControls.Count > 0
         For Each myObj In oList43
             myObj.Enabled = True
+            If Bound43 Then Continue For
             If TypeOf (myObj) Is Label Or TypeOf (myObj) Is CheckBox Then
                 rc = New ResizeableControl(myObj)
             Else
