@@ -104,8 +104,12 @@ Partial Public Class Form49
         Form85.TxtDsnFile.Text = "DesperMaint"
         Form85.TxtDsnTbl.Text = "DesperMaint"
         Form85.Show()
+        ' The controls are bound only the first time this item is used; they stay bound until the
+        ' window closes.
+        Dim Bound49 As Boolean = worker.boundControls.Count > 0
         For Each myObj In oList49
             myObj.Enabled = True
+            If Bound49 Then Continue For
             If TypeOf (myObj) Is Label Or TypeOf (myObj) Is CheckBox Then
                 rc49 = New ResizeableControl(myObj)
             Else
