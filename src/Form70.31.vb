@@ -62,8 +62,12 @@ Partial Public Class Form70
         Form85.TxtDsnFile.Text = "DesSalReCa"
         Form85.TxtDsnTbl.Text = "DesSalReCa"
         Form85.Show()
+        ' The controls are bound only the first time this item is used; they stay bound until the
+        ' window closes.
+        Dim Bound70 As Boolean = worker.boundControls.Count > 0
         For Each myObj In oList70
             myObj.Enabled = True
+            If Bound70 Then Continue For
             If Not (Trim(myObj.Name) = "BtnNew" Or Trim(myObj.Name) = "BtnEdit" Or Trim(myObj.Name) = "BtnDelete" Or Trim(myObj.Name) = "BtnReview" Or Trim(myObj.Name) = "BtnSave" Or Trim(myObj.Name) = "Btnprint" Or Trim(myObj.Name) = "BtnExit") Then
                 If TypeOf (myObj) Is Label Or TypeOf (myObj) Is CheckBox Then
                     rc70 = New ResizeableControl(myObj)
