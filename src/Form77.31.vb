@@ -54,8 +54,12 @@ Partial Public Class Form77
         Form85.TxtDsnFile.Text = "DesPurReCr"
         Form85.TxtDsnTbl.Text = "DesPurReCr"
         Form85.Show()
+        ' The controls are bound only the first time this item is used; they stay bound until the
+        ' window closes.
+        Dim Bound77 As Boolean = worker.boundControls.Count > 0
         For Each myObj In oList77
             myObj.Enabled = True
+            If Bound77 Then Continue For
             If Not (Trim(myObj.Name) = "BtnNew" Or Trim(myObj.Name) = "BtnEdit" Or Trim(myObj.Name) = "BtnDelete" Or Trim(myObj.Name) = "BtnReview" Or Trim(myObj.Name) = "BtnSave" Or Trim(myObj.Name) = "Btnprint" Or Trim(myObj.Name) = "BtnExit") Then
                 If TypeOf (myObj) Is Label Or TypeOf (myObj) Is CheckBox Then
                     rc77 = New ResizeableControl(myObj)
