@@ -54,8 +54,12 @@ Partial Public Class Form78
         Form85.TxtDsnFile.Text = "DesPo"
         Form85.TxtDsnTbl.Text = "DesPo"
         Form85.Show()
+        ' The controls are bound only the first time this item is used; they stay bound until the
+        ' window closes.
+        Dim Bound78 As Boolean = worker.boundControls.Count > 0
         For Each myObj In oList78
             myObj.Enabled = True
+            If Bound78 Then Continue For
             If Not (Trim(myObj.Name) = "BtnNew" Or Trim(myObj.Name) = "BtnEdit" Or Trim(myObj.Name) = "BtnDelete" Or Trim(myObj.Name) = "BtnReview" Or Trim(myObj.Name) = "BtnSave" Or Trim(myObj.Name) = "Btnprint" Or Trim(myObj.Name) = "BtnExit") Then
                 If TypeOf (myObj) Is Label Or TypeOf (myObj) Is CheckBox Then
                     rc78 = New ResizeableControl(myObj)
