@@ -54,8 +54,12 @@ Partial Public Class Form79
         Form85.TxtDsnFile.Text = "DesDelvVou"
         Form85.TxtDsnTbl.Text = "DesDelvVou"
         Form85.Show()
+        ' The controls are bound only the first time this item is used; they stay bound until the
+        ' window closes.
+        Dim Bound79 As Boolean = worker.boundControls.Count > 0
         For Each myObj In oList79
             myObj.Enabled = True
+            If Bound79 Then Continue For
             If Not (Trim(myObj.Name) = "BtnNew" Or Trim(myObj.Name) = "BtnEdit" Or Trim(myObj.Name) = "BtnDelete" Or Trim(myObj.Name) = "BtnReview" Or Trim(myObj.Name) = "BtnSave" Or Trim(myObj.Name) = "Btnprint" Or Trim(myObj.Name) = "BtnExit") Then
                 If TypeOf (myObj) Is Label Or TypeOf (myObj) Is CheckBox Then
                     rc79 = New ResizeableControl(myObj)
