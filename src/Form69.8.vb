@@ -98,6 +98,9 @@ Partial Public Class Form69
 
             End If
         Next
+        ' The item grid sits in a group box, out of the loop's reach, and its cell edits do not
+        ' raise TextChanged, so they are watched here.
+        AddHandler DGV1.CellValueChanged, AddressOf SomethingChanged
     End Sub
 
     Private Sub LOCK_OBJECTS()
@@ -168,8 +171,8 @@ Partial Public Class Form69
                 MDIParent1.Enabled = False
                 Form45.Show()
             End If
-            ' The parent stays disabled after this handler returns, whichever branch ran.
-            MdiParent.Enabled = False
+            ' The parent stays disabled after this handler returns only when a search window was opened.
+            If StockSearchType <> 1 Then MdiParent.Enabled = False
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
         End Try
@@ -223,7 +226,7 @@ Partial Public Class Form69
                 MDIParent1.Enabled = False
                 Form45.Show()
             End If
-            MdiParent.Enabled = False
+            If StockSearchType <> 1 Then MdiParent.Enabled = False
         Catch ex As Exception
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(New StackTrace(ex, True).ToString, Len(New StackTrace(ex, True).ToString) - New StackTrace(ex, True).ToString.LastIndexOf("e") - 1)))
         End Try
@@ -288,6 +291,7 @@ Partial Public Class Form69
                 If Not Trim(UnitName) = "" Then
                     Dim SqlConnection1 As New OleDb.OleDbConnection
                     SqlConnection1 = New OleDb.OleDbConnection(SqlProviderStr)
+                    Using SqlConnection1
                     SqlConnection1.Open()
                     ''البحث عن  I 
                     Dim DataAdapter1 As New OleDb.OleDbDataAdapter
@@ -483,7 +487,7 @@ Partial Public Class Form69
                     ''''''''''''''''''''''''
                     ''''''''''''''''''''''''
                     ''''''''''''''''''''''''
-                    DataAdapter1 = New OleDb.OleDbDataAdapter("SELECT * from itms" & Brn_NO & " WHERE Itmno = ? And ItmUNIT1 = ? or ItmUNIT2 = ?  or ItmUNIT3 = ? or ItmUNIT4 = ? or ItmUNIT5 = ? ORDER BY Dnum ASC", SqlConnection1)
+                    DataAdapter1 = New OleDb.OleDbDataAdapter("SELECT * from itms" & Brn_NO & " WHERE Itmno = ? And (ItmUNIT1 = ? or ItmUNIT2 = ?  or ItmUNIT3 = ? or ItmUNIT4 = ? or ItmUNIT5 = ?) ORDER BY Dnum ASC", SqlConnection1)
                     DataAdapter1.SelectCommand.Parameters.AddWithValue("?", ItmNo)
                     DataAdapter1.SelectCommand.Parameters.AddWithValue("?", UnitName)
                     DataAdapter1.SelectCommand.Parameters.AddWithValue("?", UnitName)
@@ -518,6 +522,7 @@ Partial Public Class Form69
 
                     SqlConnection1.Close()
                     Exit Function
+                    End Using
                 End If
 
             End If
@@ -586,6 +591,7 @@ Partial Public Class Form69
 
                 Dim SqlConnection1 As New OleDb.OleDbConnection
                 SqlConnection1 = New OleDb.OleDbConnection(SqlProviderStr)
+                Using SqlConnection1
                 SqlConnection1.Open()
                 ''البحث عن  I 
                 Dim DataAdapter1 As New OleDb.OleDbDataAdapter
@@ -617,6 +623,7 @@ Partial Public Class Form69
 
                 SqlConnection1.Close()
                 Exit Function
+                End Using
 
             End If
             Exit Function
@@ -807,7 +814,8 @@ Partial Public Class Form69
                 Call mouse_Dclick_dgv1()
 
 
-            ElseIf e.KeyChar = Convert.ToChar(Keys.Down) Then
+            ElseIf e.KeyChar = Convert.ToChar(Keys.Down) AndAlso sender Is Nothing Then
+                ' The down arrow arrives only from CmbCurrency_DownArrow, which passes no sender.
                 CmbCurrency.Visible = False
 
                 ' On the last row a new row is added and the combo text is not written. On any
@@ -834,6 +842,13 @@ Partial Public Class Form69
             ERROR_CODE("'" & Err.Description + "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Microsoft.VisualBasic.Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
         End Try
 
+    End Sub
+
+    Private Sub CmbCurrency_DownArrow(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbCurrency.KeyDown
+        If e.KeyCode = Keys.Down Then
+            e.Handled = True
+            CmbCurrency_KeyPress(Nothing, New KeyPressEventArgs(Convert.ToChar(Keys.Down)))
+        End If
     End Sub
 
     Private Sub CmbCurrency_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbCurrency.SelectedIndexChanged
