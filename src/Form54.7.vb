@@ -73,8 +73,8 @@ Partial Public Class Form54
                 Form45.Show()
 
             End If
-            ' The parent stays disabled until something sets Enabled back to True.
-            Me.MdiParent.Enabled = False
+            ' The parent stays disabled after this handler returns only when a search window was opened.
+            If StockSearchType <> 1 Then Me.MdiParent.Enabled = False
 
         Catch ex As Exception
 
