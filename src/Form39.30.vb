@@ -58,9 +58,11 @@ Partial Public Class Form39
             If TypeOf ctrl Is TextBox Then
                 AddHandler DirectCast(ctrl, TextBox).TextChanged, AddressOf SomethingChanged
             ElseIf TypeOf ctrl Is DataGridView Then
-                AddHandler DirectCast(ctrl, DataGridView).TextChanged, AddressOf SomethingChanged
+                AddHandler DirectCast(ctrl, DataGridView).CellValueChanged, AddressOf SomethingChanged
             End If
         Next
+        ' The grid DGV1 sits in GRB3, out of the loop's reach, so it is watched by name.
+        AddHandler DGV1.CellValueChanged, AddressOf SomethingChanged
     End Sub
 
     Private Sub BtnREVIEW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnReview.Click
