@@ -22,11 +22,13 @@ Partial Public Class Form10
             ElseIf TypeOf (objControl) Is TextBox Then
                 AddHandler DirectCast(objControl, TextBox).TextChanged, AddressOf SomethingChanged
             ElseIf TypeOf (objControl) Is DataGridView Then
-                AddHandler DirectCast(objControl, DataGridView).TextChanged, AddressOf SomethingChanged
+                AddHandler DirectCast(objControl, DataGridView).CellValueChanged, AddressOf SomethingChanged
             Else
 
             End If
         Next
+        ' The grid DGV1 sits in Pnl02, out of the loop's reach, so it is watched by name.
+        AddHandler DGV1.CellValueChanged, AddressOf SomethingChanged
     End Sub
 
     Private Sub CmbDiscType_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles CmbDiscType.SelectedIndexChanged
