@@ -39,10 +39,12 @@ Partial Public Class Form18
                 ' TextChanged.
                 AddHandler DirectCast(ctrl, TextBox).TextChanged, AddressOf SomethingChanged
             ElseIf TypeOf ctrl Is DataGridView Then
-                AddHandler DirectCast(ctrl, DataGridView).TextChanged, AddressOf SomethingChanged
+                AddHandler DirectCast(ctrl, DataGridView).CellValueChanged, AddressOf SomethingChanged
             Else
             End If
         Next
+        ' The grid DGV1 sits in GRB8, out of the loop's reach, so it is watched by name.
+        AddHandler DGV1.CellValueChanged, AddressOf SomethingChanged
     End Sub
 
     Private Sub txtTextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -153,6 +155,7 @@ Partial Public Class Form18
 
                 Dim SqlConnection1 As New OleDb.OleDbConnection
                 SqlConnection1 = New OleDb.OleDbConnection(SqlProviderStr)
+                Using SqlConnection1
                 SqlConnection1.Open()
                 ''البحث عن  I 
                 Dim DataAdapter1 As New OleDb.OleDbDataAdapter
@@ -184,6 +187,7 @@ Partial Public Class Form18
 
                 SqlConnection1.Close()
                 Exit Function
+                End Using
 
             End If
             Exit Function
