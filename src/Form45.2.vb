@@ -31,6 +31,7 @@ Partial Public Class Form45
         accessConnection.ConnectionString = SqlProviderStr
 
         accessConnection.Open()
+        Try
         accessCommand.Connection = accessConnection
         da.SelectCommand = accessCommand
         ' The mapping renames the filled "Table" to tableName, but the grid below binds by index,
@@ -49,7 +50,9 @@ Partial Public Class Form45
                 CmbFields.Items.Add(accessDataSet.Tables(0).Columns(i).Caption)
             Next
         End If
+        Finally
         accessConnection.Close()
+        End Try
 
 
         stop_time = Now
