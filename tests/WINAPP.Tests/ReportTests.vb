@@ -289,6 +289,39 @@ Public Class ReportTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub PrintingAReportWhosePageHoldsAllButOneRowPrintsTheLastRowOnASecondPage()
+        Dim main = Start()
+        AddVou("018", 1, "2024-01-05", "11", "41", 80)
+        Dim pages As Integer = 0
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.RepJeTSM.PerformClick()
+                     Dim f = Child(Of Form16)(main)
+                     CType(f.GRB2.Controls("018"), CheckBox).Checked = True
+                     f.B4.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim r = WINAPP.My.MyProject.Forms.Form8
+                 Assert.Equal(3, r.DGV1.RowCount)
+                 ' The pages as Form8's print page handler draws them for the preview, portrait
+                 ' (this machine has no printer, whose page settings the handler reads); rows are
+                 ' 30 high below the heading, so a margin ending at 240 holds the two lines and
+                 ' leaves the total row for the next page.
+                 Using page As New System.Drawing.Bitmap(1100, 1200), g = System.Drawing.Graphics.FromImage(page)
+                     Dim more As Boolean = True
+                     While more And pages < 5
+                         Dim args As New System.Drawing.Printing.PrintPageEventArgs(g, New System.Drawing.Rectangle(0, 0, 1100, 240), New System.Drawing.Rectangle(0, 0, 1100, 1200), New System.Drawing.Printing.PageSettings())
+                         G_PrintReport01(Trim(r.Lbl1.Text), r, r.DGV1, r.pdocCoreSample, args, 0)
+                         pages += 1
+                         more = args.HasMorePages
+                     End While
+                 End Using
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+        Assert.Equal(2, pages)
+    End Sub
+
     ''' <summary>A document's total row in Vou1 (VouArrangeNo '1'), as the invoice screens store it.</summary>
     Private Shared Sub AddInvoiceTotal(ftype As String, no As Integer, day As String, cust As String, amount As Double, vat As Double, cost As Double)
         Sql("INSERT INTO Vou1 (OriFTYPE, FTYPE, ONUMBER, FDATE, FCODE, FNAME, AMOUNT, VATAMNT, INVCOST, CUST2NAME, VOUARRANGENO, DOCTYPENAME) VALUES (?, ?, ?, ?, '11', 'Ali', ?, ?, ?, ?, '1', 'Invoice')",
