@@ -568,6 +568,31 @@ Public Class ReportTests
 
 
     <Fact>
+    Public Sub MaintenanceOrdersReportOfAPeriodNamesThatPeriodInItsTitle()
+        Dim main = Start(5)
+        Dim ord = "INSERT INTO MntOrd1 (DocNo, CODE2, DocDate, CarLwhano, CustName, EngName, TotalAmount) VALUES (?, '0', ?, ?, ?, 'Sami', ?)"
+        Sql(ord, "1", "2024-03-01", "ABC 1", "Ali", 250)
+        Sql(ord, "2", "2024-04-05", "XYZ 2", "Omar", 100)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.MntOrdRepTSM.PerformClick()
+                     Dim f = Child(Of Form92)(main)
+                     f.Rd04Ind.Checked = True
+                     f.Msk04From.Text = "01/03/2024"
+                     f.Msk04To.Text = "31/03/2024"
+                     f.Btn04Exe.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim rows = Shown()
+                 Assert.Equal({"1", "***"}, {rows(0)(0), rows(1)(0)})
+                 Dim f4 = Child(Of Form92)(main)
+                 Assert.EndsWith("الفترة : من " & Trim(f4.Msk04From.Text) & " الي " & Trim(f4.Msk04To.Text), WINAPP.My.MyProject.Forms.Form8.Lbl1.Text)
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
+
+    <Fact>
     Public Sub EventsReportListsTheChosenOrdersEvents()
         Dim main = Start(5)
         Dim evt = "INSERT INTO MaintEvents1 (DocNo, DocDate, CarLwhano, EventName, TechName, ItmName, DGV4Quntity, DGV4Price, DGV4Amount) VALUES (?, '2024-03-01', 'ABC 1', ?, 'Sami', ?, ?, ?, ?)"
