@@ -49,20 +49,6 @@ Public Class Form97
         End If
     End Sub
     Private Declare Function GetWindowThreadProcessId Lib "user32.dll" (hWnd As IntPtr, ByRef lpdwProcessId As Integer) As Integer
-    Private Sub KillExcelProcess()
-        Try
-            Dim vProcesses As System.Diagnostics.Process()
-            ' Any failure while listing or killing processes is swallowed by the empty Catch.
-            vProcesses = System.Diagnostics.Process.GetProcessesByName("EXCEL")
-            For Each vProcess As System.Diagnostics.Process In vProcesses
-                vProcess.Kill()
-
-            Next
-        Catch ex As Exception
-
-        End Try
-
-    End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If Trim(TxtSelectXlsFile.Text) = "" Then
