@@ -198,12 +198,12 @@ Partial Module Module1
         Comd1 = New OleDbDataAdapter("SELECT " & St & " FROM " & Datatbl & " Where DSECONDRY = 0 ", Comd)
 
         DesTbl1 = New DataTable("CustTbl")
-        Comd1.Fill(DesTbl1)
+        If St <> "" Then Comd1.Fill(DesTbl1)
         If DesTbl1.Rows.Count > 0 Then
             For i = 0 To DesTable.Rows.Count - 1
                 If Val(DesTable.Rows(i).Item("TOT")) = 1 Then
                     If DesTable.Rows(i).Item("Ftype") = "B" Then
-                        Form8.DGV1.Rows(Form8.DGV1.RowCount - 1).Cells(DesTable.Rows(i).Item("IndxNO")).Value = FUN_BALNCE(FormatNumber(DesTbl1.Rows(0).Item(DesTable.Rows(i).Item("FIELD").ToString & "7"), DesTable.Rows(i).Item("DEC")))
+                        If Not IsDBNull(DesTbl1.Rows(0).Item(DesTable.Rows(i).Item("FIELD").ToString & "7")) Then Form8.DGV1.Rows(Form8.DGV1.RowCount - 1).Cells(DesTable.Rows(i).Item("IndxNO")).Value = FUN_BALNCE(FormatNumber(DesTbl1.Rows(0).Item(DesTable.Rows(i).Item("FIELD").ToString & "7"), DesTable.Rows(i).Item("DEC")))
                     Else
                         ' A sum over no rows comes back as DBNull, so the total cell stays empty.
                         If Not IsDBNull(DesTbl1.Rows(0).Item(DesTable.Rows(i).Item("FIELD").ToString & "7")) Then
