@@ -148,9 +148,10 @@ Partial Module Module1
             DtblAdp = New OleDbDataAdapter(("SELECT " & SqlFldStr & " FROM " & Datatbl & " "), DTblSql)
             DtblDT = New DataTable("CustTbl")
             DtblAdp.Fill(DtblDT)
+            Form8.DGV1.RowCount += 1
             If DtblDT.Rows.Count > 0 Then
                 For K = 0 To TblDT.Rows.Count - 1
-                    If Val(TblDT.Rows(K)("TOT")) = 1 Then
+                    If Val(TblDT.Rows(K)("TOT").ToString) = 1 Then
                         ' A SUM query with no GROUP BY returns a single row, so row 0 holds every
                         ' total.
                         Form8.DGV1.Rows(Form8.DGV1.RowCount - 1).Cells(TblDT.Rows(K)("IndxNO")).Value = FormatNumber(DtblDT.Rows(0)(TblDT.Rows(K)("FIELD").ToString() & "7"), TblDT.Rows(K)("DEC"))
