@@ -193,10 +193,10 @@ Partial Module Module1
         ' The sums cover every row of Datatbl and return a single row.
         datacmd = New OleDbDataAdapter("SELECT " & qtury & " FROM " & Datatbl & "  ", dataconn)
         DataACCtbl = New DataTable("CustTbl")
-        datacmd.Fill(DataACCtbl)
+        If qtury <> "" Then datacmd.Fill(DataACCtbl)
         If DataACCtbl.Rows.Count > 0 Then
             For I = 0 To DesignTbl.Rows.Count - 1
-                If Val(DesignTbl.Rows(I).Item("TOT")) = 1 Then
+                If Val(DesignTbl.Rows(I).Item("TOT").ToString) = 1 Then
                     ' Balance totals are rounded to DEC digits before being passed to FUN_BALNCE.
                     If DesignTbl.Rows(I).Item("Ftype") = "B" Then
                         ' FOR BALANCE COLUMNS
