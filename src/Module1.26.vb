@@ -7,7 +7,12 @@ Partial Module Module1
     Public Sub FillGrbWithLocsAsChk(ByVal TGrb As System.Windows.Forms.GroupBox, ByVal AddAccLocs As Boolean, ByVal AddWhsLocs As Boolean, ByVal AddPosLocs As Boolean)
         ' Old boxes must be cleared first, because the position of each new box comes from the
         ' panel's control count.
+        Dim OldCtls(TGrb.Controls.Count - 1) As System.Windows.Forms.Control
+        TGrb.Controls.CopyTo(OldCtls, 0)
         TGrb.Controls.Clear()
+        For Each OldCtl As System.Windows.Forms.Control In OldCtls
+            OldCtl.Dispose()
+        Next
 
         Dim ChkBut As New System.Windows.Forms.CheckBox
 
