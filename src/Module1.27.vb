@@ -171,10 +171,10 @@ Partial Module Module1
         ' shown.
         purSqlDataAdapter2 = New OleDbDataAdapter("SELECT " & SumStr & " FROM " + Datatbl + " Where DSECONDRY = 0 ", sconSubTract)
         DCustTbl = New DataTable("CustTbl")
-        purSqlDataAdapter2.Fill(DCustTbl)
+        If SumStr <> "" Then purSqlDataAdapter2.Fill(DCustTbl)
         If DCustTbl.Rows.Count > 0 Then
             For i = 0 To CustTbl.Rows.Count - 1
-                If Val(CustTbl.Rows(i)("TOT")) = 1 Then
+                If Val(CustTbl.Rows(i)("TOT").ToString) = 1 Then
                     If CustTbl.Rows(i)("Ftype") = "B" Then
                         ' For B columns the sum is formatted first and the formatted text is
                         ' passed to FUN_BALNCE. Row cells pass the raw value instead.
