@@ -9,17 +9,20 @@ Partial Module Module1
         Dim CTotal As Double = 0.0
         Dim cn1 As New ADODB.Connection
         cn1.Open(SqlProviderStr)
+        Try
         Dim rs1 As New ADODB.Recordset
         With rs1
             .Open("SELECT sum(" & CFieldname & ") AS DD FROM " & CTblName & CWhere & "   ", cn1, 1, 2)
             If .BOF And .EOF Then
             Else
-                CTotal = .Fields("dd").Value
+                If Not IsDBNull(.Fields("dd").Value) Then CTotal = .Fields("dd").Value
             End If
             .Close()
         End With
         rs1 = Nothing
+        Finally
         cn1.Close()
+        End Try
         Return CTotal
     End Function
 
@@ -47,7 +50,7 @@ Partial Module Module1
     End Function
 
     Public Function GetBalanceForAcc(ByVal TargetAccNo As String) As Object
-        Dim Currentbalance As Single = 0.0
+        Dim Currentbalance As Double = 0.0
         Dim cn As New ADODB.Connection
         cn.Open(SqlProviderStr)
         Dim rs As New ADODB.Recordset
