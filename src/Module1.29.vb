@@ -25,7 +25,8 @@ Partial Module Module1
             ' example, O'K is sent as 'O''K'.
             .Open("SELECT * FROM " & ARFixTbl & " WHERE DCODE1 = '" & Replace(Trim(ACC_NO), "'", "''") & "'", ADOCn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockPessimistic)
             If .BOF And .EOF Then
-
+                .Close()
+                ADOCn.Close()
             Else
                 ' The walk starts from this row's parent code, so the first row updated is the
                 ' parent, not the row itself.
@@ -144,7 +145,8 @@ Partial Module Module1
             ' leaves every table unchanged.
             .Open("SELECT * FROM " & ARFixTbl & " WHERE DCODE1 = '" & Replace(Trim(ACC_NO), "'", "''") & "'", ADOCn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockPessimistic)
             If .BOF And .EOF Then
-
+                .Close()
+                ADOCn.Close()
             Else
                 DCode2 = Trim(.Fields!DCODE2.Value)
                 .Close()
