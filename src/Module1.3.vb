@@ -77,6 +77,7 @@ Partial Module Module1
                             If DT.Rows(i)("CtrlCase") = True Then 'HasDropDownItems should be checked
 
                                 Dim mnu As ToolStripMenuItem = FndMnu(DT.Rows(i)("mnuName").ToString)
+                                If mnu IsNot Nothing Then
 
                                 ' The rights cell value is converted straight to Boolean by late
                                 ' binding, so it must hold a value that converts, such as
@@ -95,6 +96,7 @@ Partial Module Module1
                                         mnu.Text = Trim(DT.Rows(i)("TIconTitleEn").ToString)
                                     End If
                                 End If
+                                End If
                             End If
 
                             If DT.Rows(i)("TDis") = True And Trim(DT.Rows(i)("CtrlFLP").ToString) <> "" Then
@@ -102,7 +104,7 @@ Partial Module Module1
                                 ' TIconTitle, for example "0" & "Sales" gives "0Sales". The user
                                 ' branch uses "1". The button lookup always uses TIconTitle, even
                                 ' when LANG is 1.
-                                Ctrl = FORMZ.Controls.Find("1" & DT.Rows(i)("TIconTitle").ToString, True)(0)
+                                Ctrl = FndCtrl("1" & DT.Rows(i)("TIconTitle").ToString)
 
                                 If Ctrl IsNot Nothing Then
                                     ' Only Enabled is set here. When ValdtyEnbVsbl hid the button,
@@ -137,6 +139,7 @@ Partial Module Module1
                             If DT.Rows(i)("AccCase") = -1 Then 'HasDropDownItems should be checked
 
                                 Dim mnu As ToolStripMenuItem = FndMnu(DT.Rows(i)("mnuName").ToString)
+                                If mnu IsNot Nothing Then
 
                                 mnu.Enabled = DT0.Rows(0)(DT.Rows(i)("AccVldtyNo").ToString())
 
@@ -150,10 +153,11 @@ Partial Module Module1
                                         mnu.Text = Trim(DT.Rows(i)("TIconTitleEn").ToString)
                                     End If
                                 End If
+                                End If
                             End If
 
                             If DT.Rows(i)("TDis") = -1 And Trim(DT.Rows(i)("AccFLP").ToString) <> "" Then
-                                Dim Ctrl As Control = FORMZ.Controls.Find("0" & DT.Rows(i)("TIconTitle").ToString, True)(0)
+                                Dim Ctrl As Control = FndCtrl("0" & DT.Rows(i)("TIconTitle").ToString)
 
                                 If Ctrl IsNot Nothing Then
                                     Ctrl.Enabled = DT0.Rows(0)(DT.Rows(i)("AccVldtyNo").ToString())
@@ -184,6 +188,7 @@ Partial Module Module1
                             If DT.Rows(i)("WarehCase") = -1 Then 'HasDropDownItems should be checked
 
                                 Dim mnu As ToolStripMenuItem = FndMnu(DT.Rows(i)("mnuName").ToString)
+                                If mnu IsNot Nothing Then
 
                                 mnu.Enabled = DT0.Rows(0)(DT.Rows(i)("WarehVldtyNo").ToString())
 
@@ -196,10 +201,11 @@ Partial Module Module1
                                         mnu.Text = Trim(DT.Rows(i)("TIconTitleEn").ToString)
                                     End If
                                 End If
+                                End If
                             End If
 
                             If DT.Rows(i)("TDis") = -1 And Trim(DT.Rows(i)("WarehFLP").ToString) <> "" Then
-                                Dim Ctrl As Control = FORMZ.Controls.Find("4" & DT.Rows(i)("TIconTitle").ToString, True)(0)
+                                Dim Ctrl As Control = FndCtrl("4" & DT.Rows(i)("TIconTitle").ToString)
 
                                 If Ctrl IsNot Nothing Then
                                     Ctrl.Enabled = DT0.Rows(0)(DT.Rows(i)("WarehVldtyNo").ToString())
@@ -229,6 +235,7 @@ Partial Module Module1
                             If DT.Rows(i)("ShowrCase") = -1 Then 'HasDropDownItems should be checked
 
                                 Dim mnu As ToolStripMenuItem = FndMnu(DT.Rows(i)("mnuName").ToString)
+                                If mnu IsNot Nothing Then
 
                                 mnu.Enabled = DT0.Rows(0)(DT.Rows(i)("ShowrVldtyNo").ToString())
 
@@ -241,10 +248,11 @@ Partial Module Module1
                                         mnu.Text = Trim(DT.Rows(i)("TIconTitleEn").ToString)
                                     End If
                                 End If
+                                End If
                             End If
 
                             If DT.Rows(i)("TDis") = -1 And Trim(DT.Rows(i)("ShowrFLP").ToString) <> "" Then
-                                Dim Ctrl As Control = FORMZ.Controls.Find("5" & DT.Rows(i)("TIconTitle").ToString, True)(0)
+                                Dim Ctrl As Control = FndCtrl("5" & DT.Rows(i)("TIconTitle").ToString)
 
                                 If Ctrl IsNot Nothing Then
                                     Ctrl.Enabled = DT0.Rows(0)(DT.Rows(i)("ShowrVldtyNo").ToString())
@@ -594,6 +602,13 @@ Partial Module Module1
         Next
 
         Return ImFound
+    End Function
+    Private Function FndCtrl(ByVal CtrlName As String) As Control
+        Dim found As Control() = FORMZ.Controls.Find(CtrlName, True)
+        If found.Length > 0 Then
+            Return found(0)
+        End If
+        Return Nothing
     End Function
 #End Region
 
