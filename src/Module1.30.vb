@@ -23,9 +23,10 @@ Partial Module Module1
         Dim ddacc As Double = 0.0
         Dim dcacc As Double = 0.0
         Dim cnnn1 As New ADODB.Connection
+        Dim rs3 As New ADODB.Recordset
 
         cnnn1.Open(SqlProviderStr)
-        Dim rs3 As New ADODB.Recordset
+        Try
         With rs3
             ' An aggregate query without GROUP BY always returns exactly one row. This check
             ' therefore never skips, and TXTHLEVEL gets the deepest level in the whole table.
@@ -110,7 +111,7 @@ Partial Module Module1
                     If Trim(.Fields("DLEVEL").Value.ToString) <> "" Then
                         DLEVEL1 = .Fields("DLEVEL").Value
                     End If
-                    If Trim(.Fields("DSECONDRY").Value) <> "" Then
+                    If Trim(.Fields("DSECONDRY").Value.ToString) <> "" Then
                         ' Val reads only the leading numeric part of the text, so a value with no
                         ' leading number gives 0.
                         DNUM = Val(.Fields("DSECONDRY").Value)
@@ -128,8 +129,11 @@ Partial Module Module1
             End With
         End If
         rs3.Close()
-        rs3 = Nothing
-        cnnn1.Close()
+        Finally
+            If rs3.State <> ADODB.ObjectStateEnum.adStateClosed Then rs3.Close()
+            rs3 = Nothing
+            If cnnn1.State <> ADODB.ObjectStateEnum.adStateClosed Then cnnn1.Close()
+        End Try
     End Sub
     Public Sub sub_acc8(ByVal accno As String, ByVal curr_rowno As Integer, ByVal FILENAME As String, ByVal TABELNAME As String)
         Dim DLEVEL As Integer = 0
