@@ -51,7 +51,6 @@ Partial Module Module1
         If dtSql.Rows.Count > 0 Then
             For I = 0 To dtSql.Rows.Count - 1
                 If Trim(dtSql.Rows(I).Item("FIELD").ToString) <> "" Then
-                    MsgBox(Trim(dtSql.Rows(I).Item("FIELD").ToString))
                     ' Searches nested containers too; if several controls share the name, only the
                     ' first is styled.
                     Dim FoundObjs() As Control = TrgtForm.Controls.Find((Trim(dtSql.Rows(I).Item("FIELD").ToString)), True)
@@ -62,12 +61,12 @@ Partial Module Module1
                     End If
                     If ObjectS IsNot Nothing Then
                         '--------------------------------------
-                        If Trim(dtSql.Rows(I).Item("TFONTNAME").ToString) = "" Or _
-                            Trim(dtSql.Rows(I).Item("FONTZ").ToString) = "" Or _
+                        If Trim(dtSql.Rows(I).Item("TFONTNAME").ToString) = "" OrElse _
+                            Trim(dtSql.Rows(I).Item("FONTZ").ToString) = "" OrElse _
                             dtSql.Rows(I).Item("FONTZ") = 0 Then
                             ObjectS.Font = New Font(FFONTNAME, FFONTSIZE)
                         Else
-                            If Trim(dtSql.Rows(I).Item("FontBold").ToString) = "" Or _
+                            If Trim(dtSql.Rows(I).Item("FontBold").ToString) = "" OrElse _
                                dtSql.Rows(I).Item("FontBold") = 0 Then
                                 FFONTSTYLE = 0
                             Else
@@ -77,7 +76,7 @@ Partial Module Module1
                             ObjectS.Font = New Font(Trim(dtSql.Rows(I).Item("TFONTNAME").ToString), _
                                                     dtSql.Rows(I).Item("FONTZ").ToString, _
                                                     FFONTSTYLE, _
-                                                    GraphicsUnit.World)
+                                                    GraphicsUnit.Point)
                         End If
                         '--------------------------------------
 
@@ -215,7 +214,7 @@ Partial Module Module1
                         List(I).Font = New Font(Trim(dtSql.Rows(0).Item("TFONTNAME").ToString), dtSql.Rows(0).Item("FONTZ"))
                     End If
                 Else
-                    List(I).Font = New Font(LFONTNAME, LFONTSIZE)
+                    List(I).Font = New Font(FONTNAME, FONTSIZE, FONTSTYLE)
                 End If
 
                 ' LANG 0 reads the unsuffixed columns and LANG 1 the columns ending in E; any
