@@ -35,7 +35,7 @@ Partial Module Module1
         Exit Function
     End Function
     Function GeoToHijri_date(ByVal GeogrionDate As DateTime)
-        Dim dateDe As DateTime
+        Dim dateDe As String
         Dim hThearab_DETA As New System.Globalization.CultureInfo("ar-SA")
         hThearab_DETA.DateTimeFormat.Calendar = New System.Globalization.HijriCalendar
         Dim Tyear As Integer = hThearab_DETA.DateTimeFormat.Calendar.GetYear(GeogrionDate)
@@ -60,7 +60,7 @@ Partial Module Module1
         BTable = DsBel.Tables
         Daya = New OleDb.OleDbDataAdapter(" Select " & TFields & " from " & TTBLNAme & " " & TWHereString & " ", CNNOLE)
         Daya.Fill(DsBel, "itms")
-        DsBel.Tables(0).Columns.Add("TID")
+        DsBel.Tables(0).Columns.Add("TID", GetType(Integer))
         DsBel.Tables(0).Columns("TID").AutoIncrement = True
 
         Dim ugv As New DataView(BTable(0))
@@ -657,7 +657,7 @@ Partial Module Module1
         End Select
         ValueString = ValueString & "0011100010100" 'Stop Code
 
-        Dim BufferImage As New System.Drawing.Bitmap(Len(ValueString), 60, Imaging.PixelFormat.Format24bppRgb)
+        Dim BufferImage As New System.Drawing.Bitmap(Len(ValueString) + 1, 60, Imaging.PixelFormat.Format24bppRgb)
         Dim GraphX As Graphics = Graphics.FromImage(BufferImage)
         Dim MyRec As New Rectangle(0, 0, BufferImage.Width, BufferImage.Height)
         Dim MyBrush As Brush
@@ -683,10 +683,16 @@ Partial Module Module1
                 P2 = New Point(i, 40)
                 GraphX.DrawLine(Pp, P1, P2)
             End If
+            Pp.Dispose()
         Next i
 
         Dim MyFont As New Font("times new roman", 12, FontStyle.Bold)
-        GraphX.DrawString(TheText, MyFont, New SolidBrush(Color.DarkBlue), 20, 40)
+        Dim TextBrush As New SolidBrush(Color.DarkBlue)
+        GraphX.DrawString(TheText, MyFont, TextBrush, 20, 40)
+        TextBrush.Dispose()
+        MyFont.Dispose()
+        MyBrush.Dispose()
+        GraphX.Dispose()
 
         Return BufferImage
     End Function
