@@ -84,6 +84,8 @@ Partial Module Module1
                     End Using
 
                     e.Graphics.DrawImage(destImage, ra.Left, ra.Top)
+                    destImage.Dispose()
+                    sourceImage.Dispose()
                 End If
 
 
@@ -177,7 +179,7 @@ Partial Module Module1
                     result = GEnOmlaPrtS.Trim
                 End If
                 If LANG = 0 Then result_h = " و " & Right(Trim(Dnum), 2) & " " & result
-                If LANG = 1 Then result_h = " And " & Right(Trim(Dnum), 2) & " " & result
+                If LANG = 1 Then result_h = " And " & Right(Trim(Dnum), 2) & " " & result & " "
 
             End If
 
