@@ -17,7 +17,7 @@ Partial Module Module1
         '*********** Prepare Report File ********
 
         If (TPrdCase >= 0 And TPrdCase <= 3) = False Then
-            MsgBox("فترة غير متعارف عليها", MsgBoxStyle.Critical, MsgBoxResult.Ok)
+            MsgBox("فترة غير متعارف عليها", MsgBoxStyle.Critical)
             Exit Sub
         End If
 
@@ -65,6 +65,7 @@ Partial Module Module1
 
         CNN = New OleDb.OleDbConnection(SqlProviderStr)
         DA = New OleDb.OleDbDataAdapter("SELECT * FROM " & TmpItmsTblName & " WHere ItmType = 0 ", CNN)
+        Try
         CNN.Open()
 
         Dt = New DataTable("Itms01Cust")
@@ -89,7 +90,7 @@ Partial Module Module1
 
         Dim CMD4 As New OleDb.OleDbCommand
 
-        CMD6 = New OleDb.OleDbCommand("update " & TmpItmsTblName & " Set IsOldQ = 0 , QntSalBfPr = 0 , QntReSalBfPr = 0 , QntNtSalBfPr = 0 , QntPurBfPr = 0 , QntRePurBfPr = 0 , QntNtPurBfPr = 0 , QntOpenPr = 0 , QntSalDurPr = 0 , QntReSalDurPr = 0 , QntNtSalDurPr = 0 , QntPurDurPr = 0 , QntRePurDurPr = 0 , QntNtPurDurPr = 0 , QntBlncLstPr = 0 , AmntPurBfPr = 0 , AmntRePurBfPr = 0 , AmntPurDurPr = 0 , AmntRePurDurPr = 0 , QntRecBfPr = 0 , QntRecDurPr = 0 , QntDelvBfPr = 0 , QntDelvDurPr = 0 , CostOpenPr = 0 , CostLstPr = 0  " & Trim(ItmsNosCond) & " ", CNN)
+        CMD6 = New OleDb.OleDbCommand("update " & TmpItmsTblName & " Set IsOldQ = 0 , QntSalBfPr = 0 , QntReSalBfPr = 0 , QntNtSalBfPr = 0 , QntPurBfPr = 0 , QntRePurBfPr = 0 , QntNtPurBfPr = 0 , QntOpenPr = 0 , QntSalDurPr = 0 , QntReSalDurPr = 0 , QntNtSalDurPr = 0 , QntPurDurPr = 0 , QntRePurDurPr = 0 , QntNtPurDurPr = 0 , QntBlncLstPr = 0 , AmntPurBfPr = 0 , AmntRePurBfPr = 0 , AmntPurDurPr = 0 , AmntRePurDurPr = 0 , QntRecBfPr = 0 , QntRecDurPr = 0 , QntDelvBfPr = 0 , QntDelvDurPr = 0 , CostOpenPr = 0 , CostLstPr = 0  Where 1 = 1 " & Trim(ItmsNosCond) & " ", CNN)
         CMD6.ExecuteNonQuery()
         CMD6.Dispose()
 
@@ -160,6 +161,7 @@ Partial Module Module1
             End If
         End If
 
+        If TPrdCase <> 1 Then
         If SpecialCase <> 1 Then
 
             If TPrdCase = 0 Then DA2 = New OleDb.OleDbDataAdapter("SELECT * FROM SalInv" & Brn_NO & " Where " & Trim(CondStr) & " And OriFType <> '032' " & Trim(ItmsNosCond) & " ", CNN)
@@ -205,6 +207,7 @@ Partial Module Module1
             End If
             Dt2.Clear()
             DA2.Dispose()
+        End If
         End If
 
 
@@ -257,6 +260,7 @@ Partial Module Module1
 
         End If
 
+        If TPrdCase <> 1 Then
         If TPrdCase = 0 Then DA3 = New OleDb.OleDbDataAdapter("SELECT * FROM PurInv" & Brn_NO & " Where " & Trim(CondStr) & " And OriFType <> '031' " & Trim(ItmsNosCond) & " ", CNN)
         If TPrdCase = 2 Or TPrdCase = 3 Then DA3 = New OleDb.OleDbDataAdapter("SELECT * FROM PurInv" & Brn_NO & " Where FDATE >=  '" & Format(DateValue(BSatrtDate), "MM/dd/yyyy") & "'  and FDATE <=  '" & Format(DateValue(BEndDate), "MM/dd/yyyy") & "' And " & Trim(CondStr) & " And OriFType <> '031' " & Trim(ItmsNosCond) & " ", CNN)
         Dt3 = New DataTable("CustTbl")
@@ -299,6 +303,7 @@ Partial Module Module1
             Dt3.Clear()
             DA3.Dispose()
         End If
+        End If
 
         If TPrdCase = 1 Or TPrdCase = 3 Then
 
@@ -313,15 +318,15 @@ Partial Module Module1
                             CMD4.ExecuteNonQuery()
                             CMD4.Dispose()
                         ElseIf Dt4.Rows(I).Item("InOutCase") = 1 Or Dt4.Rows(I).Item("InOutCase") = 2 Then
-                            CMD4 = New OleDb.OleDbCommand("Update " & TmpItmsTblName & " Set QntReDelvBfPr = QntReDelvBfPr + (" & Dt4.Rows(I).Item("Quan") * Dt4.Rows(I).Item("ItmShad") & " )  Where ItmNo = '" & Trim(Dt4.Rows(I).Item("ItmNo").ToString) & "' ", CNN)
+                            CMD4 = New OleDb.OleDbCommand("Update " & TmpItmsTblName & " Set QntDelvBfPr = QntDelvBfPr + (" & Dt4.Rows(I).Item("Quan") * Dt4.Rows(I).Item("ItmShad") & " )  Where ItmNo = '" & Trim(Dt4.Rows(I).Item("ItmNo").ToString) & "' ", CNN)
                             CMD4.ExecuteNonQuery()
                             CMD4.Dispose()
                         End If
                     End If
                 Next I
             End If
-            Dt3.Clear()
-            DA3.Dispose()
+            Dt4.Clear()
+            DA4.Dispose()
 
             DA4 = New OleDb.OleDbDataAdapter("SELECT * FROM ItmMov" & Brn_NO & " Where FDATE <  '" & Format(DateValue(BSatrtDate), "MM/dd/yyyy") & "' And " & Trim(FCondStr) & " And OriFType <> '031' " & Trim(ItmsNosCond) & " ", CNN)
             Dt4 = New DataTable("CustTbl")
@@ -337,11 +342,12 @@ Partial Module Module1
                     End If
                 Next I
             End If
-            Dt3.Clear()
-            DA3.Dispose()
+            Dt4.Clear()
+            DA4.Dispose()
 
         End If
 
+        If TPrdCase <> 1 Then
         If TPrdCase = 0 Then DA4 = New OleDb.OleDbDataAdapter("SELECT * FROM ItmMov" & Brn_NO & " Where " & Trim(CondStr) & " And OriFType <> '031' " & Trim(ItmsNosCond) & " ", CNN)
         If TPrdCase = 2 Or TPrdCase = 3 Then DA4 = New OleDb.OleDbDataAdapter("SELECT * FROM ItmMov" & Brn_NO & " Where FDATE >=  '" & Format(DateValue(BSatrtDate), "MM/dd/yyyy") & "'  and FDATE <=  '" & Format(DateValue(BEndDate), "MM/dd/yyyy") & "' And " & Trim(CondStr) & " And OriFType <> '031' " & Trim(ItmsNosCond) & " ", CNN)
         Dt4 = New DataTable("CustTbl")
@@ -361,8 +367,8 @@ Partial Module Module1
                 End If
             Next I
         End If
-        Dt3.Clear()
-        DA3.Dispose()
+        Dt4.Clear()
+        DA4.Dispose()
 
         If TPrdCase = 0 Then DA4 = New OleDb.OleDbDataAdapter("SELECT * FROM ItmMov" & Brn_NO & " Where " & Trim(FCondStr) & " And OriFType <> '031' " & Trim(ItmsNosCond) & " ", CNN)
         If TPrdCase = 2 Or TPrdCase = 3 Then DA4 = New OleDb.OleDbDataAdapter("SELECT * FROM ItmMov" & Brn_NO & " Where FDATE >=  '" & Format(DateValue(BSatrtDate), "MM/dd/yyyy") & "'  and FDATE <=  '" & Format(DateValue(BEndDate), "MM/dd/yyyy") & "' And " & Trim(FCondStr) & " And OriFType <> '031' " & Trim(ItmsNosCond) & " ", CNN)
@@ -379,8 +385,8 @@ Partial Module Module1
                 End If
             Next I
         End If
-        Dt3.Clear()
-        DA3.Dispose()
+        Dt4.Clear()
+        DA4.Dispose()
 
         If SpecialCase <> 1 Then
             If TPrdCase = 0 Then DA4 = New OleDb.OleDbDataAdapter("SELECT * FROM ItmMov" & Brn_NO & " Where " & Trim(FCondStr) & " And OriFType = '031' " & Trim(ItmsNosCond) & " ", CNN)
@@ -400,6 +406,7 @@ Partial Module Module1
             End If
             Dt4.Clear()
             DA4.Dispose()
+        End If
         End If
 
         CMD4 = New OleDb.OleDbCommand("Update " & TmpItmsTblName & " Set QntOpenPr = ISoldQ + QntPurBfPr + QntReSalBfPr - QntSalBfPr - QntRePurBfPr + QntRecBfPr - QntDelvBfPr ", CNN)
@@ -459,6 +466,9 @@ Partial Module Module1
 
         Dt.Clear()
 
+        Finally
+            CNN.Close()
+        End Try
 
     End Sub
 
