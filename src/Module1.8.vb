@@ -1,12 +1,19 @@
 Partial Module Module1
 
+    Private Function CountAllControls(ByVal ctrls As Control.ControlCollection) As Integer
+        Dim n As Integer = 0
+        For Each c As Control In ctrls
+            n = n + 1 + CountAllControls(c.Controls)
+        Next
+        Return n
+    End Function
+
     '******************************* SUB GetAllControlsInForm ******************************
     Sub GetAllControlsInForm(ByVal DsnDbName As String, ByVal DsnTblName As String, ByVal TrgtForm As Form)
         Dim I, K, i2 As Integer
         I = 0
-        ' Holds indices 0 to 100, so at most 101 names fit; a 102nd raises
-        ' IndexOutOfRangeException.
-        Dim CSearchName(100) As String
+        ' Holds at least indices 0 to 100, and one slot for every control on the form.
+        Dim CSearchName(Math.Max(100, CountAllControls(TrgtForm.Controls))) As String
         Dim str As String
         ' Only exact types match, so subclasses are skipped. Only one level inside each container
         ' is collected, so controls nested deeper get no settings.
@@ -45,7 +52,7 @@ Partial Module Module1
             End If
         Next
 
-        For K = 0 To 100
+        For K = 0 To UBound(CSearchName)
             If Trim(CSearchName(K)) <> "" Then str = str & CSearchName(K) & vbCrLf
         Next K
         start_time = Now
@@ -134,6 +141,7 @@ Partial Module Module1
                 .Close()
             Next
         End With
+        cn.Close()
     End Sub
 
     ''' <summary>
