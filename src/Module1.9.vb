@@ -110,7 +110,7 @@ Partial Module Module1
         ' and a gross of 51.3.
         TDgv1.Rows(CurrRowNo).Cells(33).Value = Double.Parse(TDgv1.Rows(CurrRowNo).Cells(9).Value) + Double.Parse(TDgv1.Rows(CurrRowNo).Cells(32).Value)
         ' Divides the net by cell 12, which defaults to 1 when blank.
-        TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(13).Value = FormatNumber(TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(9).Value / TDgv1.Rows(TDgv1.CurrentRow.Index).Cells(12).Value, CInt(DECIMAL_NO))
+        TDgv1.Rows(CurrRowNo).Cells(13).Value = FormatNumber(TDgv1.Rows(CurrRowNo).Cells(9).Value / TDgv1.Rows(CurrRowNo).Cells(12).Value, CInt(DECIMAL_NO))
 
     End Function
     ''' <summary>
@@ -206,6 +206,8 @@ Partial Module Module1
             If PaperOrintation = 1 Then
                 e.Graphics.DrawImage(picDest, 120, 15)
             End If
+            picDest.Dispose()
+            picSource.Dispose()
         Else
             ' With no header image, the company and branch names are printed as text instead.
             Using fnt = New Font("Times New Roman", 16, FontStyle.Bold)
@@ -240,6 +242,8 @@ Partial Module Module1
             If PaperOrintation = 1 Then
                 e.Graphics.DrawImage(picDest, 120, 700)
             End If
+            picDest.Dispose()
+            picSource.Dispose()
 
         End If
         Using fnt = New Font("Times New Roman", 11, FontStyle.Regular)
@@ -292,6 +296,8 @@ Partial Module Module1
                             rectSource, GraphicsUnit.Pixel)
                     End Using
                     e.Graphics.DrawImage(picDest, 2, 2)
+                    picDest.Dispose()
+                    picSource.Dispose()
                 End If
                 If Dir(PHOTO_PATH & "\Taz01.jpg") <> "" Then
                     Dim picSource As Bitmap
@@ -311,6 +317,8 @@ Partial Module Module1
 
                     ' Mode 10 draws this footer at y 1065 whatever the orientation.
                     e.Graphics.DrawImage(picDest, 2, 1065)
+                    picDest.Dispose()
+                    picSource.Dispose()
                 End If
             End Using
         End If
