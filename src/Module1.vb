@@ -242,10 +242,10 @@ Partial Module Module1
         ' Lists every database name on the server from sys.databases, system databases included.
         ' TDbName only sets the connection's initial catalog. On any failure the error goes to
         ' ERROR_CODE and the result is Nothing.
+        Dim Sqlconn As OleDbConnection = New OleDbConnection
         Try
             Dim DBsLst As New List(Of String)
             DBsLst.Clear()
-            Dim Sqlconn As OleDbConnection = New OleDbConnection
             Dim odap As OleDbDataAdapter = New OleDbDataAdapter
             Sqlconn = New OleDbConnection("Provider=sqloledb;Data Source=" & Trim(TServerName) & ";Initial Catalog=" & Trim(TDbName) & ";User Id=" & Trim(TUser) & ";Password=" & Trim(TPwd) & ";")
             Sqlconn.Open()
@@ -264,6 +264,7 @@ Partial Module Module1
             Sqlconn.Close()
             GetAllDBsInSqlServer = DBsLst
         Catch ex As Exception
+            Sqlconn.Close()
             Dim CurMessage As Object = New System.Diagnostics.StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", "Module:" + Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Right(CurMessage.ToString, Len(CurMessage.ToString) - CurMessage.ToString.LastIndexOf("e") - 1)))
         End Try
@@ -272,11 +273,11 @@ Partial Module Module1
     Function GetAllTablesInSqlDB(ByVal TServerName As String, ByVal TDbName As String, ByVal TUser As String, ByVal TPwd As String)
         ' Returns a List(Of String) of table names. If anything fails it passes the error to
         ' ERROR_CODE and returns Nothing.
+        Dim dbconn As OleDbConnection = New OleDbConnection
         Try
             Dim SpTblsLst As New List(Of String)
             SpTblsLst.Clear()
             Dim dbconnstr As String = "Provider=sqloledb;Data Source=" & Trim(TServerName) & ";Initial Catalog=" & Trim(TDbName) & ";User Id=" & Trim(TUser) & ";Password=" & Trim(TPwd) & ";"
-            Dim dbconn As OleDbConnection = New OleDbConnection
             dbconn.ConnectionString = dbconnstr
             dbconn.Open()
             ' The fourth restriction limits the rows to TABLE_TYPE "TABLE", so views and system
@@ -290,8 +291,10 @@ Partial Module Module1
                 End If
             Next row
 
+            dbconn.Close()
             GetAllTablesInSqlDB = SpTblsLst
         Catch ex As Exception
+            dbconn.Close()
             Dim CurMessage As Object = New System.Diagnostics.StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", "Module:" + Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Right(CurMessage.ToString, Len(CurMessage.ToString) - CurMessage.ToString.LastIndexOf("e") - 1)))
         End Try
@@ -317,6 +320,7 @@ Partial Module Module1
             End If
         Next row
 
+        dbconn.Close()
         GetAllSpTblsInSqlDB = SpTblsLst
     End Function
     '*****************************************************************
@@ -340,6 +344,7 @@ Partial Module Module1
                 End If
             End If
         Next row
+        dbconn.Close()
         GetSpTblInSqlDB01 = RetVal
     End Function
     '*****************************************************************
@@ -362,6 +367,7 @@ Partial Module Module1
                 SpTblsLst.Add(Trim(drow1("TABLE_NAME").ToString))
             End If
         Next row
+        dbconn.Close()
         GetAllVouTblsInSqlDB = SpTblsLst
     End Function
     '*****************************************************************
@@ -426,6 +432,7 @@ Partial Module Module1
             NCommand.Dispose()
             nconn.Close()
         Catch ex As Exception
+            nconn.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -445,6 +452,7 @@ Partial Module Module1
             NCommand.Dispose()
             nconn.Close()
         Catch ex As Exception
+            nconn.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -475,6 +483,7 @@ Partial Module Module1
             RetVal = True
         Catch ex As Exception
             ' On any failure the message is shown and False is returned; nothing is rethrown.
+            nconn.Close()
             MsgBox(ex.Message)
             RetVal = False
         End Try
@@ -499,6 +508,7 @@ Partial Module Module1
             MsgBox("Delete " & Trim(DDbName) & " Success ")
             RetVal = True
         Catch ex As Exception
+            nconn.Close()
             MsgBox(ex.Message)
             RetVal = False
         End Try
