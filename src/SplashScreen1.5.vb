@@ -10,8 +10,8 @@ Partial Public NotInheritable Class SplashScreen1
 
     Private Sub prog_information()
 
+        Dim mdbcon As New OleDbConnection
         Try
-            Dim mdbcon As New OleDbConnection
             mdbcon = New OleDbConnection(SqlProviderStr)
             mdbcon.Open()
             Dim scmd As New OleDbDataAdapter
@@ -116,6 +116,8 @@ Partial Public NotInheritable Class SplashScreen1
             ' The last argument is the text after the last "e" in the stack trace. For a trace
             ' that ends in ":line N" this is the line number.
             ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString(), Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        Finally
+            mdbcon.Close()
         End Try
     End Sub
     Private Sub CheckCustNoWithWshow()
@@ -200,8 +202,8 @@ Partial Public NotInheritable Class SplashScreen1
     ''' yesno, ND integer, B Byte, NS Single, NL Long Integer. Any other code adds nothing.
     ''' </summary>
     Public Function AddFields(ByVal fileName As String, ByVal TableName As String, ByVal FieldName As String, ByVal ftype As String, ByVal fSize As Integer)
+        Dim mCon As New ADODB.Connection
         Try
-            Dim mCon As New ADODB.Connection
             Dim DoesTableExist As Boolean = False
             Dim mRs As New ADODB.Recordset
             mCon.Open(SqlProviderStr)
@@ -239,12 +241,14 @@ Partial Public NotInheritable Class SplashScreen1
         Catch ex As Exception
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString(), Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        Finally
+            If mCon.State <> ADODB.ObjectStateEnum.adStateClosed Then mCon.Close()
         End Try
     End Function
     Public Function DoesTblFieldExist(ByVal fileName As String, ByVal sTableName As String, ByVal sFieldName As String) As Boolean
+        Dim mCon As New ADODB.Connection
         Try
             Dim DoesExist As Boolean = False
-            Dim mCon As New ADODB.Connection
             mCon.Open(SqlProviderStr)
             Dim rs As New ADODB.Recordset
             ' The table is opened only to read its column names. Names are compared after trimming
@@ -262,6 +266,8 @@ Partial Public NotInheritable Class SplashScreen1
         Catch ex As Exception
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Text) & ":" & Trim(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString(), Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
+        Finally
+            If mCon.State <> ADODB.ObjectStateEnum.adStateClosed Then mCon.Close()
         End Try
     End Function
     ''' <summary>
@@ -284,7 +290,7 @@ Partial Public NotInheritable Class SplashScreen1
                     ' "1215". A null in any of these columns raises an error and leaves the lists
                     ' filled only up to that row.
                     LocsTotNos.Add(Trim(dts.Rows(x).Item("Bran")) & Trim(dts.Rows(x).Item("ftype")) & Trim(dts.Rows(x).Item("code")))
-                    LocsTotNames.Add(Trim(dts.Rows(x).Item("name")))
+                    LocsTotNames.Add(Trim(dts.Rows(x).Item("name").ToString))
                 Next
             Else
 
