@@ -100,7 +100,7 @@ Partial Module Module1
                 TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(26).Value = FormatNumber(G2DT.Rows(0).Item("ItmUnitF1"), DECIMAL_NO)
             Else
                 TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(26).Value = FormatNumber(0, DECIMAL_NO)
-                Tc1.Text = ""
+                If Not Tc1 Is Nothing Then Tc1.Text = ""
             End If
 
             ' Document type 033 always gets a cost of 0. Otherwise an ItmType of 0 takes the item
@@ -113,7 +113,7 @@ Partial Module Module1
                         TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(38).Value = FormatNumber(G2DT.Rows(0).Item("ItmCost"), DECIMAL_NO, TriState.True, TriState.False, TriState.True)
                     Else
                         TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(38).Value = 0
-                        Tc1.Text = ""
+                        If Not Tc1 Is Nothing Then Tc1.Text = ""
                     End If
                 ElseIf Val(G2DT.Rows(0).Item("ItmType")) = 1 Then
                     TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(38).Value = 0
@@ -132,7 +132,7 @@ Partial Module Module1
                 TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(7).Value = Trim(G2DT.Rows(0).Item("ItmSPrice1").ToString)
             Else
                 TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(7).Value = ""
-                Tc1.Text = ""
+                If Not Tc1 Is Nothing Then Tc1.Text = ""
             End If
 
             TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(16).Value = FormatNumber(1, DECIMAL_NO)
@@ -146,7 +146,7 @@ Partial Module Module1
                     TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(7).Value = FormatNumber(G2DT.Rows(0).Item("Sal0Price" & LOC_TYPE & WrHouse_NO), DECIMAL_NO)
                 Else
                     TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(7).Value = FormatNumber(0, DECIMAL_NO)
-                    Tc1.Text = ""
+                    If Not Tc1 Is Nothing Then Tc1.Text = ""
                 End If
 
             End If
@@ -155,7 +155,7 @@ Partial Module Module1
                 TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(8).Value = FormatNumber(G2DT.Rows(0).Item("PDisc"), DECIMAL_NO)
             Else
                 TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(8).Value = FormatNumber(0, DECIMAL_NO)
-                Tc1.Text = ""
+                If Not Tc1 Is Nothing Then Tc1.Text = ""
             End If
 
             ' Types 003 to 006 take the R VAT fields and 011 to 014 take the P VAT fields. Any
@@ -235,7 +235,7 @@ Partial Module Module1
                     TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(35).Value = ""
                     TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(36).Value = ""
                     TDgv1.Rows(TDgv1.SelectedRows(0).Index).Cells(37).Value = ""
-                    Tc1.Text = ""
+                    If Not Tc1 Is Nothing Then Tc1.Text = ""
                 End If
 
             End If
