@@ -43,7 +43,8 @@ Namespace Global.System.Data.OleDb
                         For i As Integer = 0 To n - 1
                             Dim v As Object
                             Try
-                                v = r.GetValue(i)
+                                ' Sqlite hands a REAL back as a Single; a Double column is read whole.
+                                v = If(rs.Types(i) Is GetType(Double) AndAlso Not r.IsDBNull(i), r.GetDouble(i), r.GetValue(i))
                             Catch ex As Exception
                                 Try
                                     v = r.GetString(i)
