@@ -634,4 +634,28 @@ Public Class SalesTests
                  End Using
              End Sub)
     End Sub
+
+    <Fact>
+    Public Sub PointOfSaleAddsAnItemWhoseUnitFactorIsBlank()
+        OnUi(Sub()
+                 Dim main = OpenWarehouse()
+                 ' No ItmUnitF1 given, so the item keeps the schema's blank unit factor.
+                 Sql("Insert Into Itms1 (ItmNo, ItmName1, ItmName2, ItmUnit1, ItmType, ChkPVat, ChkRVat, ItmCost) Values ('101', 'Nut', 'Nut', 'PC', 0, 0, 0, 1)")
+                 Sql("Update Itms1 Set Sal0Price41 = 3 Where ItmNo = '101'")
+                 Using answers As New MessageAnswerer(DialogResult.Yes)
+                     DocTypeNo = "021" : main.POSDemo() : DocTypeNo = ""
+                     Dim f = Child(Of Form10)()
+                     f.BtnNew.PerformClick()
+                     f.TxtBarcodeNo.Text = "101"
+                     f.BtnBarcodeItm.PerformClick()
+                     Assert.Empty(ErrorWindows())
+                     ' One line for the item, at its location price.
+                     Dim line = f.DGV1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) "101".Equals(r.Cells(1).Value))
+                     Assert.Equal(3, INV_NUM(line.Cells(7).Value))
+                     Assert.Equal("", f.TxtBarcodeNo.Text)
+                     Assert.Empty(answers.Texts)
+                     f.Close()
+                 End Using
+             End Sub)
+    End Sub
 End Class
