@@ -995,4 +995,30 @@ Public Class ReportTests
         Assert.Equal(4, Sql("SELECT * FROM PurInv1 WHERE OriFTYPE = '011' And CODE2 = '41'").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub IncomeStatementOfAPeriodTakesAnEarlierDeliveryOffTheOpeningStock()
+        Dim main = Start(4)
+        Sql("INSERT INTO Itms1 (ITMNO, ITMNAME1, ITMNAME2, ITMUNIT1, ITMUNITF1, ITMTYPE, ITMCPRICE) VALUES ('100', 'Bolt', 'Bolt', 'PC', '1', 0, 2)")
+        Sql("INSERT INTO Whs1 (ITMNO, ITMNAME1, ITMNAME2, OPENQNT41) VALUES ('100', 'Bolt', 'Bolt', 10)")
+        AddAcc("4", "Expenses", "", True, "4")
+        AddAcc("41", "Purchases", "4", False, "4", "1")
+        ' A stock balance adjustment (as Form84 writes it) took 4 of the 10 opening units out in January, before the period.
+        Sql("INSERT INTO ItmMov1 (OriFTYPE, FTYPE, ONUMBER, CODE2, FDATE, ITMNO, ITMNAME1, QUAN, ITMSHAD, INOUTCASE) VALUES ('033', '033', 1, '41', '2024-01-10', '100', 'Bolt', 4, '1', 1)")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     ChooseBranch(main)
+                     main.IncomeListTSM.PerformClick()
+                     Dim r = Child(Of Form43)(main)
+                     r.RdInd.Checked = True
+                     r.MskFrom.Text = "01/02/2024"
+                     r.MskTo.Text = "29/02/2024"
+                     r.BtnIncmLst.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Assert.Empty(ErrorWindows())
+                 ' 6 units at the item's cost of 2.
+                 Assert.Equal("12.00", Shown().Single(Function(x) x(8) = "First - time goods")(2))
+             End Sub)
+    End Sub
+
 End Class
