@@ -689,4 +689,21 @@ Public Class AccountsTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AssetExclusionShowsAMillionsCostWithItsCents()
+        Dim main = OpenBranch()
+        AddAccounts()
+        Sql("UPDATE Cod1 SET DDACC = 1234567.89 WHERE DCODE1 = '11'")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.ExcFix.PerformClick()
+                     Dim x = main.MdiChildren.OfType(Of Form36)().Single()
+                     x.Combaccname.Text = "Cash"
+                     Assert.Equal("1234567.89", x.TxtAssetCost.Text)
+                     Assert.Empty(ErrorWindows())
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+    End Sub
+
 End Class
