@@ -1,19 +1,11 @@
 Partial Module Module1
 
-    Private Function CountAllControls(ByVal ctrls As Control.ControlCollection) As Integer
-        Dim n As Integer = 0
-        For Each c As Control In ctrls
-            n = n + 1 + CountAllControls(c.Controls)
-        Next
-        Return n
-    End Function
-
     '******************************* SUB GetAllControlsInForm ******************************
     Sub GetAllControlsInForm(ByVal DsnDbName As String, ByVal DsnTblName As String, ByVal TrgtForm As Form)
         Dim I, K, i2 As Integer
         I = 0
         ' Holds at least indices 0 to 100, and one slot for every control on the form.
-        Dim CSearchName(Math.Max(100, CountAllControls(TrgtForm.Controls))) As String
+        Dim CSearchName(Math.Max(100, FindAllChildren(TrgtForm).Count)) As String
         Dim str As String
         ' Only exact types match, so subclasses are skipped. Only one level inside each container
         ' is collected, so controls nested deeper get no settings.
