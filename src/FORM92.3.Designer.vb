@@ -1,4 +1,0 @@
-Partial Class Form92
-    Inherits System.Windows.Forms.Form
-
-End Class
