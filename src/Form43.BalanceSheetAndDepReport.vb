@@ -5,7 +5,7 @@ Partial Public Class Form43
     ''' The balance sheet of the whole period (MDIParent1.FinancialCenter): the branch's trial
     ''' balance is built in a work table as BTNTrailRep builds it (data only, RepCase 1), each
     ''' account's balance put on its debit (DDACC) or credit (DCACC) side, and RepGridBuilt02
-    ''' (Module1.27) takes out the revenues and expenses (DACC_TYPE0 '3' and '4'), closes their
+    ''' takes out the revenues and expenses (DACC_TYPE0 '3' and '4'), closes their
     ''' result (ILValue, credit less debit: a profit is a credit) into the branch's
     ''' profit-and-loss account (Wshow PL_Acc) and the accounts above it, and shows the rest with
     ''' the FcDes01 layout. Returns ILValue.

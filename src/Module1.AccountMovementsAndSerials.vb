@@ -144,7 +144,7 @@ Partial Module Module1
 
     ''' <summary>
     ''' Posts a voucher line's debit and credit to the account's own movement columns (DDACC,
-    ''' DCACC) in TTbl, as Module1.27 updates the account's own row before ADD_MOVMENT, and then
+    ''' DCACC) in TTbl, as RepGridBuilt02 updates the account's own row before ADD_MOVMENT, and then
     ''' to its parents (ADD_MOVMENT). The voucher saves call it with the amounts, their
     ''' reversals with the amounts negated.
     ''' </summary>
