@@ -106,7 +106,7 @@ Partial Module Module1
             mail.EnableSsl = True ' Use encryption.
 
             ' Add login information.
-            mail.Credentials = New System.Net.NetworkCredential("support.sender@mail.example", "<SMTP_PASSWORD>")
+            mail.Credentials = New System.Net.NetworkCredential("support.sender@mail.example", My.Settings.SupportMailPwd)
             mail.Port = sPort
             mail.Timeout = 20000
             mail.Send(msgMail)
@@ -145,7 +145,7 @@ Partial Module Module1
             mail.EnableSsl = True ' Use encryption.
 
             ' Add login information.
-            mail.Credentials = New System.Net.NetworkCredential("notify.sender@mail.example", "<SMTP_PASSWORD>")
+            mail.Credentials = New System.Net.NetworkCredential("notify.sender@mail.example", My.Settings.NotifyMailPwd)
             mail.Port = sPort
             mail.Timeout = 20000
             mail.Send(msgMail)

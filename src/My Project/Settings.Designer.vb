@@ -4,7 +4,8 @@ Option Explicit On
 Namespace My
 
     'The program's connection settings: the folder that holds the databases (the server's
-    'Data Source), the database name (Initial Catalog), the user and the password.
+    'Data Source), the database name (Initial Catalog), the user and the password; and the
+    'passwords of the two mail accounts that SendEmail and SendEmail01 send from.
     <Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()> _
     Partial Friend NotInheritable Class MySettings
         Inherits Global.System.Configuration.ApplicationSettingsBase
@@ -58,6 +59,28 @@ Namespace My
             End Get
             Set(value As String)
                 Me("SqlPwd") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("<SMTP_PASSWORD>")> _
+        Public Property SupportMailPwd() As String
+            Get
+                Return CType(Me("SupportMailPwd"), String)
+            End Get
+            Set(value As String)
+                Me("SupportMailPwd") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("<SMTP_PASSWORD>")> _
+        Public Property NotifyMailPwd() As String
+            Get
+                Return CType(Me("NotifyMailPwd"), String)
+            End Get
+            Set(value As String)
+                Me("NotifyMailPwd") = value
             End Set
         End Property
     End Class
