@@ -106,9 +106,9 @@ Partial Public Class Form70
                     C1.Text = ""
                 End If
                 ' ChkPVat's text is turned into a Boolean here. When it is true, cells 31 and 34
-                ' to 37 are filled. When it is false, only cell 31 is zeroed and cells 34 to 37
-                ' keep their earlier values.
-                If Trim(MyTable.Rows(0)("ChkPVat").ToString) Then
+                ' to 37 are filled. When it is false or empty, only cell 31 is zeroed and cells 34
+                ' to 37 keep their earlier values.
+                If Trim(MyTable.Rows(0)("ChkPVat").ToString) <> "" AndAlso Trim(MyTable.Rows(0)("ChkPVat").ToString) Then
                     If Trim(MyTable.Rows(0)("VatPPer").ToString) <> "" Then
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(MyTable.Rows(0)("VatPPer"), DECIMAL_NO)
                     Else
@@ -134,7 +134,7 @@ Partial Public Class Form70
                     Else
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                     End If
-                ElseIf Not CBool(Trim(MyTable.Rows(0)("ChkPVat").ToString)) Then
+                Else
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
                     C1.Text = ""
                 End If

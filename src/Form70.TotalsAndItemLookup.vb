@@ -183,9 +183,9 @@ Partial Public Class Form70
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(8).Value = FormatNumber(0, DECIMAL_NO)
                     C1.Text = ""
                 End If
-                ' The flag text is converted to Boolean. Text that does not convert raises an
-                ' error, which goes to the Catch.
-                If Trim(DBTable.Rows(0).Item("ChkRVat").ToString) Then
+                ' An empty flag counts as no VAT. Other text is converted to Boolean; text that
+                ' does not convert raises an error, which goes to the Catch.
+                If Trim(DBTable.Rows(0).Item("ChkRVat").ToString) <> "" AndAlso Trim(DBTable.Rows(0).Item("ChkRVat").ToString) Then
                     If Trim(DBTable.Rows(0).Item("VatRPer").ToString) <> "" Then
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(DBTable.Rows(0).Item("VatRPer"), DECIMAL_NO)
                     Else
@@ -216,7 +216,7 @@ Partial Public Class Form70
                     Else
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                     End If
-                ElseIf Not Trim(DBTable.Rows(0).Item("ChkRVat").ToString) Then
+                Else
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
                     C1.Text = ""
                 End If

@@ -148,15 +148,15 @@ Partial Public Class Form71
                 End If
                 If Trim(tbl.Rows(0).Item("PDisc").ToString) <> "" Then DGV1.Rows(DGV1.CurrentRow.Index).Cells(8).Value = FormatNumber(tbl.Rows(0).Item("PDisc"), DECIMAL_NO) Else DGV1.Rows(DGV1.CurrentRow.Index).Cells(8).Value = FormatNumber(0, DECIMAL_NO) : C1.Text = ""
 
-                ' A blank or non-boolean ChkRVat throws here, so the line is left without VAT data
-                ' and CurrCharge is not called.
-                If CBool(Trim(tbl.Rows(0).Item("ChkRVat").ToString)) Then
+                ' A blank ChkRVat counts as no VAT. A non-boolean one throws here, so the line is
+                ' left without VAT data and CurrCharge is not called.
+                If Trim(tbl.Rows(0).Item("ChkRVat").ToString) <> "" AndAlso CBool(Trim(tbl.Rows(0).Item("ChkRVat").ToString)) Then
                     If Trim(tbl.Rows(0).Item("VatRPer").ToString) <> "" Then DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(tbl.Rows(0).Item("VatRPer"), DECIMAL_NO) Else DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = 0
                     If Trim(tbl.Rows(0).Item("VatRAccNo").ToString) <> "" Then DGV1.Rows(DGV1.CurrentRow.Index).Cells(34).Value = tbl.Rows(0).Item("VatRAccNo") Else DGV1.Rows(DGV1.CurrentRow.Index).Cells(34).Value = ""
                     If Trim(tbl.Rows(0).Item("VatRAccName").ToString) <> "" Then DGV1.Rows(DGV1.CurrentRow.Index).Cells(35).Value = tbl.Rows(0).Item("VatRAccName") Else DGV1.Rows(DGV1.CurrentRow.Index).Cells(35).Value = ""
                     If Trim(tbl.Rows(0).Item("VatRNo").ToString) <> "" Then DGV1.Rows(DGV1.CurrentRow.Index).Cells(36).Value = tbl.Rows(0).Item("VatRNo") Else DGV1.Rows(DGV1.CurrentRow.Index).Cells(36).Value = ""
                     If Trim(tbl.Rows(0).Item("VatRName").ToString) <> "" Then DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = tbl.Rows(0).Item("VatRName") Else DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
-                ElseIf Not CBool(Trim(tbl.Rows(0).Item("ChkRVat").ToString)) Then
+                Else
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO) : C1.Text = ""
                 End If
 

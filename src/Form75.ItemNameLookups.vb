@@ -104,10 +104,10 @@ Partial Public Class Form75
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(8).Value = FormatNumber(0, DECIMAL_NO)
                     C1.Text = ""
                 End If
-                ' The trimmed text is converted to Boolean for this comparison, so "True", "False"
-                ' or a number work. Any other text raises an exception, and the Catch logs it
-                ' after the earlier cells are already written.
-                If Trim(dbDataSet2.Rows(0)("ChkPVat").ToString) = True Then
+                ' An empty flag counts as no VAT. Otherwise the trimmed text is converted to
+                ' Boolean, so "True", "False" or a number work. Any other text raises an exception,
+                ' and the Catch logs it after the earlier cells are already written.
+                If Trim(dbDataSet2.Rows(0)("ChkPVat").ToString) <> "" AndAlso Trim(dbDataSet2.Rows(0)("ChkPVat").ToString) = True Then
                     If Trim(dbDataSet2.Rows(0)("VatPPer").ToString) <> "" Then
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(dbDataSet2.Rows(0)("VatPPer"), DECIMAL_NO)
                     Else
@@ -137,7 +137,7 @@ Partial Public Class Form75
                     Else
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                     End If
-                ElseIf Trim(dbDataSet2.Rows(0)("ChkPVat").ToString) = False Then
+                Else
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
                     C1.Text = ""
                 End If
@@ -265,7 +265,7 @@ Partial Public Class Form75
                     C1.Text = ""
                 End If
 
-                If Trim(dbDataSet2.Rows(0)("ChkPVat").ToString) = True Then
+                If Trim(dbDataSet2.Rows(0)("ChkPVat").ToString) <> "" AndAlso Trim(dbDataSet2.Rows(0)("ChkPVat").ToString) = True Then
                     If Trim(dbDataSet2.Rows(0)("VatPPer").ToString) <> "" Then
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(dbDataSet2.Rows(0)("VatPPer"), DECIMAL_NO)
                     Else
@@ -295,7 +295,7 @@ Partial Public Class Form75
                     Else
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                     End If
-                ElseIf Trim(dbDataSet2.Rows(0)("ChkPVat").ToString) = False Then
+                Else
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
                     C1.Text = ""
                 End If

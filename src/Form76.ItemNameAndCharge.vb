@@ -90,10 +90,10 @@ Partial Public Class Form76
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(8).Value = FormatNumber(0, DECIMAL_NO)
                     C1.Text = ""
                 End If
-                ' ChkRVat is converted to Boolean from its text. A blank or non-Boolean value
-                ' throws, so control goes to the Catch and CurrCharge is not reached for this
-                ' line.
-                If Trim(dt_EMP.Rows(0).Item("ChkRVat").ToString) Then
+                ' A blank ChkRVat counts as no VAT. Otherwise it is converted to Boolean from its
+                ' text; a non-Boolean value throws, so control goes to the Catch and CurrCharge is
+                ' not reached for this line.
+                If Trim(dt_EMP.Rows(0).Item("ChkRVat").ToString) <> "" AndAlso Trim(dt_EMP.Rows(0).Item("ChkRVat").ToString) Then
                     If Trim(dt_EMP.Rows(0).Item("VatRPer").ToString) <> "" Then
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(dt_EMP.Rows(0).Item("VatRPer"), DECIMAL_NO)
                     Else
@@ -119,7 +119,7 @@ Partial Public Class Form76
                     Else
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                     End If
-                ElseIf Not CBool(Trim(dt_EMP.Rows(0).Item("ChkRVat").ToString)) Then
+                Else
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
                     C1.Text = ""
                 End If

@@ -196,9 +196,9 @@ Partial Public Class Form76
                 End If
 
 
-                ' An empty or non-boolean ChkPVat makes CBool throw. The handler then runs, and
-                ' the VAT cells and CurrCharge are skipped for this row.
-                If CBool(Trim(DtSet.Rows(0).Item("ChkPVat").ToString)) = True Then
+                ' An empty ChkPVat counts as no VAT. A non-boolean one makes CBool throw. The
+                ' handler then runs, and the VAT cells and CurrCharge are skipped for this row.
+                If Trim(DtSet.Rows(0).Item("ChkPVat").ToString) <> "" AndAlso CBool(Trim(DtSet.Rows(0).Item("ChkPVat").ToString)) = True Then
                     If Trim(DtSet.Rows(0).Item("VatPPer").ToString) <> "" Then
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(DtSet.Rows(0).Item("VatPPer"), DECIMAL_NO) ''31
                     Else
@@ -230,7 +230,7 @@ Partial Public Class Form76
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                     End If
 
-                ElseIf CBool(Trim(DtSet.Rows(0).Item("ChkPVat").ToString)) = False Then
+                Else
                     ' With the VAT flag off, only the rate is zeroed. Cells 34 to 37 keep whatever
                     ' they held before.
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO) ''31
