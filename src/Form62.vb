@@ -427,7 +427,7 @@ Public Class Form62
         End If
         If MskValue.Visible = True Then
             CondTitle = CondTitle + " " + Trim(MskValue.Text)
-            CondSyntaxtest += " " + Trim(TxtFieldName.Text) + " " + Trim(GetMathFun(Trim(CmbFun.Text), Trim(MskValue.Text)))
+            CondSyntaxtest += " " + Trim(TxtFieldName.Text) + " " + Trim(GetMathFun(Trim(CmbFun.Text), "'" + Format(DateValue(MskValue.Text), "MM/dd/yyyy HH:mm:ss") + "'"))
         End If
 
 

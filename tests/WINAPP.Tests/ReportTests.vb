@@ -1021,4 +1021,31 @@ Public Class ReportTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ReportConditionOnTheDateKeepsThatDaysDocuments()
+        Dim main = Start()
+        AddVou("018", 1, "2024-01-05", "11", "41", 80)
+        AddVou("018", 2, "2024-01-06", "12", "41", 15)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.RepJeTSM.PerformClick()
+                     Dim f = Child(Of Form16)(main)
+                     CType(f.GRB2.Controls("018"), CheckBox).Checked = True
+                     f.ChkCond.Checked = True
+                     f.BtnCond.PerformClick()
+                     Dim c = WINAPP.My.MyProject.Forms.Form62
+                     c.CmbFields.SelectedIndex = c.CmbFields.Items.Cast(Of Object).ToList().FindIndex(Function(i) i.ToString() = "التاريخ")
+                     c.CmbFun.SelectedIndex = 0
+                     c.MskValue.Text = "06 /01 /2024"
+                     c.BtnAddCond.PerformClick()
+                     c.BtnCondExe.PerformClick()
+                     f.B4.PerformClick()
+                 End Using
+                 Dim rows = Shown()
+                 Assert.Equal(3, rows.Count)
+                 Assert.Equal({"12", "15.00"}, {rows(0)(3), rows(0)(5)})
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
 End Class
