@@ -379,9 +379,9 @@ Partial Module Module1
                 MoreLines = y <= e.MarginBounds.Bottom - 25
             End If
         End While
-        ' The state resets and the document ends once at most one row is left unprinted. Otherwise
-        ' the next page is requested.
-        If CurrRow >= DGV.RowCount - 1 Then
+        ' The state resets and the document ends once every row is printed. Otherwise the next
+        ' page is requested.
+        If CurrRow >= DGV.RowCount Then
             CurrRow = 0
             CurrPage = 0
         Else

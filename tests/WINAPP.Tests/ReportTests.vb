@@ -1048,4 +1048,36 @@ Public Class ReportTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub PrintingAGridWithGPrintReportWhosePageHoldsAllButOneRowPrintsTheLastRowOnASecondPage()
+        Dim main = Start()
+        AddVou("018", 1, "2024-01-05", "11", "41", 80)
+        Dim pages As Integer = 0
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.RepJeTSM.PerformClick()
+                     Dim f = Child(Of Form16)(main)
+                     CType(f.GRB2.Controls("018"), CheckBox).Checked = True
+                     f.B4.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim r = WINAPP.My.MyProject.Forms.Form8
+                 Assert.Equal(3, r.DGV1.RowCount)
+                 ' The pages of Form8's grid as G_PrintReport draws them, portrait; rows are 30 high
+                 ' below the heading (from 230), so a margin ending at 300 holds the two lines and
+                 ' leaves the total row for the next page.
+                 Using page As New System.Drawing.Bitmap(1100, 1200), g = System.Drawing.Graphics.FromImage(page)
+                     Dim more As Boolean = True
+                     While more And pages < 5
+                         Dim args As New System.Drawing.Printing.PrintPageEventArgs(g, New System.Drawing.Rectangle(0, 0, 1100, 300), New System.Drawing.Rectangle(0, 0, 1100, 1200), New System.Drawing.Printing.PageSettings())
+                         G_PrintReport(Trim(r.Lbl1.Text), r, r.DGV1, r.pdocCoreSample, args, 0)
+                         pages += 1
+                         more = args.HasMorePages
+                     End While
+                 End Using
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+        Assert.Equal(2, pages)
+    End Sub
+
 End Class
