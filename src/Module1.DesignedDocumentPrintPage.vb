@@ -183,7 +183,7 @@ Partial Module Module1
                                     With mPrn_RTbl_Cust
                                         .Open("SELECT * FROM " & mdbTable & " WHERE " & TableCondition & "", mPrn_CN_Cust, 1, 2)
                                         If .BOF = True And .EOF = True Then
-                                            Exit Function
+                                            ' No record: the row draws nothing and the page goes on.
                                         Else
                                             If Trim(.Fields(Trim(RTbl_Temp.Fields("MSG").Value.ToString)).Value.ToString) <> "" Then
                                                 If Trim(RTbl_Temp.Fields("Ftype").Value.ToString) <> "" Then
