@@ -60,8 +60,9 @@ Partial Module Module1
 
         Dim DefFontName As String = ""
         Dim DefFontSize As Integer = 10
-        ' Declared as Object so every property below is late-bound. A control without ReadOnly,
-        ' LOCKED, TEXTALIGN or MaxLength raises a runtime error when its row fills that field.
+        ' Declared as Object so every property below is late-bound. A control without ReadOnly
+        ' (READONLY and LOCKED), TEXTALIGN or MaxLength raises a runtime error when its row fills
+        ' that field.
         Dim frmctrl As New Object
         Dim cn As New ADODB.Connection
         cn.Open(SqlProviderStr)
@@ -110,7 +111,7 @@ Partial Module Module1
                     '.......................................................................READONLY
                     If Trim(.Fields("READONLY").Value.ToString) <> "" Then frmctrl.ReadOnly = Val(.Fields("READONLY").Value)
                     '.......................................................................LOCKED
-                    If Trim(.Fields("LOCKED").Value.ToString) <> "" Then frmctrl.LOCKED = Val(.Fields("LOCKED").Value)
+                    If Trim(.Fields("LOCKED").Value.ToString) <> "" Then frmctrl.ReadOnly = Val(.Fields("LOCKED").Value)
                     '.......................................................................ToolTips
                     If Trim(.Fields("ObjNotes").Value.ToString) <> "" Then newtp_1.SetToolTip(frmctrl, Trim(.Fields("ObjNotes").Value.ToString))
                     ' Caption, left position, direction, alignment and length are applied only

@@ -294,7 +294,8 @@ Partial Module Module1
                             .MaxLength = dtSql.Rows(0).Item("MAXLEN")
                         End If
                         If Trim(dtSql.Rows(0).Item("LOCKED").ToString) <> "" Then
-                            .LOCKED = Val(dtSql.Rows(0).Item("LOCKED"))
+                            ' LOCKED is the older name of ReadOnly (a VB6 text box's Locked).
+                            .ReadOnly = Val(dtSql.Rows(0).Item("LOCKED"))
                         End If
 
                     End With
