@@ -110,9 +110,8 @@ Partial Public Class Form54
                         End If
                     End If
 
-                    ' CBool throws on an empty or NULL flag. The row is then left part-filled, and
-                    ' CurrCharge and the cleanup below are skipped.
-                    If CBool(Trim(BRDt.Rows(0)("ChkRVat").ToString)) = True Then
+                    ' An empty or NULL flag counts as no VAT.
+                    If Trim(BRDt.Rows(0)("ChkRVat").ToString) <> "" AndAlso CBool(Trim(BRDt.Rows(0)("ChkRVat").ToString)) = True Then
 
                         If Trim(BRDt.Rows(0)("VatRPer").ToString) <> "" Then
                             DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(BRDt.Rows(0)("VatRPer"), DECIMAL_NO)
@@ -144,7 +143,7 @@ Partial Public Class Form54
                             DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                         End If
 
-                    ElseIf CBool(Trim(BRDt.Rows(0)("ChkRVat").ToString)) = False Then
+                    Else
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
                         C1.Text = ""
                     End If

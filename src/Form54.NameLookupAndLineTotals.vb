@@ -104,9 +104,10 @@ Partial Public Class Form54
                 Else
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(8).Value = FormatNumber(0, DECIMAL_NO) : C1.Text = ""
                 End If
-                ' ChkRVat text is converted to Boolean. A value that does not convert raises, and
-                ' the Catch logs it; cells filled so far stay, and CurrCharge does not run.
-                If Trim(CustDt.Rows(0)("ChkRVat").ToString) Then
+                ' ChkRVat text is converted to Boolean; an empty value counts as False. Another
+                ' value that does not convert raises, and the Catch logs it; cells filled so far
+                ' stay, and CurrCharge does not run.
+                If Trim(CustDt.Rows(0)("ChkRVat").ToString) <> "" AndAlso Trim(CustDt.Rows(0)("ChkRVat").ToString) Then
                     If Trim(CustDt.Rows(0)("VatRPer").ToString) <> "" Then
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(CustDt.Rows(0)("VatRPer"), DECIMAL_NO)
                     Else
@@ -133,7 +134,7 @@ Partial Public Class Form54
                     Else
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                     End If
-                ElseIf Not Trim(CustDt.Rows(0)("ChkRVat").ToString) Then
+                Else
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO) : C1.Text = ""
                 End If
                 ' Runs last so the calculation sees every cell filled above.

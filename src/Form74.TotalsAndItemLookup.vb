@@ -224,9 +224,9 @@ Partial Public Class Form74
                     C1.Text = ""
                 End If
 
-                ' CBool throws on blank or non-boolean text. That jumps to the Catch and leaves
-                ' the row with the names, unit, price and discount already written above.
-                If CBool(Trim(dt.Rows(0).Item("ChkPVat").ToString)) = True Then
+                ' The ChkPVat text is converted to Boolean by VatFlagOn. Text that is not a
+                ' Boolean, including an empty value, is taken as False.
+                If VatFlagOn(dt.Rows(0).Item("ChkPVat").ToString) Then
 
                     If Trim(dt.Rows(0).Item("VatPPer").ToString) <> "" Then
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(dt.Rows(0).Item("VatPPer"), DECIMAL_NO)
@@ -258,7 +258,7 @@ Partial Public Class Form74
                         DGV1.Rows(DGV1.CurrentRow.Index).Cells(37).Value = ""
                     End If
 
-                ElseIf CBool(Trim(dt.Rows(0).Item("ChkPVat").ToString)) = False Then
+                Else
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(31).Value = FormatNumber(0, DECIMAL_NO)
                     C1.Text = ""
 

@@ -458,4 +458,22 @@ Public Class WorkshopTests
         Assert.Equal("1", Sql("SELECT MntOrdNo FROM RecCar1").Rows(0)(0))
     End Sub
 
+    <Fact>
+    Public Sub MaintenanceOrderLineTypedByNumberOfAnItemWithoutVatFlagIsFilledWithoutError()
+        AtWorkshop()
+        Sql("INSERT INTO Itms1 (ItmNo, ItmName1, ItmName2, ItmSPrice1, ChkRVat) VALUES ('P1', 'Oil filter', 'Filter', 15, NULL)")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     Dim f = Open(Of Form54)(Main().MaintOrderTSM)
+                     f.BtnNew.PerformClick()
+                     TypeCell(f, 0, 1, "P1")
+                     Assert.Empty(ErrorWindows())
+                     Assert.Equal({"Oil filter", "1.00", "15", "15.00", "0.00"}, {2, 4, 5, 6, 31}.Select(Function(c) CStr(f.DGV1.Rows(0).Cells(c).Value)).ToArray())
+                     Assert.Empty(answers.Texts)
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+    End Sub
+
 End Class
