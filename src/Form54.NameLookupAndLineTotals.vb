@@ -29,7 +29,7 @@ Partial Public Class Form54
                 ' With StockSearchType 1 no search form opens, but the row is still reset below.
                 If StockSearchType = 1 Then
                 Else
-                    form6list = 6004
+                    form6list = 5404
                     Form45.searchTxt.Text = ItmName
                     Form45.searchTxt.Focus()
                     Form45.searchTxt.Select()
@@ -53,18 +53,6 @@ Partial Public Class Form54
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(3).Value = ""
                     C1.Text = ""
                 End If
-                If Trim(CustDt.Rows(0)("ItmName3").ToString) <> "" Then
-                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(4).Value = Trim(CustDt.Rows(0)("ItmName3").ToString)
-                Else
-                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(4).Value = ""
-                    C1.Text = ""
-                End If
-                If Trim(CustDt.Rows(0)("ItmUnit1").ToString) <> "" Then
-                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(CustDt.Rows(0)("ItmUnit1").ToString)
-                Else
-                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = ""
-                    C1.Text = ""
-                End If
                 If Trim(CustDt.Rows(0)("ItmUnitF1").ToString) <> "" Then
                     DGV1.Rows(DGV1.CurrentRow.Index).Cells(26).Value = FormatNumber(CustDt.Rows(0)("ItmUnitF1"), DECIMAL_NO)
                 Else
@@ -78,12 +66,13 @@ Partial Public Class Form54
                     C1.Text = ""
                 End If
 
-                DGV1.Rows(DGV1.CurrentRow.Index).Cells(6).Value = FormatNumber(1, DECIMAL_NO)
+                ' This grid's cells 4 and 5 are quantity and price, as ItmName_info writes them.
+                DGV1.Rows(DGV1.CurrentRow.Index).Cells(4).Value = FormatNumber(1, DECIMAL_NO)
 
                 If Trim(CustDt.Rows(0)("ItmSPrice1").ToString) <> "" Then
-                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(7).Value = Trim(CustDt.Rows(0)("ItmSPrice1").ToString)
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = Trim(CustDt.Rows(0)("ItmSPrice1").ToString)
                 Else
-                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(7).Value = ""
+                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = ""
                     C1.Text = ""
                 End If
                 DGV1.Rows(DGV1.CurrentRow.Index).Cells(16).Value = FormatNumber(1, DECIMAL_NO)
@@ -94,15 +83,10 @@ Partial Public Class Form54
                 ' WrHouse_NO "2" reads Sal0Price42.
                 If LOC_TYPE = "4" Then
                     If Trim(CustDt.Rows(0)("Sal0Price" & LOC_TYPE & WrHouse_NO).ToString) <> "" Then
-                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(7).Value = FormatNumber(CustDt.Rows(0)("Sal0Price" & LOC_TYPE & WrHouse_NO), DECIMAL_NO)
+                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = FormatNumber(CustDt.Rows(0)("Sal0Price" & LOC_TYPE & WrHouse_NO), DECIMAL_NO)
                     Else
-                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(7).Value = FormatNumber(0, DECIMAL_NO) : C1.Text = ""
+                        DGV1.Rows(DGV1.CurrentRow.Index).Cells(5).Value = FormatNumber(0, DECIMAL_NO) : C1.Text = ""
                     End If
-                End If
-                If Trim(CustDt.Rows(0)("PDisc").ToString) <> "" Then
-                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(8).Value = FormatNumber(CustDt.Rows(0)("PDisc"), DECIMAL_NO)
-                Else
-                    DGV1.Rows(DGV1.CurrentRow.Index).Cells(8).Value = FormatNumber(0, DECIMAL_NO) : C1.Text = ""
                 End If
                 ' ChkRVat text is converted to Boolean; an empty value counts as False. Another
                 ' value that does not convert raises, and the Catch logs it; cells filled so far

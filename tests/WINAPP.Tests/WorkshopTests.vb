@@ -476,4 +476,24 @@ Public Class WorkshopTests
         Assert.Empty(ErrorWindows())
     End Sub
 
+    <Fact>
+    Public Sub MaintenanceOrderLineFilledByItemNameTakesQuantityAndPriceAndKeepsTheNotes()
+        AtWorkshop()
+        Sql("INSERT INTO Itms1 (ItmNo, ItmName1, ItmName2, ItmName3, ItmUnit1, ItmSPrice1, PDisc) VALUES ('P1', 'Oil filter', 'Filter', 'Spare', 'Piece', 15, 3)")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     Dim f = Open(Of Form54)(Main().MaintOrderTSM)
+                     f.BtnNew.PerformClick()
+                     TypeCell(f, 0, 8, "Check seal")
+                     f.DGV1.CurrentCell = f.DGV1.Rows(0).Cells(2)
+                     f.ItmName_info01("Oil filter")
+                     Assert.Empty(ErrorWindows())
+                     Assert.Equal({"P1", "Filter", "1.00", "15", "15.00", "Check seal"}, {1, 3, 4, 5, 6, 8}.Select(Function(c) CStr(f.DGV1.Rows(0).Cells(c).Value)).ToArray())
+                     Assert.Empty(answers.Texts)
+                     f.Close()
+                 End Using
+             End Sub)
+        Assert.Empty(ErrorWindows())
+    End Sub
+
 End Class
