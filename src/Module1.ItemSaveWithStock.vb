@@ -165,7 +165,7 @@ Partial Module Module1
 
         NewConnectionString.Close()
         CONNECTION_STRING.Close()
-        NewConnectionString.Close()
+        ConnectionString.Close()
 
         If Not (OriFTYPE = "051" Or OriFTYPE = "052" Or OriFTYPE = "033") Then
             ' With StokSys 1, the average purchase cost is recalculated once, after every row of
