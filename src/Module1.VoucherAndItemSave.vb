@@ -123,7 +123,7 @@ Partial Module Module1
         ' this recordset.
         oRsnew.Open("SELECT * FROM " & TblNme, oConS, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockPessimistic)
         For i As Integer = 0 To Dgv.Rows.Count - 1
-            If OriFTYPE <> "" And FTYPE <> "" And DOCNO <> "" And LOCINFO <> "" And FDATE <> CDate("") And Itmno <> "" Then
+            If OriFTYPE <> "" And FTYPE <> "" And DOCNO.ToString <> "" And LOCINFO <> "" And FDATE.ToString <> "" And Itmno <> "" Then
                 oRsnew.AddNew()
                 oRsnew.Fields("OriFTYPE").Value = OriFTYPE
                 oRsnew.Fields("FTYPE").Value = FTYPE
@@ -135,7 +135,7 @@ Partial Module Module1
                 oRsnew.Fields("ItmName2").Value = ItmNm2
                 oRsnew.Fields("ItmName3").Value = ItmNm3
                 oRsnew.Fields("UNITName").Value = UnitNm
-                oRsnew.Fields("QUAN").Value = ItmNm3
+                oRsnew.Fields("QUAN").Value = IQty
                 oRsnew.Fields("AMOUNT").Value = AMOUNT
                 oRsnew.Fields("USER_NO").Value = USERNO
                 oRsnew.Fields("USERNAME").Value = USERNAME
