@@ -106,10 +106,10 @@ Partial Class Form30
             If DGV1.RowCount > 1 Then
                 If (DGV1).GetCellCount(DataGridViewElementStates.Selected) > 0 Then
 
-                    ' Deletes every UserJobs row whose JobDesc matches, whatever its UserNo.
-                    ' Single quotes are doubled so a description containing one stays inside the
-                    ' SQL literal.
-                    GeneralOleDbCommand("DELETE * FROM UserJobs Where JobDesc = '" & Replace(Trim(DGV1.Rows(DGV1.SelectedRows(0).Index).Cells(1).Value), "'", "''") & "'", 0, "UserJobs", "")
+                    ' Deletes the logged-in user's UserJobs rows whose JobDesc matches, as LoadNotes
+                    ' lists only that user's notes. Single quotes are doubled so a description
+                    ' containing one stays inside the SQL literal.
+                    GeneralOleDbCommand("DELETE * FROM UserJobs Where UserNo = " & USERNO & " And JobDesc = '" & Replace(Trim(DGV1.Rows(DGV1.SelectedRows(0).Index).Cells(1).Value), "'", "''") & "'", 0, "UserJobs", "")
 
                     ' Only the grid row is removed here, so the grid does not have to be reloaded.
                     DGV1.Rows.Remove(DGV1.Rows(DGV1.SelectedRows(0).Index))
