@@ -193,49 +193,57 @@ Public Class Form87
         Dim SqlStr As String = ""
 
         sqlconn = New OleDbConnection(SqlProviderStr)
-        sqlconn.Open()
-        Prg1.Value = 60
+        Try
+            sqlconn.Open()
+            Prg1.Value = 60
 
-        Dim da As New OleDbDataAdapter
-        Dim dt As New DataTable
-        da = New OleDbDataAdapter("Select * FROM Vou" & Brn_NO & " " & SqlCond & " order by Dnum asc ", sqlconn)
+            Dim da As New OleDbDataAdapter
+            Dim dt As New DataTable
+            da = New OleDbDataAdapter("Select * FROM Vou" & Brn_NO & " " & SqlCond & " order by Dnum asc ", sqlconn)
 
-        dt = New DataTable("DCustTbl")
-        da.Fill(dt)
-        If dt.Rows.Count > 0 Then
-            For i As Integer = 0 To dt.Rows.Count - 1
+            dt = New DataTable("DCustTbl")
+            da.Fill(dt)
+            If dt.Rows.Count > 0 Then
+                For i As Integer = 0 To dt.Rows.Count - 1
 
-                SqlStr = "Insert INto " & SSTbl.Trim & " (" & _
-                            "                            OriFtype         ,   " & _
-                            "                           Ftype       ,   " & _
-                            "                           DocName           ,   " & _
-                            "                           FDATE                                                  ,   " & _
-                            "                           FCODE          ,   " & _
-                            "                        TCode       ,   " & _
-                            "                           FNAme       ,   " & _
-                            "                           TName       ,   " & _
-                            "                           AMOUNT      ,   " & _
-                            "                           SELLERNAME       ,   " & _
-                            "                           SELLERNAME2       ,   " & _
-                            "                           REMARK       ,   " & _
-                            "                           REF       ,   " & _
-                            "                           USER_NO        ,   " & _
-                            "                           USERNAME       ,   " & _
-                            "                           DNUMBER      ,   " & _
-                            "                           Paid      ,    " & _
-                            "                               RemAmnt                                           ,   " & _
-                            "                           VatAmnt       ,   " & _
-                            "                           TotAmntAfVat       ) Values  ('" & SqlEsc(dt.Rows(i).Item("OriFtype")) & "' ,  '" & SqlEsc(dt.Rows(i).Item("Ftype")) & "','" & SqlEsc(dt.Rows(i).Item("DocTypeName")) & "','" & Format(DateValue(dt.Rows(i).Item("FDATE")), "MM/dd/yyyy HH:mm:ss") & "' ,'" & SqlEsc(dt.Rows(i).Item("FCode")) & "','" & SqlEsc(dt.Rows(i).Item("Tcode")) & "','" & SqlEsc(dt.Rows(i).Item("FName")) & "','" & SqlEsc(dt.Rows(i).Item("TName")) & "', " & dt.Rows(i).Item("AMOUNT") & ",'" & SqlEsc(dt.Rows(i).Item("SELLERNAME")) & "','" & SqlEsc(dt.Rows(i).Item("SELLERNAME2")) & "','" & SqlEsc(dt.Rows(i).Item("REMARK")) & "','" & SqlEsc(dt.Rows(i).Item("REF")) & "','" & SqlEsc(dt.Rows(i).Item("USER_NO")) & "' ,'" & SqlEsc(dt.Rows(i).Item("USERNAME")) & "', " & dt.Rows(i).Item("ONumber") & " , " & dt.Rows(i).Item("Paid") & ", " & CDbl(dt.Rows(i).Item("Amount")) - CDbl(dt.Rows(i).Item("Paid")) & " , " & dt.Rows(i).Item("VatAmnt") & " , " & dt.Rows(i).Item("TotAmntAfVat") & " )"
+                    SqlStr = "Insert INto " & SSTbl.Trim & " (" & _
+                                "                            OriFtype         ,   " & _
+                                "                           Ftype       ,   " & _
+                                "                           DocName           ,   " & _
+                                "                           FDATE                                                  ,   " & _
+                                "                           FCODE          ,   " & _
+                                "                        TCode       ,   " & _
+                                "                           FNAme       ,   " & _
+                                "                           TName       ,   " & _
+                                "                           AMOUNT      ,   " & _
+                                "                           SELLERNAME       ,   " & _
+                                "                           SELLERNAME2       ,   " & _
+                                "                           REMARK       ,   " & _
+                                "                           REF       ,   " & _
+                                "                           USER_NO        ,   " & _
+                                "                           USERNAME       ,   " & _
+                                "                           DNUMBER      ,   " & _
+                                "                           Paid      ,    " & _
+                                "                               RemAmnt                                           ,   " & _
+                                "                           VatAmnt       ,   " & _
+                                "                           TotAmntAfVat       ) Values  ('" & SqlEsc(dt.Rows(i).Item("OriFtype")) & "' ,  '" & SqlEsc(dt.Rows(i).Item("Ftype")) & "','" & SqlEsc(dt.Rows(i).Item("DocTypeName")) & "','" & Format(DateValue(dt.Rows(i).Item("FDATE")), "MM/dd/yyyy HH:mm:ss") & "' ,'" & SqlEsc(dt.Rows(i).Item("FCode")) & "','" & SqlEsc(dt.Rows(i).Item("Tcode")) & "','" & SqlEsc(dt.Rows(i).Item("FName")) & "','" & SqlEsc(dt.Rows(i).Item("TName")) & "', " & dt.Rows(i).Item("AMOUNT") & ",'" & SqlEsc(dt.Rows(i).Item("SELLERNAME")) & "','" & SqlEsc(dt.Rows(i).Item("SELLERNAME2")) & "','" & SqlEsc(dt.Rows(i).Item("REMARK")) & "','" & SqlEsc(dt.Rows(i).Item("REF")) & "','" & SqlEsc(dt.Rows(i).Item("USER_NO")) & "' ,'" & SqlEsc(dt.Rows(i).Item("USERNAME")) & "', " & dt.Rows(i).Item("ONumber") & " , " & dt.Rows(i).Item("Paid") & ", " & CDbl(dt.Rows(i).Item("Amount")) - CDbl(dt.Rows(i).Item("Paid")) & " , " & dt.Rows(i).Item("VatAmnt") & " , " & dt.Rows(i).Item("TotAmntAfVat") & " )"
 
-                Sqlcmd = New OleDbCommand(SqlStr, sqlconn)
-                Sqlcmd.ExecuteNonQuery()
-                Sqlcmd.Dispose()
-            Next
-        Else
-            CheckF = False
-        End If
+                    Sqlcmd = New OleDbCommand(SqlStr, sqlconn)
+                    Sqlcmd.ExecuteNonQuery()
+                    Sqlcmd.Dispose()
+                Next
+            Else
+                CheckF = False
+            End If
 
-        sqlconn.Close() : dt.Clear() : da.Dispose() : sqlconn.Close()
+            sqlconn.Close() : dt.Clear() : da.Dispose() : sqlconn.Close()
+        Catch myerror As Exception
+            Dim st As New StackTrace(myerror, True)
+            Call ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod().Name.ToString()), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString(), Microsoft.VisualBasic.Len(st.ToString()) - st.ToString.LastIndexOf("e") - 1)))
+            Exit Sub
+        Finally
+            sqlconn.Close()
+        End Try
 
         If Not CheckF Then
             MessageBox.Show("لا توجد بيانات" & vbCrLf & "no Data Found", "رساله تنبيه .. Alert Message", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
