@@ -67,6 +67,12 @@ Partial Public Class Form38
             If ASD = 7 Then
                 MsgBox(MSGS38(12), MsgBoxStyle.Information, MSGS38(0))
             Else
+                ' Each line's amount is converted before anything is posted: one that is not a
+                ' number throws here, and nothing is reversed or deleted.
+                Dim TAmnt As Double
+                For I = 0 To DGV1.RowCount - 1
+                    If Val(DGV1.Rows(I).Cells(1).Value) > 0 Then TAmnt = DGV1.Rows(I).Cells(1).Value
+                Next
                 ' The credit total is negated so the posting against the debit account is undone.
                 ' TXTTOTCR must hold a number, or the conversion throws and nothing after this
                 ' line runs.

@@ -706,4 +706,35 @@ Public Class AccountsTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ReceiptVoucherDeletedWithAnAmountMistypedPostsNoReversal()
+        Dim main = OpenBranch()
+        AddAccounts()
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.CmplxRecMenu.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form38)().Single()
+                     f.BtnNew.PerformClick()
+                     f.Combdbacc.Text = "Cash"
+                     Raise(f.Combdbacc, "OnLostFocus", EventArgs.Empty)
+                     Type(f.DGV1, f.C1, 0, 1, "200")
+                     Type(f.DGV1, f.C1, 0, 2, "21")
+                     f.BtnSave.PerformClick()
+                     ' Editing loads the voucher; its amount is mistyped (a letter O for a zero).
+                     f.BtnEdit.PerformClick()
+                     Assert.Equal("Customer A", f.DGV1.Rows(0).Cells(3).Value)
+                     Type(f.DGV1, f.C1, 0, 1, "20O")
+                 End Using
+                 Using answers As New MessageAnswerer(DialogResult.Yes)
+                     ' F7 deletes in any mode; the question is answered Yes.
+                     Raise(main.MdiChildren.OfType(Of Form38)().Single(), "OnKeyDown", New KeyEventArgs(Keys.F7))
+                 End Using
+                 CloseChildren(main)
+             End Sub)
+        ' The voucher stays, and so do both of its postings: no half of it is reversed.
+        Assert.Equal(1, Sql("SELECT * FROM Vou1 WHERE OriFTYPE = '056' AND ONUMBER = 1").Rows.Count)
+        Assert.Equal(200.0, CDbl(Sql("SELECT DDACC FROM Cod1 WHERE DCODE1 = '1'").Rows(0)(0)))
+        Assert.Equal(200.0, CDbl(Sql("SELECT DCACC FROM Cod1 WHERE DCODE1 = '2'").Rows(0)(0)))
+    End Sub
+
 End Class
