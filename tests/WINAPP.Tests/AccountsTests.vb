@@ -766,4 +766,33 @@ Public Class AccountsTests
         Assert.Equal(1500.0, CDbl(Sql("SELECT DCACC FROM Cod1 WHERE DCODE1 = '2'").Rows(0)(0)))
     End Sub
 
+    <Fact>
+    Public Sub PaymentVoucherEditedAndSavedKeepsAnAmountOfThousands()
+        Dim main = OpenBranch()
+        AddAccounts()
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.CmplxPeMenu.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form39)().Single()
+                     f.BtnNew.PerformClick()
+                     f.CombCrAcc.Text = "Bank"
+                     Raise(f.CombCrAcc, "OnLostFocus", EventArgs.Empty)
+                     Type(f.DGV1, f.C1, 0, 1, "1500")
+                     Type(f.DGV1, f.C1, 0, 2, "21")
+                     f.BtnSave.PerformClick()
+                     ' Edit shows the amount as 1,500.00; only the notes are changed.
+                     f.BtnEdit.PerformClick()
+                     Assert.Equal("1,500.00", f.DGV1.Rows(0).Cells(1).Value)
+                     f.TxtGNotes.Text = "Paid by bank"
+                     f.BtnSave.PerformClick()
+                     Assert.Empty(answers.Texts)
+                     Assert.Empty(ErrorWindows())
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+        Assert.Equal(1500.0, CDbl(Sql("SELECT AMOUNT FROM Vou1 WHERE OriFTYPE = '067' AND ONUMBER = 1").Rows(0)(0)))
+        Assert.Equal(1500.0, CDbl(Sql("SELECT DDACC FROM Cod1 WHERE DCODE1 = '2'").Rows(0)(0)))
+        Assert.Equal(1500.0, CDbl(Sql("SELECT DCACC FROM Cod1 WHERE DCODE1 = '1'").Rows(0)(0)))
+    End Sub
+
 End Class
