@@ -98,6 +98,12 @@ Partial Public Class Form39
             If ASD = 7 Then
                 MsgBox(MSGS39(12), MsgBoxStyle.Information, MSGS39(0))
             Else
+                ' Each line's amount is converted before anything is posted: one that is not a
+                ' number throws here, and nothing is reversed or deleted.
+                Dim TAmnt As Double
+                For I = 0 To DGV1.RowCount - 1
+                    If Val(DGV1.Rows(I).Cells(1).Value) > 0 Then TAmnt = DGV1.Rows(I).Cells(1).Value
+                Next
                 ADD_ACC_MOVMENT(Trim(TxtCrAccno.Text), 0, -1 * TXTTOTDB.Text, "Cod" & Brn_NO & " ", "Cod" & Brn_NO & " ", 0, 0)
                 For I = 0 To DGV1.RowCount - 1
                     If Val(DGV1.Rows(I).Cells(1).Value) > 0 Then
