@@ -185,7 +185,7 @@ Partial Public Class Form81
             vCmd2 = New OleDb.OleDbCommand("Update " & vTblNameTmp.Trim & " " & "Set RecQnt =   Quan , InQnt = Quan" & " " & "Where OriFtype  = '031' ", CN)
             vCmd2.ExecuteNonQuery()
             vCmd2.Dispose()
-            vCmd2 = New OleDb.OleDbCommand("Update " & vTblNameTmp.Trim & " " & "Set DelvQnt =   Quan , OutQnt = Quan" & " " & "Where OriFtype  = '031' ", CN)
+            vCmd2 = New OleDb.OleDbCommand("Update " & vTblNameTmp.Trim & " " & "Set DelvQnt =   Quan , OutQnt = Quan" & " " & "Where OriFtype  = '032' ", CN)
             vCmd2.ExecuteNonQuery()
             vCmd2.Dispose()
             Prg1.Value = 30

@@ -1080,4 +1080,30 @@ Public Class ReportTests
         Assert.Equal(2, pages)
     End Sub
 
+    <Fact>
+    Public Sub ItemsMovementCountsAReceiptInAndADeliveryOut()
+        Dim main = Start()
+        ' As the goods receipt (Form79, PurInv '031') and delivery (Form73, SalInv '032') screens store them.
+        Dim line = "INSERT INTO {0} (OriFTYPE, FTYPE, ONUMBER, FDATE, ITMNO, ITMNAME1, QUAN, PRICE, AMOUNT, DOCTYPENAME) VALUES (?, ?, 1, ?, 'A1', 'Bolt', ?, 6, ?, 'Doc')"
+        Sql(String.Format(line, "PurInv1"), "031", "031", "2024-05-01", 7, 42)
+        Sql(String.Format(line, "SalInv1"), "032", "032", "2024-05-02", 3, 18)
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.MovItmTSM.PerformClick()
+                     Dim f = Child(Of Form81)(main)
+                     f.ChkReceiptDoc.Checked = True
+                     f.ChkDelvryDoc.Checked = True
+                     f.RdAll.Checked = True
+                     f.B4.PerformClick()
+                     Assert.Empty(answers.Texts)
+                 End Using
+                 Dim rows = Shown()
+                 Assert.Equal(3, rows.Count)
+                 Assert.Equal({"01/05/2024", "7.00", "0.00"}, {rows(0)(0), rows(0)(8), rows(0)(9)})
+                 Assert.Equal({"02/05/2024", "0.00", "3.00"}, {rows(1)(0), rows(1)(8), rows(1)(9)})
+                 Assert.Equal({"***", "7.00", "3.00"}, {rows(2)(0), rows(2)(8), rows(2)(9)})
+                 Assert.Empty(ErrorWindows())
+             End Sub)
+    End Sub
+
 End Class
