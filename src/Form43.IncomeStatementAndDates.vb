@@ -187,7 +187,7 @@ Partial Public Class Form43
         Dim BlncPur As Double = 0
         '*****************************81. Begining of the period: Sell Cost********************************************************************
         '***********************************************************************
-        Str = "SELECT Sum(CurrNetBalance) AS M10   FROM IlData Where DACC_TYPE0 = '11' And  DACC_TYPE = '11'  And DLEVEL = 2 order by No Asc "
+        Str = "SELECT Sum(CurrNetBalance) AS M10   FROM IlData Where DACC_TYPE0 = '11' And  DACC_TYPE = '11'  And DLEVEL = 2 "
         WhsBalnceAdpt = New OleDbDataAdapter(Str, WhsBalnceCn)
         WhsBalnceDtTbl = New DataTable("MDataCust")
         WhsBalnceAdpt.Fill(WhsBalnceDtTbl)
@@ -207,7 +207,7 @@ Partial Public Class Form43
         WhsBalnceAdpt.Dispose()
         '******************************** 82.Purchases**************************************************************************
         '***********************************************************************
-        Str = "SELECT Sum(CurrNetBalance) AS M11 FROM IlData Where DACC_TYPE0 = '4' And DACC_TYPE = '1' And DLEVEL = 2 order by No Asc "
+        Str = "SELECT Sum(CurrNetBalance) AS M11 FROM IlData Where DACC_TYPE0 = '4' And DACC_TYPE = '1' And DLEVEL = 2 "
         WhsBalnceAdpt = New OleDbDataAdapter(Str, WhsBalnceCn)
         WhsBalnceDtTbl = New DataTable("CustTbl")
         WhsBalnceAdpt.Fill(WhsBalnceDtTbl)
@@ -227,7 +227,7 @@ Partial Public Class Form43
         '******************************* 83,The end of the period: Sell Cost *************************************************************************
         '**********************************************************************
         Dim BlncSalcCostEnd As Double = 0
-        Str = "SELECT Sum(CurrNetBalance) As M12 FROM IlData Where DACC_TYPE0 = '11' And DACC_TYPE = '12' And DLEVEL = 2 order by No Asc "
+        Str = "SELECT Sum(CurrNetBalance) As M12 FROM IlData Where DACC_TYPE0 = '11' And DACC_TYPE = '12' And DLEVEL = 2 "
         WhsBalnceAdpt = New OleDbDataAdapter(Str, WhsBalnceCn)
         WhsBalnceDtTbl = New DataTable("CustTbl")
         WhsBalnceAdpt.Fill(WhsBalnceDtTbl)
@@ -247,7 +247,7 @@ Partial Public Class Form43
         Form8.DGV1.Rows(Form8.DGV1.RowCount - 1).DefaultCellStyle.BackColor = Color.LightSkyBlue
         '*******************85,Sales*****************************************************
         Dim BlncIncom As Double = 0
-        Str = "SELECT Sum(CurrNetBalance) AS M14 FROM IlData Where DACC_TYPE0 = '3' And DACC_TYPE = '1' And DLEVEL = 2 order by No Asc "
+        Str = "SELECT Sum(CurrNetBalance) AS M14 FROM IlData Where DACC_TYPE0 = '3' And DACC_TYPE = '1' And DLEVEL = 2 "
         WhsBalnceAdpt = New OleDbDataAdapter(Str, WhsBalnceCn)
         WhsBalnceDtTbl = New DataTable("CustTbl")
         WhsBalnceAdpt.Fill(WhsBalnceDtTbl)
@@ -267,7 +267,7 @@ Partial Public Class Form43
         Dim BlncEradat As Double = 0
         ' Other income is every type '3' row except sales, which includes the purchase returns
         ' rows added with DACC_TYPE '2'.
-        Str = "SELECT Sum(CurrNetBalance) AS M15 FROM IlData Where DACC_TYPE0 = '3' And DACC_TYPE <> '1' And DLEVEL = 2 order by No Asc "
+        Str = "SELECT Sum(CurrNetBalance) AS M15 FROM IlData Where DACC_TYPE0 = '3' And DACC_TYPE <> '1' And DLEVEL = 2 "
         WhsBalnceAdpt = New OleDbDataAdapter(Str, WhsBalnceCn)
         WhsBalnceDtTbl = New DataTable("CustTbl")
         WhsBalnceAdpt.Fill(WhsBalnceDtTbl)
@@ -284,7 +284,7 @@ Partial Public Class Form43
         Dim BlncMasrofat As Double = 0
         ' Expenses are every type '4' row except purchases, which are the discount and tax rows
         ' added with DACC_TYPE '2', '3' and '4'.
-        Str = "SELECT Sum(CurrNetBalance) AS M16 FROM IlData Where DACC_TYPE0 = '4' And DACC_TYPE <> '1' And DLEVEL = 2 order by No Asc "
+        Str = "SELECT Sum(CurrNetBalance) AS M16 FROM IlData Where DACC_TYPE0 = '4' And DACC_TYPE <> '1' And DLEVEL = 2 "
         WhsBalnceAdpt = New OleDbDataAdapter(Str, WhsBalnceCn)
         WhsBalnceDtTbl = New DataTable("CustTbl")
         WhsBalnceAdpt.Fill(WhsBalnceDtTbl)

@@ -305,7 +305,7 @@ Partial Public Class Form43
         Dim X5 As Double
         If StokSys = 0 Then ''ByItem
             DataAdapterChild = New OleDbDataAdapter("SELECT Sum(CurrNetBalance) AS M10   FROM " & IImpTable.Trim & " " & _
-                                            "Where DACC_TYPE0 = '11' And  DACC_TYPE = '11'  And DLEVEL = 2 order by No Asc ", sqlconnect)
+                                            "Where DACC_TYPE0 = '11' And  DACC_TYPE = '11'  And DLEVEL = 2 ", sqlconnect)
             DataTableChild = New DataTable("MDataCust")
             DataAdapterChild.Fill(DataTableChild)
             If DataTableChild.Rows.Count > 0 Then
@@ -334,7 +334,7 @@ Partial Public Class Form43
             DataAdapterChild.Dispose()
             ''''''''''''''''
             DataAdapterChild = New OleDbDataAdapter("SELECT Sum(CurrNetBalance) AS M11 FROM " & IImpTable.Trim & " " & _
-                                            "Where DACC_TYPE0 = '4' And DACC_TYPE = '1' And DLEVEL = 2 order by No Asc ", sqlconnect)
+                                            "Where DACC_TYPE0 = '4' And DACC_TYPE = '1' And DLEVEL = 2 ", sqlconnect)
             DataTableChild = New DataTable("CustTbl")
             DataAdapterChild.Fill(DataTableChild)
             If DataTableChild.Rows.Count > 0 Then
@@ -361,7 +361,7 @@ Partial Public Class Form43
             DataAdapterChild.Dispose()
             ''''''''''''''
             DataAdapterChild = New OleDbDataAdapter("SELECT Sum(CurrNetBalance) As M12 FROM " & IImpTable.Trim & " " & _
-                                                "Where DACC_TYPE0 = '11' And DACC_TYPE = '12' And DLEVEL = 2 order by No Asc ", sqlconnect)
+                                                "Where DACC_TYPE0 = '11' And DACC_TYPE = '12' And DLEVEL = 2 ", sqlconnect)
             DataTableChild = New DataTable("CustTbl")
             DataAdapterChild.Fill(DataTableChild)
             If DataTableChild.Rows.Count > 0 Then
