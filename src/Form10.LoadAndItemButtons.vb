@@ -227,6 +227,10 @@ Partial Public Class Form10
             da.SelectCommand.Parameters.AddWithValue("@GroupID", Trim(sender.name))
             dt = New DataTable("CustTbl")
             da.Fill(dt)
+            For Each old As Control In Pnl05.Controls.Cast(Of Control)().ToArray()
+                If TypeOf old Is Button AndAlso CType(old, Button).Image IsNot Nothing Then CType(old, Button).Image.Dispose()
+                old.Dispose()
+            Next
             Pnl05.Controls.Clear()
             If dt.Rows.Count > 0 Then
                 Dim btnCat As New Button
@@ -322,6 +326,10 @@ Partial Public Class Form10
             da.SelectCommand.Parameters.AddWithValue("@GroupID", Trim(sender.name))
             dt = New DataTable("CustTbl")
             da.Fill(dt)
+            For Each old As Control In Pnl05.Controls.Cast(Of Control)().ToArray()
+                If TypeOf old Is PictureBox AndAlso CType(old, PictureBox).Image IsNot Nothing Then CType(old, PictureBox).Image.Dispose()
+                old.Dispose()
+            Next
             Pnl05.Controls.Clear()
             If dt.Rows.Count > 0 Then
                 Dim pic As New PictureBox

@@ -658,4 +658,26 @@ Public Class SalesTests
                  End Using
              End Sub)
     End Sub
+
+    <Fact>
+    Public Sub PointOfSaleCategoryClickDisposesTheItemButtonsItReplaces()
+        OnUi(Sub()
+                 Dim main = OpenWarehouse()
+                 Sql("Insert Into DefCard1 (FType, ID, Name, Address) Values ('4702', 7, 'Tools', 'Tools')")
+                 Sql("Insert Into Itms (ItmNo, ItmName1, ItmName2, GroupID) Values ('100', 'Bolt', 'Bolt', '7')")
+                 Using answers As New MessageAnswerer(DialogResult.Yes)
+                     DocTypeNo = "021" : main.POSDemo() : DocTypeNo = ""
+                     Dim f = Child(Of Form10)()
+                     Dim cat = f.Pnl06.Controls.OfType(Of Button)().Single()
+                     cat.PerformClick()
+                     Dim first = f.Pnl05.Controls.OfType(Of Button)().Single()
+                     ' The second click of the category puts a new button in the first one's place.
+                     cat.PerformClick()
+                     Assert.True(first.IsDisposed)
+                     Assert.Equal("100", f.Pnl05.Controls.OfType(Of Button)().Single().Name)
+                     Assert.Empty(ErrorWindows())
+                     f.Close()
+                 End Using
+             End Sub)
+    End Sub
 End Class
