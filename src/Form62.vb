@@ -159,7 +159,7 @@ Public Class Form62
 
             SqlConn = New OleDb.OleDbConnection(SqlProviderStr)
 
-            ODA = New OleDb.OleDbDataAdapter("SELECT HEADA , HEADA1 , FIELD , FTYPE , IndxNo FROM " + DesTbl + " Where  TASK = '102' order by IndxNO ASC", SqlConn)
+            ODA = New OleDb.OleDbDataAdapter("SELECT HEADA , HEADA1 , HEADE , FIELD , FTYPE , IndxNo FROM " + DesTbl + " Where  TASK = '102' order by IndxNO ASC", SqlConn)
 
             DT = New DataTable("CustTbl")
 
@@ -184,8 +184,8 @@ Public Class Form62
 
                     ElseIf ColumnReNam = 9 Then
 
-                        If Trim(DT.Rows(Ifor).Item("HEADA").ToString) <> "" Then
-                            CmbFields.Items.Add(DT.Rows(Ifor).Item("HEADA").ToString())
+                        If Trim(DT.Rows(Ifor).Item(If(LANG = 0, "HEADA", "HEADE")).ToString) <> "" Then
+                            CmbFields.Items.Add(DT.Rows(Ifor).Item(If(LANG = 0, "HEADA", "HEADE")).ToString())
                         End If
 
                         If Trim(DT.Rows(Ifor).Item("FIELD").ToString) <> "" Then
