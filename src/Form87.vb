@@ -226,9 +226,31 @@ Public Class Form87
                                 "                           Paid      ,    " & _
                                 "                               RemAmnt                                           ,   " & _
                                 "                           VatAmnt       ,   " & _
-                                "                           TotAmntAfVat       ) Values  ('" & SqlEsc(dt.Rows(i).Item("OriFtype")) & "' ,  '" & SqlEsc(dt.Rows(i).Item("Ftype")) & "','" & SqlEsc(dt.Rows(i).Item("DocTypeName")) & "','" & Format(DateValue(dt.Rows(i).Item("FDATE")), "MM/dd/yyyy HH:mm:ss") & "' ,'" & SqlEsc(dt.Rows(i).Item("FCode")) & "','" & SqlEsc(dt.Rows(i).Item("Tcode")) & "','" & SqlEsc(dt.Rows(i).Item("FName")) & "','" & SqlEsc(dt.Rows(i).Item("TName")) & "', " & dt.Rows(i).Item("AMOUNT") & ",'" & SqlEsc(dt.Rows(i).Item("SELLERNAME")) & "','" & SqlEsc(dt.Rows(i).Item("SELLERNAME2")) & "','" & SqlEsc(dt.Rows(i).Item("REMARK")) & "','" & SqlEsc(dt.Rows(i).Item("REF")) & "','" & SqlEsc(dt.Rows(i).Item("USER_NO")) & "' ,'" & SqlEsc(dt.Rows(i).Item("USERNAME")) & "', " & dt.Rows(i).Item("ONumber") & " , " & dt.Rows(i).Item("Paid") & ", " & CDbl(dt.Rows(i).Item("Amount")) - CDbl(dt.Rows(i).Item("Paid")) & " , " & dt.Rows(i).Item("VatAmnt") & " , " & dt.Rows(i).Item("TotAmntAfVat") & " )"
+                                "                           TotAmntAfVat       ) Values  (? ,  ?, ?,'" & Format(DateValue(dt.Rows(i).Item("FDATE")), "MM/dd/yyyy HH:mm:ss") & "' , ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ? )"
 
                     Sqlcmd = New OleDbCommand(SqlStr, sqlconn)
+                    ' A blank amount counts as 0; the values go in as parameters in the order of the ? markers.
+                    Dim TAmount As Double = If(IsDBNull(dt.Rows(i).Item("AMOUNT")), 0, dt.Rows(i).Item("AMOUNT"))
+                    Dim TPaid As Double = If(IsDBNull(dt.Rows(i).Item("Paid")), 0, dt.Rows(i).Item("Paid"))
+                    Sqlcmd.Parameters.AddWithValue("@OriFtype", dt.Rows(i).Item("OriFtype").ToString)
+                    Sqlcmd.Parameters.AddWithValue("@Ftype", dt.Rows(i).Item("Ftype").ToString)
+                    Sqlcmd.Parameters.AddWithValue("@DocName", dt.Rows(i).Item("DocTypeName").ToString)
+                    Sqlcmd.Parameters.AddWithValue("@FCode", dt.Rows(i).Item("FCode").ToString)
+                    Sqlcmd.Parameters.AddWithValue("@TCode", dt.Rows(i).Item("Tcode").ToString)
+                    Sqlcmd.Parameters.AddWithValue("@FName", dt.Rows(i).Item("FName").ToString)
+                    Sqlcmd.Parameters.AddWithValue("@TName", dt.Rows(i).Item("TName").ToString)
+                    Sqlcmd.Parameters.AddWithValue("@AMOUNT", TAmount)
+                    Sqlcmd.Parameters.AddWithValue("@SELLERNAME", dt.Rows(i).Item("SELLERNAME").ToString)
+                    Sqlcmd.Parameters.AddWithValue("@SELLERNAME2", dt.Rows(i).Item("SELLERNAME2").ToString)
+                    Sqlcmd.Parameters.AddWithValue("@REMARK", dt.Rows(i).Item("REMARK").ToString)
+                    Sqlcmd.Parameters.AddWithValue("@REF", dt.Rows(i).Item("REF").ToString)
+                    Sqlcmd.Parameters.AddWithValue("@USER_NO", dt.Rows(i).Item("USER_NO").ToString)
+                    Sqlcmd.Parameters.AddWithValue("@USERNAME", dt.Rows(i).Item("USERNAME").ToString)
+                    Sqlcmd.Parameters.AddWithValue("@DNUMBER", dt.Rows(i).Item("ONumber"))
+                    Sqlcmd.Parameters.AddWithValue("@Paid", TPaid)
+                    Sqlcmd.Parameters.AddWithValue("@RemAmnt", TAmount - TPaid)
+                    Sqlcmd.Parameters.AddWithValue("@VatAmnt", If(IsDBNull(dt.Rows(i).Item("VatAmnt")), 0, dt.Rows(i).Item("VatAmnt")))
+                    Sqlcmd.Parameters.AddWithValue("@TotAmntAfVat", If(IsDBNull(dt.Rows(i).Item("TotAmntAfVat")), 0, dt.Rows(i).Item("TotAmntAfVat")))
                     Sqlcmd.ExecuteNonQuery()
                     Sqlcmd.Dispose()
                 Next

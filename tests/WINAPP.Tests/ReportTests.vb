@@ -1106,4 +1106,22 @@ Public Class ReportTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub SalesmensSalesReportTakesAnInvoiceWithNoPaidValue()
+        Dim main = Start()
+        Sql("INSERT INTO Vou1 (OriFTYPE, FTYPE, ONUMBER, FDATE, FCODE, FNAME, AMOUNT, PAID, SELLERNAME, VOUARRANGENO, DOCTYPENAME) VALUES ('003', '003', 1, '2024-05-01', '11', 'Ali', 100, NULL, 'Hassan', '0', 'Sales')")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.SManSalesTSM.PerformClick()
+                     Dim f = Child(Of Form87)(main)
+                     f.ChkCashSale.Checked = True
+                     f.BtnExe.PerformClick()
+                 End Using
+                 Assert.Empty(ErrorWindows())
+                 Dim rows = Shown()
+                 Assert.Equal(2, rows.Count)
+                 Assert.Contains("100.00", rows(0))
+             End Sub)
+    End Sub
+
 End Class
