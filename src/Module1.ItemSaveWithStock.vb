@@ -40,14 +40,18 @@ Partial Module Module1
             ' gives an empty string, so the grid's empty new row is skipped too.
             If FTYPE <> "" And DOCNO.ToString <> "" And LOCINFO <> "" And FDATE.ToString <> "" And Trim(Dgv.Rows(X).Cells(1).Value) <> "" Then
 
-                ' Blank weight and added-quantity cells are set to 0, and the change is written
-                ' back to the grid, so the numeric conversion in the insert always gets a number.
+                ' Blank weight, added-quantity and the other numeric cells the insert converts are set
+                ' to 0, and the change is written back to the grid, so the numeric conversion in the
+                ' insert always gets a number.
                 If Dgv.Rows(X).Cells(19).Value Is Nothing OrElse Dgv.Rows(X).Cells(19).Value Is DBNull.Value OrElse String.IsNullOrEmpty(CStr(Dgv.Rows(X).Cells(19).Value)) Then
                     Dgv.Rows(X).Cells(19).Value = 0
                 End If
                 If Dgv.Rows(X).Cells(20).Value Is Nothing OrElse Dgv.Rows(X).Cells(20).Value Is DBNull.Value OrElse String.IsNullOrEmpty(CStr(Dgv.Rows(X).Cells(20).Value)) Then
                     Dgv.Rows(X).Cells(20).Value = 0
                 End If
+                For Each C As Integer In {6, 7, 8, 9, 12, 16, 17, 18, 26, 29, 30, 31, 32, 33, 38}
+                    If Dgv.Rows(X).Cells(C).Value Is Nothing OrElse Dgv.Rows(X).Cells(C).Value Is DBNull.Value OrElse String.IsNullOrEmpty(CStr(Dgv.Rows(X).Cells(C).Value)) Then Dgv.Rows(X).Cells(C).Value = 0
+                Next
 
                 ' ItemCostCent is declared outside the loop and is only assigned while column 10
                 ' is visible. When the column is hidden, it keeps whatever value it already holds.
@@ -124,7 +128,7 @@ Partial Module Module1
                 ' Document types 051 and 052 only write the transaction row and leave the stock
                 ' counters unchanged.
                 If OriFTYPE <> "051" And OriFTYPE <> "052" Then
-                    ' A row with a blank quantity is saved but changes no stock counter.
+                    ' A blank quantity was set to 0 above, so such a row adds nothing to the stock counters.
                     If Trim(Dgv.Rows(X).Cells(6).Value) <> "" Then
                         ' The stock column names are built from a prefix, LOC_TYPE and the
                         ' location number. With LOC_TYPE L and WrHouse_NO 2 the columns are
@@ -166,6 +170,7 @@ Partial Module Module1
         NewConnectionString.Close()
         CONNECTION_STRING.Close()
         ConnectionString.Close()
+        CheckSavedData = True
 
         If Not (OriFTYPE = "051" Or OriFTYPE = "052" Or OriFTYPE = "033") Then
             ' With StokSys 1, the average purchase cost is recalculated once, after every row of
