@@ -127,9 +127,7 @@ Partial Module Module1
                                 End If
 
                                 If Trim(.Fields("FontName").Value.ToString) <> "" Then
-                                    If Val(.Fields("FontName").Value) = 1 Then
-                                        mPrn_FontName = Trim(.Fields("FontName").Value.ToString)
-                                    End If
+                                    mPrn_FontName = Trim(.Fields("FontName").Value.ToString)
                                 End If
 
                                 If Trim(.Fields("FontSize").Value.ToString) <> "" Then

@@ -680,4 +680,33 @@ Public Class SalesTests
                  End Using
              End Sub)
     End Sub
+    <Fact>
+    Public Sub CashSalePrintsWithTheFontFamilyItsLayoutNames()
+        Dim pages As New List(Of Bitmap)
+        OnUi(Sub()
+                 Dim main = OpenWarehouse()
+                 Using answers As New MessageAnswerer(DialogResult.Yes), modals As New ModalCloser
+                     main.SalesCashTSM.PerformClick()
+                     Dim f = Child(Of Form60)()
+                     SaveOneLine(f, "Cash customer", "Sales")
+                     ' The page with the shipped layout (no font named), then with a family named as the designer (Form67) saves it.
+                     For Each font In {"", "DejaVu Sans Mono"}
+                         Sql("Update PDes0031 Set FontName = ?", font)
+                         Dim page As New Bitmap(850, 1100)
+                         Using g = Graphics.FromImage(page)
+                             g.Clear(Color.White)
+                             Dim area As New Rectangle(0, 0, page.Width, page.Height)
+                             GetType(PrintDocument).GetMethod("OnPrintPage", BindingFlags.NonPublic Or BindingFlags.Instance).
+                                 Invoke(f.pdocCoreSample, New Object() {New PrintPageEventArgs(g, area, area, f.pdocCoreSample.DefaultPageSettings)})
+                         End Using
+                         pages.Add(page)
+                     Next
+                     Assert.Empty(ErrorWindows())
+                     f.Close()
+                 End Using
+             End Sub)
+        ' The title drawn in the named family differs from the one drawn in the default font.
+        Dim title As New Rectangle(200, 30, 450, 30)
+        Assert.True(Enumerable.Range(title.Left, title.Width).Any(Function(x) Enumerable.Range(title.Top, title.Height).Any(Function(y) pages(0).GetPixel(x, y) <> pages(1).GetPixel(x, y))))
+    End Sub
 End Class
