@@ -61,7 +61,7 @@ Public Class Form42
         Try
             If Trim(TxtDist.Text) = "" Then Exit Sub
             ' Cleared first so a failed query leaves the box blank, which makes Del_InvS skip the
-            ' delete.
+            ' delete and the import buttons stop.
             TxtFrom.Text = ""
             Dim DTBS As New OleDbConnection
             Dim Da As New OleDbDataAdapter
@@ -96,19 +96,21 @@ Public Class Form42
         End Try
     End Sub
 
-    Private Sub Del_InvS()
+    Private Function Del_InvS() As Boolean
         Try
-            If Trim(TxtFrom.Text) = "" Or Trim(TxtTo.Text) = "" Then Exit Sub
+            If Trim(TxtFrom.Text) = "" Or Trim(TxtTo.Text) = "" Then Exit Function
             ' Earlier imports are found only by OriFTYPE '018', FTYPE '017', CODE2 and the ONumber
             ' range. Both import buttons must keep writing exactly these values, or a rerun adds a
             ' second copy instead of replacing the first. If either box is blank nothing is
-            ' deleted, and Val turns non-numeric text into 0.
+            ' deleted, and Val turns non-numeric text into 0. False (blank box or failed delete)
+            ' tells the caller not to import.
             GeneralOleDbCommand("DELETE * FROM Vou" & Brn_NO & " Where CODE2 = '" & Trim(LOC_TYPE & Brn_NO) & "' AND OriFTYPE = '018' And FTYPE = '017' And ONumber >= " & Val(TxtFrom.Text) & " And ONumber <= " & Val(TxtTo.Text) & " ", 0, "Vou", Brn_NO)
+            Del_InvS = True
         Catch ex As Exception
             Dim st As New StackTrace(ex, True)
             ERROR_CODE("'" & Err.Description & "'", Trim(Me.Text) & ":" & Trim(System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString), "", Err.Number, Trim(Microsoft.VisualBasic.Right(st.ToString, Microsoft.VisualBasic.Len(st.ToString) - st.ToString.LastIndexOf("e") - 1)))
         End Try
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Imports invoices TxtFrom..TxtTo from CALL (mcno &gt;= 3) into vouchers. Each invoice gets up
@@ -120,11 +122,11 @@ Public Class Form42
             ' below is saved by its own Update with no transaction. A failure partway leaves the
             ' earlier invoices, and part of the current one, in place; running the same range
             ' again clears them.
-            Del_InvS()
-            ' The backup name is built from the current minute and second plus the branch. For
-            ' example, 5 minutes 7 seconds past the hour with branch 01 gives Vou5701.MDb. If the
-            ' copy fails, the delete above has already run and nothing is imported.
-            FileCopy(DATA_PATH & "\Vou" & Brn_NO & ".MDb", BAk_PATH & "\Vou" & Minute(Now) & Second(Now) & Brn_NO & ".MDb")
+            ' The backup name is built from the current minute and second, two digits each, plus
+            ' the branch. For example, 5 minutes 7 seconds past the hour with branch 01 gives
+            ' Vou050701.MDb. If the copy fails, nothing is deleted or imported.
+            FileCopy(DATA_PATH & "\Vou" & Brn_NO & ".MDb", BAk_PATH & "\Vou" & Format(Now, "mmss") & Brn_NO & ".MDb")
+            If Del_InvS() = False Then Exit Sub
             Dim Cn As New ADODB.Connection
             Cn.Open(SqlProviderStr)
             Dim Rs As New ADODB.Recordset
@@ -249,10 +251,8 @@ Public Class Form42
                         If Trim(.Fields("callman").Value.ToString) <> "" Then Rs1.Fields("Tname").Value = Trim(.Fields("callman").Value)
                         ' The credit line takes what is left after expenses and sub VAT. For
                         ' example, TxtAmount 1150 less TxtCBeforAmount 100 less TxtSub2VatAmount
-                        ' 50 gives 1000. Unlike the other amounts, these fields are not checked
-                        ' for empty values, so a null in any of the three stops the run at this
-                        ' invoice.
-                        Rs1.Fields("Amount").Value = .Fields("TxtAmount").Value - .Fields("TxtCBeforAmount").Value - .Fields("TxtSub2VatAmount").Value
+                        ' 50 gives 1000. An empty amount among the three counts as 0.
+                        Rs1.Fields("Amount").Value = If(IsDBNull(.Fields("TxtAmount").Value), 0, .Fields("TxtAmount").Value) - If(IsDBNull(.Fields("TxtCBeforAmount").Value), 0, .Fields("TxtCBeforAmount").Value) - If(IsDBNull(.Fields("TxtSub2VatAmount").Value), 0, .Fields("TxtSub2VatAmount").Value)
                         Rs1.Fields("USER_NO").Value = "099"
                         Rs1.Fields("USERNAME").Value = "ImportUser"
 
@@ -353,9 +353,8 @@ Public Class Form42
                             End If
                         End If
 
-                        ' Assigning DCODE here needs a non-null value; the label text is replaced
-                        ' again just below.
-                        LblInvNo.Text = .Fields("DCODE").Value
+                        ' The label text is replaced again just below.
+                        LblInvNo.Text = .Fields("DCODE").Value.ToString
                         LblInvNo.Refresh()
 
                         ' The guard keeps Value within Maximum, which the progress bar requires,
@@ -387,8 +386,8 @@ Public Class Form42
     ''' </summary>
     Private Sub BtnOk_Click01(sender As Object, e As EventArgs) Handles BtnExeOld.Click
         Try
-            Del_InvS()
-            FileCopy(DATA_PATH & "\Vou" & Brn_NO & ".MDb", BAk_PATH & "\Vou" & Minute(Now) & Second(Now) & Brn_NO & ".MDb")
+            FileCopy(DATA_PATH & "\Vou" & Brn_NO & ".MDb", BAk_PATH & "\Vou" & Format(Now, "mmss") & Brn_NO & ".MDb")
+            If Del_InvS() = False Then Exit Sub
             Dim Cn As New ADODB.Connection
             Cn.Open(SqlProviderStr)
             Dim Rs As New ADODB.Recordset
@@ -629,7 +628,7 @@ Public Class Form42
                             End If
                         End If
 
-                        LblInvNo.Text = .Fields("DCODE").Value
+                        LblInvNo.Text = .Fields("DCODE").Value.ToString
                         LblInvNo.Refresh()
 
                         If Pgr1.Value < Pgr1.Maximum Then Pgr1.Value = Pgr1.Value + 1

@@ -795,4 +795,30 @@ Public Class AccountsTests
         Assert.Equal(1500.0, CDbl(Sql("SELECT DCACC FROM Cod1 WHERE DCODE1 = '1'").Rows(0)(0)))
     End Sub
 
+    <Fact>
+    Public Sub ClearanceImportTakesEveryInvoiceOfTheRangeInBothLayouts()
+        Dim main = OpenBranch()
+        ' Invoice 1 has no customer code and no expenses amount; invoice 2 has both.
+        Sql("INSERT INTO Call (DOCID, MCNO, DCODE, CRACCNO, TXTAMOUNT, TXTCBEFORAMOUNT, TXTCOSTAMOUNT, TXTSUB2VATAMOUNT) VALUES (1, 3, NULL, '21', 1150, NULL, 100, 50)")
+        Sql("INSERT INTO Call (DOCID, MCNO, DCODE, CRACCNO, TXTAMOUNT, TXTCBEFORAMOUNT, TXTCOSTAMOUNT, TXTSUB2VATAMOUNT) VALUES (2, 3, '21', '21', 1150, 100, 100, 50)")
+        OnUi(Sub()
+                 Using answers As New MessageAnswerer(DialogResult.OK)
+                     main.ImportInvoicesTSM.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form42)().Single()
+                     f.TxtFrom.Text = "1"
+                     f.TxtTo.Text = "2"
+                     f.BtnOk.PerformClick()
+                     Assert.Empty(ErrorWindows())
+                     ' Sales, custody, credit and sub VAT lines; the credit is the amount less expenses and sub VAT.
+                     Assert.Equal({1100.0, 1000.0}, Sql("SELECT AMOUNT FROM Vou1 WHERE OriFTYPE = '018' AND TCODE = '21' ORDER BY ONUMBER").Rows.Cast(Of DataRow).Select(Function(r) CDbl(r(0))).ToArray())
+                     Assert.Equal(8L, Sql("SELECT COUNT(*) FROM Vou1 WHERE OriFTYPE = '018' AND FTYPE = '017'").Rows(0)(0))
+                     ' The old layout replaces them with expenses, custody, sales, credit and sub VAT lines.
+                     f.BtnExeOld.PerformClick()
+                     Assert.Empty(ErrorWindows())
+                     Assert.Equal(10L, Sql("SELECT COUNT(*) FROM Vou1 WHERE OriFTYPE = '018' AND FTYPE = '017'").Rows(0)(0))
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+    End Sub
+
 End Class
