@@ -23,6 +23,11 @@ Public Class Form41
     ''' </summary>
     Dim EndSearchRow As Integer = 0
     ''' <summary>
+    ''' The Dname condition that DGVSearch sets and FILL_LIST adds to the list's own SELECT; empty
+    ''' on load and while the search text is empty.
+    ''' </summary>
+    Dim SearchCond As String = ""
+    ''' <summary>
     ''' With this flag, RemoveMenu treats nPosition as a zero-based position rather than a command
     ''' id.
     ''' </summary>
@@ -180,6 +185,9 @@ Public Class Form41
     Private Sub Form6_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             DGV1.ReadOnly = True
+            ' Without the new row, RowCount is the number of records: FILL_LIST writes each record into
+            ' a row of its own, and a search that finds none sets RowCount to 0.
+            DGV1.AllowUserToAddRows = False
             Me.Text = "بيانــات العمــــلاء"
             ' Codes pair a calling form with one of its fields. For example, 1201 and 1202 both
             ' return to Form12, into Combcracc/Txtcraccno and Combdbacc/Txtdbaccno respectively.
@@ -285,16 +293,19 @@ Public Class Form41
                     ' 3601 adds the Dacc_type0/Dacc_type filter and a fifth column, daddress. 3701
                     ' reads table COD with no suffix and no DSECONDRY filter.
                     If Val(form6list) = 3601 Then
-                        loadData("SELECT dcode1,DNAME,DPHONE,DPAGER , daddress FROM COD" & Brn_NO & " WHERE Dacc_type0 = '1' And Dacc_type = '2' And DSECONDRY = 0 ", "Cod", DATA_PATH & "\COD" & Brn_NO & ".MDB")
+                        loadData("SELECT dcode1,DNAME,DPHONE,DPAGER , daddress FROM COD" & Brn_NO & " WHERE Dacc_type0 = '1' And Dacc_type = '2' And DSECONDRY = 0 " & SearchCond, "Cod", DATA_PATH & "\COD" & Brn_NO & ".MDB")
                     ElseIf Val(form6list) = 3701 Then
-                        loadData("SELECT dcode1,DNAME,DPHONE,DPAGER FROM COD ", "Cod", DATA_PATH & "\COD" & Brn_NO & ".MDB")
+                        loadData("SELECT dcode1,DNAME,DPHONE,DPAGER FROM COD " & Replace(SearchCond, " And ", " Where ", 1, 1), "Cod", DATA_PATH & "\COD" & Brn_NO & ".MDB")
                     Else
-                        loadData("SELECT dcode1,DNAME,DPHONE,DPAGER FROM COD" & Brn_NO & " WHERE DSECONDRY = 0 ", "Cod", DATA_PATH & "\COD" & Brn_NO & ".MDB")
+                        loadData("SELECT dcode1,DNAME,DPHONE,DPAGER FROM COD" & Brn_NO & " WHERE DSECONDRY = 0 " & SearchCond, "Cod", DATA_PATH & "\COD" & Brn_NO & ".MDB")
                     End If
-                    Me.CombBrn.Items.Add("رقم الحساب")
-                    Me.CombBrn.Items.Add("اسم ألحساب")
-                    Me.CombBrn.Items.Add("الهــاتف")
-                    Me.CombBrn.Items.Add("الجوال")
+                    ' A search runs FILL_LIST again, and the search columns are added only once.
+                    If CombBrn.Items.Count = 0 Then
+                        Me.CombBrn.Items.Add("رقم الحساب")
+                        Me.CombBrn.Items.Add("اسم ألحساب")
+                        Me.CombBrn.Items.Add("الهــاتف")
+                        Me.CombBrn.Items.Add("الجوال")
+                    End If
                     SetWindowPos(Me.Handle.ToInt32(), HWND_TOPMOST, 0, 0, 0, 0, 3)
                     ' Widths and headers apply to the bound columns in SELECT order: dcode1,
                     ' DNAME, DPHONE, DPAGER. The fifth column of 3601 keeps its default header.
@@ -313,7 +324,7 @@ Public Class Form41
                     Dim table As New DataTable()
 
                     cn = New OleDbConnection(SqlProviderStr)
-                    cmd = New OleDbDataAdapter("SELECT dcode1,DNAME,DPHONE,DPAGER FROM COD" & Brn_NO & " WHERE DSECONDRY = 0 ", cn)
+                    cmd = New OleDbDataAdapter("SELECT dcode1,DNAME,DPHONE,DPAGER FROM COD" & Brn_NO & " WHERE DSECONDRY = 0 " & SearchCond, cn)
 
                     table = New DataTable("CustTbl")
                     cmd.Fill(table)
@@ -341,7 +352,7 @@ Public Class Form41
                     Dim table As New DataTable()
 
                     cn = New OleDbConnection(SqlProviderStr)
-                    cmd = New OleDbDataAdapter("SELECT dcode1,DNAME,daddress,email,daddress2,DPHONE,DPHONE2,dtelx,dtelother FROM costCOD WHERE DSECONDRY = 0 ", cn)
+                    cmd = New OleDbDataAdapter("SELECT dcode1,DNAME,daddress,email,daddress2,DPHONE,DPHONE2,dtelx,dtelother FROM costCOD WHERE DSECONDRY = 0 " & SearchCond, cn)
 
                     table = New DataTable("CustTbl")
                     cmd.Fill(table)
@@ -420,16 +431,17 @@ Public Class Form41
         End Try
     End Sub
     ''' <summary>
-    ''' Reloads the grid from the branch Cod file, using TXTSEARCH as a Dname filter. Empty text
-    ''' reloads every row.
+    ''' Reloads the list through FILL_LIST, with TXTSEARCH as a Dname filter added to the list's
+    ''' own SELECT, so its source, filters and columns stay. Empty text reloads the whole list.
     ''' </summary>
     Private Sub DGVSearch(StartSearch As Integer, SStep As Integer, UpDnCase As Integer)
         Try
             Dim rowcount As Integer = 0
             If TXTSEARCH.Text = "" Then
-                lblSelectString.Text = "Select Command = Select * From Cod"
+                lblSelectString.Text = "Select Command"
 
-                Call loadData("Select * From Cod", "Cod", DATA_PATH & "\cod" & Brn_NO & ".MDB")
+                SearchCond = ""
+                Call FILL_LIST()
                 Exit Sub
             End If
             Dim DataTblToSearch As DataTable = Me.accessDataSet.Tables("Cod")
@@ -438,14 +450,14 @@ Public Class Form41
 
             ' The three modes differ only in the wildcards added below.
             If RdFromFirst.Checked = True Then
-                selectString = "SELECT * FROM Cod Where Dname Like "
+                selectString = " And Dname Like "
 
             ElseIf RdWholWord.Checked = True Then
-                selectString = "SELECT * FROM Cod Where Dname Like "
+                selectString = " And Dname Like "
 
             ElseIf RdPartOfWord.Checked = True Then
 
-                selectString = "SELECT * FROM Cod Where Dname Like "
+                selectString = " And Dname Like "
 
             End If
             Try
@@ -464,7 +476,8 @@ Public Class Form41
                     selectString = selectString & " '%" & TXTSEARCH.Text.Replace("'", "''") & "%'"
 
                 End If
-                Call loadData(selectString, "Cod", DATA_PATH & "\cod" & Brn_NO & ".MDB")
+                SearchCond = selectString
+                Call FILL_LIST()
 
 
                 lblSelectString.Text = "Select Command = " & selectString
@@ -481,13 +494,16 @@ Public Class Form41
 
     Private Sub DGV1_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV1.CellClick
         Try
-            ' CombBrn.SelectedIndex + 1 skips column 0. Index 0 copies column 1, and with nothing
-            ' selected (-1) column 0 is copied. If the text changes, TextChanged runs DGVSearch
-            ' and reloads the grid before the next line, so LASTROW is read from the reloaded
-            ' grid.
-            TXTSEARCH.Text = DGV1.Rows(DGV1.CurrentRow.Index).Cells(CombBrn.SelectedIndex + 1).Value
-            ' LASTROW is the source row that most B3_Click cases read.
+            ' LASTROW is the source row that most B3_Click cases read: the clicked row, read
+            ' before its text is copied.
             LASTROW = DGV1.CurrentRow.Index
+            ' CombBrn.SelectedIndex + 1 skips column 0. Index 0 copies column 1, and with nothing
+            ' selected (-1) column 0 is copied, a blank cell as empty text, so the search is always
+            ' handed back. The copy does not run DGVSearch, so the grid is not reloaded and LASTROW
+            ' stays on the clicked record.
+            RemoveHandler TXTSEARCH.TextChanged, AddressOf TXTADDRESS_TextChanged
+            TXTSEARCH.Text = "" & DGV1.Rows(DGV1.CurrentRow.Index).Cells(CombBrn.SelectedIndex + 1).Value
+            AddHandler TXTSEARCH.TextChanged, AddressOf TXTADDRESS_TextChanged
 
             l1.Text = "laserow = " & LASTROW
         Catch ex As Exception

@@ -821,4 +821,45 @@ Public Class AccountsTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AccountLookupSearchKeepsItsListsColumnsAndAccounts()
+        Dim main = OpenBranch()
+        AddAccounts()
+        OnUi(Sub()
+                 Using New MessageAnswerer(DialogResult.OK)
+                     ' The lookup opened for list 3201 as the program opens it; a search keeps its three columns and accounts.
+                     form6list = 3201
+                     Dim q = WINAPP.My.MyProject.Forms.Form41
+                     q.Show()
+                     q.TXTSEARCH.Text = "Ba"
+                     Assert.Equal({3, 1, "12"}, {q.DGV1.ColumnCount, q.DGV1.RowCount, q.DGV1.Rows(0).Cells(1).Value})
+                     q.Close()
+                 End Using
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AccountLookupReturnsTheClickedAccount()
+        Dim main = OpenBranch()
+        AddAccounts()
+        Sql("INSERT INTO Cod1 (DCODE1, DNAME, DNAME2, DCODE2, DLEVEL, DSECONDRY) VALUES ('22', 'Customer', 'Customer', '2', 2, 0)")
+        Sql("INSERT INTO Cod1 (DCODE1, DNAME, DNAME2, DCODE2, DLEVEL, DSECONDRY) VALUES ('23', 'Customer B', 'Customer B', '2', 2, 0)")
+        OnUi(Sub()
+                 Using New MessageAnswerer(DialogResult.OK)
+                     main.CostStatmentTSI.PerformClick()
+                     Dim f = main.MdiChildren.OfType(Of Form32)().Single()
+                     form6list = 3201
+                     Dim q = WINAPP.My.MyProject.Forms.Form41
+                     q.Show()
+                     ' A click copies the name (search column 1): the fourth account, Customer, clicked and chosen.
+                     q.CombBrn.SelectedIndex = 1
+                     q.DGV1.CurrentCell = q.DGV1(2, 3)
+                     GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(q.DGV1, {New DataGridViewCellEventArgs(2, 3)})
+                     q.B3.PerformClick()
+                     Assert.Equal("22", f.Txtaccno.Text)
+                     CloseChildren(main)
+                 End Using
+             End Sub)
+    End Sub
+
 End Class
